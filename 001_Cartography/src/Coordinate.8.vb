@@ -1,0 +1,175 @@
+Imports Cartography.FunctionsCoord
+
+
+Partial Public Class Coordinate
+    Inherits System.Windows.Forms.UserControl
+
+    ''' <summary>
+    ''' Handlers also receive the Coordinate control that raised the event, so one handler can serve
+    ''' several controls.
+    ''' </summary>
+    Public Delegate Sub ContextMenuStripItemClickedEventHandler(sender As Object, e As ToolStripItemClickedEventArgs, coordinate As Coordinate)
+    Public Delegate Sub ContextMenuStripOpeningEventHandler(sender As Object, e As EventArgs, coordinate As Coordinate)
+
+
+    ''' <summary>
+    ''' One value for each coordinate format the control shows.
+    ''' </summary>
+    Public Enum TabCoordinate
+        Deg
+        DMM
+        DMS
+        Rad
+        UTM
+        ECEF
+        OLC
+        GeoRef
+        USNG
+        MGRS
+        BNG
+        IG
+        Metric
+    End Enum
+
+#Region "Private fields"
+
+#End Region
+
+#Region "Controls"
+
+#End Region
+
+#Region "Private methods"
+
+    Private Sub BlankDeg()
+        DegtxtLongitudeDeg.Text = ""
+        ' Hemisphere combos are reset to the default rather than emptied, so a blanked format
+        ' still has a valid hemisphere.
+        DegcboLongitudeEW.Text = mDefEastWest
+        DegtxtLatitudeDeg.Text = ""
+        DegcboLatitudeNS.Text = mDefNorthSouth
+    End Sub
+
+    Private Sub BlankDMM()
+        DMMtxtLongitudeDeg.Text = ""
+        DMMtxtLongitudeMin.Text = ""
+        DMMcboLongitudeEW.Text = mDefEastWest
+        DMMtxtLatitudeDeg.Text = ""
+        DMMtxtLatitudeMin.Text = ""
+        DMMcboLatitudeNS.Text = mDefNorthSouth
+    End Sub
+
+    Private Sub BlankDMS()
+        DMStxtLongitudeDeg.Text = ""
+        DMStxtLongitudeMin.Text = ""
+        DMStxtLongitudeSec.Text = ""
+        DMScboLongitudeEW.Text = mDefEastWest
+        DMStxtLatitudeDeg.Text = ""
+        DMStxtLatitudeMin.Text = ""
+        DMStxtLatitudeSec.Text = ""
+        DMScboLatitudeNS.Text = mDefNorthSouth
+    End Sub
+
+    Private Sub BlankRad()
+        RadtxtLongitudeRad.Text = ""
+        RadtxtLatitudeRad.Text = ""
+    End Sub
+
+    Private Sub BlankUTM()
+        UTMtxtEasting.Text = ""
+        UTMtxtNorthing.Text = ""
+        ' The zone combo is emptied, but the hemisphere combo goes back to the default like the
+        ' other formats.
+        UTMcboZone.Text = ""
+        UTMcboNSZone.Text = mDefNorthSouth
+    End Sub
+
+    Private Sub BlankECEF()
+        ECEFtxtX.Text = ""
+        ECEFtxtY.Text = ""
+        ECEFtxtZ.Text = ""
+    End Sub
+
+    Private Sub BlankOLC()
+        OLCtxtCode.Text = ""
+        OLCtxtPlace.Text = ""
+    End Sub
+
+    Private Sub BlankGeoRef()
+        GeoReftxtQ15Deg.Text = ""
+        GeoReftxtQ1Deg.Text = ""
+        GeoReftxtLongitude.Text = ""
+        GeoReftxtLatitude.Text = ""
+    End Sub
+
+    Private Sub BlankUSNG()
+        USNGtxtZone.Text = ""
+        USNGtxtSQ100000.Text = ""
+        USNGtxtX.Text = ""
+        USNGtxtY.Text = ""
+    End Sub
+
+    Private Sub BlankMGRS()
+        MGRStxtZone.Text = ""
+        MGRStxtSQ100000.Text = ""
+        MGRStxtX.Text = ""
+        MGRStxtY.Text = ""
+    End Sub
+
+    Private Sub BlankBNG()
+        BNGtxtZone.Text = ""
+        BNGtxtX.Text = ""
+        BNGtxtY.Text = ""
+    End Sub
+
+    Private Sub BlankIG()
+        IGtxtZone.Text = ""
+        IGtxtX.Text = ""
+        IGtxtY.Text = ""
+    End Sub
+
+    Private Sub BlankMetric()
+        MetrictxtEasting.Text = ""
+        MetrictxtNorthing.Text = ""
+    End Sub
+
+    Private Sub ExternalServices(ByVal url As String)
+
+        Dim Geo2 As FunctionsCoord.GeoCoordRad
+        ' The position is converted from the control's datum to the standard datum, with height 0,
+        ' so the website gets coordinates in the datum it expects.
+        Geo2 = Functions.ConvDatum(New GeoCoordRad(LongitudeRad, LatitudeRad, 0), mDatumRif, mDatumStd)
+
+        Dim Lon As Double = Functions.RadToDeg(Geo2.Longitude)
+        Dim Lat As Double = Functions.RadToDeg(Geo2.Latitude)
+
+        Dim webAddress As String = url
+        ' Values are formatted with App.gAppUSCultureInfo, not the user's culture, so the
+        ' separator does not follow the user's locale. Replace is case-sensitive, and a token
+        ' missing from url leaves the address unchanged.
+        webAddress = webAddress.Replace("@LAT@", CStr(Lat.ToString(App.gAppUSCultureInfo)))
+        webAddress = webAddress.Replace("@LON@", CStr(Lon.ToString(App.gAppUSCultureInfo)))
+        ' Zoom level is always 16.
+        webAddress = webAddress.Replace("@ZOOM@", CStr(16.ToString()))
+
+        Dim oProcess As New Process()
+        oProcess.StartInfo.FileName = webAddress
+        ' Shell execution lets the address open in whatever program handles it, normally the
+        ' default browser.
+        oProcess.StartInfo.UseShellExecute = True
+        oProcess.StartInfo.CreateNoWindow = False
+
+        Try
+            ' Any failure to start the process is reported with a message box instead of being
+            ' passed to the caller.
+            oProcess.Start()
+        Catch ex As Exception
+            MessageBox.Show(My.Resources.Messages.BrowserNotFound, Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
+
+    End Sub
+
+
+#End Region
+
+End Class

@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+
+Namespace BelriFen.XsdGpxSaves
+
+    ''' <summary>Archivio dei salvataggi gpx.</summary>
+    Public Module Declarations
+        ''' <summary>
+        ''' Namespace URI of these documents; any change makes it a different XML namespace.
+        ''' </summary>
+        Public Const SchemaVersion As String = "http://www.geosoftware.example/xsd/gpxSaves/1/1"
+    End Module
+
+End Namespace

@@ -1,0 +1,15 @@
+Option Strict On
+Option Explicit On
+Option Infer Off
+
+Namespace BelriFen.XsdMapsServers
+
+    ''' <summary>Archivio dei server contenenti cartografia.</summary>
+    Public Module Declarations
+        ''' <summary>
+        ''' Namespace URI of these documents; any change makes it a different XML namespace.
+        ''' </summary>
+        Public Const SchemaVersion As String = "http://www.geosoftware.example/xsd/mapsServers/1/1"
+    End Module
+
+End Namespace

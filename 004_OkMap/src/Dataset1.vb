@@ -1,0 +1,7 @@
+Partial Class Dataset1
+
+    Partial Class ProjectionPresetsFoundDataTable
+
+    End Class
+
+End Class

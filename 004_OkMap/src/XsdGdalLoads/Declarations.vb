@@ -1,0 +1,14 @@
+Option Explicit On
+Option Strict On
+
+Imports Cartography.XsdTypes
+Imports System.Xml.Serialization
+
+Namespace XsdGdalLoads
+Public Module Declarations
+    ''' <summary>
+    ''' The version segments are part of the URI, so changing them changes the namespace.
+    ''' </summary>
+    Public Const SchemaVersion As String = "http://www.belrifen.it/xsd/gdalLoads/1/1"
+End Module
+End Namespace

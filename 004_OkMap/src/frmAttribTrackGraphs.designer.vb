@@ -1,0 +1,52 @@
+Partial Class frmAttribTrackGraphs
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents cmdExport As System.Windows.Forms.Button
+    Friend WithEvents chkAutoInfo As System.Windows.Forms.CheckBox
+    Friend WithEvents cmnObjInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooSaveWaypoint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooInfoLocation As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnSep0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmdSaveImage As System.Windows.Forms.Button
+    Friend WithEvents chkAutoLocatePoint As System.Windows.Forms.CheckBox
+    Friend WithEvents trkZoomY As System.Windows.Forms.TrackBar
+    Friend WithEvents lblZoomX As System.Windows.Forms.Label
+    Friend WithEvents lblZoomY As System.Windows.Forms.Label
+    Friend WithEvents cboYAxes As System.Windows.Forms.ComboBox
+    Friend WithEvents cboXAxes As System.Windows.Forms.ComboBox
+    Friend WithEvents lblYAxes As System.Windows.Forms.Label
+    Friend WithEvents lblXAxes As System.Windows.Forms.Label
+    Friend WithEvents chkShowZeroLine As System.Windows.Forms.CheckBox
+    Friend WithEvents chkShowGrid As System.Windows.Forms.CheckBox
+    Friend WithEvents cboSmoothing As System.Windows.Forms.ComboBox
+    Friend WithEvents cmnSelectTrack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnSep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmnCooCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooSet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooSaveToponym As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooGpxsFind As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkShowTitle As System.Windows.Forms.CheckBox
+    Friend WithEvents lblGraphWidth As System.Windows.Forms.Label
+    Friend WithEvents lblGraphHeight As System.Windows.Forms.Label
+    Friend WithEvents lblGraphSizePer As System.Windows.Forms.Label
+    Friend WithEvents cmnCooExternalServices As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtGoogleMapsPlace As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtGoogleStreetView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtOpenStreetMap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtGeocachingCom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtPeakfinderCom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtMeteogram As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtZoomEarth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtEarthNullSchool As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtNoaaDeclination As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtNoaaMagneticField As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooExtSkyChart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlControls As System.Windows.Forms.Panel
+    Friend WithEvents gpbZoom As System.Windows.Forms.GroupBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+End Class

@@ -1,0 +1,350 @@
+Imports Cartography
+
+Partial Friend Class frmListRoutes
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    ''' <summary>
+    ''' AddHandler adds the handler again on each call, so calling this twice for one grid makes
+    ''' every event run twice. Call it once per grid.
+    ''' </summary>
+    Private Sub AddHandlersDataGridView(ByVal grd As WinForm.DataGridViewPlus)
+        Try
+            'Add event handlers 
+            AddHandler grd.CellValidating, AddressOf DataGridViewCellValidating
+            AddHandler grd.CellValidated, AddressOf DataGridViewCellValidated
+            AddHandler grd.RowEnter, AddressOf DataGridViewRowEnter
+            AddHandler grd.RowValidating, AddressOf DataGridViewRowValidating
+            AddHandler grd.UserAddedRow, AddressOf DataGridViewUserAddedRow
+            AddHandler grd.UserDeletingRow, AddressOf DataGridViewUserDeletingRow
+            AddHandler grd.UserDeletedRow, AddressOf DataGridViewUserDeletedRow
+            AddHandler grd.CellFormatting, AddressOf DataGridViewCellFormatting
+            AddHandler grd.CellBeginEdit, AddressOf DataGridViewCellBeginEdit
+            AddHandler grd.CellEndEdit, AddressOf DataGridViewCellEndEdit
+            AddHandler grd.CellClick, AddressOf DataGridViewCellClick
+            AddHandler grd.CustomComboClick, AddressOf DataGridViewCustomComboClick
+            AddHandler grd.KeyDown, AddressOf DataGridViewKeyDown
+            AddHandler grd.CellMouseDoubleClick, AddressOf DataGridViewCellMouseDoubleClick
+        Catch ex As Exception
+            ' App.FatalError followed by End ends the whole application, not just this window.
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Rebuilds every table from the GPX data in memory. Each call starts with Dataset11.Clear, so
+    ''' it can be called again to refresh without duplicating rows.
+    ''' </summary>
+    Public Sub CaricaDati()
+        Dim iFil, iRte, iWptRte As Integer
+        Dim dr As DataRow
+
+        Try
+            Cursor = Cursors.WaitCursor
+            ' The grids are unbound while the tables are rebuilt so they do not react to each
+            ' added row. They are bound again once loading has finished.
+            grdRoutes.DataSource = Nothing
+            grdRouteWaypoints.DataSource = Nothing
+
+            ' Clear empties every table, including the LineWidth and LinePattern lookups, which
+            ' are added again further down.
+            Dataset11.Clear()
+            ' Constraints stay off while rows load and are checked all at once when
+            ' EnforceConstraints becomes True again. A violation throws at that point, which ends
+            ' in App.FatalError.
+            Dataset11.EnforceConstraints = False
+            Dataset11.Routes.BeginLoadData()
+            Dataset11.RoutesWaypoints.BeginLoadData()
+
+            'Load routes
+            If mChoose Then
+                For iFil = 0 To mGpxs.gpxFileCollection.Count - 1
+                    ' The cast throws if gpxs is not a gpxType, and that ends in App.FatalError.
+                    For iRte = 0 To CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
+                        Dim Rte As Cartography.XsdGpx.rteType = CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte)
+                        'Add rte to routes Data table
+                        CaricaRte(Rte, iFil, iRte)
+
+                        'Add rteWptrtes to routesWptsrtes Data table
+                        For iWptRte = 0 To CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Count - 1
+                            Dim WptRte As Cartography.XsdGpx.wptType = CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
+                            'Add rteWpt to Data table
+                            CaricaRteWpt(WptRte, iFil, iRte, iWptRte)
+                        Next iWptRte
+
+                    Next iRte
+
+                Next iFil
+
+
+            Else
+                For iRte = 0 To CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
+                    Dim Rte As Cartography.XsdGpx.rteType = CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte)
+                    'Add route to routes Data table
+                    CaricaRte(Rte, -1, iRte)
+
+                    'Add rteWptrtes to routesWptsrtes Data table
+                    For iWptRte = 0 To CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Count - 1
+                        Dim WptRte As Cartography.XsdGpx.wptType = CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
+                        'Add rteWpt to Data table
+                        CaricaRteWpt(WptRte, -1, iRte, iWptRte)
+                    Next iWptRte
+
+                Next iRte
+            End If
+
+            'Type line width
+            dr = Dataset11.LineWidth.NewRow
+            ' A first row with Num left null puts an empty entry ahead of widths 1 to 25.
+            Dataset11.LineWidth.Rows.Add(dr)
+
+            ' iFil is reused here only as a counter, giving widths 1 to 25.
+            For iFil = 1 To 25
+                dr = Dataset11.LineWidth.NewRow
+                dr("Num") = iFil
+                Dataset11.LineWidth.Rows.Add(dr)
+            Next
+            'Type line pattern
+            dr = Dataset11.LinePattern.NewRow
+            ' An empty Pattern row comes first, before the named patterns.
+            Dataset11.LinePattern.Rows.Add(dr)
+            'Solid
+            dr = Dataset11.LinePattern.NewRow
+            dr("Pattern") = "Solid"
+            Dataset11.LinePattern.Rows.Add(dr)
+            'Dash
+            dr = Dataset11.LinePattern.NewRow
+            dr("Pattern") = "Dash"
+            Dataset11.LinePattern.Rows.Add(dr)
+            'Dot
+            dr = Dataset11.LinePattern.NewRow
+            dr("Pattern") = "Dot"
+            Dataset11.LinePattern.Rows.Add(dr)
+            'Dash dot
+            dr = Dataset11.LinePattern.NewRow
+            dr("Pattern") = "DashDot"
+            Dataset11.LinePattern.Rows.Add(dr)
+            'Dash dot dot
+            dr = Dataset11.LinePattern.NewRow
+            dr("Pattern") = "DashDotDot"
+            Dataset11.LinePattern.Rows.Add(dr)
+
+            Dataset11.Routes.EndLoadData()
+            Dataset11.RoutesWaypoints.EndLoadData()
+
+            ' Any row that breaks a constraint makes this throw.
+            Dataset11.EnforceConstraints = True
+            ' AcceptChanges marks every loaded row as Unchanged, so RowState afterwards reflects
+            ' only edits made in the grids.
+            Dataset11.AcceptChanges()
+
+            grdRoutes.DataSource = RoutesBindingSource
+            grdRouteWaypoints.DataSource = RouteWaypointsBindingSource
+
+            'Imposto come cella corrente il nome rotta della prima rotta
+            If grdRoutes.RowCount > 0 Then
+                grdRoutes.CurrentCell = grdRoutes.Rows(0).Cells(rteNameDataGridViewTextBoxColumn.Name)
+            End If
+
+            grdRoutes.Focus()
+
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        Finally
+            Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds one Routes row. extensions, rteoptions, line and text are read without a null check, so
+    ''' each must be present. Columns whose value is unset or not Specified stay DBNull.
+    ''' </summary>
+    Private Sub CaricaRte(ByVal lRte As Cartography.XsdGpx.rteType, ByVal iFil As Integer, ByVal iRte As Integer)
+        Dim drRte As DataRow
+
+        Try
+            drRte = Dataset11.Routes.NewRow
+            ' -1 means the route comes from the current file, not from a position in
+            ' gpxFileCollection.
+            drRte("IndexFil") = iFil
+            drRte("IndexRte") = iRte
+            drRte("Name") = lRte.name
+            drRte("Comment") = lRte.cmt
+            drRte("Description") = lRte.desc
+            drRte("Source") = lRte.src
+            drRte("Link") = App.EncodeGpxLinks(lRte.linkCollection)
+            drRte("Type") = lRte.type
+
+            If Not IsNothing(lRte.number) Then drRte("Number") = lRte.number
+
+            ' A value-type field counts only when its Specified flag is set. Otherwise the column
+            ' stays DBNull rather than taking the type's default.
+            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).pshapevisSpecified Then
+                drRte("ShapeVis") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).shapevis
+            End If
+            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).plabelvisSpecified Then
+                drRte("LabelVis") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).labelvis
+            End If
+            If Not IsNothing(CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected) Then
+                drRte("Selected") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected
+            End If
+            If Not IsNothing(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color) Then
+                ' Only a colour with exactly three elements is converted. Any other length leaves
+                ' Color null.
+                If CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color.Length = 3 Then
+                    drRte("Color") = Cartography.Functions.RgbToColor(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color).ToArgb
+                End If
+            End If
+            If CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pwidthSpecified Then
+                drRte("LWidth") = CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).width
+            End If
+            If Not IsNothing(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pattern) Then
+                drRte("LPattern") = CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pattern
+            End If
+
+            If Not IsNothing(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font) Then
+                ' A font with size 0 or less is ignored and all four Font columns stay null.
+                If CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font)
+                    drRte("FontFamily") = lFont.FontFamily.Name
+                    drRte("FontSize") = lFont.Size
+                    drRte("FontBold") = lFont.Bold
+                    drRte("FontItalic") = lFont.Italic
+                End If
+            End If
+            If Not IsNothing(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
+                drRte("FontColor") = Cartography.Functions.RgbToColor(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).color).ToArgb
+            End If
+
+            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextShiftXSpecified Then
+                drRte("TextShiftX") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textShiftX
+            End If
+            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextShiftYSpecified Then
+                drRte("TextShiftY") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textShiftY
+            End If
+            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextRotationSpecified Then
+                drRte("TextRotation") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textRotation
+            End If
+
+            ' This count is taken from rteptCollection, the same collection CaricaDati loops over
+            ' to add the route's waypoint rows.
+            drRte("NumWaypoints") = lRte.rteptCollection.Count
+
+            Dataset11.Routes.Rows.Add(drRte)
+
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Adds one RoutesWaypoints row. extensions, wptoptions, text, proxCircle and proxCircle.fill
+    ''' must all be present, because they are read without a null check.
+    ''' </summary>
+    Private Sub CaricaRteWpt(ByVal lRteWpt As Cartography.XsdGpx.wptType, ByVal iFil As Integer, ByVal iRte As Integer, ByVal iRteWpt As Integer)
+        Dim drRteWpt As DataRow
+
+        Try
+            drRteWpt = Dataset11.RoutesWaypoints.NewRow
+            drRteWpt("IndexFil") = iFil
+            drRteWpt("IndexRte") = iRte
+            ' IndexWpt is 1-based while IndexRte is 0-based. The first point, index 0 in
+            ' rteptCollection, is stored as 1.
+            drRteWpt("IndexWpt") = iRteWpt + 1
+            drRteWpt("WaypointName") = lRteWpt.name
+            drRteWpt("Comment") = lRteWpt.cmt
+            drRteWpt("Description") = lRteWpt.desc
+            drRteWpt("Source") = lRteWpt.src
+            drRteWpt("Link") = App.EncodeGpxLinks(lRteWpt.linkCollection)
+            drRteWpt("Symbol") = lRteWpt.sym
+            drRteWpt("Type") = lRteWpt.type
+            ' The position is kept both in radians and as a display string converted from
+            ' App.gGpxDatum to mDatumMet and mProjectionMet.
+            drRteWpt("LongitudeRad") = Cartography.Functions.DegToRad(Convert.ToDouble(lRteWpt.lon))
+            drRteWpt("LatitudeRad") = Cartography.Functions.DegToRad(Convert.ToDouble(lRteWpt.lat))
+            drRteWpt("Coordinates") = Cartography.FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, Convert.ToDouble(lRteWpt.lon), Convert.ToDouble(lRteWpt.lat), App.gGpxDatum, mDatumMet, mProjectionMet, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
+            ' The stored elevation is converted for display and rounded. For example, ele 100 with
+            ' a scale of 0.3048 and 2 decimals gives 328.08.
+            If lRteWpt.peleSpecified Then drRteWpt("Elevation") = Math.Round(CDbl(lRteWpt.ele) / App.gElevationScale, App.gPreferences.elevation.decimal)
+            ' The time is shown in local time, not as stored in the file.
+            If lRteWpt.ptimeSpecified Then drRteWpt("Datetime") = lRteWpt.time.ToLocalTime
+            If lRteWpt.pmagvarSpecified Then drRteWpt("MagVar") = lRteWpt.magvar
+            If lRteWpt.pgeoidheightSpecified Then drRteWpt("GeoidHeight") = lRteWpt.geoidheight
+            ' For an enum, GetHashCode returns its underlying integer, so Fix holds the numeric
+            ' enum value.
+            If lRteWpt.pfixSpecified Then drRteWpt("Fix") = lRteWpt.fix.GetHashCode
+            If Not IsNothing(lRteWpt.sat) Then drRteWpt("Sat") = lRteWpt.sat
+            If lRteWpt.phdopSpecified Then drRteWpt("HDop") = lRteWpt.hdop
+            If lRteWpt.pvdopSpecified Then drRteWpt("VDop") = lRteWpt.vdop
+            If lRteWpt.ppdopSpecified Then drRteWpt("PDop") = lRteWpt.pdop
+            If lRteWpt.pageofdgpsdataSpecified Then drRteWpt("AgeofDgpsData") = lRteWpt.ageofdgpsdata
+            If Not IsNothing(lRteWpt.dgpsid) Then drRteWpt("DgpsId") = lRteWpt.dgpsid
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pshapevisSpecified Then
+                drRteWpt("ShapeVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis
+            End If
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).plabelvisSpecified Then
+                drRteWpt("LabelVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis
+            End If
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified Then
+                drRteWpt("ProxCircleVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis
+            End If
+            If Not IsNothing(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap) Then
+                ' An empty name is skipped. A name for which no image path is found also leaves
+                ' PosBitmap null.
+                If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap <> "" Then
+                    Dim lImage As String = App.GetWaypointImagePath(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap)
+                    If Not lImage Is Nothing Then drRteWpt("PosBitmap") = lImage
+                End If
+            End If
+            If Not IsNothing(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected) Then
+                drRteWpt("Selected") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected
+            End If
+
+            If Not IsNothing(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font) Then
+                If CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font)
+                    drRteWpt("FontFamily") = lFont.FontFamily.Name
+                    drRteWpt("FontSize") = lFont.Size
+                    drRteWpt("FontBold") = lFont.Bold
+                    drRteWpt("FontItalic") = lFont.Italic
+                End If
+            End If
+            If Not IsNothing(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
+                drRteWpt("FontColor") = Cartography.Functions.RgbToColor(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).color).ToArgb
+            End If
+
+            If Not IsNothing(CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color) Then
+                ' As with the route colour, only a three-element value is converted.
+                If CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color.Length = 3 Then
+                    drRteWpt("ProxCircleColor") = Cartography.Functions.RgbToColor(CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color).ToArgb
+                End If
+            End If
+            If CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).popacitySpecified Then
+                drRteWpt("ProxCircleOpacity") = CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity
+            End If
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified Then
+                ' Widths in metres are divided by mShortDistanceScale, so that field needs a
+                ' nonzero value before loading. For example, 150 m with a scale of 1000 and 3
+                ' decimals gives 0.15.
+                drRteWpt("ProxCircleWidthMeters") = Math.Round(CDbl(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters) / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
+            End If
+
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified Then
+                drRteWpt("TextShiftX") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX
+            End If
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified Then
+                drRteWpt("TextShiftY") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY
+            End If
+            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextRotationSpecified Then
+                drRteWpt("TextRotation") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation
+            End If
+
+            Dataset11.RoutesWaypoints.Rows.Add(drRteWpt)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+End Class

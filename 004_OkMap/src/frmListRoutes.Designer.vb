@@ -1,0 +1,55 @@
+Partial Class frmListRoutes
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Friend WithEvents txtFilter2 As System.Windows.Forms.TextBox
+    Friend WithEvents cboColumn1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFilter1 As System.Windows.Forms.Label
+    Friend WithEvents txtFilter1 As System.Windows.Forms.TextBox
+    Friend WithEvents FindOnMapsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblDoubleClick As System.Windows.Forms.Label
+    Friend WithEvents chkAutoLocate As System.Windows.Forms.CheckBox
+    Friend WithEvents SelectHighlightedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnselectHighlightedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectHighlightedToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnselectHighlightedToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdjustAltitudeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdRefresh As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExportDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinePatternBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenLinkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowPropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenLinkToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowPropertiesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents rteIndexFilDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteIndexRteDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteNameDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteSelectedDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents rteDescriptionDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteCommentDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteSourceDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteLinkDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteTypeDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteNumberDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteShapeVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents rteLabelVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents rteColorDataGridViewTextBoxColumn As WinForm.DataGridViewCustomComboColumn
+    Friend WithEvents rteLWidthDataGridViewComboBoxColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents rteLPatternDataGridViewComboBoxColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents rteFontFamilyDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteFontSizeDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteFontBoldDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents rteFontItalicDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents rteFontColorDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteFontDataGridViewTextBoxColumn As WinForm.DataGridViewCustomComboColumn
+    Friend WithEvents rteTextShiftXDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteTextShiftYDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteTextRotationDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rteNumWaypointsDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rtewptIndexFilDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rtewptIndexRteDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rtewptIndexWptDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents rtewptWaypointNameDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmListTracks
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Friend WithEvents txtFilter2 As System.Windows.Forms.TextBox
+    Friend WithEvents cboColumn1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblFilter1 As System.Windows.Forms.Label
+    Friend WithEvents txtFilter1 As System.Windows.Forms.TextBox
+    Friend WithEvents FindOnMapsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblDoubleClick As System.Windows.Forms.Label
+    Friend WithEvents AltitudesTimesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AltitudesTimesForSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkAutoLocate As System.Windows.Forms.CheckBox
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents BearingLineWidthBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents SelectHighlightedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnselectHighlightedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectHighlightedToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnselectHighlightedToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdRefresh As System.Windows.Forms.Button
+    Friend WithEvents ExportDataToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LinePatternBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenLinkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowPropertiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OpenLinkToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowPropertiesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptimizeTrackToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OptimizeTrackForSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActivityBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents ColoringAccordingToBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents trkIndexFilDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkIndexTrkDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkNameDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkSelectedDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkDescriptionDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkCommentDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkSourceDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkLinkDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkTypeDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkNumberDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents trkShapeVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkLabelVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkPositionVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkProxCircleVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkBandVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkBearingLineVisDataGridViewCheckBoxColumn As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents trkActivityDataGridViewComboBoxColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents trkColoringAccordingToDataGridViewComboBoxColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents trkColorDataGridViewTextBoxColumn As WinForm.DataGridViewCustomComboColumn
+    Friend WithEvents trkLWidthDataGridViewComboBoxColumn As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents LPattern As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents trkEndPosBitmapDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

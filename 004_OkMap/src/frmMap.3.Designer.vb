@@ -1,0 +1,4 @@
+Partial Class frmMap
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+End Class

@@ -1,0 +1,3 @@
+Partial Class frmMap
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+End Class

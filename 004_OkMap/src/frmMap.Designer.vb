@@ -1,0 +1,5 @@
+Partial Public Class frmMap
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+
+End Class

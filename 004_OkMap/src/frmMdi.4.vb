@@ -1,0 +1,8 @@
+Partial Friend Class frmMdi
+    Inherits WinForm.FormPlus
+
+#Region "Windows & Controls"
+
+#End Region
+
+End Class

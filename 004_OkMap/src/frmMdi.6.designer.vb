@@ -1,0 +1,51 @@
+Partial Class frmMdi
+    Inherits WinForm.FormPlus
+
+    Friend WithEvents mnuLoadClearRecentMaps As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadGpxData As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadRecentGpxData As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadClearRecentGpxData As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator47 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuLoadToponyms As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadRecentToponyms As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadClearRecentToponyms As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator48 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuLoadPhotos As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadRecentPhotos As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuLoadClearRecentPhotos As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuNewFileToponyms As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuNewFileGpx As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator42 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuNewVectMap As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuNewRasterMap As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator43 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuNew As System.Windows.Forms.RibbonOrbMenuItem
+    Friend WithEvents RibbonSeparator5 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents Ribbon1 As System.Windows.Forms.Ribbon
+    Friend WithEvents mnuMerge As System.Windows.Forms.RibbonOrbMenuItem
+    Friend WithEvents mnuMergeGpx As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuMergeToponyms As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuMergePhotos As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuSplit As System.Windows.Forms.RibbonOrbMenuItem
+    Friend WithEvents mnuSplitGpx As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuSave As System.Windows.Forms.RibbonOrbMenuItem
+    Friend WithEvents RibbonSeparator14 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuSaveProject As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator6 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents tabView As System.Windows.Forms.RibbonTab
+    Friend WithEvents tabViewMap As System.Windows.Forms.RibbonPanel
+    Friend WithEvents mnuViewNorth As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewScale As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewGeoRef As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents tabViewGpx As System.Windows.Forms.RibbonPanel
+    Friend WithEvents mnuViewWaypoints As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewTracks As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewRoutes As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewGpxLabels As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuViewWaypointsLab As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewTracksLab As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewRoutesLab As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewGpxProx As System.Windows.Forms.RibbonButton
+    Friend WithEvents tabNavigationGps As System.Windows.Forms.RibbonPanel
+    Friend WithEvents mnuGpsSend As System.Windows.Forms.RibbonButton
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmMdi
+    Inherits WinForm.FormPlus
+
+    Friend WithEvents mnuGpsReceive As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuGpsTurnOff As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuImportVect As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuImport As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuExport As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator3 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuQuickLoadProject As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickNewWebMap As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickLoadMap As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickLoadGpxData As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickLoadToponyms As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickLoadPhotos As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickSaveProject As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickSaveMap As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickSaveGpx As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickSaveToponyms As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickSavePhotos As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickFileManager As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickUtPreferences As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents RibbonSeparator51 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents RibbonSeparator52 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuListIndexedFiles As System.Windows.Forms.RibbonButton
+    Friend WithEvents RibbonSeparator20 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuViewGridLatLonSub As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuViewGridMetSub As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuUtGeotagPhotos As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuUtFileTags As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuQuickListWaypoints As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickListTracks As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickListRoutes As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickListToponyms As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents mnuQuickListPhotos As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents RibbonSeparator21 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents mnuNavReceiveWeb As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuNavSendPositionWeb As System.Windows.Forms.RibbonCheckBox
+    Friend WithEvents RibbonSeparator38 As System.Windows.Forms.RibbonSeparator
+    Friend WithEvents stsLblReceiveWebStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents stsLblSendWebStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuMapCreateContourLines As System.Windows.Forms.RibbonButton
+    Friend WithEvents tabHomeRouting As System.Windows.Forms.RibbonPanel
+    Friend WithEvents mnuRoutingPoint As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingCalculate As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingDrivingCar As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingDrivingHgv As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingCyclingRegular As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingCyclingRoad As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingCyclingMountain As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingCyclingElectric As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingFootWalking As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingFootHiking As System.Windows.Forms.RibbonButton
+    Friend WithEvents mnuRoutingWheelchair As System.Windows.Forms.RibbonButton
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmMdiFileManager
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Friend WithEvents mnuSelectTheme As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblSelectColor As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents mnuSelectPhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClosePhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepPho3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuNewFileGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewFileToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseAllPhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAllGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseAllGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAllToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCloseAllToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepPho1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSepTop1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSepGpx1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCloseGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCollapseAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepMap0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExpandAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMergeGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepGpx3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSepTop3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMergeToponyms As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents picModified As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents mnuListMapsServers As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSplitGpx As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAllPhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMergePhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepPho4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSavePhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepPrj0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuLoadProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadRecentProjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadClearRecentProjects As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepPrj1 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSaveProject As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNewWebMap As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepThm0 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuListConversionsUnits As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUtProjectInfo As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSepIdx0 As Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuListMaps As Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,149 @@
+Partial Class frmMdiUtConvertTrkToRte
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMdiUtConvertTrkToRte))
+        Me.grpBottom = New System.Windows.Forms.GroupBox()
+        Me.cmdCancel = New System.Windows.Forms.Button()
+        Me.proStatus = New System.Windows.Forms.ProgressBar()
+        Me.cmdClose = New System.Windows.Forms.Button()
+        Me.cmdConvert = New System.Windows.Forms.Button()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.optSelected = New System.Windows.Forms.RadioButton()
+        Me.optAll = New System.Windows.Forms.RadioButton()
+        Me.lblAction = New System.Windows.Forms.Label()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.optFileSelected = New System.Windows.Forms.RadioButton()
+        Me.optFileAll = New System.Windows.Forms.RadioButton()
+        Me.lblFileAction = New System.Windows.Forms.Label()
+        Me.grpBottom.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.Panel3.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'grpBottom
+        '
+        resources.ApplyResources(Me.grpBottom, "grpBottom")
+        Me.grpBottom.Controls.Add(Me.cmdCancel)
+        Me.grpBottom.Controls.Add(Me.proStatus)
+        Me.grpBottom.Controls.Add(Me.cmdClose)
+        Me.grpBottom.Controls.Add(Me.cmdConvert)
+        Me.grpBottom.Name = "grpBottom"
+        Me.grpBottom.TabStop = False
+        '
+        'cmdCancel
+        '
+        resources.ApplyResources(Me.cmdCancel, "cmdCancel")
+        Me.cmdCancel.ForeColor = System.Drawing.Color.Red
+        Me.cmdCancel.Name = "cmdCancel"
+        '
+        'proStatus
+        '
+        resources.ApplyResources(Me.proStatus, "proStatus")
+        Me.proStatus.Name = "proStatus"
+        '
+        'cmdClose
+        '
+        resources.ApplyResources(Me.cmdClose, "cmdClose")
+        Me.cmdClose.Name = "cmdClose"
+        '
+        'cmdConvert
+        '
+        resources.ApplyResources(Me.cmdConvert, "cmdConvert")
+        Me.cmdConvert.Name = "cmdConvert"
+        '
+        'Panel2
+        '
+        Me.Panel2.Controls.Add(Me.optSelected)
+        Me.Panel2.Controls.Add(Me.optAll)
+        Me.Panel2.Controls.Add(Me.lblAction)
+        resources.ApplyResources(Me.Panel2, "Panel2")
+        Me.Panel2.Name = "Panel2"
+        '
+        'optSelected
+        '
+        resources.ApplyResources(Me.optSelected, "optSelected")
+        Me.optSelected.Name = "optSelected"
+        '
+        'optAll
+        '
+        resources.ApplyResources(Me.optAll, "optAll")
+        Me.optAll.Checked = True
+        Me.optAll.Name = "optAll"
+        Me.optAll.TabStop = True
+        '
+        'lblAction
+        '
+        resources.ApplyResources(Me.lblAction, "lblAction")
+        Me.lblAction.Name = "lblAction"
+        '
+        'Panel3
+        '
+        Me.Panel3.Controls.Add(Me.optFileSelected)
+        Me.Panel3.Controls.Add(Me.optFileAll)
+        Me.Panel3.Controls.Add(Me.lblFileAction)
+        resources.ApplyResources(Me.Panel3, "Panel3")
+        Me.Panel3.Name = "Panel3"
+        '
+        'optFileSelected
+        '
+        resources.ApplyResources(Me.optFileSelected, "optFileSelected")
+        Me.optFileSelected.Name = "optFileSelected"
+        '
+        'optFileAll
+        '
+        resources.ApplyResources(Me.optFileAll, "optFileAll")
+        Me.optFileAll.Checked = True
+        Me.optFileAll.Name = "optFileAll"
+        Me.optFileAll.TabStop = True
+        '
+        'lblFileAction
+        '
+        resources.ApplyResources(Me.lblFileAction, "lblFileAction")
+        Me.lblFileAction.Name = "lblFileAction"
+        '
+        'frmMdiUtConvertTrkToRte
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.Controls.Add(Me.Panel3)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.grpBottom)
+        Me.MaximizeBox = False
+        Me.Name = "frmMdiUtConvertTrkToRte"
+        Me.ShowInTaskbar = False
+        Me.grpBottom.ResumeLayout(False)
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel3.ResumeLayout(False)
+        Me.Panel3.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+
+    Friend WithEvents grpBottom As GroupBox
+    Friend WithEvents cmdConvert As Button
+    Friend WithEvents cmdClose As Button
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents optSelected As RadioButton
+    Friend WithEvents optAll As RadioButton
+    Friend WithEvents lblAction As Label
+    Friend WithEvents proStatus As ProgressBar
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents optFileSelected As RadioButton
+    Friend WithEvents optFileAll As RadioButton
+    Friend WithEvents lblFileAction As Label
+    Friend WithEvents cmdCancel As Button
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmMdiUtPreferences
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+End Class

@@ -1,0 +1,93 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmShowInformation
+    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Richiesto da Progettazione Windows Form
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmShowInformation))
+        Me.grpBottom = New System.Windows.Forms.GroupBox()
+        Me.cmdCopyToClipboard = New System.Windows.Forms.Button()
+        Me.cmdEnd = New System.Windows.Forms.Button()
+        Me.cmdPrevious = New System.Windows.Forms.Button()
+        Me.cmdCancel = New System.Windows.Forms.Button()
+        Me.cmdNext = New System.Windows.Forms.Button()
+        Me.txtInfo = New System.Windows.Forms.TextBox()
+        Me.grpBottom.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'grpBottom
+        '
+        resources.ApplyResources(Me.grpBottom, "grpBottom")
+        Me.grpBottom.Controls.Add(Me.cmdCopyToClipboard)
+        Me.grpBottom.Controls.Add(Me.cmdEnd)
+        Me.grpBottom.Controls.Add(Me.cmdPrevious)
+        Me.grpBottom.Controls.Add(Me.cmdCancel)
+        Me.grpBottom.Controls.Add(Me.cmdNext)
+        Me.grpBottom.Name = "grpBottom"
+        Me.grpBottom.TabStop = False
+        '
+        'cmdCopyToClipboard
+        '
+        resources.ApplyResources(Me.cmdCopyToClipboard, "cmdCopyToClipboard")
+        Me.cmdCopyToClipboard.Name = "cmdCopyToClipboard"
+        '
+        'cmdEnd
+        '
+        resources.ApplyResources(Me.cmdEnd, "cmdEnd")
+        Me.cmdEnd.Name = "cmdEnd"
+        '
+        'cmdPrevious
+        '
+        resources.ApplyResources(Me.cmdPrevious, "cmdPrevious")
+        Me.cmdPrevious.Name = "cmdPrevious"
+        '
+        'cmdCancel
+        '
+        resources.ApplyResources(Me.cmdCancel, "cmdCancel")
+        Me.cmdCancel.Name = "cmdCancel"
+        '
+        'cmdNext
+        '
+        resources.ApplyResources(Me.cmdNext, "cmdNext")
+        Me.cmdNext.Name = "cmdNext"
+        '
+        'txtInfo
+        '
+        resources.ApplyResources(Me.txtInfo, "txtInfo")
+        Me.txtInfo.Name = "txtInfo"
+        Me.txtInfo.ReadOnly = True
+        '
+        'frmShowInformation
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.Controls.Add(Me.txtInfo)
+        Me.Controls.Add(Me.grpBottom)
+        Me.MaximizeBox = False
+        Me.Name = "frmShowInformation"
+        Me.ShowInTaskbar = False
+        Me.grpBottom.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents grpBottom As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents cmdNext As System.Windows.Forms.Button
+    Friend WithEvents cmdPrevious As System.Windows.Forms.Button
+    Friend WithEvents txtInfo As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCopyToClipboard As System.Windows.Forms.Button
+    Friend WithEvents cmdEnd As System.Windows.Forms.Button
+End Class

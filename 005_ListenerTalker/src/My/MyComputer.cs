@@ -1,0 +1,18 @@
+#pragma warning disable CS0402, CS0162, CS0219, CS1966, CS0067, CS0109, CS1685, CS0436
+
+
+namespace ListenerTalker.My
+{
+	/// <summary>
+	/// Supplies the Microsoft.VisualBasic Computer services for the My namespace; it only inherits
+	/// the base behaviour and adds nothing.
+	/// </summary>
+	[global::System.CodeDom.Compiler.GeneratedCodeAttribute("MyTemplate", "11.0.0.0"),  global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Never)]
+	internal class MyComputer : global::Microsoft.VisualBasic.Devices.Computer
+	{
+		[global::System.Diagnostics.DebuggerHidden, global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Never)]
+		 public MyComputer() : base()
+		{
+		}
+	}
+}
