@@ -1,6 +1,6 @@
 Option Strict On
 
-Namespace XsdGpxBelrifen
+Namespace XsdGpxOkmap
 
     ''' <summary>
     ''' Display options stored for one waypoint inside the GPX extensions. XmlSerializer maps each
@@ -8,7 +8,7 @@ Namespace XsdGpxBelrifen
     ''' marked XmlIgnore, so each value is written once, through its field.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="wptoptionsType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="wptoptionsType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class wptoptionsType
 
@@ -24,7 +24,7 @@ Namespace XsdGpxBelrifen
         ''' String elements have no Specified companion. Nothing leaves the element out on write,
         ''' and because IsNullable is False no xsi:nil placeholder is written instead.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="posBitmap", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="posBitmap", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pposBitmap As String
 
@@ -34,7 +34,7 @@ Namespace XsdGpxBelrifen
         ''' flag True when the element is present. An absent element leaves both value and flag at
         ''' False, so only the flag tells "not in the file" from a stored false.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="shapevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="shapevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pshapevis As Boolean
         ''' <summary>
@@ -46,21 +46,21 @@ Namespace XsdGpxBelrifen
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pshapevisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="labelvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="labelvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public plabelvis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public plabelvisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="proxcirclevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="proxcirclevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxcirclevis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxcirclevisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="selected", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="selected", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pselected As Boolean
         <Xml.Serialization.XmlIgnore(), _
@@ -72,7 +72,7 @@ Namespace XsdGpxBelrifen
         ''' property creates an empty instance when read, so test this field, not the property, to
         ''' learn whether the file had a proxCircle.
         ''' </summary>
-        <Xml.Serialization.XmlElement(Type:=GetType(proxCircleType), ElementName:="proxCircle", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(proxCircleType), ElementName:="proxCircle", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxCircle As proxCircleType
 
@@ -80,7 +80,7 @@ Namespace XsdGpxBelrifen
         ''' Same rule as proxCircle: the size property creates an instance on read, so check psize
         ''' itself for presence.
         ''' </summary>
-        <Xml.Serialization.XmlElement(Type:=GetType(sizeType), ElementName:="size", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(sizeType), ElementName:="size", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public psize As sizeType
 
@@ -88,18 +88,18 @@ Namespace XsdGpxBelrifen
         ''' Decimal maps to xs:decimal, so the value round-trips as written in the file without
         ''' binary floating-point rounding.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="direction", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="direction", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pdirection As Decimal
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pdirectionSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="directionRef", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="directionRef", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pdirectionRef As String
 
-        <Xml.Serialization.XmlElement(ElementName:="image", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="image", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pimage As String
 
@@ -108,21 +108,21 @@ Namespace XsdGpxBelrifen
         ''' = True. A file without the element gives 0 and False, which is not the same as a stored
         ''' 0.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="textShiftX", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textShiftX", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftX As Integer
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftXSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="textShiftY", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textShiftY", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftY As Integer
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftYSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="textRotation", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textRotation", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextRotation As Decimal
         <Xml.Serialization.XmlIgnore(), _
@@ -133,7 +133,7 @@ Namespace XsdGpxBelrifen
         ''' Same lazy creation as proxCircle applies through the extensions property; pextensions
         ''' stays Nothing, and the element stays out, until something reads or assigns it.
         ''' </summary>
-        <Xml.Serialization.XmlElement(Type:=GetType(extensionsType2), ElementName:="extensions", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(extensionsType2), ElementName:="extensions", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pextensions As extensionsType2
 
@@ -313,7 +313,7 @@ Namespace XsdGpxBelrifen
     ''' only once set through its property or read from the file.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="sizeType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="sizeType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class sizeType
 
@@ -321,14 +321,14 @@ Namespace XsdGpxBelrifen
             MyBase.New()
         End Sub
 
-        <Xml.Serialization.XmlElement(ElementName:="width", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="width", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pwidth As Integer
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pwidthSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="height", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="height", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pheight As Integer
         <Xml.Serialization.XmlIgnore(), _
@@ -365,7 +365,7 @@ Namespace XsdGpxBelrifen
     ''' child objects, and adds band, bearing, activity and colouring settings.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trkoptionsType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trkoptionsType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class trkoptionsType
 
@@ -377,49 +377,49 @@ Namespace XsdGpxBelrifen
         ''' The serializer writes elements in the order the fields are declared in the class. Moving
         ''' a field changes the element order in saved files.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="shapevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="shapevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pshapevis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pshapevisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="labelvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="labelvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public plabelvis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public plabelvisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="positionvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="positionvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ppositionvis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ppositionvisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="proxcirclevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="proxcirclevis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxcirclevis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxcirclevisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="bandvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="bandvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pbandvis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pbandvisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="bearingvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="bearingvis", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pbearingvis As Boolean
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pbearingvisSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="selected", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="selected", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="boolean", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pselected As Boolean
         <Xml.Serialization.XmlIgnore(), _
@@ -429,11 +429,11 @@ Namespace XsdGpxBelrifen
         ''' <summary>
         ''' Like posBitmap on waypoints, Nothing omits the element; there is no flag to set.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="endPosBitmap", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="endPosBitmap", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pendPosBitmap As String
 
-        <Xml.Serialization.XmlElement(Type:=GetType(proxCircleType), ElementName:="proxCircle", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(proxCircleType), ElementName:="proxCircle", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pproxCircle As proxCircleType
 
@@ -441,32 +441,32 @@ Namespace XsdGpxBelrifen
         ''' Written only when pband is not Nothing, independent of bandvis. A band may be saved
         ''' while bandvis is False or unset.
         ''' </summary>
-        <Xml.Serialization.XmlElement(Type:=GetType(trackBandType), ElementName:="band", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(trackBandType), ElementName:="band", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pband As trackBandType
 
         ''' <summary>
         ''' Same rule as band: presence in the file depends on this field alone, not on bearingvis.
         ''' </summary>
-        <Xml.Serialization.XmlElement(Type:=GetType(trackBearingType), ElementName:="bearing", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(trackBearingType), ElementName:="bearing", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pbearing As trackBearingType
 
-        <Xml.Serialization.XmlElement(ElementName:="textShiftX", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textShiftX", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftX As Integer
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftXSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="textShiftY", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textShiftY", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftY As Integer
         <Xml.Serialization.XmlIgnore(), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextShiftYSpecified As Boolean
 
-        <Xml.Serialization.XmlElement(ElementName:="textRotation", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="textRotation", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public ptextRotation As Decimal
         <Xml.Serialization.XmlIgnore(), _
@@ -477,15 +477,15 @@ Namespace XsdGpxBelrifen
         ''' activity and coloringAccordingTo are plain strings here. Nothing in this class limits
         ''' them to particular values, so any text read from a file is kept as is.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="activity", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="activity", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pactivity As String
 
-        <Xml.Serialization.XmlElement(ElementName:="coloringAccordingTo", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="coloringAccordingTo", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pcoloringAccordingTo As String
 
-        <Xml.Serialization.XmlElement(Type:=GetType(extensionsType2), ElementName:="extensions", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(Type:=GetType(extensionsType2), ElementName:="extensions", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pextensions As extensionsType2
 
@@ -695,7 +695,7 @@ Namespace XsdGpxBelrifen
     ''' change here alters both.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="proxCircleType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="proxCircleType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class proxCircleType
 
@@ -707,7 +707,7 @@ Namespace XsdGpxBelrifen
         ''' Decimal keeps the width exact across save and load; an unset width is omitted rather
         ''' than written as 0.
         ''' </summary>
-        <Xml.Serialization.XmlElement(ElementName:="widthMeters", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="widthMeters", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pwidthMeters As Decimal
         <Xml.Serialization.XmlIgnore(), _
@@ -755,7 +755,7 @@ Namespace XsdGpxBelrifen
     ''' can change independently in the schema.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trackBandType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trackBandType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class trackBandType
 
@@ -763,7 +763,7 @@ Namespace XsdGpxBelrifen
             MyBase.New()
         End Sub
 
-        <Xml.Serialization.XmlElement(ElementName:="widthMeters", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+        <Xml.Serialization.XmlElement(ElementName:="widthMeters", IsNullable:=False, Form:=Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
          ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
         Public pwidthMeters As Decimal
         <Xml.Serialization.XmlIgnore(), _
@@ -809,7 +809,7 @@ Namespace XsdGpxBelrifen
     ''' namespace.
     ''' </summary>
     <System.Serializable(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trackBearingType", [Namespace]:="http://www.belrifen.it/xsd/gpx_belrifen/1/1"), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="trackBearingType", [Namespace]:="http://www.okmap.it/xsd/gpx_okmap/1/1"), _
      System.ComponentModel.EditorBrowsableAttribute(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Class trackBearingType
 

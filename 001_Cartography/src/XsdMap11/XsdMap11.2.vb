@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.Xml.Serialization
+Imports Cartography.XsdMap
 
 Namespace XsdMap11
 ''' <summary>
