@@ -91,19 +91,19 @@ Namespace XsdConversionUnits
         <System.Xml.Serialization.XmlElementAttribute(Type:=GetType(linkType), ElementName:="link", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, _
         [Namespace]:="http://www.geoschemas.example/xsd/conversionUnits/1/1"), _
         System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Public plinkCollection As XsdDatums.linkTypeCollection
+        Public plinkCollection As linkTypeCollection
 
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
-        Public Property linkCollection() As XsdDatums.linkTypeCollection
+        Public Property linkCollection() As linkTypeCollection
             Get
                 ' Creating an empty collection here has no effect on output, unlike the lazily
                 ' created single objects.
                 If (Me.plinkCollection Is Nothing) Then
-                    Me.plinkCollection = New XsdDatums.linkTypeCollection
+                    Me.plinkCollection = New linkTypeCollection
                 End If
                 Return Me.plinkCollection
             End Get
-            Set(ByVal value As XsdDatums.linkTypeCollection)
+            Set(ByVal value As linkTypeCollection)
                 Me.plinkCollection = value
             End Set
         End Property

@@ -4,7 +4,7 @@ Namespace XsdMap11
 
     ''' <summary>
     ''' Content of a map 1.1 file, read only to be converted to the current map format. metadata,
-    ''' size, grid and altGrid use the XsdMap classes, as the 1.1 collections do.
+    ''' size, proj, grid and altGrid use the XsdMap classes, as the 1.1 collections do.
     ''' </summary>
     <System.Serializable(), _
      System.Xml.Serialization.XmlTypeAttribute(TypeName:="mapType", [Namespace]:="http://www.belrifen.it/xsd/map/1/1"), _
@@ -39,9 +39,9 @@ Namespace XsdMap11
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
         Public pprojectionPredef As String
 
-        <System.Xml.Serialization.XmlElementAttribute(GetType(projType), ElementName:="proj", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/1/1"), _
+        <System.Xml.Serialization.XmlElementAttribute(GetType(XsdMap.projType), ElementName:="proj", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/1/1"), _
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Public pproj As projType
+        Public pproj As XsdMap.projType
 
         <System.Xml.Serialization.XmlElementAttribute(GetType(gridType), ElementName:="grid", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/1/1"), _
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
@@ -136,14 +136,14 @@ Namespace XsdMap11
         End Property
 
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
-        Public Property proj() As projType
+        Public Property proj() As XsdMap.projType
             Get
                 If (Me.pproj Is Nothing) Then
-                    Me.pproj = New projType
+                    Me.pproj = New XsdMap.projType
                 End If
                 Return Me.pproj
             End Get
-            Set(ByVal Value As projType)
+            Set(ByVal Value As XsdMap.projType)
                 Me.pproj = Value
             End Set
         End Property

@@ -34,7 +34,7 @@ Public Class metadataType
     ''' </summary>
     <System.Xml.Serialization.XmlElementAttribute(GetType(linkType), ElementName:="link", IsNullable:=false, [Namespace]:="http://www.maptool.example/xsd/projections/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified), _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-    Public plinkCollection As XsdSymbols.linkTypeCollection
+    Public plinkCollection As linkTypeCollection
     <System.Xml.Serialization.XmlElementAttribute(ElementName:="time", IsNullable:=false, DataType:="dateTime", [Namespace]:="http://www.maptool.example/xsd/projections/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified), _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
     Public ptime As DateTime = DateTime.Now
@@ -100,16 +100,16 @@ Public Class metadataType
         End Set
     End Property
     <System.Xml.Serialization.XmlIgnoreAttribute()> _
-    Public Property linkCollection() As XsdSymbols.linkTypeCollection
+    Public Property linkCollection() As linkTypeCollection
         Get
             ' Lazy creation here does not change the output, because an empty collection writes no
             ' link elements. It lets callers add links without a null check.
             If (Me.plinkCollection Is Nothing) Then
-                Me.plinkCollection = New XsdSymbols.linkTypeCollection
+                Me.plinkCollection = New linkTypeCollection
             End If
             Return Me.plinkCollection
         End Get
-        Set(ByVal value As XsdSymbols.linkTypeCollection)
+        Set(ByVal value As linkTypeCollection)
             Me.plinkCollection = value
         End Set
     End Property

@@ -96,14 +96,6 @@ Namespace XsdSymbols
          System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
         Public phref As String
 
-        <System.Xml.Serialization.XmlElementAttribute(ElementName:="text", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/symbols/1/1"), _
-         System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Public ptext As String
-
-        <System.Xml.Serialization.XmlElementAttribute(ElementName:="type", IsNullable:=False, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/symbols/1/1"), _
-         System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Public ptype As String
-
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property href() As String
             Get
@@ -111,26 +103,6 @@ Namespace XsdSymbols
             End Get
             Set(ByVal Value As String)
                 Me.phref = Value
-            End Set
-        End Property
-
-        <System.Xml.Serialization.XmlIgnoreAttribute()> _
-        Public Property text() As String
-            Get
-                Return Me.ptext
-            End Get
-            Set(ByVal Value As String)
-                Me.ptext = Value
-            End Set
-        End Property
-
-        <System.Xml.Serialization.XmlIgnoreAttribute()> _
-        Public Property type() As String
-            Get
-                Return Me.ptype
-            End Get
-            Set(ByVal Value As String)
-                Me.ptype = Value
             End Set
         End Property
     End Class
