@@ -170,9 +170,9 @@ Namespace XsdProjectionPresets
         Public pnameOruxMap As String
 
         '''<remarks/>
-        <Global.System.Xml.Serialization.XmlElementAttribute(ElementName:="nameBelriFen11", IsNullable:=false, Form:=Global.System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/projectionPresets/1/1")> _
+        <Global.System.Xml.Serialization.XmlElementAttribute(ElementName:="nameOkMap11", IsNullable:=false, Form:=Global.System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/projectionPresets/1/1")> _
         <Global.System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Public pnameBelriFen11 As String
+        Public pnameOkMap11 As String
 
         ''' <remarks/>
         <Global.System.Xml.Serialization.XmlIgnore()> _
@@ -364,13 +364,13 @@ Namespace XsdProjectionPresets
 
         ''' <remarks/>
         <Global.System.Xml.Serialization.XmlIgnore()> _
-        Public Property nameBelriFen11() As String
+        Public Property nameOkMap11() As String
             Get
-                Dim ret As String = Me.pnameBelriFen11
+                Dim ret As String = Me.pnameOkMap11
                 Return ret
             End Get
             Set(ByVal value As String)
-                Me.pnameBelriFen11 = value
+                Me.pnameOkMap11 = value
             End Set
         End Property
     End Class
