@@ -2,6 +2,7 @@ Imports Cartography.XsdDatums
 Imports System.Device
 Imports System.Device.Location
 Imports Cartography.XsdMap
+Imports datumType = Cartography.XsdDatums.datumType
 
 Partial Public Class Coordinate
     Inherits System.Windows.Forms.UserControl

@@ -1,6 +1,5 @@
 Imports System.Device.Location
 Imports System.Net.Http
-Imports Cartography.CoordTypeEnum
 Imports Newtonsoft.Json.Linq
 
 Partial Public Class Coordinate
@@ -30,7 +29,7 @@ Partial Public Class Coordinate
 
         Select Case SelectedTab
 
-            Case CoordTypeEnum.Aster30
+            Case TabCoordinate.UTM
 
                 If Not IsNothing(lDatumRif) Then
                     If lDatumRif.pidDatumSpecified Then
@@ -54,7 +53,7 @@ Partial Public Class Coordinate
                 lInfo = lInfo & lOffsetSpace & My.Resources.Messages.MapProjection & ": Universal Transverse Mercator" &
                         vbNewLine
 
-            Case CoordTypeEnum.BNG
+            Case TabCoordinate.BNG
 
                 ' The datum comes from App.gDatums by a fixed id, and the lDatumRif, lDatumMet and
                 ' lProjectionMet arguments are ignored. The result is used without a Nothing
@@ -78,7 +77,7 @@ Partial Public Class Coordinate
                 lInfo = lInfo & lOffsetSpace & My.Resources.Messages.MapProjection & ": British National Grid" &
                         vbNewLine
 
-            Case CoordTypeEnum.IG
+            Case TabCoordinate.IG
 
                 ' Same as the BNG case: cIdDatumIG must exist in App.gDatums, since the result is
                 ' read without a Nothing check.
@@ -100,7 +99,7 @@ Partial Public Class Coordinate
                 lInfo = lInfo & My.Resources.Messages.Projection & vbNewLine
                 lInfo = lInfo & lOffsetSpace & My.Resources.Messages.MapProjection & ": Irish Grid" & vbNewLine
 
-            Case CoordTypeEnum.Metric
+            Case TabCoordinate.Metric
 
                 ' The datum block is skipped when the datum is Nothing or its id is not specified;
                 ' the projection part below is checked on its own.

@@ -170,6 +170,61 @@ Partial Public Class Coordinate
     End Sub
 
 
+    ''' <summary>
+    ''' Checks the fields of the tab: each filled number must be numeric and within its range, and UTM
+    ''' needs a zone. The first wrong field gets a message and the focus, and False is returned.
+    ''' </summary>
+    Private Function ValidateFields(ByVal SelectedTab As Integer) As Boolean
+        Dim fields As New List(Of Tuple(Of TextBox, Double, Double))
+        Select Case SelectedTab
+            Case TabCoordinate.Deg
+                fields.Add(Tuple.Create(DegtxtLongitudeDeg, 0.0, 180.0)) : fields.Add(Tuple.Create(DegtxtLatitudeDeg, 0.0, 90.0))
+            Case TabCoordinate.DMM
+                fields.Add(Tuple.Create(DMMtxtLongitudeDeg, 0.0, 180.0)) : fields.Add(Tuple.Create(DMMtxtLongitudeMin, 0.0, 60.0))
+                fields.Add(Tuple.Create(DMMtxtLatitudeDeg, 0.0, 90.0)) : fields.Add(Tuple.Create(DMMtxtLatitudeMin, 0.0, 60.0))
+            Case TabCoordinate.DMS
+                fields.Add(Tuple.Create(DMStxtLongitudeDeg, 0.0, 180.0)) : fields.Add(Tuple.Create(DMStxtLongitudeMin, 0.0, 59.0)) : fields.Add(Tuple.Create(DMStxtLongitudeSec, 0.0, 60.0))
+                fields.Add(Tuple.Create(DMStxtLatitudeDeg, 0.0, 90.0)) : fields.Add(Tuple.Create(DMStxtLatitudeMin, 0.0, 59.0)) : fields.Add(Tuple.Create(DMStxtLatitudeSec, 0.0, 60.0))
+            Case TabCoordinate.Rad
+                fields.Add(Tuple.Create(RadtxtLongitudeRad, -Math.PI, Math.PI)) : fields.Add(Tuple.Create(RadtxtLatitudeRad, -Math.PI / 2, Math.PI / 2))
+            Case TabCoordinate.UTM
+                fields.Add(Tuple.Create(UTMtxtEasting, Double.MinValue, Double.MaxValue)) : fields.Add(Tuple.Create(UTMtxtNorthing, Double.MinValue, Double.MaxValue))
+            Case TabCoordinate.ECEF
+                fields.Add(Tuple.Create(ECEFtxtX, Double.MinValue, Double.MaxValue)) : fields.Add(Tuple.Create(ECEFtxtY, Double.MinValue, Double.MaxValue)) : fields.Add(Tuple.Create(ECEFtxtZ, Double.MinValue, Double.MaxValue))
+            Case TabCoordinate.GeoRef
+                fields.Add(Tuple.Create(GeoReftxtLongitude, 0.0, 5999.0)) : fields.Add(Tuple.Create(GeoReftxtLatitude, 0.0, 5999.0))
+            Case TabCoordinate.USNG
+                fields.Add(Tuple.Create(USNGtxtX, 0.0, 99999.0)) : fields.Add(Tuple.Create(USNGtxtY, 0.0, 99999.0))
+            Case TabCoordinate.MGRS
+                fields.Add(Tuple.Create(MGRStxtX, 0.0, 99999.0)) : fields.Add(Tuple.Create(MGRStxtY, 0.0, 99999.0))
+            Case TabCoordinate.BNG
+                fields.Add(Tuple.Create(BNGtxtX, 0.0, 99999.0)) : fields.Add(Tuple.Create(BNGtxtY, 0.0, 99999.0))
+            Case TabCoordinate.IG
+                fields.Add(Tuple.Create(IGtxtX, 0.0, 99999.0)) : fields.Add(Tuple.Create(IGtxtY, 0.0, 99999.0))
+            Case TabCoordinate.Metric
+                fields.Add(Tuple.Create(MetrictxtEasting, Double.MinValue, Double.MaxValue)) : fields.Add(Tuple.Create(MetrictxtNorthing, Double.MinValue, Double.MaxValue))
+        End Select
+        For Each field As Tuple(Of TextBox, Double, Double) In fields
+            If field.Item1.Text = "" Then Continue For
+            Dim message As String = Nothing
+            If Not IsNumeric(field.Item1.Text) Then
+                message = My.Resources.Messages.MustNumeric
+            ElseIf CDbl(field.Item1.Text) < field.Item2 Or CDbl(field.Item1.Text) > field.Item3 Then
+                message = My.Resources.Messages.RangeValue
+            End If
+            If Not IsNothing(message) Then
+                MessageBox.Show(message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                field.Item1.Focus()
+                Return False
+            End If
+        Next
+        If SelectedTab = TabCoordinate.UTM AndAlso UTMcboZone.Text = "" AndAlso (UTMtxtEasting.Text <> "" Or UTMtxtNorthing.Text <> "") Then
+            MessageBox.Show(My.Resources.Messages.UTMZoneRequired, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
+        Return True
+    End Function
+
 #End Region
 
 End Class

@@ -6,6 +6,7 @@ Imports Cartography.XsdConversionUnits
 Imports Cartography.XsdDatums
 Imports Cartography.XsdGpxStyle
 Imports Cartography.XsdMap
+Imports datumType = Cartography.XsdDatums.datumType
 
 ''' <summary>
 ''' This module contains some useful pure "core" functions used in the application

@@ -170,4 +170,19 @@ Public Class FunctionsJnx
 
     End Sub
 
+    ''' <summary>
+    ''' Reads a zero-terminated string written from position in the named encoding; the reader is left
+    ''' after the terminator.
+    ''' </summary>
+    Private Function ReadStringFromBinaryReader(ByVal br As IO.BinaryReader, ByVal position As Long, ByVal encodingName As String) As String
+        br.BaseStream.Seek(position, IO.SeekOrigin.Begin)
+        Dim bytes As New List(Of Byte)
+        Dim b As Byte = br.ReadByte
+        While b <> 0
+            bytes.Add(b)
+            b = br.ReadByte
+        End While
+        Return System.Text.Encoding.GetEncoding(encodingName).GetString(bytes.ToArray)
+    End Function
+
 End Class

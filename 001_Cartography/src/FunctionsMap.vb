@@ -975,13 +975,13 @@ Public Module FunctionsMap
             Return False
         End If
 
-        For Each val In coeffX
+        For Each val As Double In coeffX
             If Double.IsNaN(val) OrElse Double.IsInfinity(val) Then
                 Return False
             End If
         Next
 
-        For Each val In coeffY
+        For Each val As Double In coeffY
             If Double.IsNaN(val) OrElse Double.IsInfinity(val) Then
                 Return False
             End If

@@ -74,7 +74,7 @@ Public Module FunctionsStats
                                                   0)
 
             'Find elevation for geocoord st
-            Dim eleStM As Short = GetElevation(geoCoordRadSt, pathFileDem, demManager, demPriority, demInterpolation)
+            Dim eleStM As Short = FunctionsEle.GetElevation(geoCoordRadSt, pathFileDem, demManager, demPriority, demInterpolation)
             ' &H8000S is Short.MinValue and is treated as no data. Such samples are skipped and
             ' can never block the sun.
             If eleStM <> &H8000S Then

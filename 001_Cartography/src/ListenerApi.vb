@@ -90,7 +90,7 @@ Public Class ListenerApi
                             ClientHandler.Proxy.Credentials = New NetworkCredential(mProxyusername, mProxypassword)
                         End If
                     End If
-                    Using client = New HttpClient(ClientHandler)
+                    Using client = New System.Net.Http.HttpClient(ClientHandler)
                         If mUrl.StartsWith("https") Then
                             ' Process-wide setting that also affects every other connection
                             ' the application opens.

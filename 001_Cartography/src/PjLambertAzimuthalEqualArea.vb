@@ -5,6 +5,7 @@ Imports Cartography.Functions
 Imports Cartography.FunctionsCoord
 Imports Cartography.XsdConversionUnits
 Imports System.Math
+Imports datumType = Cartography.XsdDatums.datumType
 
 Public Module PjLambertAzimuthalEqualArea
 

@@ -28,7 +28,7 @@ Public Class TalkerApi
                     ClientHandler.Proxy.Credentials = New NetworkCredential(proxyusername, proxypassword)
                 End If
             End If
-            Using client = New HttpClient(ClientHandler)
+            Using client = New System.Net.Http.HttpClient(ClientHandler)
                 If url.StartsWith("https") Then
                     ' Process-wide setting, shared with the listener and any other connection.
                     ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
