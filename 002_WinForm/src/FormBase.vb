@@ -37,8 +37,8 @@ Public Class FormPlus
     <Description("Ripristina il layout della Form")> _
     Public Function LoadLayout(Optional ByVal key As String = "") As Boolean
         ' Example: Name "MainForm" with key "grid" gives LocalUserAppDataPath\MainForm_grid
-        ' followed by App.cExtXml; an empty key leaves out the underscore part.
-        Dim path As String = System.Windows.Forms.Application.LocalUserAppDataPath & "\" & Me.Name & IIf(key = "", "", "_" & key).ToString & App.cExtXml
+        ' followed by cExtXml; an empty key leaves out the underscore part.
+        Dim path As String = System.Windows.Forms.Application.LocalUserAppDataPath & "\" & Me.Name & IIf(key = "", "", "_" & key).ToString & cExtXml
 
         ' When no file exists, the form keeps its designer size, position and state and the caller
         ' gets False.
@@ -62,7 +62,7 @@ Public Class FormPlus
         'Se la form non è vuota salva il layout
         If Me.Left = -20000 Then Exit Sub
 
-        Dim path As String = System.Windows.Forms.Application.LocalUserAppDataPath & "\" & Me.Name & IIf(key = "", "", "_" & key).ToString & App.cExtXml
+        Dim path As String = System.Windows.Forms.Application.LocalUserAppDataPath & "\" & Me.Name & IIf(key = "", "", "_" & key).ToString & cExtXml
 
         ' These corrections change the live window before its values are copied, so a minimized
         ' form is stored as Normal and a negative coordinate is stored as 0.
@@ -118,6 +118,7 @@ Public Class FormPlus
 
 End Class
 
+#If False Then ' repeat: the built copy of FormSettings is FormSettings.vb
 ''' <summary>
 ''' Holder for XmlSerializer, which needs public read-write properties and a parameterless
 ''' constructor.
@@ -213,3 +214,4 @@ Public Class FormSettings
     End Function
 
 End Class
+#End If

@@ -4,10 +4,6 @@ Imports System.Windows.Forms
 
 Public Module FunctionsResolution
 
-    <DllImport("user32", EntryPoint:="SendMessageA", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)>
-    Private Function SendMessageByNum(ByVal hwnd As IntPtr, ByVal wMsg As UInt32, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
-    End Function
-
     ''' <summary>
     ''' Scales by the same percentage in both directions: 125 gives ratios of 1.25, so a 400x300
     ''' form becomes 500x375. Nothing happens when objFrm is Nothing.
@@ -93,9 +89,8 @@ Public Module FunctionsResolution
         If TypeOf objCtl Is CheckedListBox Then
             Dim objCheckedListBox As CheckedListBox = objCtl
             Dim itemHeight As Integer = objCheckedListBox.ItemHeight * heightRatio
-            ' Reading Handle creates the list box handle if it does not exist yet. Example: an
-            ' item height of 15 at 1.25 is sent as 19.
-            SendMessageByNum(objCheckedListBox.Handle, &H1A0, 0, itemHeight)
+            ' Example: an item height of 15 at 1.25 becomes 19.
+            objCheckedListBox.ItemHeight = itemHeight
         End If
         If TypeOf objCtl Is TabControl Then
             Dim objtabControl As TabControl = objCtl

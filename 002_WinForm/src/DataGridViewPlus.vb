@@ -1,0 +1,340 @@
+Imports System.ComponentModel
+Imports System.Drawing.Printing
+Imports System.IO
+
+''' <summary>
+''' DataGridView that keeps its column layout in a per-user XML file, prints and exports its rows
+''' (CSV or HTML) after asking for the columns, rows and title in frmGridExportOptions, shades
+''' read-only columns and raises CustomComboClick when the drop-down icon of a custom combo cell is
+''' clicked.
+''' </summary>
+Public Class DataGridViewPlus
+    Inherits DataGridView
+
+#Region "Properties and Events"
+
+    Public Enum ExportFormatType
+        Csv = 0
+        Html = 1
+    End Enum
+
+    Public Delegate Sub CustomComboClickEventHandler(sender As Object, e As DataGridViewCellEventArgs)
+
+    <Description("Scatta quando l'utente clicca l'icona a discesa di una cella DataGridViewCustomCombo")>
+    Public Event CustomComboClick As CustomComboClickEventHandler
+
+    Private mTheme As String = "light"
+    Private mScalePercent As Integer = 100
+    Private mColumnReadOnlyColor As Color = Color.Empty
+    Private mSortMaxFields As Integer = 1
+
+    <Description("Tema UI")>
+    <Browsable(True)>
+    <Category("Layout")>
+    Public Property Theme As String
+        Get
+            Return mTheme
+        End Get
+        Set
+            mTheme = Value
+        End Set
+    End Property
+
+    <Description("Scala in % dei controlli")>
+    <Browsable(True)>
+    <Category("Layout")>
+    Public Property ScalePercent As Integer
+        Get
+            Return mScalePercent
+        End Get
+        Set
+            mScalePercent = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Color.Empty leaves read-only columns in the normal cell colour.
+    ''' </summary>
+    <Description("Colore di sfondo delle colonne in sola lettura")>
+    <Category("Appearance")>
+    Public Property ColumnReadOnlyColor As Color
+        Get
+            Return mColumnReadOnlyColor
+        End Get
+        Set
+            mColumnReadOnlyColor = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Sorting is the grid's own, one column at a time, which is the only value the forms set.
+    ''' </summary>
+    <Description("Numero massimo di colonne di ordinamento")>
+    <Category("Behavior")>
+    <DefaultValue(1)>
+    Public Property SortMaxFields As Integer
+        Get
+            Return mSortMaxFields
+        End Get
+        Set
+            mSortMaxFields = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region "Cells"
+
+    ''' <summary>
+    ''' The colour is set before the form's own handlers run, so their colours still win.
+    ''' </summary>
+    Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+        If Not mColumnReadOnlyColor.IsEmpty AndAlso e.ColumnIndex >= 0 AndAlso Columns(e.ColumnIndex).ReadOnly Then
+            e.CellStyle.BackColor = mColumnReadOnlyColor
+        End If
+        MyBase.OnCellFormatting(e)
+    End Sub
+
+    ''' <summary>
+    ''' Only a left click on the icon counts: the custom combo cells draw it 3 pixels from the right
+    ''' edge of the cell, and e.X is measured from the cell's left edge.
+    ''' </summary>
+    Protected Overrides Sub OnCellMouseClick(e As DataGridViewCellMouseEventArgs)
+        MyBase.OnCellMouseClick(e)
+        If e.Button <> MouseButtons.Left OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Return
+        Dim lCell As DataGridViewCell = Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If Not (TypeOf lCell Is DataGridViewCustomComboCell OrElse TypeOf lCell Is DataGridViewCustomImageComboCell) Then Return
+        Dim lCellWidth As Integer = GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False).Width
+        If e.X >= lCellWidth - My.Resources.Immagini.combo.Width - 3 Then
+            RaiseEvent CustomComboClick(Me, New DataGridViewCellEventArgs(e.ColumnIndex, e.RowIndex))
+        End If
+    End Sub
+
+#End Region
+
+#Region "Layout"
+
+    ''' <summary>
+    ''' For grid "grdMaps" on form "frmMaps" with key "Factory" the file is
+    ''' frmMaps_grdMaps_Factory.xml; the form name keeps apart grids of the same name on different
+    ''' forms.
+    ''' </summary>
+    Private Function LayoutFile(key As String) As String
+        Dim lForm As Form = FindForm()
+        Return Application.LocalUserAppDataPath & "\" & If(lForm Is Nothing, "", lForm.Name & "_") & Me.Name & IIf(key = "", "", "_" + key).ToString & cExtXml
+    End Function
+
+    <Description("Ripristina il layout delle colonne")>
+    Public Function LoadLayout(Optional ByVal key As String = "") As Boolean
+        Dim lFile As String = LayoutFile(key)
+        If Not File.Exists(lFile) Then Return False
+
+        ' Columns are placed in the saved order. Saved columns the grid no longer has are skipped,
+        ' and grid columns missing from the file keep their place.
+        Dim lColumns = XElement.Load(lFile).Elements("Column").OrderBy(Function(c) CInt(c.@DisplayIndex))
+        For Each lSetting As XElement In lColumns
+            Dim lColumn As DataGridViewColumn = Columns(lSetting.@Name)
+            If lColumn Is Nothing Then Continue For
+            lColumn.Width = CInt(lSetting.@Width)
+            lColumn.Visible = CBool(lSetting.@Visible)
+            lColumn.DisplayIndex = Math.Min(CInt(lSetting.@DisplayIndex), Columns.Count - 1)
+        Next
+        Return True
+    End Function
+
+    <Description("Salva il layout delle colonne")>
+    Public Sub SaveLayout(Optional ByVal key As String = "")
+        Dim lLayout As New XElement("Columns")
+        For Each lColumn As DataGridViewColumn In Columns
+            lLayout.Add(New XElement("Column",
+                                     New XAttribute("Name", lColumn.Name),
+                                     New XAttribute("DisplayIndex", lColumn.DisplayIndex),
+                                     New XAttribute("Width", lColumn.Width),
+                                     New XAttribute("Visible", lColumn.Visible)))
+        Next
+        lLayout.Save(LayoutFile(key))
+    End Sub
+
+#End Region
+
+#Region "Export and Print"
+
+    Private mPrintColumns As List(Of DataGridViewColumn)
+    Private mPrintRows As List(Of DataGridViewRow)
+    Private mPrintTitle As String
+    Private mPrintRow As Integer
+
+    ''' <summary>
+    ''' Asks for the options and then for the file. Returns the file written, or "" when either
+    ''' dialog is cancelled.
+    ''' </summary>
+    <Description("Esporta le righe della griglia in un file CSV o HTML")>
+    Public Function Export() As String
+        Using lOptions As frmGridExportOptions = NewExportOptions(True)
+            If lOptions.ShowDialog(FindForm()) <> DialogResult.OK Then Return ""
+            Using lDialog As New SaveFileDialog
+                If lOptions.ExportFormat = ExportFormatType.Html Then
+                    lDialog.Filter = "HTML (*" & cExtHtm1 & ";*" & cExtHtm2 & ")|*" & cExtHtm1 & ";*" & cExtHtm2
+                    lDialog.DefaultExt = cExtHtm1.Substring(1)
+                Else
+                    lDialog.Filter = "CSV (*" & cExtCsv & ")|*" & cExtCsv
+                    lDialog.DefaultExt = cExtCsv.Substring(1)
+                End If
+                lDialog.FileName = Me.Name
+                If lDialog.ShowDialog(FindForm()) <> DialogResult.OK Then Return ""
+
+                Dim lColumns As List(Of DataGridViewColumn) = GetExportColumns(lOptions.AvailableFields)
+                Dim lRows As List(Of DataGridViewRow) = GetExportRows(lOptions.AllRows)
+                If lOptions.ExportFormat = ExportFormatType.Html Then
+                    WriteHtml(lDialog.FileName, lOptions.GridTitle, lColumns, lRows)
+                Else
+                    WriteCsv(lDialog.FileName, lColumns, lRows)
+                End If
+                Return lDialog.FileName
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Asks for the options, then shows the pages in a print preview, from which they are printed.
+    ''' </summary>
+    <Description("Stampa le righe della griglia")>
+    Public Sub Print()
+        Using lOptions As frmGridExportOptions = NewExportOptions(False)
+            If lOptions.ShowDialog(FindForm()) <> DialogResult.OK Then Return
+            mPrintColumns = GetExportColumns(lOptions.AvailableFields)
+            mPrintRows = GetExportRows(lOptions.AllRows)
+            mPrintTitle = lOptions.GridTitle
+        End Using
+        Using lDocument As New PrintDocument, lPreview As New PrintPreviewDialog
+            lDocument.DocumentName = mPrintTitle
+            AddHandler lDocument.BeginPrint, Sub() mPrintRow = 0
+            AddHandler lDocument.PrintPage, AddressOf PrintPage
+            lPreview.Document = lDocument
+            lPreview.ShowDialog(FindForm())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The dialog lists the visible columns by header text, in display order, all checked. The title
+    ''' starts as the caption of the form holding the grid.
+    ''' </summary>
+    Private Function NewExportOptions(withFormat As Boolean) As frmGridExportOptions
+        Dim lOptions As New frmGridExportOptions(mScalePercent, mTheme)
+        lOptions.AvailableFields = GetVisibleColumns().Select(Function(c) c.HeaderText).ToList()
+        lOptions.ExportFormat = ExportFormatType.Csv
+        lOptions.AllRows = True
+        If FindForm() IsNot Nothing Then lOptions.GridTitle = FindForm().Text
+        lOptions.pnlTipoExport.Visible = withFormat
+        Return lOptions
+    End Function
+
+    Private Function GetVisibleColumns() As List(Of DataGridViewColumn)
+        Return Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+    End Function
+
+    ''' <summary>
+    ''' The dialog gives back header texts, so columns are matched on them.
+    ''' </summary>
+    Private Function GetExportColumns(fields As List(Of String)) As List(Of DataGridViewColumn)
+        Return GetVisibleColumns().Where(Function(c) fields.Contains(c.HeaderText)).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Selected rows are those holding at least one selected cell. The new-row placeholder and
+    ''' hidden rows are never exported.
+    ''' </summary>
+    Private Function GetExportRows(allRows As Boolean) As List(Of DataGridViewRow)
+        Dim lRows As New List(Of DataGridViewRow)
+        For Each lRow As DataGridViewRow In Rows
+            If lRow.IsNewRow OrElse Not lRow.Visible Then Continue For
+            If allRows OrElse lRow.Cells.Cast(Of DataGridViewCell)().Any(Function(c) c.Selected) Then lRows.Add(lRow)
+        Next
+        Return lRows
+    End Function
+
+    ''' <summary>
+    ''' The text is what the cell shows. Images have no text.
+    ''' </summary>
+    Private Function CellText(row As DataGridViewRow, column As DataGridViewColumn) As String
+        Dim lValue As Object = row.Cells(column.Index).FormattedValue
+        If lValue Is Nothing OrElse TypeOf lValue Is Image Then Return ""
+        Return lValue.ToString()
+    End Function
+
+    ''' <summary>
+    ''' Fields are separated by the list separator of the current culture (";" where the decimal
+    ''' separator is ","), and quoted when they hold it, a quote or a line break.
+    ''' </summary>
+    Private Sub WriteCsv(fileName As String, columns As List(Of DataGridViewColumn), rows As List(Of DataGridViewRow))
+        Dim lSeparator As String = Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
+        Dim lQuote = Function(s As String) If(s.Contains(lSeparator) OrElse s.Contains("""") OrElse s.Contains(vbCr) OrElse s.Contains(vbLf),
+                                              """" & s.Replace("""", """""") & """", s)
+        Using lWriter As New StreamWriter(fileName, False, System.Text.Encoding.UTF8)
+            lWriter.WriteLine(String.Join(lSeparator, columns.Select(Function(c) lQuote(c.HeaderText))))
+            For Each lRow As DataGridViewRow In rows
+                lWriter.WriteLine(String.Join(lSeparator, columns.Select(Function(c) lQuote(CellText(lRow, c)))))
+            Next
+        End Using
+    End Sub
+
+    Private Sub WriteHtml(fileName As String, title As String, columns As List(Of DataGridViewColumn), rows As List(Of DataGridViewRow))
+        Dim lEncode = Function(s As String) Net.WebUtility.HtmlEncode(s)
+        Using lWriter As New StreamWriter(fileName, False, System.Text.Encoding.UTF8)
+            lWriter.WriteLine("<!DOCTYPE html>")
+            lWriter.WriteLine("<html><head><meta charset=""utf-8""><title>" & lEncode(title) & "</title></head><body>")
+            lWriter.WriteLine("<h1>" & lEncode(title) & "</h1>")
+            lWriter.WriteLine("<table border=""1"" cellspacing=""0"" cellpadding=""3"">")
+            lWriter.WriteLine("<tr>" & String.Concat(columns.Select(Function(c) "<th>" & lEncode(c.HeaderText) & "</th>")) & "</tr>")
+            For Each lRow As DataGridViewRow In rows
+                lWriter.WriteLine("<tr>" & String.Concat(columns.Select(Function(c) "<td>" & lEncode(CellText(lRow, c)) & "</td>")) & "</tr>")
+            Next
+            lWriter.WriteLine("</table></body></html>")
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Column widths follow the grid's, shrunk together when they do not fit the page. The header
+    ''' row is repeated on every page, and the title is printed on the first one.
+    ''' </summary>
+    Private Sub PrintPage(sender As Object, e As PrintPageEventArgs)
+        Dim lBounds As Rectangle = e.MarginBounds
+        Dim lY As Single = lBounds.Top
+        Using lFont As New Font(Me.Font.FontFamily, 9), lTitleFont As New Font(Me.Font.FontFamily, 14, FontStyle.Bold), lHeaderFont As New Font(Me.Font.FontFamily, 9, FontStyle.Bold)
+            If mPrintRow = 0 AndAlso mPrintTitle <> "" Then
+                e.Graphics.DrawString(mPrintTitle, lTitleFont, Brushes.Black, lBounds.Left, lY)
+                lY += lTitleFont.GetHeight(e.Graphics) * 1.5F
+            End If
+
+            Dim lTotalWidth As Integer = Math.Max(1, mPrintColumns.Sum(Function(c) c.Width))
+            Dim lScale As Single = Math.Min(1.0F, CSng(lBounds.Width / lTotalWidth))
+            Dim lRowHeight As Single = lFont.GetHeight(e.Graphics) + 4
+            Dim lFormat As New StringFormat With {.Trimming = StringTrimming.EllipsisCharacter, .FormatFlags = StringFormatFlags.NoWrap}
+
+            Dim lPrintLine = Sub(texts As IEnumerable(Of String), font As Font, back As Brush)
+                                 Dim lX As Single = lBounds.Left
+                                 Dim i As Integer = 0
+                                 For Each lText As String In texts
+                                     Dim lCell As New RectangleF(lX, lY, mPrintColumns(i).Width * lScale, lRowHeight)
+                                     If back IsNot Nothing Then e.Graphics.FillRectangle(back, lCell)
+                                     e.Graphics.DrawRectangle(Pens.Gray, lCell.X, lCell.Y, lCell.Width, lCell.Height)
+                                     e.Graphics.DrawString(lText, font, Brushes.Black, New RectangleF(lCell.X + 2, lCell.Y + 2, lCell.Width - 4, lCell.Height - 2), lFormat)
+                                     lX += lCell.Width
+                                     i += 1
+                                 Next
+                                 lY += lRowHeight
+                             End Sub
+
+            lPrintLine(mPrintColumns.Select(Function(c) c.HeaderText), lHeaderFont, Brushes.LightGray)
+            While mPrintRow < mPrintRows.Count AndAlso lY + lRowHeight <= lBounds.Bottom
+                Dim lRow As DataGridViewRow = mPrintRows(mPrintRow)
+                lPrintLine(mPrintColumns.Select(Function(c) CellText(lRow, c)), lFont, Nothing)
+                mPrintRow += 1
+            End While
+        End Using
+        e.HasMorePages = mPrintRow < mPrintRows.Count
+    End Sub
+
+#End Region
+
+End Class
