@@ -179,19 +179,19 @@ Public Class FunctionsOzi
                             End If
                             ' MMPLL rows 1 to 4 are the NW, NE, SE and SW corners, each with
                             ' longitude before latitude.
-                            If rowWords(0).Trim.ToLower.StartsWith("mmpll,1") Then
+                            If row.Trim.ToLower.StartsWith("mmpll,1") Then
                                 Me.OziNWLon = Decimal.Parse(rowWords(2).Trim, gAppUSCultureInfo)
                                 Me.OziNWLat = Decimal.Parse(rowWords(3).Trim, gAppUSCultureInfo)
                             End If
-                            If rowWords(0).Trim.ToLower.StartsWith("mmpll,2") Then
+                            If row.Trim.ToLower.StartsWith("mmpll,2") Then
                                 Me.OziNELon = Decimal.Parse(rowWords(2).Trim, gAppUSCultureInfo)
                                 Me.OziNELat = Decimal.Parse(rowWords(3).Trim, gAppUSCultureInfo)
                             End If
-                            If rowWords(0).Trim.ToLower.StartsWith("mmpll,3") Then
+                            If row.Trim.ToLower.StartsWith("mmpll,3") Then
                                 Me.OziSELon = Decimal.Parse(rowWords(2).Trim, gAppUSCultureInfo)
                                 Me.OziSELat = Decimal.Parse(rowWords(3).Trim, gAppUSCultureInfo)
                             End If
-                            If rowWords(0).Trim.ToLower.StartsWith("mmpll,4") Then
+                            If row.Trim.ToLower.StartsWith("mmpll,4") Then
                                 Me.OziSWLon = Decimal.Parse(rowWords(2).Trim, gAppUSCultureInfo)
                                 Me.OziSWLat = Decimal.Parse(rowWords(3).Trim, gAppUSCultureInfo)
                             End If
