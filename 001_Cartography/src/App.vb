@@ -7,14 +7,8 @@ Imports System.Globalization
 ''' </summary>
 Public Module App
 
-  ' Extensions and folder separator used by the library's file functions
-  Public Const DirSlash As String = "\"
-  Public Const cExtXml As String = ".xml"
+  ' SRTM elevation tiles
   Public Const cExtDem As String = ".hgt"
-  Public Const cExtDbf As String = ".dbf"
-  Public Const cExtShp As String = ".shp"
-  Public Const cExtShx As String = ".shx"
-  Public Const cExtPrj As String = ".prj"
 
   ' DEM files read by GdalDemManager (lower case, with the leading dot)
   Public ReadOnly cExtGdalDemManager As String() = {".asc"}
