@@ -1233,5 +1233,23 @@ Namespace My.Resources
                 Return ResourceManager.GetString("WrongTwoNavTag", resourceCulture)
             End Get
         End Property
+
+        Friend Shared ReadOnly Property FileErrSavingWkt() As String
+            Get
+                Return ResourceManager.GetString("FileErrSavingWkt", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property InvalidShpType() As String
+            Get
+                Return ResourceManager.GetString("InvalidShpType", resourceCulture)
+            End Get
+        End Property
+
+        Friend Shared ReadOnly Property NotSuppShpType() As String
+            Get
+                Return ResourceManager.GetString("NotSuppShpType", resourceCulture)
+            End Get
+        End Property
     End Class
 End Namespace
