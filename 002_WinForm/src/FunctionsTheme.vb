@@ -54,6 +54,8 @@ Public Module FunctionsTheme
                     DirectCast(ctl, DataGridViewPlus).Theme = theme
                 Case TypeOf ctl Is DateTimePickerPlus
                     DirectCast(ctl, DateTimePickerPlus).Theme = theme
+                Case TypeOf ctl Is PictureBoxPlus
+                    DirectCast(ctl, PictureBoxPlus).Theme = theme
                 Case TypeOf ctl Is TabControlPlus
                     Dim lTab = DirectCast(ctl, TabControlPlus)
                     lTab.TabBackColor = If(dark, mDarkBackColor, SystemColors.Control)

@@ -30,14 +30,53 @@ Public Class PictureBoxPlus
 
 #Region "Win32 API function"
 
-    <System.Runtime.InteropServices.DllImport("Gdi32.dll")>
+    ''' <summary>
+    ''' Does the work of the gdi32 function of this name with System.Drawing: draws the source
+    ''' rectangle of dib, stretched, into the destination rectangle. As in a bottom-up DIB, YSrc
+    ''' counts from the bottom row, and the part of the source rectangle outside the image is left
+    ''' undrawn. Returns the number of source rows, or 0 when nothing was drawn; a bitmap taller
+    ''' than Short.MaxValue rows is not drawn, so the caller draws it in tiles.
+    ''' </summary>
     Private Shared Function StretchDIBits _
-                            (ByVal HDC As IntPtr, ByVal XDest As Integer, ByVal YDest As Integer, ByVal nDestWidth As Integer, ByVal nDestHeight As Integer, ByVal XSrc As Integer, ByVal YSrc As Integer, ByVal nSrcWidth As Integer, ByVal nSrcHeight As Integer, ByVal lpBits As IntPtr, ByVal lpBitsInfo As IntPtr, ByVal iUsage As Integer, ByVal dwRop As Integer) As Integer
+                            (ByVal g As Graphics, ByVal XDest As Integer, ByVal YDest As Integer, ByVal nDestWidth As Integer, ByVal nDestHeight As Integer, ByVal XSrc As Integer, ByVal YSrc As Integer, ByVal nSrcWidth As Integer, ByVal nSrcHeight As Integer, ByVal dib As FIBITMAP) As Integer
+        If dib.IsNull OrElse nSrcWidth <= 0 OrElse nSrcHeight <= 0 Then Return 0
+        Dim lWidth As Integer = FreeImage.GetWidth(dib)
+        Dim lHeight As Integer = FreeImage.GetHeight(dib)
+        If lHeight > Short.MaxValue Then Return 0
+        ' Source rectangle counted from the top row, then clipped to the image.
+        Dim lTop As Integer = lHeight - YSrc - nSrcHeight
+        Dim lLeft As Integer = Math.Max(XSrc, 0)
+        Dim lTopClip As Integer = Math.Max(lTop, 0)
+        Dim lRight As Integer = Math.Min(XSrc + nSrcWidth, lWidth)
+        Dim lBottom As Integer = Math.Min(lTop + nSrcHeight, lHeight)
+        If lRight <= lLeft OrElse lBottom <= lTopClip Then Return 0
+        Dim lScaleX As Single = CSng(nDestWidth / nSrcWidth)
+        Dim lScaleY As Single = CSng(nDestHeight / nSrcHeight)
+        Dim lDest As New RectangleF(XDest + (lLeft - XSrc) * lScaleX, YDest + (lTopClip - lTop) * lScaleY, (lRight - lLeft) * lScaleX, (lBottom - lTopClip) * lScaleY)
+
+        ' Only the clipped part is turned into a System.Drawing bitmap.
+        Dim lPart As FIBITMAP = FreeImage.Copy(dib, lLeft, lTopClip, lRight, lBottom)
+        If lPart.IsNull Then Return 0
+        Try
+            Using lBitmap As Bitmap = FreeImage.GetBitmap(lPart), lAttributes As New ImageAttributes
+                ' Without it the edge pixels fade into the transparent border when stretched.
+                lAttributes.SetWrapMode(Drawing2D.WrapMode.TileFlipXY)
+                g.DrawImage(lBitmap, Rectangle.Round(lDest), 0, 0, lBitmap.Width, lBitmap.Height, GraphicsUnit.Pixel, lAttributes)
+            End Using
+        Finally
+            FreeImage.Unload(lPart)
+        End Try
+        Return nSrcHeight
     End Function
 
-    <System.Runtime.InteropServices.DllImport("Gdi32.dll")>
+    ''' <summary>
+    ''' Does the work of the gdi32 function of this name: HALFTONE smooths the stretched pixels,
+    ''' the other modes keep them square.
+    ''' </summary>
     Private Shared Function SetStretchBltMode _
-                            (ByVal HDC As IntPtr, ByVal iStretchMode As Integer) As Integer
+                            (ByVal g As Graphics, ByVal iStretchMode As Integer) As Integer
+        g.InterpolationMode = If(iStretchMode = HALFTONE, Drawing2D.InterpolationMode.HighQualityBilinear, Drawing2D.InterpolationMode.NearestNeighbor)
+        Return 1
     End Function
 
 #End Region
@@ -549,18 +588,14 @@ Public Class PictureBoxPlus
         destinationHeight = sourceHeight * mZoomFactor
 
         'disegna l'immagine
-        Dim imageHdc As IntPtr = mBufferedGraphicsImage.Graphics.GetHdc
-        Try
-            SetStretchBltMode(imageHdc, HALFTONE)
-            ' StretchDIBits returns the number of scan lines drawn, so zero or less means nothing
-            ' was drawn and the tiled path is tried.
-            If StretchDIBits(imageHdc, destinationX, destinationY, destinationWidth, destinationHeight, sourceX, sourceY, sourceWidth, sourceHeight, mBits, mInfo, DIB_RGB_COLORS, SRCCOPY) <= 0 Then
-                'huston abbiamo un problema
-                DrawRasterInTiles(imageHdc, sourceX, sourceY, sourceWidth, sourceHeight, destinationWidth, destinationHeight)
-            End If
-        Finally
-            mBufferedGraphicsImage.Graphics.ReleaseHdc(imageHdc)
-        End Try
+        Dim imageGraphics As Graphics = mBufferedGraphicsImage.Graphics
+        SetStretchBltMode(imageGraphics, HALFTONE)
+        ' StretchDIBits returns the number of scan lines drawn, so zero or less means nothing
+        ' was drawn and the tiled path is tried.
+        If StretchDIBits(imageGraphics, destinationX, destinationY, destinationWidth, destinationHeight, sourceX, sourceY, sourceWidth, sourceHeight, mImage) <= 0 Then
+            'huston abbiamo un problema
+            DrawRasterInTiles(imageGraphics, sourceX, sourceY, sourceWidth, sourceHeight, destinationWidth, destinationHeight)
+        End If
 
     End Sub
 
@@ -569,7 +604,7 @@ Public Class PictureBoxPlus
     ''' cPart * zoom screen pixels. Example: zoom 0.5 gives 2048-pixel source tiles drawn 1024
     ''' pixels wide.
     ''' </summary>
-    Private Sub DrawRasterInTiles(hdc As IntPtr, xOrig As Integer, yOrig As Integer, wOrig As Integer, hOrig As Integer, wDest As Integer, hDest As Integer)
+    Private Sub DrawRasterInTiles(hdc As Graphics, xOrig As Integer, yOrig As Integer, wOrig As Integer, hOrig As Integer, wDest As Integer, hDest As Integer)
         'Verifica che la divisione abbia senso
         Dim mDestPart As Integer = cPart * mZoomFactor
 
@@ -609,7 +644,7 @@ Public Class PictureBoxPlus
                         'Scrive l'immagine parziale
                         SetStretchBltMode(hdc, HALFTONE)
                         ' Each tile is its own DIB, so its source rectangle starts at 0,0.
-                        If StretchDIBits(hdc, mDestX, mDestY, mPartDestX, mPartDestY, 0, 0, mPartOrigX, mPartOrigY, FreeImage.GetBits(mPartImage), FreeImage.GetInfo(mPartImage), DIB_RGB_COLORS, SRCCOPY) <= 0 Then
+                        If StretchDIBits(hdc, mDestX, mDestY, mPartDestX, mPartDestY, 0, 0, mPartOrigX, mPartOrigY, mPartImage) <= 0 Then
                             Throw New Exception(My.Resources.Messages.ImageDisplayError)
                         End If
                     Finally
@@ -1332,18 +1367,9 @@ Public Class PictureBoxPlus
 
         Try
 
-            'dati bit immagine
-            Dim lDestBits = FreeImage.GetBits(mDestImage)
-            Dim lDestInfo = FreeImage.GetInfo(mDestImage)
-
             'disegna l'immagine
-            Dim imageHdc As IntPtr = mBufferedGraphicsLens.Graphics.GetHdc
-            Try
-                SetStretchBltMode(imageHdc, HALFTONE)
-                StretchDIBits(imageHdc, 0, 0, frmPictureBoxPlusLens.picLens.Width, frmPictureBoxPlusLens.picLens.Height, 0, 0, sourceWidth, sourceHeight, lDestBits, lDestInfo, DIB_RGB_COLORS, SRCCOPY)
-            Finally
-                mBufferedGraphicsLens.Graphics.ReleaseHdc(imageHdc)
-            End Try
+            SetStretchBltMode(mBufferedGraphicsLens.Graphics, HALFTONE)
+            StretchDIBits(mBufferedGraphicsLens.Graphics, 0, 0, frmPictureBoxPlusLens.picLens.Width, frmPictureBoxPlusLens.picLens.Height, 0, 0, sourceWidth, sourceHeight, mDestImage)
 
         Finally
             FreeImage.Unload(mDestImage)
@@ -1604,19 +1630,10 @@ Public Class PictureBoxPlus
 
             End If
 
-            'dati bit thumbnail
-            Dim lbits As IntPtr = FreeImage.GetBits(mImageThumbnail)
-            Dim linfo As IntPtr = FreeImage.GetInfo(mImageThumbnail)
-
             'disegna l'immagine
-            Dim imageHdc As IntPtr = mBufferedGraphicsThumbnail.Graphics.GetHdc
-            Try
-                SetStretchBltMode(imageHdc, HALFTONE)
-                ' The cached thumbnail already has the box size, so it is drawn 1:1.
-                StretchDIBits(imageHdc, 0, 0, frmPictureBoxPlusThumbnail.picThumbnail.Width, frmPictureBoxPlusThumbnail.picThumbnail.Height, 0, 0, frmPictureBoxPlusThumbnail.picThumbnail.Width, frmPictureBoxPlusThumbnail.picThumbnail.Height, lbits, linfo, DIB_RGB_COLORS, SRCCOPY)
-            Finally
-                mBufferedGraphicsThumbnail.Graphics.ReleaseHdc(imageHdc)
-            End Try
+            SetStretchBltMode(mBufferedGraphicsThumbnail.Graphics, HALFTONE)
+            ' The cached thumbnail already has the box size, so it is drawn 1:1.
+            StretchDIBits(mBufferedGraphicsThumbnail.Graphics, 0, 0, frmPictureBoxPlusThumbnail.picThumbnail.Width, frmPictureBoxPlusThumbnail.picThumbnail.Height, 0, 0, frmPictureBoxPlusThumbnail.picThumbnail.Width, frmPictureBoxPlusThumbnail.picThumbnail.Height, mImageThumbnail)
 
         End If
 
