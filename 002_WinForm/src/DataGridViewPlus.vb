@@ -130,14 +130,22 @@ Public Class DataGridViewPlus
         If Not File.Exists(lFile) Then Return False
 
         ' Columns are placed in the saved order. Saved columns the grid no longer has are skipped,
-        ' and grid columns missing from the file keep their place.
+        ' and grid columns the file does not name end up after the saved ones.
         Dim lColumns = XElement.Load(lFile).Elements("Column").OrderBy(Function(c) CInt(c.@DisplayIndex))
+        Dim lPosition As Integer = 0
         For Each lSetting As XElement In lColumns
             Dim lColumn As DataGridViewColumn = Columns(lSetting.@Name)
             If lColumn Is Nothing Then Continue For
             lColumn.Width = CInt(lSetting.@Width)
             lColumn.Visible = CBool(lSetting.@Visible)
-            lColumn.DisplayIndex = Math.Min(CInt(lSetting.@DisplayIndex), Columns.Count - 1)
+            lColumn.DisplayIndex = lPosition
+            ' Under Mono the value only sorts the columns, and on a tie the lower Index comes first;
+            ' the column left in the place is then moved two places on, which frees it.
+            If lColumn.DisplayIndex <> lPosition Then
+                Dim lPos As Integer = lPosition
+                Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DisplayIndex = lPos).DisplayIndex = lPosition + 2
+            End If
+            lPosition += 1
         Next
         Return True
     End Function

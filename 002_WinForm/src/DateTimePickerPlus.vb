@@ -16,6 +16,9 @@ Public Class DateTimePickerPlus
         [Long] = 1
         Time = 2
         ShortDateLongTime = 3
+        ' Shown as ShortDateLongTime, through the fallback in GetFormatString.
+        DateTimeEuro = 4
+        WithMiliSeconds = 5
     End Enum
 
     Public Event ValueChanged As System.EventHandler
@@ -95,6 +98,7 @@ Public Class DateTimePickerPlus
             ' of dd/MM/yyyy the text reads "dd/MM/yyyy  HH:mm:ss", with two spaces between the
             ' parts.
             Case DateTimePickerPlusFormat.ShortDateLongTime : Return CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern & "  HH:mm:ss"
+            Case DateTimePickerPlusFormat.WithMiliSeconds : Return CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern & "  HH:mm:ss.fff"
             ' Any value outside the enum falls back to the same pattern as ShortDateLongTime.
             Case Else : Return CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern & "  HH:mm:ss"
         End Select

@@ -437,7 +437,7 @@ Public Class frmAttribTracksPerformance
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraTime Then
                 graGraph.YMeasureUnit = MeasureUnit.Minutes
             Else
-                graGraph.YMeasureUnit = MeasureUnit.Numeric
+                graGraph.YMeasureUnit = MeasureUnit.Number
             End If
 
             'definisco unita di misura dell'asse y

@@ -131,7 +131,7 @@ Friend Class frmMdiUtEcwInfo
             'coordinate
             cInfo &= vbCrLf
             'controllo se le coordinate sono valide
-            If ecw_info.GetCellUnits = PictureBoxPlus.GetCellUnitsEnum.Error Then
+            If ecw_info.GetCellUnits = PictureBoxPlus.GetCellUnitsEnum.Invalid Then
                 ' With unusable units, origin, increments and corners are all left out rather than
                 ' shown with a blank unit.
                 cInfo &= "Invalid coordinates!" & vbCrLf
@@ -158,7 +158,7 @@ Friend Class frmMdiUtEcwInfo
                         cCellUnits = "meters"
                     Case PictureBoxPlus.GetCellUnitsEnum.Feet
                         cCellUnits = "feet"
-                    Case PictureBoxPlus.GetCellUnitsEnum.Error
+                    Case PictureBoxPlus.GetCellUnitsEnum.Invalid
                         'errore nelle coordinate recuperate
                 End Select
 

@@ -37,7 +37,7 @@ Partial Module FunctionsMapLoad
         Dim lPix4 As FunctionsCoord.GeoCoordRad
         Dim lConversionUnit As conversionUnitType = Nothing
 
-        Dim lImg As ImgFreeimage = Nothing
+        Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
         Dim lSize As Size
 
         ' The wait cursor stays on until return, so every exit path below sets Cursors.Default
@@ -120,7 +120,7 @@ Partial Module FunctionsMapLoad
 
         Try
             ' The image is opened only to read its pixel size and is disposed straight away.
-            lImg = New ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lMapOut.filename)
+            lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lMapOut.filename)
             lSize = lImg.GetSize
             lImg.Dispose()
         Catch ex As Exception
@@ -281,7 +281,7 @@ Partial Module FunctionsMapLoad
         Dim lHeight As Integer
         Dim lMapOut As map
 
-        Dim lImg As ImgFreeimage = Nothing
+        Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
         Dim lSize As Size
 
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -298,7 +298,7 @@ Partial Module FunctionsMapLoad
         ' ECW images skip the FreeImage extension list because their size is read through
         ' PictureBoxPlus further down. Extensions are compared lower-case and without the dot.
         If lImgFinfo.Extension.ToLower <> App.cExtEcw Then
-            Dim lExts() As String = FunctionsFreeimage.GetLoadExtensions(True)
+            Dim lExts() As String = ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(True)
             If Array.IndexOf(lExts, lImgFinfo.Extension.ToLower.Replace(".", "")) < 0 Then
                 Windows.Forms.Cursor.Current = Cursors.Default
                 Throw New Exception(My.Resources.Messages.NoSuppImageType.Replace("{0}", lImgFinfo.Extension))
@@ -375,7 +375,7 @@ Partial Module FunctionsMapLoad
         Else
 
             Try
-                lImg = New ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lImgFinfo.Name)
+                lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lImgFinfo.Name)
                 lSize = lImg.GetSize
                 lImg.Dispose()
             Catch ex As Exception

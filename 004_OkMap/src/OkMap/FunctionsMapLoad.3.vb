@@ -232,7 +232,7 @@ Partial Module FunctionsMapLoad
         Dim lImgFile As New IO.FileInfo(l.CompeBitmap)
 
 
-        Dim lLoadableImg() As String = FunctionsFreeimage.GetLoadExtensions(True)
+        Dim lLoadableImg() As String = ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(True)
         ' The extension is checked before existence, so an unsupported type is reported even when
         ' the file is missing.
         If Array.IndexOf(lLoadableImg, lImgFile.Extension.ToLower.Replace(".", "")) < 0 Then
@@ -322,11 +322,11 @@ Partial Module FunctionsMapLoad
             h = lEcwInfo.ImageHeight
         Else
 
-            Dim lImgFreeimage As ImgFreeimage = Nothing
+            Dim lImgFreeimage As ImgFreeimage.ImgFreeimage = Nothing
             Dim lSize As Size
 
             Try
-                lImgFreeimage = New ImgFreeimage(DirSlash(lFile.DirectoryName) & lImgFile.Name)
+                lImgFreeimage = New ImgFreeimage.ImgFreeimage(DirSlash(lFile.DirectoryName) & lImgFile.Name)
                 lSize = lImgFreeimage.GetSize()
                 lImgFreeimage.Dispose()
             Catch ex As Exception

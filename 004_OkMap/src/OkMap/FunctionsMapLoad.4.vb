@@ -75,7 +75,7 @@ Choose:
         Dim lImgFilenameToCreate = New FileInfo(App.DirSlash(lFileInfo.DirectoryName) + Path.GetFileName(lTrackMakerMaps.Images(lIndexOfMap).name_map))
         ' Extension is checked before the overwrite prompt, so an unsupported type fails without
         ' asking.
-        If Array.IndexOf(FunctionsFreeimage.GetLoadExtensions(False), lImgFilenameToCreate.Extension.ToLower.Replace(".", "")) < 0 Then
+        If Array.IndexOf(ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(False), lImgFilenameToCreate.Extension.ToLower.Replace(".", "")) < 0 Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.NoSuppImageType.Replace("{0}", lImgFilenameToCreate.Extension))
         End If
@@ -291,7 +291,7 @@ Choose:
         End Try
 
         Dim lImgFile As FileInfo = New FileInfo(lGt.GpsTunerImageFileName)
-        If Array.IndexOf(FunctionsFreeimage.GetLoadExtensions(False), lImgFile.Extension.ToLower.Replace(".", "")) < 0 Then
+        If Array.IndexOf(ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(False), lImgFile.Extension.ToLower.Replace(".", "")) < 0 Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.NoSuppImageType.Replace("{0}", lImgFile.Extension))
         End If
@@ -335,12 +335,12 @@ Choose:
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim lImg As ImgFreeimage = Nothing
+        Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
         Dim lImgSize As Size = Nothing
         Try
             ' Image is opened only to read its size and is released at once. The failure path
             ' releases it too.
-            lImg = New ImgFreeimage(App.DirSlash(lFileInfo.DirectoryName) + lImgFile.Name)
+            lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFileInfo.DirectoryName) + lImgFile.Name)
             lImgSize = lImg.GetSize
             lImg.Dispose()
         Catch ex As Exception

@@ -5,7 +5,7 @@ Imports System.Collections.ObjectModel
 Imports Cartography
 Imports Cartography.Functions
 Imports WinForm
-Imports WinForm.FunctionsFreeimage
+Imports ImgFreeimage.FunctionsFreeimage
 Imports Cartography.XsdProjectionPresets
 Imports Cartography.XsdDatums
 Imports OkMap.FunctionsMap
@@ -153,7 +153,7 @@ Partial Module FunctionsMapLoad
             ' The extension is lower-cased and stripped of its dot before it is looked up in the
             ' FreeImage load list. An unsupported type stops the whole load, even if other tiles
             ' are valid.
-            If Array.IndexOf(WinForm.FunctionsFreeimage.GetLoadExtensions(False), lFileInfoImage.Extension.ToLower.Replace(".", "")) < 0 Then
+            If Array.IndexOf(ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(False), lFileInfoImage.Extension.ToLower.Replace(".", "")) < 0 Then
                 System.Windows.Forms.Cursor.Current = Cursors.Default
                 Throw New Exception(My.Resources.Messages.NoSuppImageType.Replace("{0}", lFileInfoImage.Extension))
             End If

@@ -113,7 +113,7 @@ Partial Module FunctionsMapLoad
         Dim lNumTile As Integer = 0
         Dim lWidth As Integer = 0
         Dim lHeight As Integer = 0
-        Dim lFreeImage As WinForm.ImgFreeimage = Nothing
+        Dim lFreeImage As ImgFreeimage.ImgFreeimage = Nothing
 
         lReader = lCmd.ExecuteReader()
         Try
@@ -140,7 +140,7 @@ Partial Module FunctionsMapLoad
                 Try
                     ' A failed allocation leaves lFreeImage as Nothing, which is reported below as
                     ' too many tiles rather than as a table error.
-                    lFreeImage = New WinForm.ImgFreeimage(lWidth, lHeight, 32)
+                    lFreeImage = New ImgFreeimage.ImgFreeimage(lWidth, lHeight, 32)
                 Catch ex As Exception
                     ' nop
                 End Try

@@ -18,7 +18,7 @@ Partial Module FunctionsMapLoad
     Private Function GetImageFromTiles(ByVal lTiles As ArrayList, ByVal lProjPredef As String, ByVal lDatum As XsdDatums.datumType, ByVal lProj As ProjType, ByVal lMapFilename As String, ByVal lCreateImage As Boolean, Optional ByVal lQuality As Integer = 100) As map
         Dim lMap As New Cartography.XsdMap.map()
         Dim lTile As Tile
-        Dim lImg As WinForm.ImgFreeimage = Nothing
+        Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
         Dim lReferencePoint As Cartography.XsdMap.grefpntType
         Dim lNWTile As Tile
         Dim lNETile As Tile
@@ -148,7 +148,7 @@ Partial Module FunctionsMapLoad
 
         If lCreateImage = True Then
             Try
-                lImg = New WinForm.ImgFreeimage(lMap.size.width, lMap.size.height, 32)
+                lImg = New ImgFreeimage.ImgFreeimage(lMap.size.width, lMap.size.height, 32)
             Catch ex As Exception
                 If Not IsNothing(lImg) Then lImg.Dispose()
                 Cursor.Current = Cursors.Default

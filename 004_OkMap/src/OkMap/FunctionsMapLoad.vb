@@ -30,11 +30,11 @@ Partial Module FunctionsMapLoad
 
         ' The wait cursor stays until return, so every exit below resets it before throwing.
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-        Dim img As ImgFreeimage = Nothing
+        Dim img As ImgFreeimage.ImgFreeimage = Nothing
         Dim size As New Drawing.Size
         Dim metadata As ArrayList = Nothing
         Try
-            img = New ImgFreeimage(lFilename)
+            img = New ImgFreeimage.ImgFreeimage(lFilename)
             size = img.GetSize()
             metadata = img.GetImageMetadata()
             ' The image is released as soon as size and metadata are read; nothing else from the
