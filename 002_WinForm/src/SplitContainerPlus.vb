@@ -21,7 +21,9 @@ Public Class SplitContainerPlus
     Public Function LoadLayout(Optional ByVal key As String = "") As Boolean
         Dim lFile As String = LayoutFile(key)
         If Not IO.File.Exists(lFile) Then Return False
-        Me.SplitterDistance = CInt(XElement.Load(lFile).Value)
+        ' A distance saved in a larger window is brought inside the range the splitter accepts.
+        Dim lMax As Integer = If(Me.Orientation = Orientation.Vertical, Me.Width, Me.Height) - Me.Panel2MinSize - Me.SplitterWidth
+        Me.SplitterDistance = Math.Max(Me.Panel1MinSize, Math.Min(CInt(XElement.Load(lFile).Value), lMax))
         Return True
     End Function
 
