@@ -1,0 +1,104 @@
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+Imports System.Collections.Concurrent
+Imports Cartography
+Imports Xunit
+
+' Navigation: NMEA sentences replayed from a file, and positions shared through the web server
+' (stubs/PositionServer).
+Public Class NavigationTests
+
+  Private Shared Function Rad(deg As Double, Optional min As Double = 0) As Double
+    Return Functions.DegToRad(If(deg < 0, -1, 1) * (Math.Abs(deg) + min / 60))
+  End Function
+
+  Private Shared Function Near(a As Double, b As Double) As Boolean
+    Return Math.Abs(a - b) < 0.0000001
+  End Function
+
+  Private Shared Function WaitFor(cond As Func(Of Boolean), ms As Integer) As Boolean
+    Dim sw As Stopwatch = Stopwatch.StartNew()
+    While Not cond() AndAlso sw.ElapsedMilliseconds < ms
+      Thread.Sleep(20)
+    End While
+    Return cond()
+  End Function
+
+  <Fact>
+  Public Sub NmeaFileReplayParsesSentencesInOrder()
+    Dim file As String = Path.GetTempFileName()
+    IO.File.WriteAllLines(file, {
+      "$GPGGA,123519.00,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,*69",
+      "$GPRMC,123520.00,A,4807.0500,N,01131.0200,E,022.4,084.4,230394,003.1,W,A*2F",
+      "$GPGSV,2,1,05,01,40,083,46,02,17,308,41,12,07,344,39,14,22,228,45*78",
+      "$GPGSV,2,2,05,20,55,120,38*46",
+      "$GPRMC,123521.00,A,4500.2000,S,00900.0000,W,000.0,000.0,230394,,,A*52"})
+    Dim positions As New ConcurrentQueue(Of Double())
+    Dim speeds As New ConcurrentQueue(Of Double), courses As New ConcurrentQueue(Of Double)
+    Dim altSea As Double = Double.NaN
+    Dim sats As Integer() = Nothing, elev As Integer() = Nothing, azim As Integer() = Nothing, snr As Integer() = Nothing
+    Dim stopped As New ManualResetEventSlim(False)
+    Dim comm As New GPSComm
+    AddHandler comm.PositionReceived, Sub(lat, lon, acc) positions.Enqueue({lat, lon})
+    AddHandler comm.SpeedReceived, Sub(v) speeds.Enqueue(v)
+    AddHandler comm.CourseReceived, Sub(c) courses.Enqueue(c)
+    AddHandler comm.AltitudeReceived, Sub(a, e, acc) altSea = a
+    AddHandler comm.SatelliteReceived, Sub(n, prn, az, el, sn)
+                                         sats = prn.Take(n).ToArray : azim = az.Take(n).ToArray : elev = el.Take(n).ToArray : snr = sn.Take(n).ToArray
+                                       End Sub
+    AddHandler comm.NmeaCommSimFileStopped, Sub() stopped.Set()
+    Try
+      comm.StartReceiveNMEASimulationFile(file, Nothing, 10)
+      Assert.True(stopped.Wait(5000), "the replay did not end")
+      Dim got As Double()() = positions.ToArray
+      Assert.Equal(3, got.Length)
+      Assert.True(Near(got(0)(0), Rad(48, 7.038)) AndAlso Near(got(0)(1), Rad(11, 31.0)))
+      Assert.True(Near(got(1)(0), Rad(48, 7.05)) AndAlso Near(got(1)(1), Rad(11, 31.02)))
+      Assert.True(Near(got(2)(0), Rad(-45, 0.2)) AndAlso Near(got(2)(1), Rad(-9)))
+      Assert.Equal(22.4 * 1.852, speeds.First, 6)
+      Assert.Equal(84.4, courses.First, 6)
+      Assert.Equal(545.4, altSea, 6)
+      Assert.Equal({1, 2, 12, 14, 20}, sats)
+      Assert.Equal({40, 17, 7, 22, 55}, elev)
+      Assert.Equal({83, 308, 344, 228, 120}, azim)
+      Assert.Equal({46, 41, 39, 45, 38}, snr)
+      Assert.Equal(GPSComm.ActiveType.NoActive, comm.Active)
+    Finally
+      comm.StopReceive()
+      IO.File.Delete(file)
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub PositionPostedByTalkerApiReachesListenerApi()
+    Dim l As New TcpListener(IPAddress.Loopback, 0)
+    l.Start()
+    Dim host As String = "http://127.0.0.1:" & CType(l.LocalEndpoint, IPEndPoint).Port & "/"
+    l.Stop()
+    Dim server As New PositionServer.Server
+    server.Start(host)
+    Dim listener As New ListenerApi
+    Try
+      Dim sent As TalkerApi.Notification = -1
+      Dim talker As New TalkerApi
+      AddHandler talker.Notifications, Sub(n, tx, rx) sent = n
+      talker.PostData(host & "api/OkMap/PostRecipient/B", "{""data"":""T;A;1""}", "user", "pwd")
+      Assert.True(WaitFor(Function() sent <> -1, 5000), "no answer to the post")
+      Assert.Equal(TalkerApi.Notification.Sended, sent)
+
+      Dim received As String = Nothing
+      AddHandler listener.Notifications, Sub(n, rx)
+                                           If n = ListenerApi.Notification.Received AndAlso received Is Nothing Then received = rx
+                                         End Sub
+      listener.StartListening(host & "api/OkMap/GetRecipient/B", "user", "pwd", 100)
+      Assert.True(WaitFor(Function() received IsNot Nothing, 5000), "nothing received")
+      Assert.Equal("[{""data"":""T;A;1""}]", received)
+    Finally
+      listener.StopListening()
+      server.Stop()
+    End Try
+  End Sub
+
+End Class
