@@ -2,6 +2,7 @@ Imports Cartography.XsdDatums
 Imports System.Device
 Imports System.Device.Location
 Imports Cartography.XsdMap
+Imports datumType = Cartography.XsdDatums.datumType
 
 Partial Public Class Coordinate
     Inherits System.Windows.Forms.UserControl
@@ -520,9 +521,9 @@ Partial Public Class Coordinate
 
         vFormGeocoding.ShowDialog()
 
-        ' The fields change only when the dialog ends with eventResultApply. Any other result
+        ' The fields change only when the dialog ends with ResultType.ok. Any other result
         ' leaves the position as it was.
-        If vFormGeocoding.mResult = frmGeocoding.eventResultApply Then
+        If vFormGeocoding.mResult = frmGeocoding.ResultType.ok Then
             Dim vGeoCoord As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(vFormGeocoding.mGeoCoordRad, mDatumStd, mDatumRif)
             LongitudeRad = vGeoCoord.Longitude
             LatitudeRad = vGeoCoord.Latitude
