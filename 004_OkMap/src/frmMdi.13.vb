@@ -7,7 +7,7 @@ Imports WinForm
 Partial Friend Class frmMdi
   Inherits WinForm.FormPlus
 
-  Private WithEvents mFileWatcher As FileWatcher
+  Private WithEvents mFileWatcher As New FileWatcher()
 
   Friend Sub LoadGpxData(ByVal lFilenames() As String, Optional ByVal indexFile As Integer = -1)
     ' ---------------------------------------------------------------------------------------------------

@@ -21,10 +21,10 @@ Partial Class frmMdi
     '--- GPX ------------------------
 
     '--- Ricezione OkMap via rete --
-    Private WithEvents mListener As Listener
+    Private WithEvents mListener As New Listener()
 
     '--- Ricezione OkMap via web ----
-    Private WithEvents mListenerApi As ListenerApi
+    Private WithEvents mListenerApi As New ListenerApi()
 #End Region
 
 #Region "Eventi"

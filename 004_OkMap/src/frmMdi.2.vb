@@ -30,21 +30,14 @@ Partial Friend Class frmMdi
     Private mRestart As mRestartType = mRestartType.No
     Private mLanguageOld As String = ""
     Private mThemeOld As String = ""
-    Private mGPSComm As New Cartography.GPSComm()
     Private mNewTrackSegment As Boolean = False
     Private mOldTickRefresh As Long = 0
-    Private mListener As New Cartography.Listener()
-    Private mTalker As New Cartography.Talker()
-    Private mListenerApi As New Cartography.ListenerApi()
-    Private mTalkerApi As New Cartography.TalkerApi()
-    Private frmShowProgressGoogleEarth As New frmShowProgressStop()
     ''' <summary>
     ''' Field initializers run before the Sub New body, so this holds the time the form object was
     ''' created. It is counted in 100-nanosecond ticks of local time, so one second is 10,000,000
     ''' ticks.
     ''' </summary>
     Private mTime As TimeSpan = New TimeSpan(Now.Ticks)
-    Private mFileWatcher As New FileWatcher()
 
     Sub New()
         ' Set before InitializeComponent, so the caption height is already in place when the

@@ -222,12 +222,12 @@ Partial Friend Class frmMdi
     ''' holds. Assigning a new GPSComm moves those handlers to it, and setting the field to Nothing
     ''' unhooks them. No separate AddHandler or RemoveHandler is needed when the object is replaced.
     ''' </summary>
-    Friend WithEvents mGPSComm As GPSComm
+    Friend WithEvents mGPSComm As New GPSComm()
     Private mOldNavigation As App.NavigationType 'To manage change of menu
     Private mTrkActiveLog As XsdGpx.trkType 'Current Gpx track for log
 
-    Friend WithEvents mTalker As Talker
-    Friend WithEvents mTalkerApi As TalkerApi
+    Friend WithEvents mTalker As New Talker()
+    Friend WithEvents mTalkerApi As New TalkerApi()
 
 #Region "Google Earth interaction"
 
@@ -236,7 +236,7 @@ Partial Friend Class frmMdi
     ''' Assigning a new frmShowProgressStop rebinds those handlers to it, and Nothing unhooks them.
     ''' Because it is Friend, other code in the assembly can replace it too.
     ''' </summary>
-    Friend WithEvents frmShowProgressGoogleEarth As frmShowProgressStop
+    Friend WithEvents frmShowProgressGoogleEarth As New frmShowProgressStop()
 
 #End Region
 

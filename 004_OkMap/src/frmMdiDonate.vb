@@ -4,7 +4,7 @@ Option Compare Binary
 
 Imports WinForm
 
-Friend Class frmMdiDonate
+Partial Friend Class frmMdiDonate
 
     Private Sub frmMdiDonate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
