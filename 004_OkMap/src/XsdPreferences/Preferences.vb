@@ -71,12 +71,12 @@ Public Class generalType
     
     <System.Xml.Serialization.XmlElementAttribute("receiveBelriFenRemoteDataOnStartup", DataType:="boolean", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="receiveBelriFenRemoteDataOnStartup"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public preceiveBelriFenRemoteDataOnStartup As  _
+    Public preceiveOkMapRemoteDataOnStartup As  _
             Boolean
     
     <System.Xml.Serialization.XmlIgnoreAttribute(),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public preceiveBelriFenRemoteDataOnStartupSpecified As  _
+    Public preceiveOkMapRemoteDataOnStartupSpecified As  _
             Boolean
     
     <System.Xml.Serialization.XmlElementAttribute("GPSWithProprietaryProtocol", DataType:="boolean", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="GPSWithProprietaryProtocol"),  _
@@ -413,13 +413,13 @@ Public Class generalType
     End Property
     
     <System.Xml.Serialization.XmlIgnoreAttribute()>  _
-    Public Property receiveBelriFenRemoteDataOnStartup() As Boolean
+    Public Property receiveOkMapRemoteDataOnStartup() As Boolean
         Get
-            Return Me.preceiveBelriFenRemoteDataOnStartup
+            Return Me.preceiveOkMapRemoteDataOnStartup
         End Get
         Set
-            Me.preceiveBelriFenRemoteDataOnStartup = value
-            Me.preceiveBelriFenRemoteDataOnStartupSpecified = true
+            Me.preceiveOkMapRemoteDataOnStartup = value
+            Me.preceiveOkMapRemoteDataOnStartupSpecified = true
         End Set
     End Property
     
