@@ -304,7 +304,7 @@ Partial Friend Class frmMdi
     ''' </summary>
     Private Sub gFrmNavSimulator_SimStart(sender As Object, e As EventArgs)
         Try
-            ResetNavigation(GPSComm.ActiveType.Simulation)
+            ResetNavigation(GPSComm.ActiveType.ActiveSim)
 
             mNewTrackSegment = True     ' Display track from beginning
 
@@ -328,7 +328,7 @@ Partial Friend Class frmMdi
                 ' The feed is stopped and navigation reset to None before leaving. These are the
                 ' same first two steps that SimStop performs.
                 mGPSComm.StopReceive()
-                ResetNavigation(GPSComm.ActiveType.None)
+                ResetNavigation(GPSComm.ActiveType.NoActive)
                 ' Exit Sub still runs the outer Finally, so SetMenuMdi(True) is called whether or
                 ' not the start succeeded.
                 Exit Sub
@@ -355,7 +355,7 @@ Partial Friend Class frmMdi
     Private Sub gFrmNavSimulator_SimStop(sender As Object, e As EventArgs)
         Try
             mGPSComm.StopReceive()
-            ResetNavigation(GPSComm.ActiveType.None)
+            ResetNavigation(GPSComm.ActiveType.NoActive)
 
             ' The per-run fields are cleared so the next SimStart does not reuse this run's track
             ' log, previous navigation or refresh timing.

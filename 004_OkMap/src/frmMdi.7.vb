@@ -356,7 +356,7 @@ Partial Friend Class frmMdi
 
             '----------------
             'Init navigation
-            ResetNavigation(GPSComm.ActiveType.notDefined)
+            ResetNavigation(GPSComm.ActiveType.NoActive)
             ' Navigation is reset to an undefined GPS type and then stopped, so startup begins
             ' with no active navigation.
             StopNavigation()

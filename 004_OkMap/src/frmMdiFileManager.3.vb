@@ -392,7 +392,7 @@ Partial Public Class frmMdiFileManager
                     ' its first 10 characters, "...", and its last 30, which is 43 characters in
                     ' all. Paths of 40 characters or fewer are shown whole.
                     If gRecentFilesPrj.recentFileCollection(i).filename.Length > 40 Then
-                        lItem.Text = Left(gRecentFilesPrj.recentFileCollection(i).filename, 10) & "..." & Right(gRecentFilesPrj.recentFileCollection(i).filename, 30)
+                        lItem.Text = Strings.Left(gRecentFilesPrj.recentFileCollection(i).filename, 10) & "..." & Strings.Right(gRecentFilesPrj.recentFileCollection(i).filename, 30)
                     Else
                         lItem.Text = gRecentFilesPrj.recentFileCollection(i).filename
                     End If

@@ -1,0 +1,390 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports WeifenLuo.WinFormsUI.Docking
+Imports WinForm
+
+Partial Friend Class frmMdi
+    Inherits WinForm.FormPlus
+
+    ''' <summary>
+    ''' The quick access check boxes paired with the buttons they put on the quick access toolbar,
+    ''' in toolbar order. Filled by DefineRibbonQuickMenu.
+    ''' </summary>
+    Private mQuickMenus As List(Of KeyValuePair(Of RibbonCheckBox, RibbonButton))
+
+#Region "Splash"
+
+    ''' <summary>Shows on the splash window what the start is loading now.</summary>
+    Private Sub ShowActivities(ByVal lFrm As frmMdiSplash, ByVal lActivity As String)
+        lFrm.lblLoadingWhat.Text = lActivity
+        ' The start runs on the UI thread, so the label is painted at once.
+        lFrm.lblLoadingWhat.Refresh()
+    End Sub
+
+#End Region
+
+#Region "Ribbon quick menu"
+
+    ''' <summary>
+    ''' Creates the quick access buttons, one for each mnuQuick check box but mnuQuickMinimize. The
+    ''' caption of the check box is the tooltip of its button.
+    ''' </summary>
+    Private Sub DefineRibbonQuickMenu()
+        mQuickFileManager = NewQuickButton(mnuQuickFileManager, My.Resources.imgMdiQuickMenu.FileManager)
+        mQuickNewWebMap = NewQuickButton(mnuQuickNewWebMap, My.Resources.imgMdiQuickMenu.NewMapWeb)
+        mQuickNewRasterMap = NewQuickButton(mnuQuickNewRasterMap, My.Resources.imgMdiQuickMenu.NewMapRaster)
+        mQuickNewVectMap = NewQuickButton(mnuQuickNewVectMap, My.Resources.imgMdiQuickMenu.NewMapVect)
+        mQuickLoadProject = NewQuickButton(mnuQuickLoadProject, My.Resources.imgMdiQuickMenu.LoadProject)
+        mQuickLoadMap = NewQuickButton(mnuQuickLoadMap, My.Resources.imgMdiQuickMenu.LoadMap)
+        mQuickLoadGpxData = NewQuickButton(mnuQuickLoadGpxData, My.Resources.imgMdiQuickMenu.LoadGpx)
+        mQuickLoadToponyms = NewQuickButton(mnuQuickLoadToponyms, My.Resources.imgMdiQuickMenu.LoadTop)
+        mQuickLoadPhotos = NewQuickButton(mnuQuickLoadPhotos, My.Resources.imgMdiQuickMenu.LoadPho)
+        mQuickSaveProject = NewQuickButton(mnuQuickSaveProject, My.Resources.imgMdiQuickMenu.SaveProject)
+        mQuickSaveMap = NewQuickButton(mnuQuickSaveMap, My.Resources.imgMdiQuickMenu.SaveMap)
+        mQuickSaveGpx = NewQuickButton(mnuQuickSaveGpx, My.Resources.imgMdiQuickMenu.SaveGpx)
+        mQuickSaveToponyms = NewQuickButton(mnuQuickSaveToponyms, My.Resources.imgMdiQuickMenu.SaveTop)
+        mQuickSavePhotos = NewQuickButton(mnuQuickSavePhotos, My.Resources.imgMdiQuickMenu.SavePho)
+        mQuickListWaypoints = NewQuickButton(mnuQuickListWaypoints, My.Resources.imgMdiQuickMenu.ListWpt)
+        mQuickListTracks = NewQuickButton(mnuQuickListTracks, My.Resources.imgMdiQuickMenu.ListTrk)
+        mQuickListRoutes = NewQuickButton(mnuQuickListRoutes, My.Resources.imgMdiQuickMenu.ListRou)
+        mQuickListToponyms = NewQuickButton(mnuQuickListToponyms, My.Resources.imgMdiQuickMenu.ListTop)
+        mQuickListPhotos = NewQuickButton(mnuQuickListPhotos, My.Resources.imgMdiQuickMenu.ListPho)
+        mQuickUtPreferences = NewQuickButton(mnuQuickUtPreferences, My.Resources.imgMdiQuickMenu.UtPreferences)
+    End Sub
+
+    Private Function NewQuickButton(ByVal lCheckBox As RibbonCheckBox, ByVal lImage As Image) As RibbonButton
+        Dim lButton As New RibbonButton
+        lButton.Name = lCheckBox.Name.Replace("mnuQuick", "mQuick")
+        lButton.Image = lImage
+        lButton.SmallImage = lImage
+        lButton.MaxSizeMode = RibbonElementSizeMode.Compact
+        lButton.MinSizeMode = RibbonElementSizeMode.Compact
+        lButton.ToolTip = lCheckBox.Text
+        If IsNothing(mQuickMenus) Then mQuickMenus = New List(Of KeyValuePair(Of RibbonCheckBox, RibbonButton))
+        mQuickMenus.Add(New KeyValuePair(Of RibbonCheckBox, RibbonButton)(lCheckBox, lButton))
+        Return lButton
+    End Function
+
+    ''' <summary>
+    ''' Checks the quick access check boxes from the ribbon settings: a check box is checked when
+    ''' its name is one of the quick menus saved there.
+    ''' </summary>
+    Private Sub SetRibbonQuickMenuChecked()
+        mnuQuickMinimize.Checked = mRibbonSettings.ribbonMinimized
+        For Each lQuick In mQuickMenus
+            Dim lChecked As Boolean = False
+            For Each lQuickMenu As XsdRibbonSettings.ribbonQuickMenuType In mRibbonSettings.ribbonQuickMenuCollection
+                If lQuickMenu.quickMenu = lQuick.Key.Name Then lChecked = True
+            Next
+            lQuick.Key.Checked = lChecked
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts on the quick access toolbar the buttons whose check box is checked, and minimizes the
+    ''' ribbon when mnuQuickMinimize is checked.
+    ''' </summary>
+    Private Sub SetRibbonQuickMenuControls()
+        Ribbon1.QuickAccessToolbar.Items.Clear()
+        For Each lQuick In mQuickMenus
+            If lQuick.Key.Checked Then Ribbon1.QuickAccessToolbar.Items.Add(lQuick.Value)
+        Next
+        Ribbon1.Minimized = mnuQuickMinimize.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Joins the quick access check boxes to the handler that saves the choice, and each quick
+    ''' button to the handler of the ribbon command of the same name. The buttons whose ribbon
+    ''' command has no handler (file manager, saves, preferences) stay without one.
+    ''' </summary>
+    Private Sub AddHandlerQuickMenu()
+        AddHandler mnuQuickMinimize.CheckBoxCheckChanged, AddressOf mnuQuick_CheckBoxCheckChanged
+        For Each lQuick In mQuickMenus
+            AddHandler lQuick.Key.CheckBoxCheckChanged, AddressOf mnuQuick_CheckBoxCheckChanged
+        Next
+
+        AddHandler mQuickNewWebMap.Click, AddressOf mnuNewWebMap_Click
+        AddHandler mQuickNewRasterMap.Click, AddressOf mnuNewRasterMap_Click
+        AddHandler mQuickNewVectMap.Click, AddressOf mnuNewVectMap_Click
+        AddHandler mQuickLoadProject.Click, AddressOf mnuLoadProject_Click
+        AddHandler mQuickLoadMap.Click, AddressOf mnuLoadMap_Click
+        AddHandler mQuickLoadGpxData.Click, AddressOf mnuLoadGpxData_Click
+        AddHandler mQuickLoadToponyms.Click, AddressOf mnuLoadToponyms_Click
+        AddHandler mQuickLoadPhotos.Click, AddressOf mnuLoadPhotos_Click
+        AddHandler mQuickListWaypoints.Click, AddressOf mnuListWaypoints_Click
+        AddHandler mQuickListTracks.Click, AddressOf mnuListTracks_Click
+        AddHandler mQuickListRoutes.Click, AddressOf mnuListRoutes_Click
+        AddHandler mQuickListToponyms.Click, AddressOf mnuListToponyms_Click
+        AddHandler mQuickListPhotos.Click, AddressOf mnuListPhotos_Click
+    End Sub
+
+    ''' <summary>
+    ''' A quick access check box was clicked: the ribbon settings take the checked quick menus and
+    ''' the minimized state, are saved, and the quick access toolbar is rebuilt.
+    ''' </summary>
+    Private Sub mnuQuick_CheckBoxCheckChanged(ByVal sender As Object, ByVal e As EventArgs)
+        Try
+            mRibbonSettings.ribbonMinimized = mnuQuickMinimize.Checked
+            mRibbonSettings.ribbonQuickMenuCollection.Clear()
+            For Each lQuick In mQuickMenus
+                If lQuick.Key.Checked Then mRibbonSettings.ribbonQuickMenuCollection.Add().quickMenu = lQuick.Key.Name
+            Next
+            FunctionsXml.SaveRibbonSettings(mRibbonSettings, My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\RibbonSettings.xml")
+            SetRibbonQuickMenuControls()
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Recent files"
+
+    ''' <summary>
+    ''' Fills the drop-down of a recent-files ribbon button with one button a file. Long paths are
+    ''' shortened in the caption (first 10 and last 30 characters); the tooltip keeps the full
+    ''' path and the tag the file format, which the click handler reads back.
+    ''' </summary>
+    Private Sub SetMenuRecent(ByVal lMenu As RibbonButton, ByVal lRecentFiles As XsdRecentFiles.recentFiles, ByVal lHandler As EventHandler)
+        For Each lItem As RibbonItem In lMenu.DropDownItems
+            RemoveHandler lItem.Click, lHandler
+        Next
+        lMenu.DropDownItems.Clear()
+        If IsNothing(lRecentFiles) Then Exit Sub
+        For i As Integer = 0 To lRecentFiles.recentFileCollection.Count - 1
+            Dim lFilename As String = lRecentFiles.recentFileCollection(i).filename
+            Dim lButton As New RibbonButton
+            lButton.Name = lMenu.Name & (i + 1).ToString("00")
+            If lFilename.Length > 40 Then
+                lButton.Text = Strings.Left(lFilename, 10) & "..." & Strings.Right(lFilename, 30)
+            Else
+                lButton.Text = lFilename
+            End If
+            lButton.ToolTip = lFilename
+            lButton.Tag = lRecentFiles.recentFileCollection(i).fileformat
+            lButton.DropDownArrowDirection = RibbonArrowDirection.Left
+            AddHandler lButton.Click, lHandler
+            lMenu.DropDownItems.Add(lButton)
+        Next
+    End Sub
+
+    Private Sub SetMenuRecentPrj()
+        SetMenuRecent(mnuLoadRecentProjects, gRecentFilesPrj, AddressOf mnuLoadRecentProjects_Click)
+    End Sub
+
+    Private Sub SetMenuRecentMap()
+        SetMenuRecent(mnuLoadRecentMaps, gRecentFilesMap, AddressOf mnuLoadRecentMaps_Click)
+    End Sub
+
+    Private Sub SetMenuRecentGpx()
+        SetMenuRecent(mnuLoadRecentGpxData, gRecentFilesGpx, AddressOf mnuLoadRecentGpxData_Click)
+    End Sub
+
+    Private Sub SetMenuRecentTop()
+        SetMenuRecent(mnuLoadRecentToponyms, gRecentFilesTop, AddressOf mnuLoadRecentToponyms_Click)
+    End Sub
+
+    Private Sub SetMenuRecentPho()
+        SetMenuRecent(mnuLoadRecentPhotos, gRecentFilesPho, AddressOf mnuLoadRecentPhotos_Click)
+    End Sub
+
+#End Region
+
+#Region "Files given at start"
+
+    ''' <summary>
+    ''' Loads the files given on the command line, each by its extension: projects, toponyms,
+    ''' photos, the GPS data formats of gGpxLoads, and any other file as a map. Returns True when
+    ''' any file was handed to a loader.
+    ''' </summary>
+    Friend Function LoadFiles(ByVal lFiles() As String) As Boolean
+        Dim lGpxFiles As New List(Of String)
+        Dim lTopFiles As New List(Of String)
+        Dim lPhoFiles As New List(Of String)
+        Dim lLoaded As Boolean = False
+        Try
+            For Each lFile As String In lFiles
+                Dim lExt As String = Path.GetExtension(lFile).ToLower
+                If lExt = cExtOkp Then
+                    LoadProjectData(lFile)
+                    AddRecentFile(gRecentFilesPrj, lFile, "")
+                ElseIf lExt = cExtTop Then
+                    lTopFiles.Add(lFile)
+                ElseIf lExt = cExtPho Then
+                    lPhoFiles.Add(lFile)
+                ElseIf lExt <> "" AndAlso gGpxLoadExtensions.Contains("|" & lExt.Substring(1) & "|") Then
+                    lGpxFiles.Add(lFile)
+                Else
+                    FunctionsFrm.VisualizzaForm(New frmMap With {
+                        .mOperation = App.OperazioneType.LoadMap,
+                        .mFileName = lFile
+                    }, DockPanel1, DockState.Document, Me, False)
+                End If
+                lLoaded = True
+            Next
+            If lGpxFiles.Count > 0 Then
+                LoadGpxData(lGpxFiles.ToArray)
+                OpenMapOnLoad(OperazioneType.OpenMapOnLoadGpx)
+            End If
+            If lTopFiles.Count > 0 Then
+                LoadToponymData(lTopFiles.ToArray)
+                OpenMapOnLoad(OperazioneType.OpenMapOnLoadTop)
+            End If
+            If lPhoFiles.Count > 0 Then
+                LoadPhotoData(lPhoFiles.ToArray)
+                OpenMapOnLoad(OperazioneType.OpenMapOnLoadPho)
+            End If
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+        Return lLoaded
+    End Function
+
+    ''' <summary>
+    ''' The objects a project saves: the open maps and the loaded GPS data, toponym and photo
+    ''' files, one a line; "" when nothing is open.
+    ''' </summary>
+    Friend Function GetProjectObjects() As String
+        Dim lObjects As New Text.StringBuilder
+        For Each lContent As IDockContent In DockPanel1.Contents
+            If TypeOf lContent Is frmMap Then
+                Dim lFrmMap As frmMap = CType(lContent, frmMap)
+                lObjects.AppendLine(If(lFrmMap.mVisualization = App.eVisType.WebMap, lFrmMap.Text, lFrmMap.mFileNameMap))
+            End If
+        Next
+        If Not IsNothing(gGpxs.gpxFileCollection) Then
+            For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
+                lObjects.AppendLine(gGpxs.gpxFileCollection(i).fileNameGpx)
+            Next
+        End If
+        If Not IsNothing(gToponyms.toponymFileCollection) Then
+            For i As Integer = 0 To gToponyms.toponymFileCollection.Count - 1
+                lObjects.AppendLine(gToponyms.toponymFileCollection(i).fileNameTop)
+            Next
+        End If
+        If Not IsNothing(gPhotos.photoFileCollection) Then
+            For i As Integer = 0 To gPhotos.photoFileCollection.Count - 1
+                lObjects.AppendLine(gPhotos.photoFileCollection(i).fileNamePho)
+            Next
+        End If
+        Return lObjects.ToString
+    End Function
+
+#End Region
+
+#Region "Navigation"
+
+    ''' <summary>Clears the live GPS data; lActive is the source that feeds it from now on.</summary>
+    Private Sub ResetNavigation(ByVal lActive As GPSComm.ActiveType)
+        gNavigation = New App.NavigationType
+        gNavigation.active = lActive
+    End Sub
+
+#End Region
+
+#Region "Status bar"
+
+    ''' <summary>
+    ''' Closes the status bar to its tab headers. With lSaveMode the preference keeps it closed
+    ''' (-1) at the next start.
+    ''' </summary>
+    Private Sub StatusbarTabClose(ByVal lSaveMode As Boolean)
+        pnlStatusbar.Height = mStatusBarClosedHeight
+        If lSaveMode Then gPreferences.general.statusBarMode = -1
+    End Sub
+
+    ''' <summary>
+    ''' Opens the status bar to its height. With lSaveMode the preference keeps the selected tab
+    ''' open at the next start.
+    ''' </summary>
+    Private Sub StatusbarTabOpen(ByVal lSaveMode As Boolean)
+        pnlStatusbar.Height = mStatusBarOpenedHeight
+        If lSaveMode Then gPreferences.general.statusBarMode = tabStatusbar.SelectedIndex
+    End Sub
+
+    ''' <summary>Selecting the Close tab closes the status bar.</summary>
+    Private Sub tabStatusbar_Selecting(sender As Object, e As TabControlCancelEventArgs) Handles tabStatusbar.Selecting
+        Try
+            If e.TabPage Is tbpClose Then StatusbarTabClose(True)
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>A click on any other tab opens the status bar on that tab.</summary>
+    Private Sub tabStatusbar_Click(sender As Object, e As EventArgs) Handles tabStatusbar.Click
+        Try
+            If tabStatusbar.SelectedTab IsNot tbpClose Then StatusbarTabOpen(True)
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The status labels keep their tooltips in ToolTipText; the label under the mouse shows its
+    ''' tooltip through ToolTip1.
+    ''' </summary>
+    Private Sub StatusStrip_MouseMove(sender As Object, e As MouseEventArgs) Handles StatusStripCursor.MouseMove, StatusStripGeneral.MouseMove, StatusStripMap.MouseMove
+        Try
+            Dim lStrip As StatusStrip = CType(sender, StatusStrip)
+            Dim lItem As ToolStripItem = lStrip.GetItemAt(e.Location)
+            Dim lText As String = If(IsNothing(lItem), "", lItem.ToolTipText)
+            If ToolTip1.GetToolTip(lStrip) <> lText Then ToolTip1.SetToolTip(lStrip, lText)
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Closing"
+
+    ''' <summary>
+    ''' Saves what the next start reads back: the window and dock layout, the ribbon settings, the
+    ''' recent files and the preferences.
+    ''' </summary>
+    Private Sub frmMdi_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
+        Try
+            Dim lDefs As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\"
+            SaveLayout("")
+            SaveDockPanelLayout(DockPanel1, "")
+            mRibbonSettings.ribbonMinimized = Ribbon1.Minimized
+            FunctionsXml.SaveRibbonSettings(mRibbonSettings, lDefs & "RibbonSettings.xml")
+            ' A cleared list is Nothing; it is saved empty so the next start can read it.
+            FunctionsXml.SaveRecentFiles(If(gRecentFilesPrj, New XsdRecentFiles.recentFiles), lDefs & "RecentFilesPrj.xml")
+            FunctionsXml.SaveRecentFiles(If(gRecentFilesMap, New XsdRecentFiles.recentFiles), lDefs & "RecentFilesMap.xml")
+            FunctionsXml.SaveRecentFiles(If(gRecentFilesGpx, New XsdRecentFiles.recentFiles), lDefs & "RecentFilesGpx.xml")
+            FunctionsXml.SaveRecentFiles(If(gRecentFilesTop, New XsdRecentFiles.recentFiles), lDefs & "RecentFilesTop.xml")
+            FunctionsXml.SaveRecentFiles(If(gRecentFilesPho, New XsdRecentFiles.recentFiles), lDefs & "RecentFilesPho.xml")
+            FunctionsXml.SavePreferences(gPreferences, lDefs & "Preferences.xml")
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Restarts the program when asked. YesWithDeleteSettings first deletes the user's defs
+    ''' folder, so the start copies the shipped settings again.
+    ''' </summary>
+    Private Sub frmMdi_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        Try
+            If Not IsNothing(mBackgroundWorker1) Then mBackgroundWorker1.CancelAsync()
+            If mRestart = mRestartType.YesWithDeleteSettings Then
+                Directory.Delete(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\", True)
+            End If
+            If mRestart <> mRestartType.No Then Application.Restart()
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+#End Region
+
+End Class
