@@ -35,7 +35,59 @@ Partial Module App
   Friend gProjects As New List(Of String)
   ''' <summary>The 3D viewer processes started by this session.</summary>
   Friend OkMap3DProcesses As New List(Of Process)
-  Friend gAppUSCultureInfo As CultureInfo = New CultureInfo("en-US")
+
+  ' The reference lists and the US culture live in Cartography.App, which part 001's code
+  ' reads; these names are the same values.
+  Friend ReadOnly Property gAppUSCultureInfo As CultureInfo
+    Get
+      Return Cartography.App.gAppUSCultureInfo
+    End Get
+  End Property
+
+  Friend Property gDatums As Cartography.XsdDatums.datums
+    Get
+      Return Cartography.App.gDatums
+    End Get
+    Set(value As Cartography.XsdDatums.datums)
+      Cartography.App.gDatums = value
+    End Set
+  End Property
+
+  Friend Property gProjections As Cartography.XsdProjections.projections
+    Get
+      Return Cartography.App.gProjections
+    End Get
+    Set(value As Cartography.XsdProjections.projections)
+      Cartography.App.gProjections = value
+    End Set
+  End Property
+
+  Friend Property gProjectionPresets As Cartography.XsdProjectionPresets.projectionPresets
+    Get
+      Return Cartography.App.gProjectionPresets
+    End Get
+    Set(value As Cartography.XsdProjectionPresets.projectionPresets)
+      Cartography.App.gProjectionPresets = value
+    End Set
+  End Property
+
+  Friend Property gConversionUnits As Cartography.XsdConversionUnits.conversionUnits
+    Get
+      Return Cartography.App.gConversionUnits
+    End Get
+    Set(value As Cartography.XsdConversionUnits.conversionUnits)
+      Cartography.App.gConversionUnits = value
+    End Set
+  End Property
+
+  Friend Property gDemFtpFiles As Cartography.XsdDemFtpFiles.demFtpFiles
+    Get
+      Return Cartography.App.gDemFtpFiles
+    End Get
+    Set(value As Cartography.XsdDemFtpFiles.demFtpFiles)
+      Cartography.App.gDemFtpFiles = value
+    End Set
+  End Property
 
 #End Region
 

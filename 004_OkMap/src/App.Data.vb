@@ -3,9 +3,8 @@ Option Explicit On
 
 Imports Cartography
 
-' The part of the global App module whose types come from files not yet built (GPS data,
-' coordinates, maps, datums, projections, the map and list windows, WinForm's ErrorMessage).
-' Kept out of the build until those types compile; see App.vbproj.
+' Global App module: the loaded GPS data, toponyms and photos, the datums and projections in
+' use, the navigation state, the values wizard steps hand on, and the links of GPS data.
 Partial Module App
 
 #Region " Errors "
@@ -26,53 +25,6 @@ Partial Module App
   Friend gPhotos As New AppPub.photoFiles
   Friend gSymbols As XsdSymbols.symbols
 
-  ' The reference lists live in Cartography.App, which part 001's code reads; these names are
-  ' the same values.
-  Friend Property gDatums As XsdDatums.datums
-    Get
-      Return Cartography.App.gDatums
-    End Get
-    Set(value As XsdDatums.datums)
-      Cartography.App.gDatums = value
-    End Set
-  End Property
-
-  Friend Property gProjections As XsdProjections.projections
-    Get
-      Return Cartography.App.gProjections
-    End Get
-    Set(value As XsdProjections.projections)
-      Cartography.App.gProjections = value
-    End Set
-  End Property
-
-  Friend Property gProjectionPresets As XsdProjectionPresets.projectionPresets
-    Get
-      Return Cartography.App.gProjectionPresets
-    End Get
-    Set(value As XsdProjectionPresets.projectionPresets)
-      Cartography.App.gProjectionPresets = value
-    End Set
-  End Property
-
-  Friend Property gConversionUnits As XsdConversionUnits.conversionUnits
-    Get
-      Return Cartography.App.gConversionUnits
-    End Get
-    Set(value As XsdConversionUnits.conversionUnits)
-      Cartography.App.gConversionUnits = value
-    End Set
-  End Property
-
-  Friend Property gDemFtpFiles As XsdDemFtpFiles.demFtpFiles
-    Get
-      Return Cartography.App.gDemFtpFiles
-    End Get
-    Set(value As XsdDemFtpFiles.demFtpFiles)
-      Cartography.App.gDemFtpFiles = value
-    End Set
-  End Property
-
   Friend gDemManager As New GdalDemManager
 
 #End Region
@@ -86,16 +38,6 @@ Partial Module App
   Friend gDefDatum As XsdDatums.datumType
   Friend gDefProjectionPreset As XsdMap.projectionPresetType
   Friend gDefProjection As XsdMap.projectionType
-
-#End Region
-
-#Region " Windows "
-
-  Friend gFrmMap As frmMap
-  Friend gFrmMdiFileManager As frmMdiFileManager
-  Friend gFrmNavRemoteDevices As frmNavRemoteDevices
-  Friend gFrmAttribTrackStats As frmAttribTrackStats
-  Friend gFrmAttribTrackGraphs As frmAttribTrackGraphs
 
 #End Region
 
@@ -286,10 +228,6 @@ Partial Module App
     If IO.Path.IsPathRooted(posBitmap) Then Return posBitmap
     Return DirParent(My.Application.Info.DirectoryPath) & "\data\symbols\" & posBitmap
   End Function
-
-  Friend Sub UndoRedoMemoAction()
-    FunctionsGpx.UndoRedoMemoAction()
-  End Sub
 
 #End Region
 
