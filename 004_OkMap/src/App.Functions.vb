@@ -266,6 +266,20 @@ Partial Module App
     Return 0
   End Function
 
+  ''' <summary>Replaces every occurrence of oldValue in text, compared as comparison says.</summary>
+  Friend Function StringReplace(ByVal text As String, ByVal oldValue As String, ByVal newValue As String, ByVal comparison As StringComparison) As String
+    If text = "" OrElse oldValue = "" Then Return text
+    Dim lResult As New Text.StringBuilder
+    Dim lStart As Integer = 0
+    Dim lFound As Integer = text.IndexOf(oldValue, lStart, comparison)
+    While lFound >= 0
+      lResult.Append(text, lStart, lFound - lStart).Append(newValue)
+      lStart = lFound + oldValue.Length
+      lFound = text.IndexOf(oldValue, lStart, comparison)
+    End While
+    Return lResult.Append(text, lStart, text.Length - lStart).ToString
+  End Function
+
   ''' <summary>A new element of the KML 2.2 namespace in the given document.</summary>
   Friend Function KmlCreateElement(ByVal xml As Xml.XmlDocument, ByVal name As String) As Xml.XmlElement
     Return xml.CreateElement(name, "http://www.opengis.net/kml/2.2")
