@@ -4,7 +4,7 @@ Option Infer Off
 
 Imports System.Xml.Serialization
 
-Namespace  BelriFen.XsdTips
+Namespace OkMap.XsdTips
 
     ''' <summary>Informazioni estese necessarie agli applicativi.</summary>
     ''' <remarks>Attenzione, questo tipo va proposto all'OGC</remarks>
