@@ -183,6 +183,24 @@ Partial Module App
     End Try
   End Function
 
+  ''' <summary>
+  ''' The latest version of the program, read as text from the address in My.Settings.VersionUrl
+  ''' (for example "1.2.3"). "" when it cannot be read within a few seconds.
+  ''' </summary>
+  Friend Function GetVersion() As String
+    Try
+      Dim lRequest As Net.HttpWebRequest = CType(Net.WebRequest.Create(My.Settings.VersionUrl), Net.HttpWebRequest)
+      lRequest.Timeout = 5000
+      Using lResponse As Net.WebResponse = lRequest.GetResponse()
+        Using lReader As New StreamReader(lResponse.GetResponseStream())
+          Return lReader.ReadToEnd().Trim()
+        End Using
+      End Using
+    Catch ex As Exception
+      Return ""
+    End Try
+  End Function
+
   Friend Function Is64BitOperatingSystem() As Boolean
     Return Environment.Is64BitOperatingSystem
   End Function
