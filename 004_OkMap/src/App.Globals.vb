@@ -129,7 +129,7 @@ Partial Module App
   Friend gAreaNick As String = "km²"
   Friend gSpeedScale As Double = 1000
   Friend gSpeedNick As String = "km/h"
-  Friend gCourseScale As Double = 1
+  Friend gCourseScale As Double = Math.PI / 180
   Friend gCourseNick As String = "°"
   Friend gWeightScale As Double = 1
   Friend gWeightNick As String = "kg"
