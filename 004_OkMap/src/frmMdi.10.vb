@@ -27,7 +27,7 @@ Partial Friend Class frmMdi
    ''' file, not only the current map. Each call writes the full state of every command it handles,
    ''' so a command left out of one branch would keep whatever the previous call gave it.
    ''' </summary>
-   Friend Sub SetMenuMap(lVisualization As App.eVisType, lMap As XsdMap.map, lFileNameMap As String, lFileNameImg As String)
+   Friend Sub SetMenuMap(lVisualization As App.eVisType, lMap As Cartography.XsdMap.map, lFileNameMap As String, lFileNameImg As String)
 
       Try
 

@@ -286,7 +286,7 @@ Partial Friend Class frmMdi
                 Dim lFrmMap As New frmMap With {
                     .mOperation = App.OperazioneType.NewWebMap,
                     .mFileName = "",
-                    .mWebMapCenterRad = New GeoCoordRad(Functions.DegToRad(Convert.ToDouble(lProject.webMapCollection(i).pcenterLon)), Functions.DegToRad(Convert.ToDouble(lProject.webMapCollection(i).pcenterLat)), 0),
+                    .mWebMapCenterRad = New GeoCoordRad(Cartography.Functions.DegToRad(Convert.ToDouble(lProject.webMapCollection(i).pcenterLon)), Cartography.Functions.DegToRad(Convert.ToDouble(lProject.webMapCollection(i).pcenterLat)), 0),
                     .mWebMapZoomNum = lProject.webMapCollection(i).zoom,
                     .mWebMapLoadMaps = New List(Of App.LoadMapType)
                 }

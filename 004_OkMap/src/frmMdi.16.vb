@@ -193,14 +193,14 @@ Partial Class frmMdi
             Dim lName As String = GetNewWaypointNum(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs).ToString
 
             'converto le coordinate geografiche nel datum gpx 
-            Dim lGeoCoordDatumGpx As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, gGpxDatum)
+            Dim lGeoCoordDatumGpx As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, gGpxDatum)
 
             'Creo il nuovo punto
             Dim lWpt As New XsdGpx.wptType
             ' Navigation coordinates are in radians in the receiver datum. They are converted to
             ' the gpx datum first, then to degrees for the waypoint.
-            lWpt.lat = Functions.RadToDeg(lGeoCoordDatumGpx.Latitude)
-            lWpt.lon = Functions.RadToDeg(lGeoCoordDatumGpx.Longitude)
+            lWpt.lat = Cartography.Functions.RadToDeg(lGeoCoordDatumGpx.Latitude)
+            lWpt.lon = Cartography.Functions.RadToDeg(lGeoCoordDatumGpx.Longitude)
             lWpt.name = lName
 
             'valorizzo i dati che posso tirare fuori al momento
@@ -214,8 +214,8 @@ Partial Class frmMdi
             Dim lDesc As String = ""
             ' The US number format keeps a dot as decimal separator whatever the system locale.
             ' For example: "lat=45.5, lon=9.25, alt=120 m, speed=3.6 km/h".
-            lDesc &= "lat=" & Functions.RadToDeg(lGeoCoordDatumGpx.Latitude).ToString(gAppUSCultureInfo.NumberFormat)
-            lDesc &= ", lon=" & Functions.RadToDeg(lGeoCoordDatumGpx.Longitude).ToString(gAppUSCultureInfo.NumberFormat)
+            lDesc &= "lat=" & Cartography.Functions.RadToDeg(lGeoCoordDatumGpx.Latitude).ToString(gAppUSCultureInfo.NumberFormat)
+            lDesc &= ", lon=" & Cartography.Functions.RadToDeg(lGeoCoordDatumGpx.Longitude).ToString(gAppUSCultureInfo.NumberFormat)
             If gNavigation.altSea <> Double.MinValue Then lDesc &= ", alt=" & gNavigation.altSea.ToString(gAppUSCultureInfo.NumberFormat) & " m"
             If gNavigation.speed <> Double.MinValue Then lDesc &= ", speed=" & gNavigation.speed.ToString(gAppUSCultureInfo.NumberFormat) & " km/h"
             If gNavigation.course <> Double.MinValue Then lDesc &= ", course=" & gNavigation.course.ToString(gAppUSCultureInfo.NumberFormat) & "°"

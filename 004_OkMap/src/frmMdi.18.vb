@@ -141,7 +141,7 @@ Partial Friend Class frmMdi
 			' Exits without doing anything when the map form is missing, set to NotVisible, or has
 			' no map in mMap. OrElse stops at the first true test, so mVisualization and mMap are
 			' read only after gFrmMap is known not to be Nothing.
-			If IsNothing(App.gFrmMap) OrElse App.gFrmMap.mVisualization = eVisualization.NotVisible OrElse
+			If IsNothing(App.gFrmMap) OrElse App.gFrmMap.mVisualization = eVisType.None OrElse
 				 IsNothing(App.gFrmMap.mMap) Then Exit Sub
 
 			App.gFrmMap.mnuModeRefresh()

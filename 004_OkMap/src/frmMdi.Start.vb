@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.IO
+Imports Cartography
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
 
@@ -280,6 +281,130 @@ Partial Friend Class frmMdi
     Private Sub ResetNavigation(ByVal lActive As GPSComm.ActiveType)
         gNavigation = New App.NavigationType
         gNavigation.active = lActive
+    End Sub
+
+#End Region
+
+#Region "Map menus"
+
+    ''' <summary>
+    ''' Checks the tool, mode and view commands as the active map window has them in lView. A web
+    ''' map keeps its own grids.
+    ''' </summary>
+    Private Sub SetMenuMapChecked(ByVal lVisualization As App.eVisType, ByVal lView As App.ViewType)
+        mnuToolSelect.Checked = lView.ToolSelected = ToolType.Selection
+        mnuToolEraser.Checked = lView.ToolSelected = ToolType.Eraser
+        mnuToolDistance.Checked = lView.ToolSelected = ToolType.Distance
+        mnuToolArea.Checked = lView.ToolSelected = ToolType.Area
+        mnuToolNewWaypoint.Checked = lView.ToolSelected = ToolType.NewWaypoint
+        mnuToolNewRoute.Checked = lView.ToolSelected = ToolType.NewRoute
+        mnuToolNewTrack.Checked = lView.ToolSelected = ToolType.NewTrack
+        mnuToolNewToponym.Checked = lView.ToolSelected = ToolType.NewToponym
+        mnuToolNewPoint.Checked = lView.ToolSelected = ToolType.NewPoint
+        mnuToolNewMultipoint.Checked = lView.ToolSelected = ToolType.NewMultipoint
+        mnuToolNewPolyline.Checked = lView.ToolSelected = ToolType.NewPolyline
+        mnuToolNewPolygon.Checked = lView.ToolSelected = ToolType.NewPolygon
+        mnuToolNewPie.Checked = lView.ToolSelected = ToolType.NewPie
+        mnuToolNewMapIcon.Checked = lView.ToolSelected = ToolType.NewMapIcon
+        mnuToolNewMapComment.Checked = lView.ToolSelected = ToolType.NewMapComment
+        mnuToolNewGeorefPoint.Checked = lView.ToolSelected = ToolType.NewGeorefPoint
+        mnuToolRoutingPoint.Checked = lView.ToolSelected = ToolType.RoutingPoint
+        mnuToolSelectAdd.Checked = lView.ToolSelectAdd
+        mnuToolSelectRect.Checked = lView.ToolSelectRect
+
+        mnuModeAutoInfo.Checked = lView.AutoInfoChecked
+        mnuModeLockObjOnMap.Checked = lView.LockObjOnMapChecked
+        mnuNavCenterMapOnNav.Checked = lView.CenterMapOnNavChecked
+
+        If lVisualization = App.eVisType.WebMap Then
+            mnuViewGridLatLon.Checked = lView.WebGridLatLonChecked
+            mnuViewGridLatLonLab.Checked = lView.WebGridLatLonLabChecked
+            mnuViewGridLatLonSub.Checked = lView.WebGridLatLonSubChecked
+            mnuViewGridMet.Checked = lView.WebGridMetChecked
+            mnuViewGridMetLab.Checked = lView.WebGridMetLabChecked
+            mnuViewGridMetSub.Checked = lView.WebGridMetSubChecked
+        Else
+            mnuViewGridLatLon.Checked = lView.GridLatLonChecked
+            mnuViewGridLatLonLab.Checked = lView.GridLatLonLabChecked
+            mnuViewGridLatLonSub.Checked = lView.GridLatLonSubChecked
+            mnuViewGridMet.Checked = lView.GridMetChecked
+            mnuViewGridMetLab.Checked = lView.GridMetLabChecked
+            mnuViewGridMetSub.Checked = lView.GridMetSubChecked
+        End If
+
+        mnuViewDemBounds.Checked = lView.DemBoundsChecked
+        mnuViewDemLab.Checked = lView.DemLabChecked
+        mnuViewGeoRef.Checked = lView.GeoRefChecked
+        mnuViewWptTrkRteBounds.Checked = lView.GpxBoundsChecked
+        mnuViewWptTrkRteLab.Checked = lView.GpxLabChecked
+        mnuViewMapComments.Checked = lView.MapCommentsChecked
+        mnuViewMapIcons.Checked = lView.MapIconsChecked
+        mnuViewMapsBounds.Checked = lView.MapsBoundsChecked
+        mnuViewMapsLab.Checked = lView.MapsLabChecked
+        mnuViewNavBearing.Checked = lView.NavBearingChecked
+        mnuViewNavProxCircle.Checked = lView.NavProxCircleChecked
+        mnuViewNorth.Checked = lView.NorthChecked
+        mnuViewPhotos.Checked = lView.PhotosChecked
+        mnuViewRoutes.Checked = lView.RoutesChecked
+        mnuViewRoutesLab.Checked = lView.RoutesLabChecked
+        mnuViewRoutesWptProxCircle.Checked = lView.RoutesWptProxCircleChecked
+        mnuViewScale.Checked = lView.ScaleChecked
+        mnuViewToponyms.Checked = lView.ToponymsChecked
+        mnuViewTracks.Checked = lView.TracksChecked
+        mnuViewTracksBands.Checked = lView.TracksBandsChecked
+        mnuViewTracksBearing.Checked = lView.TracksBearingChecked
+        mnuViewTracksLab.Checked = lView.TracksLabChecked
+        mnuViewTracksPos.Checked = lView.TracksPosChecked
+        mnuViewTracksProxCircle.Checked = lView.TracksProxCircleChecked
+        mnuViewVectData.Checked = lView.VectDataChecked
+        mnuViewVectLab.Checked = lView.VectLabChecked
+        mnuViewWaypoints.Checked = lView.WaypointsChecked
+        mnuViewWaypointsLab.Checked = lView.WaypointsLabChecked
+        mnuViewWaypointsProxCircle.Checked = lView.WaypointsProxCircleChecked
+    End Sub
+
+#End Region
+
+#Region "Merge"
+
+    ''' <summary>
+    ''' Merges the GPS data files the user picks into the loaded file of index lIndexFile, as
+    ''' LoadGpxData merges them.
+    ''' </summary>
+    Friend Sub MenuMergeGpx(ByVal lIndexFile As Integer)
+        Try
+            ResetKeysMap()
+            Dim lFilterExt As String = ""
+            For i As Integer = 0 To gGpxLoads.gpxLoadCollection.Count - 1
+                lFilterExt &= gGpxLoads.gpxLoadCollection(i).fileFormat & " (*." & gGpxLoads.gpxLoadCollection(i).fileExtension & ")|*." & gGpxLoads.gpxLoadCollection(i).fileExtension
+                If i <> gGpxLoads.gpxLoadCollection.Count - 1 Then lFilterExt &= "|"
+            Next
+            OpenFileDialog1.Title = My.Resources.Messages.LoadGpxData
+            OpenFileDialog1.FileName = ""
+            OpenFileDialog1.InitialDirectory = gInitDirGpx
+            OpenFileDialog1.Filter = lFilterExt
+            OpenFileDialog1.DefaultExt = cExtGpx.Substring(1)
+            OpenFileDialog1.CheckPathExists = True
+            OpenFileDialog1.CheckFileExists = True
+            OpenFileDialog1.Multiselect = True
+            OpenFileDialog1.ValidateNames = True
+            OpenFileDialog1.AddExtension = True
+
+            If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
+            Refresh()
+
+            gInitDirGpx = New FileInfo(OpenFileDialog1.FileNames(0)).DirectoryName
+            LoadGpxData(OpenFileDialog1.FileNames, lIndexFile)
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        Finally
+            StatusBarGpx()
+            SetMenuMdi(True)
+            DrawMapForms(False, False, False, False, True, False, False, Nothing)
+            RefreshFileManager()
+            Cursor = Cursors.Default
+        End Try
     End Sub
 
 #End Region
