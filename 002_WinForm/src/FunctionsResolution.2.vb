@@ -94,7 +94,9 @@ Public Module FunctionsResolution
         End If
         If TypeOf objCtl Is TabControl Then
             Dim objtabControl As TabControl = objCtl
-            objtabControl.ItemSize = New Size(objtabControl.ItemSize.Width * widthRatio, objtabControl.ItemSize.Height * heightRatio)
+            ' Under Mono ItemSize reads 0 x 0 until the tabs are laid out, and setting that value
+            ' makes the tab headers 0 pixels high; such an automatic size is left alone.
+            If Not objtabControl.ItemSize.IsEmpty Then objtabControl.ItemSize = New Size(objtabControl.ItemSize.Width * widthRatio, objtabControl.ItemSize.Height * heightRatio)
         End If
         If TypeOf objCtl Is StatusStrip Then
             Dim objStatusStrip As StatusStrip = objCtl

@@ -27,7 +27,10 @@ Module FunctionsFrm
         End If
 
         ' se la form è owned imposta l'ownership
-        If Not IsNothing(ownedForm) Then ownedForm.AddOwnedForm(formToLoad)
+        ' A form shown in the dock panel is already held by the owner's dock panel (docked, or in
+        ' a float window the panel owns); under Mono an owner link besides makes its Close dispose
+        ' it twice, and DockPanelSuite throws. Only a stand-alone form gets the owner.
+        If Not IsNothing(ownedForm) AndAlso IsNothing(dockPanel) Then ownedForm.AddOwnedForm(formToLoad)
 
         ' carica le impostazioni di dimensione e posizione salvate
         Dim adjSeriesLoad As FormSettings = LoadLayout(formToLoad)

@@ -770,6 +770,7 @@ Partial Class frmMdi
         Me.DockPanel1.DockRightPortion = 0.23R
         Me.DockPanel1.Name = "DockPanel1"
         Me.DockPanel1.ShowDocumentIcon = True
+        Me.DockPanel1.Theme = New WeifenLuo.WinFormsUI.Docking.VS2015LightTheme()
         '
         'Ribbon1
         '
