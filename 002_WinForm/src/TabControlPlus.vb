@@ -143,7 +143,9 @@ Public Class TabControlPlus
             Dim objTabRect2 = objTabControl.GetTabRect(e.Index)
             Dim objTabRect3 = objTabControl.GetTabRect(e.Index + 1)
 
-            If objTabRect3.Top <> objTabRect2.Top Then
+            ' The next tab starts a new row when it begins left of this one. (Comparing Top fails
+            ' under Mono, where the selected tab's rectangle is raised by 2 pixels.)
+            If objTabRect3.Left < objTabRect2.Left Then
                 bIsLastRowTab = True
             End If
         End If
