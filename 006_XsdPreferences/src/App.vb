@@ -43,6 +43,44 @@ Friend Module App
     Friend gOSGeo4WPrerequisites As String 'path del file contenente i programmi installati con OSGeo4W
     Friend gDemManager As New GdalDemManager
 
+    ''' <summary>
+    ''' Start of OkMap3D.exe. The map window's 3D button runs it with two arguments: the folder where
+    ''' it wrote the map (.okm) and GPX files, and OkMap's user data folder (defs, data\dem).
+    ''' </summary>
+    Friend Sub Main(ByVal args() As String)
+        Try
+            ReadArguments(args)
+            gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
+            SetLanguage()
+            Dim datums As datums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
+            gStdDatum = Cartography.FunctionsXml.GetDatumById(datums, 6326)
+            gGpxDatum = gStdDatum
+            gMap = FunctionsXml.LoadMap(gMapFiles(0))
+            gMapDatum = Cartography.FunctionsXml.GetDatumById(datums, gMap.datum.idDatum)
+            Dim unit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(
+                FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits), gPreferences.elevation.idUnit, "length")
+            gElevationScale = unit.scale
+            gElevationNick = unit.nick
+            gDirDem = gOkMapVersionFolder & cDirDataDem
+            If gPreferences.demAv.directorySRTM <> "" AndAlso Directory.Exists(gPreferences.demAv.directorySRTM) Then gDirDem = DirSlash(gPreferences.demAv.directorySRTM)
+            Application.EnableVisualStyles()
+            Application.Run(New frmMap3D)
+        Catch ex As Exception
+            FatalError(New WinForm.ErrorMessage(ex))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The first argument is the folder of the map and GPX files (all its .okm and .gpx files), the
+    ''' second OkMap's user data folder.
+    ''' </summary>
+    Friend Sub ReadArguments(ByVal args() As String)
+        gTmpFolder = args(0)
+        gOkMapVersionFolder = args(1)
+        gMapFiles = Directory.GetFiles(gTmpFolder, "*" & cExtOkm)
+        gGpxFiles = Directory.GetFiles(gTmpFolder, "*" & cExtGpx)
+    End Sub
+
     Friend Sub SetLanguage()
         Try
             ' An unknown language name or missing preferences throws; both cultures then fall back
