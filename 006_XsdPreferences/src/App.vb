@@ -6,6 +6,8 @@ Imports Cartography.XsdDatums
 Imports Cartography.XsdMap
 Imports Cartography.XsdGpx
 
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests")>
+
 Friend Module App
 
     ' costanti
@@ -35,9 +37,9 @@ Friend Module App
     Friend gPreferences As XsdPreferences.preferences
     Friend gElevationScale As Double
     Friend gElevationNick As String
-    Friend gStdDatum As datumType
-    Friend gGpxDatum As datumType
-    Friend gMapDatum As datumType
+    Friend gStdDatum As Cartography.XsdDatums.datumType
+    Friend gGpxDatum As Cartography.XsdDatums.datumType
+    Friend gMapDatum As Cartography.XsdDatums.datumType
     Friend gMap As map
     Friend gDirOSGeo4W As String
     Friend gOSGeo4WPrerequisites As String 'path del file contenente i programmi installati con OSGeo4W
@@ -52,13 +54,15 @@ Friend Module App
             ReadArguments(args)
             gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
             SetLanguage()
-            Dim datums As datums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
-            gStdDatum = Cartography.FunctionsXml.GetDatumById(datums, 6326)
+            ' Cartography's projections and datum shifts read these two.
+            Cartography.App.gDatums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
+            Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits)
+            gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
             gGpxDatum = gStdDatum
             gMap = FunctionsXml.LoadMap(gMapFiles(0))
-            gMapDatum = Cartography.FunctionsXml.GetDatumById(datums, gMap.datum.idDatum)
+            gMapDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, gMap.datum.idDatum)
             Dim unit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(
-                FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits), gPreferences.elevation.idUnit, "length")
+                Cartography.App.gConversionUnits, gPreferences.elevation.idUnit, "length")
             gElevationScale = unit.scale
             gElevationNick = unit.nick
             gDirDem = gOkMapVersionFolder & cDirDataDem
@@ -164,7 +168,7 @@ Friend Module App
     ''' <summary>
     ''' Joins hrefs with "|": links "a" and "b" give "a|b"; Nothing or an empty collection gives "".
     ''' </summary>
-    Friend Function EncodeGpxLinks(ByVal links As linkTypeCollection) As String
+    Friend Function EncodeGpxLinks(ByVal links As Cartography.XsdGpx.linkTypeCollection) As String
 
         Try
 

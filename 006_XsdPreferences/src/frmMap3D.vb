@@ -1410,7 +1410,7 @@ Public Class frmMap3D
             Dim numWatpoints As Integer = 0
             ' Counted first so progress can be shown as a percentage.
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For iwpt As Integer = 0 To CType(gGpxs(igpx), gpxType).wptCollection.Count - 1
+                For iwpt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection.Count - 1
                     numWatpoints += 1
                 Next
             Next
@@ -1420,7 +1420,7 @@ Public Class frmMap3D
 
             Dim ptsCounter As Integer = 0
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For iwpt As Integer = 0 To CType(gGpxs(igpx), gpxType).wptCollection.Count - 1
+                For iwpt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection.Count - 1
 
                     ' progress
                     ptsCounter += 1
@@ -1433,7 +1433,7 @@ Public Class frmMap3D
                     mFrmShowProgressStop.UpdateProgress(progress, My.Resources.Messages.AddWaypoints.Replace("{0}", progress.ToString))
 
                     'Get waypoint
-                    Dim wpt As wptType = CType(gGpxs(igpx), gpxType).wptCollection(iwpt)
+                    Dim wpt As wptType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection(iwpt)
 
                     ' Point not visible
                     If CType(wpt.extensions.wptoptions, wptoptionsType).pshapevisSpecified AndAlso
@@ -1537,7 +1537,7 @@ Public Class frmMap3D
             Dim NumTrkSeg As Integer = 0
             Dim x, y, z As Double
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For itrk As Integer = 0 To CType(gGpxs(igpx), gpxType).trkCollection.Count - 1
+                For itrk As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection.Count - 1
                     ' Counts tracks, not segments, so progress advances per track.
                     NumTrkSeg += 1
                 Next
@@ -1548,7 +1548,7 @@ Public Class frmMap3D
             Dim counterTrkSeg As Integer = 0
             ' Para cada track
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For itrk As Integer = 0 To CType(gGpxs(igpx), gpxType).trkCollection.Count - 1
+                For itrk As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection.Count - 1
 
                     ' progress
                     counterTrkSeg += 1
@@ -1559,16 +1559,16 @@ Public Class frmMap3D
                     End If
                     mFrmShowProgressStop.UpdateProgress(progress, My.Resources.Messages.AddTracks.Replace("{0}", progress.ToString))
 
-                    Dim trk As trkType = CType(gGpxs(igpx), gpxType).trkCollection(itrk)
+                    Dim trk As trkType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk)
                     'Draw trk line
                     If CType(trk.extensions.trkoptions, trkoptionsType).pshapevisSpecified = False OrElse
                         CType(trk.extensions.trkoptions, trkoptionsType).shapevis <> False Then
 
                         ' Set track segments
-                        For iseg As Integer = 0 To CType(gGpxs(igpx), gpxType).trkCollection(itrk).trksegCollection.Count - 1
+                        For iseg As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection.Count - 1
 
                             ' Set seg reference
-                            Dim trkseg As trksegType = CType(gGpxs(igpx), gpxType).trkCollection(itrk).trksegCollection(iseg)
+                            Dim trkseg As trksegType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg)
 
                             ' Check if the segment is in the map
                             Dim segInMap As Boolean = False
@@ -1576,9 +1576,9 @@ Public Class frmMap3D
                             Dim trkPts As New List(Of Point3D)
 
                             ' Set a point in every trkpt of the segment
-                            For ipt As Integer = 0 To CType(gGpxs(igpx), gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
+                            For ipt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
                                 ' Set point reference
-                                Dim wpt As wptType = CType(gGpxs(igpx), gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection(ipt)
+                                Dim wpt As wptType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection(ipt)
                                 ' Hidden track points are left out, and the line joins the points
                                 ' on either side of them.
                                 If CType(wpt.extensions.wptoptions, wptoptionsType).pshapevisSpecified AndAlso
@@ -1620,7 +1620,7 @@ Public Class frmMap3D
 
                                 trkPts.Add(New Point3D(x, y, z))
 
-                            Next ' For ipt As Integer = 0 To CType(gGpxs(igpx), gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
+                            Next ' For ipt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
 
                             ' Si el segmento no está en el mapa, no se dibuja
                             If Not segInMap Then

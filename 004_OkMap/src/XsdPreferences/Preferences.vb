@@ -275,6 +275,14 @@ Public Class generalType
             String
     
     ''' <summary>
+    ''' Scale of the forms in percent, as FunctionsResolution takes it; 100 when the file has none.
+    ''' </summary>
+    <System.Xml.Serialization.XmlElementAttribute("scalePercent", DataType:="int", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="scalePercent"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Public pscalePercent As  _
+            Integer = 100
+    
+    ''' <summary>
     ''' A nested element. Its content is defined by gridLonType, and the gridLon property creates an
     ''' empty one on first read.
     ''' </summary>
@@ -635,6 +643,16 @@ Public Class generalType
         End Get
         Set
             Me.ptheme = value
+        End Set
+    End Property
+    
+    <System.Xml.Serialization.XmlIgnoreAttribute()>  _
+    Public Property scalePercent() As Integer
+        Get
+            Return Me.pscalePercent
+        End Get
+        Set
+            Me.pscalePercent = value
         End Set
     End Property
     
