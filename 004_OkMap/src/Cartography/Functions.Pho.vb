@@ -2,7 +2,6 @@ Imports System.Drawing
 Imports WinForm
 Imports Cartography
 
-Namespace Cartography
 Partial Module FunctionsPho
 
     ''' <summary>
@@ -84,4 +83,3 @@ Partial Module FunctionsPho
 #End Region
 
 End Module
-End Namespace

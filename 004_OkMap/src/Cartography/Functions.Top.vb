@@ -3,7 +3,6 @@ Imports WinForm
 Imports Cartography
 
 
-Namespace Cartography
 Partial Module FunctionsTop
 
     ''' <summary>
@@ -89,4 +88,3 @@ Partial Module FunctionsTop
 #End Region
 
 End Module
-End Namespace
