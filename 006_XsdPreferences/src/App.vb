@@ -6,8 +6,6 @@ Imports Cartography.XsdDatums
 Imports Cartography.XsdMap
 Imports Cartography.XsdGpx
 
-<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("Tests")>
-
 Friend Module App
 
     ' costanti
@@ -52,21 +50,7 @@ Friend Module App
     Friend Sub Main(ByVal args() As String)
         Try
             ReadArguments(args)
-            gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
-            SetLanguage()
-            ' Cartography's projections and datum shifts read these two.
-            Cartography.App.gDatums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
-            Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits)
-            gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
-            gGpxDatum = gStdDatum
-            gMap = FunctionsXml.LoadMap(gMapFiles(0))
-            gMapDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, gMap.datum.idDatum)
-            Dim unit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(
-                Cartography.App.gConversionUnits, gPreferences.elevation.idUnit, "length")
-            gElevationScale = unit.scale
-            gElevationNick = unit.nick
-            gDirDem = gOkMapVersionFolder & cDirDataDem
-            If gPreferences.demAv.directorySRTM <> "" AndAlso Directory.Exists(gPreferences.demAv.directorySRTM) Then gDirDem = DirSlash(gPreferences.demAv.directorySRTM)
+            LoadSettings()
             Application.EnableVisualStyles()
             Application.Run(New frmMap3D)
         Catch ex As Exception
@@ -83,6 +67,28 @@ Friend Module App
         gOkMapVersionFolder = args(1)
         gMapFiles = Directory.GetFiles(gTmpFolder, "*" & cExtOkm)
         gGpxFiles = Directory.GetFiles(gTmpFolder, "*" & cExtGpx)
+    End Sub
+
+    ''' <summary>
+    ''' What frmMap3D reads besides the files: OkMap's preferences, datums and units (defs of the user
+    ''' data folder), the first map and its datum, the elevation unit and the DEM folder.
+    ''' </summary>
+    Friend Sub LoadSettings()
+        gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
+        SetLanguage()
+        ' Cartography's projections and datum shifts read these two.
+        Cartography.App.gDatums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
+        Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits)
+        gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+        gGpxDatum = gStdDatum
+        gMap = FunctionsXml.LoadMap(gMapFiles(0))
+        gMapDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, gMap.datum.idDatum)
+        Dim unit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(
+            Cartography.App.gConversionUnits, gPreferences.elevation.idUnit, "length")
+        gElevationScale = unit.scale
+        gElevationNick = unit.nick
+        gDirDem = gOkMapVersionFolder & cDirDataDem
+        If gPreferences.demAv.directorySRTM <> "" AndAlso Directory.Exists(gPreferences.demAv.directorySRTM) Then gDirDem = DirSlash(gPreferences.demAv.directorySRTM)
     End Sub
 
     Friend Sub SetLanguage()
