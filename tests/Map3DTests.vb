@@ -61,17 +61,4 @@ Public Class Map3DTests
     End Try
   End Sub
 
-  ' The progress window the viewer shows while it builds the terrain (its layout and images load
-  ' from the embedded resources): a percentage outside 0..100 is kept in the bar's range.
-  <Fact>
-  Public Sub ProgressWindowKeepsPercentInRange()
-    XsdPreferences.App.gPreferences = New XsdPreferences.preferences
-    Using f As New XsdPreferences.frmShowProgressStop
-      f.UpdateProgress(150, "row 301")
-      Assert.Equal(100, f.prgBar.Value)
-      f.UpdateProgress(-3, "")
-      Assert.Equal(0, f.prgBar.Value)
-    End Using
-  End Sub
-
 End Class

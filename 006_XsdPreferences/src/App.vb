@@ -71,7 +71,7 @@ Friend Module App
 
     ''' <summary>
     ''' What frmMap3D reads besides the files: OkMap's preferences, datums and units (defs of the user
-    ''' data folder), the first map and its datum, the elevation unit and the DEM folder.
+    ''' data folder), the first map and its datum, the elevation unit and the elevation models.
     ''' </summary>
     Friend Sub LoadSettings()
         gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
@@ -89,6 +89,7 @@ Friend Module App
         gElevationNick = unit.nick
         gDirDem = gOkMapVersionFolder & cDirDataDem
         If gPreferences.demAv.directorySRTM <> "" AndAlso Directory.Exists(gPreferences.demAv.directorySRTM) Then gDirDem = DirSlash(gPreferences.demAv.directorySRTM)
+        If gPreferences.demAv.directoryOthers <> "" Then Cartography.FunctionsDem.OpenDemFilesOfPath(gDemManager, gPreferences.demAv.directoryOthers, gPreferences.demAv.directoryOthersSubdir)
     End Sub
 
     Friend Sub SetLanguage()
