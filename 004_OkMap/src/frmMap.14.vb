@@ -24,6 +24,7 @@ Imports Cartography.FunctionsStm
 Imports Cartography.FunctionsSxfRe2
 Imports Cartography.FunctionsTiff
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdFormats
 Imports Cartography.XsdGpx
 Imports Cartography.XsdMap

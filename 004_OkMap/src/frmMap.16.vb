@@ -22,6 +22,7 @@ Imports Cartography.XsdMap
 Imports Cartography.XsdGpx
 Imports Cartography.XsdGpxStyle
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdRoutes
 Imports Cartography.XsdWpts
 Imports Cartography.XsdMaps

@@ -6,6 +6,7 @@ Imports Cartography.Functions
 Imports Cartography.FunctionsCoord
 Imports Cartography.FunctionsProjection
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdMap
 Imports Cartography.XsdWpts
 Imports Cartography.XsdTrkseg

@@ -3,6 +3,7 @@ Imports System.IO
 Imports WeifenLuo.WinFormsUI.Docking
 Imports Cartography
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdMap
 Imports Cartography.Functions
 Imports Cartography.FunctionsCoord

@@ -6,6 +6,7 @@ Imports Cartography.FunctionsCoord
 Imports Cartography.FunctionsField
 Imports Cartography.Tiles
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdMap
 Imports Cartography.XsdField
 Imports Cartography.Layers

@@ -16,6 +16,7 @@ Imports Cartography.XsdGpxStyle
 Imports Cartography.XsdGpxStyle.fillType
 Imports Cartography.XsdGpxStyle.strokeType
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdDatums.datumType
 Imports Cartography.GPSComm
 Imports Cartography.Functions

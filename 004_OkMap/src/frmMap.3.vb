@@ -1060,7 +1060,7 @@ Partial Public Class frmMap
             ' that sample is added, so each stored point carries the visibility of the next sample
             ' along the line. The final sample keeps NotApplicable until a later click measures
             ' past it.
-            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.VisibleTrue, VisibleType.VisibleFalse)
+            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.Visible, VisibleType.NotVisible)
 
             Dim dpnt As New DistPoint
             dpnt.Point = c

@@ -30,7 +30,7 @@ Partial Public Class frmMap
     ''' The tooltip on picPosBitmap holds the full path of the chosen image, so it also seeds the
     ''' starting folder of the next browse.
     ''' </summary>
-    Private Sub frmAttribWaypointCmdSelectPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdSelectPosBitmap_Click
+    Private Sub frmAttribWaypointCmdSelectPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
 
             With frmAttribWaypoint
@@ -75,7 +75,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdResetPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdResetPosBitmap_Click
+    Private Sub frmAttribWaypointCmdResetPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             With frmAttribWaypoint
                 ' Clearing the stored path makes the next browse start again in data\symbols.
@@ -89,7 +89,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdSelectFont(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdSelectFont_Click
+    Private Sub frmAttribWaypointCmdSelectFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
 
             With frmAttribWaypoint
@@ -121,7 +121,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdResetFont_Click
+    Private Sub frmAttribWaypointCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
 
             frmAttribWaypoint.lblFont.Text = ""
@@ -133,7 +133,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdSym(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdSym_Click
+    Private Sub frmAttribWaypointCmdSym(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
 
             Dim frmListSymbol As New frmListSymbol
@@ -153,7 +153,7 @@ Partial Public Class frmMap
     End Sub
 
 
-    Private Sub frmAttribWaypointCmdSelectProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdSelectProxCircleColor_Click
+    Private Sub frmAttribWaypointCmdSelectProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             With frmAttribWaypoint
                 .ColorDialog1.Color = .lblProxCircleColor.BackColor
@@ -172,7 +172,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdResetProxCircleColor_Click
+    Private Sub frmAttribWaypointCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' Only visibility marks whether a proximity-circle colour is set; BackColor is kept so
             ' reselecting starts from it.
@@ -183,7 +183,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCntCoordinateWptLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CntCoordinateWptLeave
+    Private Sub frmAttribWaypointCntCoordinateWptLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim Wpt As Cartography.XsdGpx.wptType
 
@@ -219,7 +219,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdOk(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdOk_Click
+    Private Sub frmAttribWaypointCmdOk(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             ' OK closes the dialog only if the values were accepted; Apply keeps it open.
             If AcceptWaypoint() Then frmAttribWaypoint.Close()
@@ -234,7 +234,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdCancel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.CmdCancel_Click
+    Private Sub frmAttribWaypointCmdCancel(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmAttribWaypoint.Close()
 
@@ -244,7 +244,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmAttribWaypointCmdApply(sender As Object, e As EventArgs) Handles frmAttribWaypoint.CmdApply_Click
+    Private Sub frmAttribWaypointCmdApply(sender As Object, e As EventArgs)
         Try
             AcceptWaypoint()
 

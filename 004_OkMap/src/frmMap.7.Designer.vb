@@ -2,6 +2,7 @@ Imports System.Globalization
 Imports Cartography
 Imports System.Data.SQLite
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 

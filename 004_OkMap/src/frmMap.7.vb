@@ -2,6 +2,7 @@ Imports System.IO
 Imports Cartography.Functions
 Imports Cartography.FunctionsCoord
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdMap
 Imports ImgFreeimage.ImgFreeimage
 Imports Newtonsoft.Json

@@ -8,8 +8,6 @@ Partial Public Class frmMap
 
 #Region "Const"
 
-    Private Const cZoomFactorMax As Double = 1000 ' Maximum zoom (20 for a cell phone)
-    Private Const cScaleFactorMax As Double = 1000000 ' Maximum scale factor [m/pix] (for details of about 1000000 m/pixel )
 
 #End Region
 

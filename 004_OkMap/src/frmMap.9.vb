@@ -12,7 +12,6 @@ Imports WinForm
 Partial Public Class frmMap
     Inherits DockContent
 
-    Private Const cScaleFactorMax As Double = 1000000
 
 
 

@@ -17,24 +17,8 @@ Imports Cartography.BitUtility.MgrsUtmUps
 Imports FreeImageAPI
 Imports Microsoft.Web.WebView2.Core
 
-Namespace Cartography
 Partial Public Class frmMap
   Inherits DockContent
-
-#Region " Map "
-
-  Friend mMap As XsdMap.map
-  Private mZoomFact As Double
-  Private mRastMapSizePix As Size
-  Private mDefZoneUTM As String
-  Private mDefNSUTM As Char
-  Private mBmpGrd, mBmpVct, mBmpTop, mBmpPho, mBmpNav, mBmpGpx, mBmpOts As Bitmap
-#End Region
-
-  Friend WithEvents picImage As WinForm.PictureBoxPlus
-  Friend WithEvents cntCoordinate As Coordinate
-  Friend WithEvents lblXYcoord As Label
-  Friend WithEvents cboPoint As ComboBox
 
   Private Sub cmdPointRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -536,4 +520,3 @@ Partial Public Class frmMap
 
 
 End Class
-End Namespace

@@ -12,7 +12,6 @@ Imports Cartography.FunctionsGrid
 Imports Cartography.FunctionsMap
 Imports WinForm
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     ''' <summary>
@@ -269,7 +268,7 @@ Partial Module FunctionsMapLoad
         ' Builds a map from an OziExplorer .map file. The image must exist and have a supported
         ' type, and the projection and datum must be known, or the function throws. It returns
         ' Nothing when the user refuses to overwrite an image or a grid point cannot be converted.
-        Dim lOzi As FunctionsOzi.OziMaps
+        Dim lOzi As FunctionsOzi
         Dim lFinfo As System.IO.FileInfo
         Dim lImgFinfo As System.IO.FileInfo
         Dim lOut As String
@@ -287,7 +286,7 @@ Partial Module FunctionsMapLoad
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         Try
-            lOzi = New FunctionsOzi.OziMaps(lFilename)
+            lOzi = New FunctionsOzi(lFilename)
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenOziFile & " - " & ex.Message)
@@ -477,4 +476,3 @@ Partial Module FunctionsMapLoad
     End Function
 
 End Module
-End Namespace

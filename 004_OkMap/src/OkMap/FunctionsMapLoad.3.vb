@@ -1,7 +1,6 @@
 Imports Cartography
 Imports WinForm
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
 #Region "Ozi"
@@ -10,7 +9,7 @@ Partial Module FunctionsMapLoad
     ''' Builds the projection for an Ozi calibration. The file's own parameters are copied first,
     ''' and each known grid name then replaces them with that grid's fixed values.
     ''' </summary>
-    Private Function ImpostaProiezioniOzi(ByVal lOziMap As FunctionsOzi.OziMaps) As XsdMap.projType
+    Private Function ImpostaProiezioniOzi(ByVal lOziMap As FunctionsOzi) As XsdMap.projType
 
         Dim lProj As New XsdMap.projType
         lProj.name = lOziMap.OziProjectionName
@@ -419,4 +418,3 @@ Partial Module FunctionsMapLoad
 
 
 End Module
-End Namespace

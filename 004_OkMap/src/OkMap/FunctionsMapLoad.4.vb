@@ -5,7 +5,6 @@ Imports Cartography.XsdMap
 Imports Cartography.XsdDatums
 Imports WinForm
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     ''' <summary>
@@ -17,11 +16,11 @@ Partial Module FunctionsMapLoad
         ' Every exit path below resets the cursor to Default before returning or throwing.
         Cursor.Current = Cursors.WaitCursor
 
-        Dim lTrackMakerMaps As FunctionsTrackMaker.TrackMakerMaps
+        Dim lTrackMakerMaps As FunctionsTrackMaker
         Dim lFileInfo = New FileInfo(lFilename)
 
         Try
-            lTrackMakerMaps = New FunctionsTrackMaker.TrackMakerMaps(lFilename)
+            lTrackMakerMaps = New FunctionsTrackMaker(lFilename)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenTrackMakerFile + " - " + ex.Message)
@@ -152,7 +151,7 @@ Choose:
     ''' Builds a projection from the grid code; only the listed codes set a name, and some read the
     ''' first image's position.
     ''' </summary>
-    Private Function ImpostaProiezioniTrackMaker(lGrids As FunctionsTrackMaker.TrackMakerMaps.gridType, lImages As FunctionsTrackMaker.TrackMakerMaps.imagesType()) As XsdMap.projType
+    Private Function ImpostaProiezioniTrackMaker(lGrids As FunctionsTrackMaker.gridType, lImages As FunctionsTrackMaker.imagesType()) As XsdMap.projType
         Dim lProj As XsdMap.projType = New XsdMap.projType
         lProj.name = ""
         ' Initial values come from the grid record; code 1 keeps them and only sets the name.
@@ -389,4 +388,3 @@ Choose:
     End Function
 
 End Module
-End Namespace

@@ -15,7 +15,6 @@ Imports Cartography.FunctionsProjection
 Imports Cartography.FunctionsJnx
 Imports Cartography.XsdMap
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     ''' <summary>
@@ -389,4 +388,3 @@ Partial Module FunctionsMapLoad
 #End Region
 
 End Module
-End Namespace

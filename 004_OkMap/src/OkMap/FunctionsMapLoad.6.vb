@@ -7,7 +7,6 @@ Imports WinForm
 Imports Cartography
 Imports System.Device
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     ''' <summary>
@@ -346,4 +345,3 @@ Partial Module FunctionsMapLoad
     End Function
 
 End Module
-End Namespace

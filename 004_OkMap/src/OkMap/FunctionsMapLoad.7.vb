@@ -1,9 +1,9 @@
 Imports System.IO
+Imports Cartography
 Imports Cartography.Functions
 Imports Cartography.FunctionsProj
 Imports Cartography.XsdMap
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     Public Delegate Sub ProgressChangedEventHandler(ByVal value As Integer, ByVal message As String)
@@ -259,4 +259,3 @@ Partial Module FunctionsMapLoad
     End Function
 
 End Module
-End Namespace

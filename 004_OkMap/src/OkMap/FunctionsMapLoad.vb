@@ -16,7 +16,6 @@ Imports Cartography.Functions
 Imports Cartography.FunctionsGeo
 Imports WinForm
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
 #Region "Load Data from file"
@@ -396,4 +395,3 @@ Partial Module FunctionsMapLoad
 #End Region
 
 End Module
-End Namespace

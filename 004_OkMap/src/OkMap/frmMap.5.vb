@@ -2,8 +2,7 @@ Imports Cartography
 Imports WinForm
 Imports ListenerTalker
 
-Namespace OkMap
-Partial Friend Class frmMap
+Partial Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
 #Region " Methods"
@@ -1039,4 +1038,3 @@ Partial Friend Class frmMap
 
 #End Region
 End Class
-End Namespace

@@ -14,7 +14,6 @@ Imports System.Device.Location
 Imports FreeImageAPI
 Imports System.IO
 
-Namespace OkMap
 Partial Public Class frmMap
     Inherits DockContent
 
@@ -518,4 +517,3 @@ Next1:
 
 
 End Class
-End Namespace
