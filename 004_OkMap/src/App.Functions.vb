@@ -183,6 +183,24 @@ Partial Module App
     End Try
   End Function
 
+  ''' <summary>
+  ''' The latest version of the program, read as text from the address in My.Settings.VersionUrl
+  ''' (for example "1.2.3"). "" when it cannot be read within a few seconds.
+  ''' </summary>
+  Friend Function GetVersion() As String
+    Try
+      Dim lRequest As Net.HttpWebRequest = CType(Net.WebRequest.Create(My.Settings.VersionUrl), Net.HttpWebRequest)
+      lRequest.Timeout = 5000
+      Using lResponse As Net.WebResponse = lRequest.GetResponse()
+        Using lReader As New StreamReader(lResponse.GetResponseStream())
+          Return lReader.ReadToEnd().Trim()
+        End Using
+      End Using
+    Catch ex As Exception
+      Return ""
+    End Try
+  End Function
+
   Friend Function Is64BitOperatingSystem() As Boolean
     Return Environment.Is64BitOperatingSystem
   End Function
@@ -264,6 +282,20 @@ Partial Module App
     Dim lValue As Double
     If Double.TryParse(text.Substring(lStart, lEnd - lStart), NumberStyles.Float, gAppUSCultureInfo, lValue) Then Return lValue
     Return 0
+  End Function
+
+  ''' <summary>Replaces every occurrence of oldValue in text, compared as comparison says.</summary>
+  Friend Function StringReplace(ByVal text As String, ByVal oldValue As String, ByVal newValue As String, ByVal comparison As StringComparison) As String
+    If text = "" OrElse oldValue = "" Then Return text
+    Dim lResult As New Text.StringBuilder
+    Dim lStart As Integer = 0
+    Dim lFound As Integer = text.IndexOf(oldValue, lStart, comparison)
+    While lFound >= 0
+      lResult.Append(text, lStart, lFound - lStart).Append(newValue)
+      lStart = lFound + oldValue.Length
+      lFound = text.IndexOf(oldValue, lStart, comparison)
+    End While
+    Return lResult.Append(text, lStart, text.Length - lStart).ToString
   End Function
 
   ''' <summary>A new element of the KML 2.2 namespace in the given document.</summary>

@@ -1,6 +1,8 @@
 Option Strict On
 Option Explicit On
 Imports Cartography
+Imports Cartography.Functions2D
+Imports Functions = Cartography.Functions
 Imports ImgFreeimage.FunctionsFreeimage
 Imports WinForm
 
@@ -737,20 +739,20 @@ Friend Module FunctionsMap
         End If
 
         ' get resize filter
-        lResampleFilter = ImageFilter.FILTER_BOX
+        lResampleFilter = ImageFilter.Box
         Select Case lResizeFilter
             Case "Box"
-                lResampleFilter = ImageFilter.FILTER_BOX
+                lResampleFilter = ImageFilter.Box
             Case "Bilinear"
-                lResampleFilter = ImageFilter.FILTER_BILINEAR
+                lResampleFilter = ImageFilter.Bilinear
             Case "BSpline"
-                lResampleFilter = ImageFilter.FILTER_BSPLINE
+                lResampleFilter = ImageFilter.BSpline
             Case "BiCubic"
-                lResampleFilter = ImageFilter.FILTER_BICUBIC
+                lResampleFilter = ImageFilter.BiCubic
             Case "CatmullRom"
-                lResampleFilter = ImageFilter.FILTER_CATMULLROM
+                lResampleFilter = ImageFilter.CatmullRom
             Case "Lanczos"
-                lResampleFilter = ImageFilter.FILTER_LANCZOS3
+                lResampleFilter = ImageFilter.Lanczos
         End Select
 
         ' Resize the image
