@@ -576,7 +576,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    Private Sub frmShowProgressLoad_ProgressStop(sender As Object, e As System.EventArgs)
+    Private Sub frmShowProgressLoad_ProgressStop(sender As Object, e As System.EventArgs) Handles frmShowProgressLoad.ProgressStop
         Try
             ' Only raises the shared stop flag on FunctionsMapLoad. The running loader is what
             ' ends the load.

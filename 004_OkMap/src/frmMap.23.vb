@@ -20,7 +20,7 @@ Partial Public Class frmMap
 #Region "Context menus"
 
     ' Opening map context menu
-    Private Sub ContextMenu1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenu1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenu1.Opening
 
         ' Rebuilds the map context menu every time it opens. It builds per-object submenus from
         ' the annotations under the pointer, sets enable states for the selection and all-object

@@ -27,7 +27,7 @@ Partial Public Class frmMap
 
 #Region " eventi Map"
 
-  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs)
+  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs) Handles picImage.MouseDown
 
     ' The Finally block passes these flags to DrawLayers on every exit path, including each Exit
     ' Sub. A branch that leaves a flag False does not redraw that layer.

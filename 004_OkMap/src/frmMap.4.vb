@@ -25,7 +25,7 @@ Partial Public Class frmMap
 
 #Region "Events"
 
-    Private Sub picImage_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub picImage_MouseMove(sender As Object, e As MouseEventArgs) Handles picImage.MouseMove
         Dim redrawTrack As Boolean = False
         Dim redrawRoute As Boolean = False
         Dim redrawPoi As Boolean = False

@@ -74,7 +74,7 @@ Partial Public Class frmMap
 
     End Sub
 
-    Private Sub picImage_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub picImage_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picImage.MouseWheel
 
         Try
 
@@ -101,7 +101,7 @@ Partial Public Class frmMap
 
     ' routine che sulla MouseHover mette il focus se la picImage non lo ha
     ' in precedenza la routine era attaccata all'evento mouse enter
-    Private Sub picImage_MouseHover(sender As Object, e As EventArgs)
+    Private Sub picImage_MouseHover(sender As Object, e As EventArgs) Handles picImage.MouseHover
 
         ' Focus is never taken while a map is being calibrated.
         Try
@@ -124,7 +124,7 @@ Partial Public Class frmMap
     '   (ad esempio me_MouseWheel, che richiede che venga letta la posizione precedente 
     '   all'evento prima che questa abbia cambiato il valore (routine ridondante)
     ' usare questo evento solo in riferimento alla troll box o allo scorrimento da tastiera
-    Private Sub picImage_ThumbnailPositionChanged(sender As Object, e As EventArgs)
+    Private Sub picImage_ThumbnailPositionChanged(sender As Object, e As EventArgs) Handles picImage.ThumbnailPositionChanged
 
         Try
 
@@ -514,7 +514,7 @@ Partial Public Class frmMap
 
     ' pressione bottone stop
     ' --------------------------
-    Private Sub frmShowProgressSave_ProgressStop(sender As Object, e As EventArgs)
+    Private Sub frmShowProgressSave_ProgressStop(sender As Object, e As EventArgs) Handles frmShowProgressSave.ProgressStop
 
         Try
             ' This only raises the flag. The save code checks it, and SaveMapRaster reports the

@@ -408,7 +408,7 @@ Partial Public Class frmMap
     ''' Saves the view, resizes the picture box to one printed page and sets the zoom. EndPrint
     ''' undoes this.
     ''' </summary>
-    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         Try
             'Save initial raster image picture box size
             mPrintSaveSize = New Size(Me.picImage.Width, Me.picImage.Height)
@@ -548,7 +548,7 @@ Partial Public Class frmMap
         Return mapScale
     End Function
 
-    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
         Try
             'Restore initial map position and size
             Me.SplitContainer1.Dock = DockStyle.Fill

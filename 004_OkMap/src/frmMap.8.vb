@@ -25,7 +25,7 @@ Partial Public Class frmMap
 
 #Region "PRINT"
 
-    Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
 
             Dim myImage As Bitmap

@@ -20,7 +20,7 @@ Imports Microsoft.Web.WebView2.Core
 Partial Public Class frmMap
   Inherits DockContent
 
-  Private Sub cmdPointRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointRight.Click
 
     Try
 
@@ -48,7 +48,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdPointDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointDown.Click
 
     Try
 
@@ -74,7 +74,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdPointLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointLeft.Click
 
     Try
 
@@ -239,7 +239,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdAddPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdAddPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddPoint.Click
 
     Try
 
@@ -287,7 +287,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdRemovePoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdRemovePoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemovePoint.Click
 
     Try
 
@@ -325,7 +325,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cboPoint_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub cboPoint_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPoint.MouseDown
 
     Try
 
@@ -344,7 +344,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cboPoint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cboPoint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPoint.SelectedIndexChanged
 
     Try
 
