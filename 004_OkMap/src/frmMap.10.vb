@@ -3,6 +3,7 @@ Imports Cartography
 Imports Cartography.FunctionsCoord
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits DockContent

@@ -17,6 +17,7 @@ Imports Cartography.XsdAreas
 Imports Cartography.XsdCoordActive
 Imports Cartography.XsdGpxExtensions
 Imports pointType = Cartography.XsdWpts.wptType
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits DockContent

@@ -19,7 +19,6 @@ Imports Newtonsoft.Json
 Imports OziExplorer
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
-Imports AppPub = Cartography.AppPub
 
 Partial Public Class frmMap
 

@@ -15,6 +15,7 @@ Imports WinForm
 Imports Cartography.XsdMap
 Imports Cartography.XsdDatums
 Imports Cartography.PixMapFolder
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits DockContent

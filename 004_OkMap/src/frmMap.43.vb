@@ -9,6 +9,7 @@ Imports WinForm
 Imports Cartography
 Imports OzfDecodedImage
 Imports FreeImageNET
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent

@@ -8,6 +8,7 @@ Imports Cartography.PaintElement
 Imports OkMap.Layout
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
 

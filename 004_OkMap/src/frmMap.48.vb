@@ -12,6 +12,7 @@ Imports Cartography.Properties
 Imports OkMap.Tiling
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits DockContent

@@ -1,5 +1,6 @@
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Module FunctionsMapLoad
 

@@ -4,6 +4,7 @@ Imports Cartography
 Imports Cartography.XsdMap
 Imports Cartography.XsdDatums
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Module FunctionsMapLoad
 

@@ -14,6 +14,7 @@ Imports Cartography.FunctionsCoord
 Imports Cartography.FunctionsProjection
 Imports Cartography.FunctionsJnx
 Imports Cartography.XsdMap
+Imports Functions = Cartography.Functions
 
 Partial Module FunctionsMapLoad
 
