@@ -1,4 +1,4 @@
-Public Class frmAttribSelTrack
+Partial Public Class frmAttribSelTrack
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     'Form overrides dispose to clean up the component list.

@@ -1,4 +1,4 @@
-Public Class frmAttribSelWaypoint
+Partial Public Class frmAttribSelWaypoint
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     'Form esegue l'override del metodo Dispose per pulire l'elenco dei componenti.

@@ -144,7 +144,7 @@ Partial Friend Class frmListRoutes
     ''' These fields are Friend, so any code in the assembly can set them directly. None has an
     ''' initializer, so they start as Nothing, False or 0 until something assigns them.
     ''' </summary>
-    Friend mDatumMet As datumType
+    Friend mDatumMet As XsdDatums.datumType
     Friend mProjectionMet As projectionType
     Friend mChoose As Boolean
     Friend mFlModGpx As Boolean

@@ -79,7 +79,7 @@ Partial Friend Class frmListTracks
     ''' values can change outside this class.
     ''' </summary>
     Friend mGpxs As AppPub.gpxFiles
-    Friend mDatumMet As datumType
+    Friend mDatumMet As XsdDatums.datumType
     Friend mProjectionMet As projectionType
     ''' <summary>
     ''' This is False until something assigns it.

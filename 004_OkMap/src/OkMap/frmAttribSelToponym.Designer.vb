@@ -1,4 +1,3 @@
-Namespace OkMap
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmAttribSelToponym
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
@@ -171,4 +170,3 @@ Partial Class frmAttribSelToponym
     Friend WithEvents lblCmt As System.Windows.Forms.Label
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
 End Class
-End Namespace

@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 
-Namespace OkMap
 Public Class frmAttribSelToponym
 
     ''' <summary>
@@ -11,4 +10,3 @@ Public Class frmAttribSelToponym
         InitializeComponent()
     End Sub
 End Class
-End Namespace

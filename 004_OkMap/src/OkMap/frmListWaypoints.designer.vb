@@ -1,4 +1,3 @@
-Namespace OkMap
 Partial Class frmListWaypoints
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
@@ -77,7 +76,7 @@ Partial Class frmListWaypoints
         Me.wptProxCircleOpacityDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.wptProxCircleWidthDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.WaypointsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.Dataset11 = New OkMap.Dataset1()
+        Me.Dataset11 = New Dataset1()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.FontDialog1 = New System.Windows.Forms.FontDialog()
         Me.cboColumn2 = New System.Windows.Forms.ComboBox()
@@ -594,4 +593,3 @@ Partial Class frmListWaypoints
 
     End Sub
 End Class
-End Namespace
