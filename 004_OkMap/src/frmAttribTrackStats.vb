@@ -1309,9 +1309,9 @@ Friend Class frmAttribTrackStats
                 iPntOld -= 1
             End If
 
-            GeoCNew = New FunctionsCoord.GeoCoordRad(Functions.DegToRad(trk.trksegCollection(iSeg).trkptCollection(iPnt).lon), Functions.DegToRad(trk.trksegCollection(iSeg).trkptCollection(iPnt).lat), 0)
-            GeoCOld = New FunctionsCoord.GeoCoordRad(Functions.DegToRad(trk.trksegCollection(iSegOld).trkptCollection(iPntOld).lon), Functions.DegToRad(trk.trksegCollection(iSegOld).trkptCollection(iPntOld).lat), 0)
-            CalcDist = Functions.OrthodromicDistance(GeoCNew, GeoCOld, gGpxDatum)
+            GeoCNew = New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(trk.trksegCollection(iSeg).trkptCollection(iPnt).lon), Cartography.Functions.DegToRad(trk.trksegCollection(iSeg).trkptCollection(iPnt).lat), 0)
+            GeoCOld = New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(trk.trksegCollection(iSegOld).trkptCollection(iPntOld).lon), Cartography.Functions.DegToRad(trk.trksegCollection(iSegOld).trkptCollection(iPntOld).lat), 0)
+            CalcDist = Cartography.Functions.OrthodromicDistance(GeoCNew, GeoCOld, gGpxDatum)
 
         Catch Ex As Exception
             FatalError(New ErrorMessage(Ex))

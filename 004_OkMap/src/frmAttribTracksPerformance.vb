@@ -377,18 +377,18 @@ Public Class frmAttribTracksPerformance
             lEstWeiLostKg = lEstWeiLostKg / App.gWeightScale
 
             'definisco parametri grafici
-            graGraph.GradientTopColor = Functions.RgbToColor(App.gPreferences.altProfile.gradientTop)
-            graGraph.GradientBottomColor = Functions.RgbToColor(App.gPreferences.altProfile.gradientBottom)
-            graGraph.TitleFont = Functions.GpxStyleToFont(App.gPreferences.altProfile.title.text.font)
-            graGraph.TitleColor = Functions.RgbToColor(App.gPreferences.altProfile.title.text.color)
-            graGraph.GridColor = Functions.RgbToColor(App.gPreferences.altProfile.grid.line.color)
+            graGraph.GradientTopColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.gradientTop)
+            graGraph.GradientBottomColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.gradientBottom)
+            graGraph.TitleFont = Cartography.Functions.GpxStyleToFont(App.gPreferences.altProfile.title.text.font)
+            graGraph.TitleColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.title.text.color)
+            graGraph.GridColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.grid.line.color)
             graGraph.GridLineWidth = CSng(App.gPreferences.altProfile.grid.line.width)
-            graGraph.UnitFont = Functions.GpxStyleToFont(App.gPreferences.altProfile.labels.text.font)
-            graGraph.UnitColor = Functions.RgbToColor(App.gPreferences.altProfile.labels.text.color)
-            graGraph.CommentsLineColor = Functions.RgbToColor(App.gPreferences.altProfile.commentsLine.line.color)
+            graGraph.UnitFont = Cartography.Functions.GpxStyleToFont(App.gPreferences.altProfile.labels.text.font)
+            graGraph.UnitColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.labels.text.color)
+            graGraph.CommentsLineColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.commentsLine.line.color)
             graGraph.CommentsLineWidth = CSng(App.gPreferences.altProfile.commentsLine.line.width)
-            graGraph.CommentsFont = Functions.GpxStyleToFont(App.gPreferences.altProfile.comments.text.font)
-            graGraph.CommentsColor = Functions.RgbToColor(App.gPreferences.altProfile.comments.text.color)
+            graGraph.CommentsFont = Cartography.Functions.GpxStyleToFont(App.gPreferences.altProfile.comments.text.font)
+            graGraph.CommentsColor = Cartography.Functions.RgbToColor(App.gPreferences.altProfile.comments.text.color)
             graGraph.CommentsRows = App.gPreferences.altProfile.commentsRows
             graGraph.BarWidthInPixel = CInt(numBarWidth.Value)
             graGraph.XDisplayUnits = True
@@ -509,8 +509,8 @@ Public Class frmAttribTracksPerformance
 
             'scrivi larghezza asse X
             graGraph.DrawGraph(lData,
-                               Functions.RgbToColor(App.gPreferences.altProfile.line.line.color), CSng(App.gPreferences.altProfile.line.line.width),
-                               Functions.RgbToColor(App.gPreferences.altProfile.bar.fill.color))
+                               Cartography.Functions.RgbToColor(App.gPreferences.altProfile.line.line.color), CSng(App.gPreferences.altProfile.line.line.width),
+                               Cartography.Functions.RgbToColor(App.gPreferences.altProfile.bar.fill.color))
         Catch ex1 As ObjectDisposedException
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))

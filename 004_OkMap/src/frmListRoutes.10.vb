@@ -32,14 +32,14 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub CopyCoordinatesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyCoordinatesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyCoordinatesToolStripMenuItem.Click
         Try
             Dim lDRV As DataRowView = CType(CType(BindingContext(grdRouteWaypoints.DataSource, grdRouteWaypoints.DataMember), CurrencyManager).Current, DataRowView)
             Dim lDataRow As DataRow = lDRV.Row   ' Cast to DataRow
             ' Stored coordinates are in the GPX datum. They are converted to the standard datum
             ' before being put on the clipboard.
             Dim lGeoCoord As New FunctionsCoord.GeoCoordRad(CDbl(lDataRow("LongitudeRad")), CDbl(lDataRow("LatitudeRad")), 0)
-            lGeoCoord = Functions.ConvDatum(lGeoCoord, App.gGpxDatum, App.gStdDatum)
+            lGeoCoord = Cartography.Functions.ConvDatum(lGeoCoord, App.gGpxDatum, App.gStdDatum)
             Call CoordinateClipboard.SetHistoryCoordinates(lGeoCoord, App.gPreferences.general.viewDecimalDeg)
         Catch ex As Exception
             Call App.FatalError(New ErrorMessage(ex))
@@ -61,7 +61,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub SetDemAltitudeToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetDemAltitudeToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetDemAltitudeToolStripMenuItem1.Click
         Try
             Cursor = Cursors.WaitCursor
             Dim lDRV As DataRowView = CType(CType(BindingContext(grdRouteWaypoints.DataSource, grdRouteWaypoints.DataMember), CurrencyManager).Current, DataRowView)
@@ -87,7 +87,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub SetDemAltitudeForSelectedToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SetDemAltitudeForSelectedToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles SetDemAltitudeForSelectedToolStripMenuItem1.Click
         Try
             Cursor = Cursors.WaitCursor
             Dim lCount As Integer = 0
@@ -128,7 +128,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub MoveDownToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub MoveDownToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveDownToolStripMenuItem.Click
         Try
             ' Under any other sort the swapped rows would land at unpredictable positions. The
             ' user is offered the default sort and the move is skipped either way, so it can be
@@ -219,7 +219,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub DefaultGridLayoutToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DefaultGridLayoutToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DefaultGridLayoutToolStripMenuItem1.Click
         Try
             grdRouteWaypoints.LoadLayout("Factory")
         Catch ex As Exception
@@ -228,7 +228,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub GridPrintToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GridPrintToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GridPrintToolStripMenuItem1.Click
         Try
             grdRouteWaypoints.Print()
         Catch ex As Exception
@@ -237,7 +237,7 @@ Partial Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub GridExportToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub GridExportToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GridExportToolStripMenuItem1.Click
         Try
             Dim lFilename As String = grdRouteWaypoints.Export()
             ' An empty name means nothing was exported.

@@ -4,7 +4,7 @@ Imports WinForm
 Partial Friend Class frmListRoutes
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
-    Private Sub Form_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Form_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
             FunctionsFrm.LoadLayout(Me, "")
             SplitContainer1.LoadLayout("")
@@ -96,7 +96,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
             ' The default waypoint order is restored before the layouts are stored.
             RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
@@ -112,7 +112,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
         Try
 
             If mChoose Then
@@ -139,7 +139,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancel.Click
         Try
             ' The prompt appears only when the dataset has unsaved changes, and No is the default.
             ' Closing without a prompt leaves changes unsaved.
@@ -157,7 +157,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdApply.Click
         Try
             ' Apply saves without closing, using the same validation step as OK.
             If Not Me.Validate Then Exit Sub

@@ -109,7 +109,7 @@ Partial Friend Class frmListRoutes
                                 ' Coordinates are kept in radians; the display text is rebuilt in
                                 ' degrees from the current view preferences, datum and projection,
                                 ' so it has to be regenerated whenever the radian cells change.
-                                CType(dgv, DataGridView).Item(rtewptCoordinatesDataGridViewCustomComboColumn.Name, e.RowIndex).Value = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, Functions.RadToDeg(frm.mLongitudeRad), Functions.RadToDeg(frm.mLatitudeRad), App.gGpxDatum, mDatumMet, mProjectionMet, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
+                                CType(dgv, DataGridView).Item(rtewptCoordinatesDataGridViewCustomComboColumn.Name, e.RowIndex).Value = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, Cartography.Functions.RadToDeg(frm.mLongitudeRad), Cartography.Functions.RadToDeg(frm.mLatitudeRad), App.gGpxDatum, mDatumMet, mProjectionMet, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
                                 ' Elevation is looked up from the DEM data at the picked point;
                                 ' Short.MinValue is the no-data result and leaves the elevation
                                 ' cell empty instead of showing a number.

@@ -195,7 +195,7 @@ Partial Friend Class frmListRoutes
     ''' The menu opens only for a saved, committed route row. In choose mode the editing items are
     ''' hidden, but OpenLink and ShowProperties stay available.
     ''' </summary>
-    Private Sub ContextMenuStrip1_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip1_Opening(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
         Try
             If IsNothing(grdRoutes.CurrentRow) Then
                 e.Cancel = True                                                 'se non seleziono nemmeno 1 Gruppo non visualizzo il contextMenu
@@ -260,7 +260,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub SelectAllToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub SelectAllToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
         Try
             ' The grid's current filter is reused, so only routes visible in the grid get
             ' selected. An empty filter selects every route.

@@ -12,7 +12,7 @@ Partial Friend Class frmListRoutes
 
 #Region "Context Menu"
 
-    Private Sub UnselectAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UnselectAllToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnselectAllToolStripMenuItem.Click
 
         Try
             ' Unselect all Routes
@@ -194,7 +194,7 @@ Partial Friend Class frmListRoutes
 
     End Sub
 
-    Private Sub SetDemAltitudeToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SetDemAltitudeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetDemAltitudeToolStripMenuItem.Click
 
         Try
             Me.Cursor = Cursors.WaitCursor
@@ -391,7 +391,7 @@ Partial Friend Class frmListRoutes
     ''' This acts on every route whose Selected checkbox is ticked, not on the highlighted grid
     ''' rows. Routes hidden by the grid filter are included.
     ''' </summary>
-    Private Sub SetDemAltitudeForSelectedToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub SetDemAltitudeForSelectedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SetDemAltitudeForSelectedToolStripMenuItem.Click
 
         Try
             Me.Cursor = Cursors.WaitCursor

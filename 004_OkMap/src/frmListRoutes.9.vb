@@ -67,7 +67,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub CopyRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyRouteToolStripMenuItem.Click
         Try
 
             Dim drvParent As DataRowView = CType(Me.BindingContext(grdRoutes.DataSource, "").Current, DataRowView)
@@ -132,7 +132,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub InvertRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InvertRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InvertRouteToolStripMenuItem.Click
         Try
 
             Dim drvParent As DataRowView = CType(Me.BindingContext(grdRoutes.DataSource, "").Current, DataRowView)
@@ -194,7 +194,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub AddToJoinRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AddToJoinRouteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddToJoinRouteToolStripMenuItem.Click
         Try
             Dim drvParent As DataRowView = CType(Me.BindingContext(grdRoutes.DataSource, "").Current, DataRowView)
             Dim drParent As DataRow = drvParent.Row
@@ -259,7 +259,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub DefaultGridLayoutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DefaultGridLayoutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DefaultGridLayoutToolStripMenuItem.Click
         Try
             grdRoutes.LoadLayout("Factory")
         Catch ex As Exception
@@ -268,7 +268,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub GridPrintToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridPrintToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridPrintToolStripMenuItem.Click
         Try
             grdRoutes.Print()
 
@@ -278,7 +278,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub GridExportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridExportToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridExportToolStripMenuItem.Click
         Try
 
             ' An empty path means the export produced no file, so there is nothing to open.
@@ -342,7 +342,7 @@ Partial Friend Class frmListRoutes
 
 #Region "Route Waypoints"
 
-    Private Sub ContextMenuStrip2_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub ContextMenuStrip2_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
 
         Try
 
@@ -424,7 +424,7 @@ Partial Friend Class frmListRoutes
 
     End Sub
 
-    Private Sub SelectAllToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectAllToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem1.Click
 
         Try
 
@@ -444,7 +444,7 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    Private Sub UnselectAllToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UnselectAllToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UnselectAllToolStripMenuItem1.Click
 
         Try
 

@@ -144,7 +144,7 @@ Partial Friend Class frmListRoutes
     ''' These fields are Friend, so any code in the assembly can set them directly. None has an
     ''' initializer, so they start as Nothing, False or 0 until something assigns them.
     ''' </summary>
-    Friend mDatumMet As XsdDatums.datumType
+    Friend mDatumMet As Cartography.XsdDatums.datumType
     Friend mProjectionMet As projectionType
     Friend mChoose As Boolean
     Friend mFlModGpx As Boolean
@@ -154,4 +154,28 @@ Partial Friend Class frmListRoutes
     ''' This field is Private and has no initializer, so it stays 0 until this class sets it.
     ''' </summary>
     Private mShortDistanceScale As Double
+
+    ''' <summary>
+    ''' InitializeComponent must run first. The resize and theme calls below act on the controls it
+    ''' creates, and would find none before it.
+    ''' </summary>
+    Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+        'Stretch form
+        Call WinForm.FunctionsResolution.ResizeFormResolution(Me, 100)
+        'Theme
+        Call WinForm.FunctionsTheme.LoadTheme(Me, gPreferences.general.theme)
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
 End Class

@@ -4,7 +4,7 @@ Partial Friend Class frmListTracks
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     'LAYOUT GRID TRACK POINT
-    Private Sub DefaultGridLayoutToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub DefaultGridLayoutToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles DefaultGridLayoutToolStripMenuItem1.Click
         Try
             grdTrackPoints.LoadLayout("Factory")
         Catch Ex As Exception
@@ -14,7 +14,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
     'GRID TRACK POINT
-    Private Sub GridPrintToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub GridPrintToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles GridPrintToolStripMenuItem1.Click
         Try
             grdTrackPoints.Print()
         Catch Ex As Exception
@@ -22,7 +22,7 @@ Partial Friend Class frmListTracks
             End
         End Try
     End Sub
-    Private Sub GridExportToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub GridExportToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles GridExportToolStripMenuItem1.Click
         Dim strPath As String
 
         Try

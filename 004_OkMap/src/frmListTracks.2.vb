@@ -10,7 +10,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 Imports Microsoft.VisualBasic.FileIO
 Partial Class frmListTracks
     Inherits DockContent
-    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Call FunctionsFrm.LoadLayout(Me, "")
             SplitContainer1.LoadLayout("")
@@ -104,7 +104,7 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
-    Private Sub Form_Closing(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub Form_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Try
             ' The points sort is set back to its default before the layouts are saved.
             TrackPointsBindingSource.Sort = cSortTrackPoints
@@ -117,7 +117,7 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
-    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOk.Click
         Try
             If mChoose Then
 
@@ -152,7 +152,7 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
-    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancel.Click
         Try
             ' The user is asked only when the dataset has unsaved changes. No is the default
             ' button, so pressing Enter keeps the window open.
@@ -167,7 +167,7 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
-    Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdApply.Click
         Try
             If Not Me.Validate() Then
                 Exit Sub

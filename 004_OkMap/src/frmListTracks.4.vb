@@ -204,31 +204,31 @@ Partial Friend Class frmListTracks
             If Not IsNothing(lTrk.extensions.trkoptions.selected) Then dataRow5("Selected") = lTrk.extensions.trkoptions.selected
             ' Only a colour with exactly three elements is converted; it is stored as an ARGB
             ' integer.
-            If Not IsNothing(lTrk.extensions.line.color) AndAlso lTrk.extensions.line.color.Length = 3 Then dataRow5("Color") = Functions.RgbToColor(lTrk.extensions.line.color).ToArgb
+            If Not IsNothing(lTrk.extensions.line.color) AndAlso lTrk.extensions.line.color.Length = 3 Then dataRow5("Color") = Cartography.Functions.RgbToColor(lTrk.extensions.line.color).ToArgb
             If lTrk.extensions.line.pwidthSpecified Then dataRow5("LWidth") = lTrk.extensions.line.width
             If Not IsNothing(lTrk.extensions.line.pattern) Then dataRow5("LPattern") = lTrk.extensions.line.pattern
-            If Not IsNothing(lTrk.extensions.trkoptions.proxCircle.fill.color) AndAlso lTrk.extensions.trkoptions.proxCircle.fill.color.Length = 3 Then dataRow5("ProxCircleColor") = Functions.RgbToColor(lTrk.extensions.trkoptions.proxCircle.fill.color).ToArgb
+            If Not IsNothing(lTrk.extensions.trkoptions.proxCircle.fill.color) AndAlso lTrk.extensions.trkoptions.proxCircle.fill.color.Length = 3 Then dataRow5("ProxCircleColor") = Cartography.Functions.RgbToColor(lTrk.extensions.trkoptions.proxCircle.fill.color).ToArgb
             If lTrk.extensions.trkoptions.proxCircle.fill.popacitySpecified Then dataRow5("ProxCircleOpacity") = lTrk.extensions.trkoptions.proxCircle.fill.opacity
             ' Metres are divided by mShortDistanceScale and rounded to the preferred decimals; for
             ' instance 10 m with a scale of 0.3048 and 2 decimals gives 32.81.
             If lTrk.extensions.trkoptions.proxCircle.pwidthMetersSpecified Then dataRow5("ProxCircleWidthMeters") = Math.Round(Convert.ToDouble(lTrk.extensions.trkoptions.proxCircle.widthMeters) / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
-            If Not IsNothing(lTrk.extensions.trkoptions.band.fill.color) AndAlso lTrk.extensions.trkoptions.band.fill.color.Length = 3 Then dataRow5("BandColor") = Functions.RgbToColor(lTrk.extensions.trkoptions.band.fill.color).ToArgb
+            If Not IsNothing(lTrk.extensions.trkoptions.band.fill.color) AndAlso lTrk.extensions.trkoptions.band.fill.color.Length = 3 Then dataRow5("BandColor") = Cartography.Functions.RgbToColor(lTrk.extensions.trkoptions.band.fill.color).ToArgb
             If lTrk.extensions.trkoptions.band.fill.popacitySpecified Then dataRow5("BandOpacity") = lTrk.extensions.trkoptions.band.fill.opacity
             If lTrk.extensions.trkoptions.band.pwidthMetersSpecified Then dataRow5("BandWidthMeters") = Math.Round(Convert.ToDouble(lTrk.extensions.trkoptions.band.widthMeters) / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
-            If Not IsNothing(lTrk.extensions.trkoptions.bearing.line.color) AndAlso lTrk.extensions.trkoptions.bearing.line.color.Length = 3 Then dataRow5("BearingLineColor") = Functions.RgbToColor(lTrk.extensions.trkoptions.bearing.line.color).ToArgb
+            If Not IsNothing(lTrk.extensions.trkoptions.bearing.line.color) AndAlso lTrk.extensions.trkoptions.bearing.line.color.Length = 3 Then dataRow5("BearingLineColor") = Cartography.Functions.RgbToColor(lTrk.extensions.trkoptions.bearing.line.color).ToArgb
             If lTrk.extensions.trkoptions.bearing.line.pwidthSpecified Then dataRow5("BearingLineWidth") = lTrk.extensions.trkoptions.bearing.line.width
             ' An empty bitmap name is treated like a missing one.
             If Not IsNothing(lTrk.extensions.trkoptions.endPosBitmap) AndAlso lTrk.extensions.trkoptions.endPosBitmap <> "" Then dataRow5("EndPosBitmap") = lTrk.extensions.trkoptions.endPosBitmap
 
             ' Etichetta
             If Not IsNothing(lTrk.extensions.text.font) AndAlso lTrk.extensions.text.font.size > 0 Then
-                Dim lFont As Font = Functions.GpxStyleToFont(lTrk.extensions.text.font)
+                Dim lFont As Font = Cartography.Functions.GpxStyleToFont(lTrk.extensions.text.font)
                 dataRow5("FontFamily") = lFont.FontFamily.Name
                 dataRow5("FontSize") = lFont.Size
                 dataRow5("FontBold") = lFont.Bold
                 dataRow5("FontItalic") = lFont.Italic
             End If
-            If Not IsNothing(lTrk.extensions.text.color) Then dataRow5("FontColor") = Functions.RgbToColor(lTrk.extensions.text.color).ToArgb
+            If Not IsNothing(lTrk.extensions.text.color) Then dataRow5("FontColor") = Cartography.Functions.RgbToColor(lTrk.extensions.text.color).ToArgb
             If lTrk.extensions.trkoptions.ptextShiftXSpecified Then dataRow5("TextShiftX") = lTrk.extensions.trkoptions.textShiftX
             If lTrk.extensions.trkoptions.ptextShiftYSpecified Then dataRow5("TextShiftY") = lTrk.extensions.trkoptions.textShiftY
             If lTrk.extensions.trkoptions.ptextRotationSpecified Then dataRow5("TextRotation") = lTrk.extensions.trkoptions.textRotation
@@ -275,8 +275,8 @@ Partial Friend Class frmListTracks
             dataRow5("Type") = lTrkPnt.type
             ' Radians are kept for calculation; the Coordinates column holds the text form in the
             ' preferred format, with parts separated by two spaces.
-            dataRow5("LongitudeRad") = Functions.DegToRad(Convert.ToDouble(lTrkPnt.lon))
-            dataRow5("LatitudeRad") = Functions.DegToRad(Convert.ToDouble(lTrkPnt.lat))
+            dataRow5("LongitudeRad") = Cartography.Functions.DegToRad(Convert.ToDouble(lTrkPnt.lon))
+            dataRow5("LatitudeRad") = Cartography.Functions.DegToRad(Convert.ToDouble(lTrkPnt.lat))
             dataRow5("Coordinates") = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, Convert.ToDouble(lTrkPnt.lon), Convert.ToDouble(lTrkPnt.lat), App.gGpxDatum, mDatumMet, mProjectionMet, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
             If lTrkPnt.peleSpecified Then dataRow5("Elevation") = Math.Round(Convert.ToDouble(lTrkPnt.ele) / App.gElevationScale, App.gPreferences.elevation.decimal)
             ' ToLocalTime treats a time of unspecified kind as UTC, so values appear in this
@@ -303,8 +303,8 @@ Partial Friend Class frmListTracks
             ' example 5 with a scale of 1000 gives 18.
             If lTrkPnt.extensions.TrackPointExtension.pspeedSpecified Then dataRow5("Speed") = Math.Round(lTrkPnt.extensions.TrackPointExtension.speed * 3600 / App.gSpeedScale, App.gPreferences.speed.decimal)
             ' Angoli
-            If lTrkPnt.extensions.TrackPointExtension.pcourseSpecified Then dataRow5("Course") = Math.Round(Functions.DegToRad(Convert.ToDouble(lTrkPnt.extensions.TrackPointExtension.course)) / App.gCourseScale, App.gPreferences.course.decimal)
-            If lTrkPnt.extensions.TrackPointExtension.pbearingSpecified Then dataRow5("Bearing") = Math.Round(Functions.DegToRad(Convert.ToDouble(lTrkPnt.extensions.TrackPointExtension.bearing)) / App.gCourseScale, App.gPreferences.course.decimal)
+            If lTrkPnt.extensions.TrackPointExtension.pcourseSpecified Then dataRow5("Course") = Math.Round(Cartography.Functions.DegToRad(Convert.ToDouble(lTrkPnt.extensions.TrackPointExtension.course)) / App.gCourseScale, App.gPreferences.course.decimal)
+            If lTrkPnt.extensions.TrackPointExtension.pbearingSpecified Then dataRow5("Bearing") = Math.Round(Cartography.Functions.DegToRad(Convert.ToDouble(lTrkPnt.extensions.TrackPointExtension.bearing)) / App.gCourseScale, App.gPreferences.course.decimal)
 
             Dataset11.TracksPoints.Rows.Add(dataRow5)
 

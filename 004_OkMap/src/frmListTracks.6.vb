@@ -11,7 +11,7 @@ Partial Friend Class frmListTracks
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Private Sub ContextMenuStrip1_Opening(sender As System.Object,
-										  e As System.ComponentModel.CancelEventArgs)
+										  e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
 		Try
 
 			' The menu is suppressed when there is no current row, when it is the new-row
@@ -111,7 +111,7 @@ Partial Friend Class frmListTracks
 	''' </summary>
 	''' <remarks></remarks>
 	Private Sub SelectAllToolStripMenuItem_Click(sender As System.Object,
-												 e As System.EventArgs)
+												 e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
 		Try
 			' Select uses the grid's current filter, so only tracks visible in the list are
 			' changed. An empty or unset filter matches every row.
@@ -137,7 +137,7 @@ Partial Friend Class frmListTracks
 	''' </summary>
 	''' <remarks></remarks>
 	Private Sub UnselectAllToolStripMenuItem_Click(sender As System.Object,
-												   e As System.EventArgs)
+												   e As System.EventArgs) Handles UnselectAllToolStripMenuItem.Click
 		Try
 			Dim rows() As DataRow = Dataset11.Tracks.Select _
 				(TracksBindingSource.Filter)
@@ -258,7 +258,7 @@ Partial Friend Class frmListTracks
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Private Sub StatisticsToolStripMenuItem_Click(sender As System.Object,
-												   e As System.EventArgs)
+												   e As System.EventArgs) Handles StatisticsToolStripMenuItem.Click
 		Try
 			Dim trackRow As DataRow = CType(Me.BindingContext _
 														.Item(grdTracks.DataSource, "").Current, DataRowView).Row
@@ -284,7 +284,7 @@ Partial Friend Class frmListTracks
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Private Sub GraphsToolStripMenuItem_Click(sender As System.Object,
-												   e As System.EventArgs)
+												   e As System.EventArgs) Handles GraphsToolStripMenuItem.Click
 		Try
 			Dim trackRow As DataRow = CType(Me.BindingContext _
 														.Item(grdTracks.DataSource, "").Current, DataRowView).Row
@@ -535,7 +535,7 @@ Partial Friend Class frmListTracks
 	''' <param name="e"></param>
 	''' <remarks></remarks>
 	Private Sub DuplicateTrackToolStripMenuItem_Click(sender As System.Object,
-													  e As System.EventArgs)
+													  e As System.EventArgs) Handles DuplicateTrackToolStripMenuItem.Click
 		Try
 			Dim trackRow As DataRow = CType(Me.BindingContext _
 											.Item(grdTracks.DataSource, "").Current, DataRowView).Row

@@ -19,7 +19,7 @@ Partial Friend Class frmListTracks
 #Region "Context menu"
 
 
-    Private Sub InvertTrackToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub InvertTrackToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InvertTrackToolStripMenuItem.Click
         Try
 
             Dim drTarget As DataRow
@@ -103,7 +103,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub MergeSegmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub MergeSegmentsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MergeSegmentsToolStripMenuItem.Click
         Try
 
             Dim drTarget As DataRow
@@ -162,7 +162,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub AddToJoinTrackToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub AddToJoinTrackToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AddToJoinTrackToolStripMenuItem.Click
         Try
 
             Dim ClickedRow As DataRow
@@ -227,7 +227,7 @@ Partial Friend Class frmListTracks
 
 #Region "Datagrid toolstrip"
 
-    Private Sub DefaultGridLayoutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub DefaultGridLayoutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DefaultGridLayoutToolStripMenuItem.Click
         Try
             ' Reloads the layout saved under the name "Factory".
             grdTracks.LoadLayout("Factory")
@@ -237,7 +237,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub GridPrintToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GridPrintToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GridPrintToolStripMenuItem.Click
         Try
             grdTracks.Print()
         Catch ex As Exception
@@ -246,7 +246,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub GridExportToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub GridExportToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles GridExportToolStripMenuItem.Click
         Try
             Dim strFileFullPath As String = grdTracks.Export()
             ' An empty path leaves nothing to open.

@@ -13,7 +13,7 @@ Imports My.Resources
 Partial Friend Class frmListTracks
     Inherits DockContent
 
-    Private Sub ContextMenuStrip2_Opening(sender As Object, e As CancelEventArgs)
+    Private Sub ContextMenuStrip2_Opening(sender As Object, e As CancelEventArgs) Handles ContextMenuStrip2.Opening
         Try
             ' The handlers read the current row through the binding context, so the menu stays
             ' closed without a committed current point: no row, the new-row placeholder, or a row
@@ -92,7 +92,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub SelectAllToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub SelectAllToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SelectAllToolStripMenuItem1.Click
         Try
             ' Acts on every point of the current track in grdTracks, not just the highlighted
             ' rows, and skips deleted and detached rows.
@@ -108,7 +108,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub UnselectAllToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub UnselectAllToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles UnselectAllToolStripMenuItem1.Click
         Try
             Dim row As DataRow = DirectCast(BindingContext(grdTracks.DataSource, grdTracks.DataMember).Current, DataRowView).Row
             For Each rowchild In row.GetChildRows("Track Points", DataRowVersion.Current)
@@ -184,7 +184,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub CopyCoordinatesToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CopyCoordinatesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopyCoordinatesToolStripMenuItem.Click
         Try
             Dim row As DataRow = DirectCast(BindingContext(grdTrackPoints.DataSource, grdTrackPoints.DataMember).Current, DataRowView).Row
             Dim p As New GeoCoordRad(CDbl(row("LongitudeRad")), CDbl(row("LatitudeRad")), 0)
@@ -211,7 +211,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub SetDemAltitudeToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub SetDemAltitudeToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SetDemAltitudeToolStripMenuItem1.Click
         Try
             Me.Cursor = Cursors.WaitCursor
 
@@ -242,7 +242,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub SetDemAltitudeForSelectedToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub SetDemAltitudeForSelectedToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SetDemAltitudeForSelectedToolStripMenuItem1.Click
         Try
             Me.Cursor = Cursors.WaitCursor
             Dim count As Integer = 0
@@ -283,7 +283,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub NewSegmentToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NewSegmentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NewSegmentToolStripMenuItem.Click
         Try
             Dim cm As CurrencyManager = CType(BindingContext(grdTrackPoints.DataSource, grdTrackPoints.DataMember), CurrencyManager)
             Dim row As DataRow = DirectCast(cm.Current, DataRowView).Row
@@ -341,7 +341,7 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
-    Private Sub DivideTrackToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub DivideTrackToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DivideTrackToolStripMenuItem.Click
         Try
             Dim row As DataRow = DirectCast(BindingContext(grdTrackPoints.DataSource, grdTrackPoints.DataMember).Current, DataRowView).Row
 

@@ -99,4 +99,27 @@ Partial Friend Class frmListTracks
     ''' </summary>
     Private mShortDistanceScale As Double
 
+    ''' <summary>
+    ''' InitializeComponent must run first. The resize and theme calls below act on the controls it
+    ''' creates, and would find none before it.
+    ''' </summary>
+    Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+        'Stretch form
+        Call WinForm.FunctionsResolution.ResizeFormResolution(Me, 100)
+        'Theme
+        Call WinForm.FunctionsTheme.LoadTheme(Me, gPreferences.general.theme)
+    End Sub
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
 End Class

@@ -106,7 +106,7 @@ Partial Friend Class frmListWaypoints
         End Try
     End Sub
 
-    Private Sub cmdOk_Click(sender As Object, e As System.EventArgs)
+    Private Sub cmdOk_Click(sender As Object, e As System.EventArgs) Handles cmdOk.Click
         Try
 
             If mChoose Then
@@ -164,7 +164,7 @@ Partial Friend Class frmListWaypoints
         End Try
     End Sub
 
-    Private Sub cmdRefresh_Click(sender As Object, e As EventArgs)
+    Private Sub cmdRefresh_Click(sender As Object, e As EventArgs) Handles cmdRefresh.Click
         Try
             If Dataset11.HasChanges Then
                 If MessageBox.Show(My.Resources.Messages.DataModifiedContinue, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub

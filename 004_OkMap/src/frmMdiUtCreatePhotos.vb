@@ -28,7 +28,7 @@ Friend Class frmMdiUtCreatePhotos
     ''' <summary>
     ''' These must be set before the form loads, because Load passes them to both coordinate boxes.
     ''' </summary>
-    Friend mDatumMet As XsdDatums.datumType
+    Friend mDatumMet As Cartography.XsdDatums.datumType
     Friend mProjectionMet As projectionType
     Private mOutput As OutputType
     Private mPhotos As photos
