@@ -57,7 +57,7 @@ Partial Class frmListProjectionPresets
         Me.GridPrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GridExportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProjectionPresetsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.Dataset11 = New Cartography.Dataset1()
+        Me.Dataset11 = New Dataset1()
         Me.cboColumn2 = New System.Windows.Forms.ComboBox()
         Me.txtFilter2 = New System.Windows.Forms.TextBox()
         Me.cboColumn1 = New System.Windows.Forms.ComboBox()
@@ -394,7 +394,7 @@ Partial Class frmListProjectionPresets
 
     End Sub
     Friend WithEvents grpBottom As System.Windows.Forms.GroupBox
-    Friend WithEvents Dataset11 As Cartography.Dataset1
+    Friend WithEvents Dataset11 As Dataset1
     Friend WithEvents ProjectionPresetsBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents cmdClose As System.Windows.Forms.Button
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
