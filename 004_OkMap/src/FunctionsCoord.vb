@@ -3,7 +3,9 @@ Imports Cartography.FunctionsCoord
 Imports Cartography.XsdGpx
 Imports WinForm
 
-Module FunctionsCoord
+' The coordinate box's context menu handlers. The module has a name of its own: under the name
+' FunctionsCoord the files reach Cartography.FunctionsCoord (GeoCoordRad, GetCoordString...).
+Module FunctionsCoordMenu
 
 
   ''' <summary>Opens contextual menu for definition and conversion of the coordinate</summary>

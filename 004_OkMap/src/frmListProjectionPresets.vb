@@ -24,7 +24,7 @@ Friend Class frmListProjectionPresets
         ' Add any initialization after the InitializeComponent() call.
         Call FunctionsResolution.ResizeFormResolution(Me, 100)
         ' Runs after InitializeComponent because it works on controls that must already exist.
-        Call FunctionsTheme.LoadTheme(Me, Cartography.App.gPreferences.general.theme)
+        Call FunctionsTheme.LoadTheme(Me, App.gPreferences.general.theme)
 
     End Sub
     ''' <summary>

@@ -107,12 +107,12 @@ Public Class frmMapAlmanac
             '----------------------------------------------------
             ' Evento apertura ContextMenuStrip
             '-----------------------------------------------------
-            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
+            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
 
             '----------------------------------------------------
             ' Evento click voce dal menu
             '-----------------------------------------------------
-            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
 
             ' Coordinates supplied by the caller take precedence over the home location. The
             ' caller's values are already in radians, while the home preferences are in degrees.

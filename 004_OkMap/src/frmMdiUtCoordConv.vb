@@ -102,8 +102,8 @@ Friend Class frmMdiUtCoordConv
 
                 .DatumStd = App.gStdDatum
 
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
 
             End With
 
@@ -135,8 +135,8 @@ Friend Class frmMdiUtCoordConv
 
                 .DatumStd = App.gStdDatum
 
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
 
             End With
 

@@ -78,8 +78,8 @@ Friend Class frmMdiUtDistAzimuth
 
                 ' The handlers are shared module procedures and are attached in Load, so they do
                 ' not appear in the designer.
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             End With
 
             With Me.cntCoordinateTo
@@ -107,8 +107,8 @@ Friend Class frmMdiUtDistAzimuth
 
                 .DatumStd = App.gStdDatum
 
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             End With
 
 

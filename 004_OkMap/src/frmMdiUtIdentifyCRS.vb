@@ -63,8 +63,8 @@ Friend Class frmMdiUtIdentifyCRS
 
             ' These handlers are attached once per load. Attaching them again would make every
             ' event fire twice.
-            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
 
             'Preferencias
             ProjectionPresetsFoundBindingSource.Sort = cSortProjectionPresetsFound

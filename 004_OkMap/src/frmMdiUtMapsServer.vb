@@ -136,8 +136,8 @@ Public Class frmMdiUtMapsServer
             cntCoordinate1.DatumStd = App.gStdDatum
 
             ' Imposta proprieta default del controllo
-            AddHandler cntCoordinate1.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler cntCoordinate1.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntCoordinate1.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            AddHandler cntCoordinate1.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             ' --- Punto Riferimento principale ----------------------------------------------------------------------------
 
             ' Imposta proprieta' controllo elaborazioni coordinate
@@ -175,8 +175,8 @@ Public Class frmMdiUtMapsServer
             cntCoordinate2.DatumStd = App.gStdDatum
 
             ' Imposta proprieta default del controllo
-            AddHandler cntCoordinate2.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler cntCoordinate2.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntCoordinate2.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            AddHandler cntCoordinate2.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             ' --- Punto Riferimento principale ----------------------------------------------------------------------------
 
             ' Imposta Maximum per mappe lineari
