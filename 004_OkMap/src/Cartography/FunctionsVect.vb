@@ -1,8 +1,8 @@
 Imports System.IO
 Imports System.Text
+Imports Cartography
 
-Namespace Cartography
-Partial Module FunctionsVect
+Module FunctionsVectFiles
 
 #Region "ShpReaders"
     ''' <summary>
@@ -414,7 +414,7 @@ Partial Module FunctionsVect
                     Case ShapeType.MultiPatch
                         ' MultiPatch stops the whole load; no theme is added for the file.
                         Throw New Exception(My.Resources.Messages.NotSuppShpType)
-                    Case ShapeType.Null
+                    Case ShapeType.NullShape
                         ' Null records hold no geometry but still use a .dbf row, so the labels of
                         ' the records after them stay lined up.
                         contRows += 1
@@ -1001,8 +1001,8 @@ Partial Module FunctionsVect
             'save Points
             If vectConverted.themeCollection(T).pointsCollection.Count > 0 Then
                 'open streams writer for shp, shx and dbf files streams
-                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Points) & App.cExtShp, FileMode.Create, FileAccess.Write)
-                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Points) & App.cExtShx, FileMode.Create, FileAccess.Write)
+                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Point) & App.cExtShp, FileMode.Create, FileAccess.Write)
+                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Point) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
                 sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
@@ -1106,14 +1106,14 @@ Partial Module FunctionsVect
                 fsShp.Close() : fsShx.Close()
 
                 'save dbf
-                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Points)
+                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Point)
                 FunctionsDbf.SaveDbfFromDatatable(destinFile & App.cExtDbf, dtReadDBF)
 
                 'save prj
                 Try
                     ' The exported coordinates are the map's projected ones, so the .prj always
                     ' describes a Cartesian system in the map's datum and projection preset.
-                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Cartesian, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
+                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
                 Catch ex As Exception
                     ' Restores the default cursor before the error leaves this method. Files
                     ' already written for earlier themes and geometry kinds stay on disk.
@@ -1125,8 +1125,8 @@ Partial Module FunctionsVect
             'save multipoints
             If vectConverted.themeCollection(T).multiPointsCollection.Count > 0 Then
                 'open streams writer for shp, shx and dbf files streams
-                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.MultiPoints) & App.cExtShp, FileMode.Create, FileAccess.Write)
-                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.MultiPoints) & App.cExtShx, FileMode.Create, FileAccess.Write)
+                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Multipoint) & App.cExtShp, FileMode.Create, FileAccess.Write)
+                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Multipoint) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
                 sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
@@ -1242,12 +1242,12 @@ Partial Module FunctionsVect
                 fsShp.Close() : fsShx.Close()
 
                 'save dbf
-                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.MultiPoints)
+                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Multipoint)
                 FunctionsDbf.SaveDbfFromDatatable(destinFile & App.cExtDbf, dtReadDBF)
 
                 'save prj
                 Try
-                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Cartesian, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
+                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
                 Catch ex As Exception
                     Windows.Forms.Cursor.Current = Cursors.Default
                     Throw New Exception(My.Resources.Messages.FileErrSavingWkt.Replace("{0}", destinFile & cExtPrj) & ": " & ex.Message)
@@ -1257,8 +1257,8 @@ Partial Module FunctionsVect
             'save polyline
             If vectConverted.themeCollection(T).polyLinesCollection.Count > 0 Then
                 'open streams writer for shp, shx and dbf files streams
-                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.PolyLines) & App.cExtShp, FileMode.Create, FileAccess.Write)
-                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.PolyLines) & App.cExtShx, FileMode.Create, FileAccess.Write)
+                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polyline) & App.cExtShp, FileMode.Create, FileAccess.Write)
+                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polyline) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
                 sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
@@ -1405,12 +1405,12 @@ Partial Module FunctionsVect
                 fsShp.Close() : fsShx.Close()
 
                 'save dbf
-                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.PolyLines)
+                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polyline)
                 FunctionsDbf.SaveDbfFromDatatable(destinFile & App.cExtDbf, dtReadDBF)
 
                 'save prj
                 Try
-                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Cartesian, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
+                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
                 Catch ex As Exception
                     Windows.Forms.Cursor.Current = Cursors.Default
                     Throw New Exception(My.Resources.Messages.FileErrSavingWkt.Replace("{0}", destinFile & cExtPrj) & ": " & ex.Message)
@@ -1420,8 +1420,8 @@ Partial Module FunctionsVect
             'save polygon
             If vectConverted.themeCollection(T).polygonsCollection.Count > 0 Then
                 'open streams writer for shp, shx and dbf files streams
-                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygons) & App.cExtShp, FileMode.Create, FileAccess.Write)
-                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygons) & App.cExtShx, FileMode.Create, FileAccess.Write)
+                fsShp = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygon) & App.cExtShp, FileMode.Create, FileAccess.Write)
+                fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygon) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
                 sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
@@ -1563,12 +1563,12 @@ Partial Module FunctionsVect
                 fsShp.Close() : fsShx.Close()
 
                 'save dbf
-                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygons)
+                Dim destinFile As String = App.DirSlash(dirShp) & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygon)
                 FunctionsDbf.SaveDbfFromDatatable(destinFile & App.cExtDbf, dtReadDBF)
 
                 'save prj
                 Try
-                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Cartesian, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
+                    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, destinFile & cExtPrj, lWktType)
                 Catch ex As Exception
                     Windows.Forms.Cursor.Current = Cursors.Default
                     Throw New Exception(My.Resources.Messages.FileErrSavingWkt.Replace("{0}", destinFile & cExtPrj) & ": " & ex.Message)
@@ -1840,10 +1840,10 @@ Partial Module FunctionsVect
     ''' </summary>
     Private Function ConvertCoordinatesToRad(ByVal x As Double, ByVal y As Double, ByVal lCoordSystem As FunctionsWkt.CoordSystemType, ByVal datumOut As XsdDatums.datumType, ByVal datumInp As XsdDatums.datumType, ByVal projectionPresetInp As XsdMap.projectionPresetType) As FunctionsCoord.GeoCoordRad
         Select Case lCoordSystem
-            Case CoordSystemType.Geographic
+            Case FunctionsWkt.CoordSystemType.Geographic
                 'From degrees longitude-latitude to Rad lon-lat 
                 Return ConvDatum(New FunctionsCoord.GeoCoordRad(DegToRad(x), DegToRad(y), 0), datumInp, datumOut)
-            Case CoordSystemType.Cartesian
+            Case FunctionsWkt.CoordSystemType.Projected
                 Dim geoPoint As FunctionsCoord.GeoCoordRad = New FunctionsCoord.CartMeters(x, y, 0).ProjectionInverse(datumInp, projectionPresetInp.projection)
                 If IsNothing(geoPoint) Then
                     'Verify an projection error
@@ -1866,7 +1866,7 @@ Partial Module FunctionsVect
         Select Case lCoordSystem
             ' x is longitude and y is latitude, in degrees, matching the GeoCoordRad(lon, lat)
             ' order used for OSM nodes.
-            Case CoordSystemType.Geographic
+            Case FunctionsWkt.CoordSystemType.Geographic
                 'From latitude -longitude to Metric
                 Dim datumGeoRad As FunctionsCoord.GeoCoordRad = ConvDatum(New FunctionsCoord.GeoCoordRad(DegToRad(x), DegToRad(y), 0), datumInp, datumOut)
                 If IsNothing(datumGeoRad) Then
@@ -1879,7 +1879,7 @@ Partial Module FunctionsVect
                         Return lMetric
                     End If
                 End If
-            Case CoordSystemType.Cartesian 'From Metric-Metric to metric
+            Case FunctionsWkt.CoordSystemType.Projected 'From Metric-Metric to metric
                 Dim lMetric As New FunctionsCoord.CartMeters(x, y, 0)
                 ' When datum and projection match, the input is returned unchanged. It is still
                 ' inverse-projected so that points outside the projection's valid range are
@@ -1922,4 +1922,3 @@ Partial Module FunctionsVect
 #End Region
 
 End Module
-End Namespace

@@ -1,4 +1,3 @@
-Namespace OkMap
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMapOpenStreetMapWpt
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
@@ -45,7 +44,7 @@ Partial Class frmMapOpenStreetMapWpt
         Me.GridPrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.GridExportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenStreetMapFeaturesBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.Dataset11 = New OkMap.Dataset1()
+        Me.Dataset11 = New Dataset1()
         Me.cboColumn2 = New System.Windows.Forms.ComboBox()
         Me.txtFilter2 = New System.Windows.Forms.TextBox()
         Me.cboColumn1 = New System.Windows.Forms.ComboBox()
@@ -294,7 +293,7 @@ Partial Class frmMapOpenStreetMapWpt
     End Sub
 
     Friend WithEvents grpBottom As System.Windows.Forms.GroupBox
-    Friend WithEvents Dataset11 As OkMap.Dataset1
+    Friend WithEvents Dataset11 As Dataset1
     Friend WithEvents OpenStreetMapFeaturesBindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents cmdDownload As System.Windows.Forms.Button
     Friend WithEvents cmdClose As System.Windows.Forms.Button
@@ -327,4 +326,3 @@ Partial Class frmMapOpenStreetMapWpt
     Friend WithEvents lblHelp As System.Windows.Forms.LinkLabel
     Friend WithEvents grdOpenStreetMapFeatures As WinForm.DataGridViewPlus
 End Class
-End Namespace

@@ -5,7 +5,6 @@ Imports Cartography
 Imports System.ComponentModel
 Imports System.IO
 
-Namespace OkMap
 ''' <summary>
 ''' Docked window that lists map feature types, lets the user filter and check up to
 ''' cMaxNumSelectedFeatures of them, and adds matching nodes inside the map bounds as waypoints to
@@ -22,7 +21,7 @@ Friend Class frmMapOpenStreetMapWpt
     ''' </summary>
     Friend mMap As Cartography.XsdMap.map
     Private mOpenStreetMapFeatures As XsdOpenStreetMapFeatures.openStreetMapFeatures
-    Private mHttpClient As HttpClient.HttpClient
+    Private mHttpClient As HttpClient
     Private mDownload As Boolean = False
     Private mCurrentNode As String = ""
 
@@ -985,4 +984,3 @@ Friend Class frmMapOpenStreetMapWpt
 #End Region
 
 End Class
-End Namespace
