@@ -1,5 +1,6 @@
 Imports Cartography
 Imports Cartography.FunctionsCoord
+Imports System.IO
 Imports Xunit
 
 ' Map management jobs: sweep track and cell grid over an area, routing answer, vector themes to
@@ -37,6 +38,60 @@ Public Class ManagementTests
     Assert.Equal(50.0, cells(4).CoveragePercent, 3)
     gen.MinimumCellCoveragePercent = 60
     Assert.Equal(8, gen.Generate().Cells.Count)
+  End Sub
+
+  ' WGS 84 in the program's datum list, metres and degrees in its unit list, and a UTM zone 32 preset.
+  Private Shared Function Utm32Map() As XsdMap.map
+    Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .name = "WGS 84", .idUnit = 9001, .rMajor = 6378137,
+      .invFlattening = 298.257223563, .flattening = 1 / 298.257223563}
+    wgs84.rMinor = wgs84.rMajor * (1 - wgs84.flattening)
+    wgs84.eccentricity = Math.Sqrt(wgs84.flattening * (2 - wgs84.flattening))
+    wgs84.eccentricitySec = wgs84.eccentricity / Math.Sqrt(1 - wgs84.eccentricity ^ 2)
+    Cartography.App.gDatums = New XsdDatums.datums
+    Cartography.App.gDatums.datumCollection.Add(wgs84)
+    Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .name = "metre", .type = "length", .scale = 1}
+    Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
+    Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
+    Cartography.App.gConversionUnits.conversionUnitCollection.Add(New XsdConversionUnits.conversionUnitType With {.idUnit = 9102, .type = "angle", .scale = Math.PI / 180})
+    Cartography.App.gProjections = New XsdProjections.projections
+    Cartography.App.gProjections.projectionCollection.Add(New XsdProjections.projectionType With {.idProjection = 9807, .wktProjection = "Transverse_Mercator"})
+    Dim map As New XsdMap.map
+    map.datum = New XsdMap.datumType With {.idDatum = 6326, .name = "WGS 84"}
+    map.projectionPreset = New XsdMap.projectionPresetType With {.name = "UTM 32N", .projection = New XsdMap.projectionType With {
+      .idProjection = 9807, .name = "Transverse Mercator", .idUnit = 9001, .centerLon = 9, .centerLat = 0, .scaleX = 0.9996D, .scaleY = 0.9996D, .falseEasting = 500000}}
+    map.vect = New XsdMap.vectType
+    Return map
+  End Function
+
+  <Fact>
+  Public Sub Shapefile_ThemeExportedAndImportedBack()
+    Dim map As XsdMap.map = Utm32Map()
+    Dim theme As XsdMap.themeType = FunctionsVect.SetThemeDefault("Peaks")
+    theme.pointsCollection.Add(New XsdMap.pointType With {.x = 512345.5D, .y = 5012345.25D, .label = "North"})
+    theme.pointsCollection.Add(New XsdMap.pointType With {.x = 498000D, .y = 4990000D, .label = "South"})
+    map.vect.themeCollection.Add(theme)
+    Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+    Directory.CreateDirectory(dir)
+    Try
+      FunctionsVectFiles.SaveMapToShp(map, dir, "")
+      Dim shp As String = Path.Combine(dir, FunctionsVect.GetThemeFilename("Peaks", 0, FunctionsVect.OkMapShapeType.Point) & ".shp")
+      Assert.True(File.Exists(Path.ChangeExtension(shp, ".prj")))
+      Dim back As XsdMap.map = Utm32Map()
+      Dim field As FunctionsVect.FieldAttribMapType = FunctionsVect.SetShapeFieldMapDefault()
+      field.labelField = "NAME"
+      Dim head As FunctionsVect.ShpHeaderType = FunctionsVectFiles.AddShpToMap(back, FunctionsWkt.CoordSystemType.Projected, Cartography.App.gDatums.datumCollection(0),
+        back.projectionPreset, FunctionsVect.SetThemeDefault("Imported"), field, shp, Path.Combine(dir, "temp"))
+      Assert.Equal(FunctionsVect.ShapeType.Point, head.shapeType)
+      Assert.Equal(498000.0, head.xMin, 6)
+      Assert.Equal(5012345.25, head.yMax, 6)
+      Dim pts As XsdMap.pointTypeCollection = back.vect.themeCollection(0).pointsCollection
+      Assert.Equal(2, pts.Count)
+      Assert.Equal("North", pts(0).label)
+      Assert.Equal(512345.5D, pts(0).x)
+      Assert.Equal(4990000D, pts(1).y)
+    Finally
+      Directory.Delete(dir, True)
+    End Try
   End Sub
 
 End Class
