@@ -1,3 +1,4 @@
+Imports System.Drawing.Drawing2D
 Imports Cartography.FunctionsCoord
 
 ' Members of frmMap that its pieces use and no file holds, written from their callers.
@@ -41,5 +42,142 @@ Partial Public Class frmMap
             Cursor = Cursors.Default
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A waypoint waiting to be drawn: the waypoint, where it sits in the GPX files, its screen
+    ''' point, marker bitmap and rectangle, and its cluster (-1 for none) with the cluster's counts.
+    ''' </summary>
+    Private Class DrawWaypoint
+        Public wpt As Cartography.XsdGpx.wptType
+        Public iFil As Integer
+        Public iWpt As Integer
+        Public pnt As Point
+        Public bmp As Bitmap
+        Public bmpRect As Rectangle
+        Public cluster As Integer = -1
+        Public nWpt As Integer
+        Public nWptSel As Integer
+
+        Public Sub New(ByVal lWpt As Cartography.XsdGpx.wptType, ByVal lIFil As Integer, ByVal lIWpt As Integer, ByVal lPnt As Point, ByVal lBmp As Bitmap, ByVal lBmpRect As Rectangle)
+            wpt = lWpt : iFil = lIFil : iWpt = lIWpt : pnt = lPnt : bmp = lBmp : bmpRect = lBmpRect
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' A photo waiting to be drawn, with the same members as DrawWaypoint.
+    ''' </summary>
+    Private Class DrawPhoto
+        Public pho As Cartography.XsdPhotos.photoType
+        Public iFil As Integer
+        Public iPho As Integer
+        Public pnt As Point
+        Public bmp As Bitmap
+        Public bmpRect As Rectangle
+        Public cluster As Integer = -1
+        Public nPho As Integer
+        Public nPhoSel As Integer
+
+        Public Sub New(ByVal lPho As Cartography.XsdPhotos.photoType, ByVal lIFil As Integer, ByVal lIPho As Integer, ByVal lPnt As Point, ByVal lBmp As Bitmap, ByVal lBmpRect As Rectangle)
+            pho = lPho : iFil = lIFil : iPho = lIPho : pnt = lPnt : bmp = lBmp : bmpRect = lBmpRect
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Map meters to a point of picImage: a vector map through its scale, shift and scroll, any
+    ''' other map (raster, web) through its georeference, zoom and scroll.
+    ''' </summary>
+    Private Function LDistToPix(ByVal lPointDist As CartMeters) As Point
+        If mVisualization = App.eVisType.VectorialMap Then
+            Return Cartography.Functions.DistToPix(mScaleFact, mVectShift, mVectMapScrollPix, lPointDist)
+        Else
+            Return Cartography.Functions.DistToPix(mZoomFact, lPointDist, picImage.ScrollPosition, mMap)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' A point of picImage to map meters, the inverse of LDistToPix.
+    ''' </summary>
+    Private Function LPixToDist(ByVal lPointPix As Point) As CartMeters
+        If mVisualization = App.eVisType.VectorialMap Then
+            Return Cartography.Functions.PixToDist(mScaleFact, mVectShift, mVectMapScrollPix, lPointPix)
+        Else
+            Return Cartography.Functions.PixToDist(mZoomFact, lPointPix, picImage.ScrollPosition, mMap)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Keeps a scroll position inside a map of lMapSizePix pixels: no less than 0 and no more than
+    ''' the part of the map that does not fit in picImage.
+    ''' </summary>
+    Private Function MapScrollBounds(ByVal lScroll As Point, ByVal lMapSizePix As Size) As Point
+        Dim lMaxX As Integer = Math.Max(0, lMapSizePix.Width - picImage.Width)
+        Dim lMaxY As Integer = Math.Max(0, lMapSizePix.Height - picImage.Height)
+        Return New Point(Math.Min(Math.Max(lScroll.X, 0), lMaxX), Math.Min(Math.Max(lScroll.Y, 0), lMaxY))
+    End Function
+
+    ''' <summary>
+    ''' Sets the extent of the map in projected meters from its geographic bounds (corners and
+    ''' middles of the sides): mVectMinMaxXY, mVectMapSize and mVectShift, the shift that puts the
+    ''' north-west corner at pixel (0, 0).
+    ''' </summary>
+    Private Sub VectMapSize()
+        Dim lBounds = mMap.metadata.bounds
+        Dim lLons() As Double = {lBounds.minlon, (lBounds.minlon + lBounds.maxlon) / 2, lBounds.maxlon}
+        Dim lLats() As Double = {lBounds.minlat, (lBounds.minlat + lBounds.maxlat) / 2, lBounds.maxlat}
+        Dim lMinMax As New App.MinMaxXYType With {.minX = Double.MaxValue, .minY = Double.MaxValue, .maxX = Double.MinValue, .maxY = Double.MinValue}
+        For Each lLon As Double In lLons
+            For Each lLat As Double In lLats
+                Dim lMeters As CartMeters = New GeoCoordRad(Cartography.Functions.DegToRad(lLon), Cartography.Functions.DegToRad(lLat), 0).ProjectionForward(mMapDatum, mMap.projectionPreset.projection)
+                If lMeters Is Nothing Then Continue For
+                lMinMax.minX = Math.Min(lMinMax.minX, lMeters.X)
+                lMinMax.maxX = Math.Max(lMinMax.maxX, lMeters.X)
+                lMinMax.minY = Math.Min(lMinMax.minY, lMeters.Y)
+                lMinMax.maxY = Math.Max(lMinMax.maxY, lMeters.Y)
+            Next
+        Next
+        mVectMinMaxXY = lMinMax
+        mVectMapSize = New CartMeters(lMinMax.maxX - lMinMax.minX, lMinMax.maxY - lMinMax.minY, 0)
+        mVectShift = New CartMeters(-lMinMax.minX, lMinMax.maxY, 0)
+    End Sub
+
+    ''' <summary>
+    ''' Records an object drawn on the map, with the screen area where the pointer finds it.
+    ''' </summary>
+    Private Sub AddAnnotation(ByVal lType As AnnotationType, ByVal lIndexF As Integer, ByVal lIndex1 As Integer, ByVal lIndex2 As Integer,
+                              ByVal lIndex3 As Integer, ByVal lIndex4 As Integer, ByVal lName As String, ByVal lTooltip As String,
+                              ByVal lFileOrLink As String, ByVal lClosed As Boolean, ByVal lArea As GraphicsPath, ByVal lCluster As String,
+                              ByVal lNumObj As Integer, ByVal lNumObjSel As Integer)
+        If mAnnotations Is Nothing Then mAnnotations = New List(Of Annotation)
+        If mAnnotations.Count >= cMaxAnnotations Then Exit Sub
+        mAnnotations.Add(New Annotation With {.type = lType, .indexF = lIndexF, .index1 = lIndex1, .index2 = lIndex2, .index3 = lIndex3,
+                                              .index4 = lIndex4, .name = lName, .tooltip = lTooltip, .fileOrLink = lFileOrLink,
+                                              .closed = lClosed, .area = lArea, .cluster = lCluster, .numObj = lNumObj, .numObjSel = lNumObjSel})
+    End Sub
+
+    ''' <summary>
+    ''' Forgets the recorded objects of one type, before that layer is drawn again.
+    ''' </summary>
+    Private Sub DeleteAnnotations(ByVal lType As AnnotationType)
+        If mAnnotations Is Nothing Then Exit Sub
+        mAnnotations.RemoveAll(Function(a) a.type = lType)
+    End Sub
+
+    ''' <summary>
+    ''' The recorded objects under a point of picImage, the last drawn (topmost) first, at most
+    ''' lMax of them. A closed area is hit inside; any other along its outline.
+    ''' </summary>
+    Private Function GetAnnotationsCurrent(ByVal lX As Integer, ByVal lY As Integer, ByVal lMax As Integer) As List(Of Annotation)
+        Dim lFound As New List(Of Annotation)
+        If mAnnotations Is Nothing Then Return lFound
+        Using lPen As New Pen(Color.Black, cPenWidthMouse)
+            For i As Integer = mAnnotations.Count - 1 To 0 Step -1
+                If lFound.Count >= lMax Then Exit For
+                Dim lArea As GraphicsPath = mAnnotations(i).area
+                If lArea Is Nothing OrElse lArea.PointCount = 0 Then Continue For
+                If If(mAnnotations(i).closed, lArea.IsVisible(lX, lY), lArea.IsOutlineVisible(lX, lY, lPen)) Then lFound.Add(mAnnotations(i))
+            Next
+        End Using
+        Return lFound
+    End Function
 
 End Class

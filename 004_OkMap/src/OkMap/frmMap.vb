@@ -294,7 +294,7 @@ Next1:
 
                     ' Every waypoint, clustered or not, gets an annotation whose hit area is its
                     ' marker rectangle. Clustered ones carry the cluster tag and counts.
-                    AddAnnotation(AnnotationType.pushpin, .iFil, .iWpt, -1, -1, -1, txtName, txtComment, txtLink, True, grpPath, If(.cluster = -1, "", cClusterWpt), .nWpt, .nWptSel)
+                    AddAnnotation(AnnotationType.waypoint, .iFil, .iWpt, -1, -1, -1, txtName, txtComment, txtLink, True, grpPath, If(.cluster = -1, "", cClusterWpt), .nWpt, .nWptSel)
 
                     If .cluster <> -1 Then
 
