@@ -180,4 +180,39 @@ Partial Public Class frmMap
         Return lFound
     End Function
 
+    ''' <summary>
+    ''' Moves the view by lDx, lDy pixels of picImage: a web map moves its centre, a vector or
+    ''' raster map its scroll position, kept inside the map. Callers redraw.
+    ''' </summary>
+    Private Sub MapMove(ByVal lDx As Integer, ByVal lDy As Integer)
+        Select Case mVisualization
+            Case App.eVisType.WebMap
+                mWebMapClon += lDx * mWebMapScaleFactX
+                mWebMapClat -= lDy * mWebMapScaleFactY
+            Case App.eVisType.VectorialMap
+                mVectMapScrollPix = MapScrollBounds(New Point(mVectMapScrollPix.X + lDx, mVectMapScrollPix.Y + lDy), mVectMapSizePix)
+            Case Else
+                picImage.ScrollPosition = MapScrollBounds(New Point(picImage.ScrollPosition.X + lDx, picImage.ScrollPosition.Y + lDy), mRastMapSizePix)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' Brings a place to the middle of the view; lFromGpxDatum tells that it is in the GPX datum
+    ''' rather than the map's. Callers redraw.
+    ''' </summary>
+    Private Sub CenterMap(ByVal lGeoCoordRad As GeoCoordRad, ByVal lFromGpxDatum As Boolean)
+        If lGeoCoordRad Is Nothing OrElse mMap Is Nothing Then Exit Sub
+        Dim lCoord As GeoCoordRad = If(lFromGpxDatum, Cartography.Functions.ConvDatum(lGeoCoordRad, App.gGpxDatum, mMapDatum), lGeoCoordRad)
+        If mVisualization = App.eVisType.WebMap Then
+            mWebMapClon = Cartography.Functions.RadToDeg(lCoord.Longitude)
+            mWebMapClat = Cartography.Functions.RadToDeg(lCoord.Latitude)
+            WebMapCenterZoom(mWebMapClon, mWebMapClat, mWebMapZoom)
+            Exit Sub
+        End If
+        Dim lMeters As CartMeters = lCoord.ProjectionForward(mMapDatum, mMap.projectionPreset.projection)
+        If lMeters Is Nothing Then Exit Sub
+        Dim lPix As Point = LDistToPix(lMeters)
+        MapMove(lPix.X - picImage.Width \ 2, lPix.Y - picImage.Height \ 2)
+    End Sub
+
 End Class
