@@ -46,7 +46,7 @@ Partial Public Class frmMap
                             ' The For bound is computed once, so this guard leaves the loop if the
                             ' list has become shorter than that bound, instead of indexing past
                             ' its end. An unset selected value counts as not selected.
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
                                 With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt)
                                     ' The delta is added first and the sum is then clamped, so
                                     ' repeated moves stop at the limit. Example: a shift of -80
@@ -75,7 +75,7 @@ Partial Public Class frmMap
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
                         For Rte = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1
                             If Rte > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpxOkmap.extensions).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpxOkmap.extensions).rteoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
                                 With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte)
                                     .extensions.rteoptions.textShiftX += plngDeltaX
                                     If .extensions.rteoptions.textShiftX < -100 Then .extensions.rteoptions.textShiftX = -100
@@ -99,7 +99,7 @@ Partial Public Class frmMap
                             ' come from wptoptions, not from the route's rteoptions.
                             For RtePt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
                                 If RtePt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) Then
+                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
                                     With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
@@ -121,7 +121,7 @@ Partial Public Class frmMap
                         For Trk = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1
                             If Trk > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
                             ' Tracks keep their selection and offsets in trkoptions.
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpxOkmap.extensions).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpxOkmap.extensions).trkoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
                                 With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk)
                                     .extensions.trkoptions.textShiftX += plngDeltaX
                                     If .extensions.trkoptions.textShiftX < -100 Then .extensions.trkoptions.textShiftX = -100
@@ -143,7 +143,7 @@ Partial Public Class frmMap
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
                         For Wpt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1
                             If Wpt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
                                     With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
@@ -158,7 +158,7 @@ Partial Public Class frmMap
                         Next
                         For Rte = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1
                             If Rte > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpxOkmap.extensions).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpxOkmap.extensions).rteoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
                                 With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte)
                                     .extensions.rteoptions.textShiftX += plngDeltaX
                                     If .extensions.rteoptions.textShiftX < -100 Then .extensions.rteoptions.textShiftX = -100
@@ -175,7 +175,7 @@ Partial Public Class frmMap
                             ' route therefore does not move its points' labels.
                             For RtePt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
                                 If RtePt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpxOkmap.extensions).wptoptions.selected) Then
+                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
                                     With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
@@ -192,7 +192,7 @@ Partial Public Class frmMap
 
                         For Trk = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1
                             If Trk > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpxOkmap.extensions).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpxOkmap.extensions).trkoptions.selected) Then
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
                                     With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk)
                                         .extensions.trkoptions.textShiftX += plngDeltaX
                                         If .extensions.trkoptions.textShiftX < -100 Then .extensions.trkoptions.textShiftX = -100

@@ -347,11 +347,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gToponyms.toponymFileCollection.Count - 1
 
-                For j As Integer = CType(gToponyms.toponymFileCollection(i).toponyms, toponymsType).toponymCollection.Count - 1 To 0 Step -1
+                For j As Integer = CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(gToponyms.toponymFileCollection(i).toponyms, toponymsType).toponymCollection(j).selected) Then
-                        If CType(gToponyms.toponymFileCollection(i).toponyms, toponymsType).toponymCollection(j).selected Then
-                            CType(gToponyms.toponymFileCollection(i).toponyms, toponymsType).toponymCollection.RemoveAt(j)
+                    If Not IsNothing(CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected) Then
+                        If CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected Then
+                            CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.RemoveAt(j)
                             ' Only files that actually lost a place name are marked as changed.
                             gToponyms.toponymFileCollection(i).flModTop = True
                         End If
@@ -393,11 +393,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gPhotos.photoFileCollection.Count - 1
 
-                For j As Integer = CType(gPhotos.photoFileCollection(i).photos, photosType).photoCollection.Count - 1 To 0 Step -1
+                For j As Integer = CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(gPhotos.photoFileCollection(i).photos, photosType).photoCollection(j).selected) Then
-                        If CType(gPhotos.photoFileCollection(i).photos, photosType).photoCollection(j).selected Then
-                            CType(gPhotos.photoFileCollection(i).photos, photosType).photoCollection.RemoveAt(j)
+                    If Not IsNothing(CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).selected) Then
+                        If CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).selected Then
+                            CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.RemoveAt(j)
                             gPhotos.photoFileCollection(i).flModPho = True
                         End If
                     End If
