@@ -136,7 +136,7 @@ Partial Public Class frmMap
         Catch ex As Exception
             ' Any exception ends drawing of the rest of this layer for this pass and is reported
             ' through ErrorMessage.
-            Call New ErrorMessage(ex)
+            Call New ErrorMessage(ex).ShowMessage()
         End Try
     End Sub
 
@@ -200,7 +200,7 @@ Partial Public Class frmMap
                 End If
             Next
         Catch ex As Exception
-            Call New ErrorMessage(ex)
+            Call New ErrorMessage(ex).ShowMessage()
         End Try
     End Sub
 
@@ -315,7 +315,7 @@ Partial Public Class frmMap
             Next
 
         Catch ex As Exception
-            Call New ErrorMessage(ex)
+            Call New ErrorMessage(ex).ShowMessage()
         End Try
     End Sub
 

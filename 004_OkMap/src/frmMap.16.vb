@@ -129,7 +129,7 @@ Partial Public Class frmMap
       End If
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub
@@ -207,7 +207,7 @@ Partial Public Class frmMap
       Next
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub
@@ -301,7 +301,7 @@ Partial Public Class frmMap
 
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub

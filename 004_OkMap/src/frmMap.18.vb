@@ -352,7 +352,7 @@ Partial Public Class frmMap
         Catch ex As Exception
             ' Any exception ends the drawing of all remaining files and routes. What has already
             ' been drawn stays on the map.
-            Call New WinForm.ErrorMessage(ex)
+            Call New WinForm.ErrorMessage(ex).ShowMessage()
         End Try
 
     End Sub

@@ -177,16 +177,16 @@ Partial Public Class frmMap
 
                     ' The activity starts as hiking, is overridden by the preference and then by
                     ' the track. Unrecognised strings keep the value set before them.
-                    Dim activ As FunctionsStats.Activity = Activity.FootHiking
+                    Dim activ As FunctionsStats.Activity = Activity.Trekking
                     Select Case App.gPreferences.statistic.activity
-                        Case "bike" : activ = Activity.Biking
-                        Case "car" : activ = Activity.Driving
+                        Case "bike" : activ = Activity.Bike
+                        Case "car" : activ = Activity.Car
                     End Select
 
                     If (trk.extensions.trkoptions.activity IsNot Nothing) Then
                         Select Case trk.extensions.trkoptions.activity
-                            Case "bike" : activ = Activity.Biking
-                            Case "car" : activ = Activity.Driving
+                            Case "bike" : activ = Activity.Bike
+                            Case "car" : activ = Activity.Car
                         End Select
                     End If
 

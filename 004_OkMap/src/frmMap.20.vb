@@ -476,8 +476,8 @@ Partial Public Class frmMap
             Dim basWidth As Single = basPix / 10
             ' Ten equal cells; odd ones are filled, so the bar alternates empty and filled.
             For i As Integer = 0 To 9
-                gra.DrawRectangle(penSca, picImage.Width - 50 - basPix + (i * basWidth), picImage.Height - 30, basWidth, baseHeight)
-                If i Mod 2 = 1 Then gra.FillRectangle(bruSca, picImage.Width - 50 - basPix + (i * basWidth), picImage.Height - 30, basWidth, baseHeight)
+                gra.DrawRectangle(penSca, CSng(picImage.Width - 50 - basPix + (i * basWidth)), picImage.Height - 30, basWidth, baseHeight)
+                If i Mod 2 = 1 Then gra.FillRectangle(bruSca, CSng(picImage.Width - 50 - basPix + (i * basWidth)), picImage.Height - 30, basWidth, baseHeight)
             Next
 
         Catch ex As Exception

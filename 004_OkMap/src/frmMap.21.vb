@@ -41,7 +41,7 @@ Partial Public Class frmMap
 
             ' affichage position actuelle
 
-            If gNavigation.active = ActiveType.None Then
+            If gNavigation.active = ActiveType.NoActive Then
                 Exit Sub
             End If
 
@@ -92,7 +92,7 @@ Partial Public Class frmMap
                 Dim widthPixels As Single = CSng(Math.Max(1.0, CDbl(gPreferences.track.proxCircle.widthMeters) / Math.Max(0.01, mScaleFact)))
                 Using brush As HatchBrush = New Drawing2D.HatchBrush(hatch,
                                                                      RgbToColor(gPreferences.track.proxCircle.fill.color),
-                                                                     Color.Transparent)
+                                                                     System.Drawing.Color.Transparent)
                     Using pen As Pen = New Pen(brush, widthPixels)
                         gra.FillEllipse(brush, New RectangleF(pointMap.X - widthPixels / 2, pointMap.Y - widthPixels / 2, widthPixels, widthPixels))
                     End Using

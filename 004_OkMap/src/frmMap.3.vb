@@ -732,8 +732,8 @@ Partial Public Class frmMap
           mNewPie.point.y = coordMeters.Y
           ' The pie angles are kept in radians, converted from the degree values in the
           ' preferences.
-          mNewPie.startAngle = App.gPreferences.vectorial.pie.startAngleDeg.DegToRad()
-          mNewPie.totAngle = App.gPreferences.vectorial.pie.totAngleDeg.DegToRad()
+          mNewPie.startAngle = DegToRad(App.gPreferences.vectorial.pie.startAngleDeg)
+          mNewPie.totAngle = DegToRad(App.gPreferences.vectorial.pie.totAngleDeg)
           mNewPie.ray = App.gPreferences.vectorial.pie.ray
           mNewPie.circles = App.gPreferences.vectorial.pie.circles
           mNewPie.parts = App.gPreferences.vectorial.pie.parts

@@ -2,6 +2,7 @@ Imports System.Drawing.Drawing2D
 Imports System.Web
 Imports System.Xml.Serialization
 Imports System.Runtime.Serialization.Formatters.Binary
+Imports WinForm
 Imports Cartography
 Imports Cartography.Astronomy
 Imports Cartography.Calendar

@@ -215,4 +215,19 @@ Partial Public Class frmMap
         MapMove(lPix.X - picImage.Width \ 2, lPix.Y - picImage.Height \ 2)
     End Sub
 
+    ''' <summary>
+    ''' A vector theme in drawing order: DrawVct sorts these by orderKey and draws the themes in
+    ''' that order.
+    ''' </summary>
+    Private Class listThemeType
+        Implements IComparable(Of listThemeType)
+        Public desc As String
+        Public orderKey As Integer
+        Public index As Integer
+
+        Public Function CompareTo(ByVal other As listThemeType) As Integer Implements IComparable(Of listThemeType).CompareTo
+            Return orderKey.CompareTo(other.orderKey)
+        End Function
+    End Class
+
 End Class

@@ -1,5 +1,6 @@
 Option Strict Off
 Option Explicit On
+Imports Cartography
 Imports System.Data.SQLite
 Imports WeifenLuo.WinFormsUI.Docking
 Imports System.Math
