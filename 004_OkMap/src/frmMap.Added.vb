@@ -230,4 +230,355 @@ Partial Public Class frmMap
         End Function
     End Class
 
+    ''' <summary>
+    ''' The colour of picImage where no map is: the back colour the theme gave it, which
+    ''' PictureBoxPlus paints around the image.
+    ''' </summary>
+    Private Function GetMapOutsideColor(ByVal lTheme As String) As Color
+        Return picImage.BackColor
+    End Function
+
+
+#Region "Context menu: modify the selected objects, select all"
+
+    ''' <summary>
+    ''' Opens the dialog that changes all selected waypoints, or route points, at once, as
+    ''' cmnSelModifyPli_Click does for vector shapes.
+    ''' </summary>
+    Private Sub ShowAttribSelWaypoint(ByVal lSelModifyObj As App.SelModifyObjType)
+        If Not IsNothing(frmAttribSelWaypoint) Then frmAttribSelWaypoint.Close()
+        frmAttribSelWaypoint = New frmAttribSelWaypoint
+        AddHandler frmAttribSelWaypoint.cmdSelectPosBitmap.Click, AddressOf frmAttribSelWaypointCmdSelectPosBitmap
+        AddHandler frmAttribSelWaypoint.cmdResetPosBitmap.Click, AddressOf frmAttribSelWaypointCmdResetPosBitmap
+        AddHandler frmAttribSelWaypoint.cmdSelectFont.Click, AddressOf frmAttribSelWaypointCmdSelectFont
+        AddHandler frmAttribSelWaypoint.cmdResetFont.Click, AddressOf frmAttribSelWaypointCmdResetFont
+        AddHandler frmAttribSelWaypoint.cmdSym.Click, AddressOf frmAttribSelWaypointCmdSym
+        AddHandler frmAttribSelWaypoint.cmdSelectProxCircleColor.Click, AddressOf frmAttribSelWaypointCmdSelectProxCircleColor
+        AddHandler frmAttribSelWaypoint.cmdResetProxCircleColor.Click, AddressOf frmAttribSelWaypointCmdResetProxCircleColor
+        AddHandler frmAttribSelWaypoint.cmdOk.Click, AddressOf frmAttribSelWaypointCmdOk
+        AddHandler frmAttribSelWaypoint.cmdCancel.Click, AddressOf frmAttribSelWaypointCmdCancel
+        AddHandler frmAttribSelWaypoint.cmdApply.Click, AddressOf frmAttribSelWaypointCmdApply
+        mSelModifyObj = lSelModifyObj
+        AddOwnedForm(frmAttribSelWaypoint)
+        frmAttribSelWaypoint.ShowDialog()
+        picImage.Focus()
+    End Sub
+
+    Private Sub cmnSelModifyWpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyWpt.Click
+        Try
+            ShowAttribSelWaypoint(App.SelModifyObjType.waypoint)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub cmnSelModifyRteWpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyRteWpt.Click
+        Try
+            ShowAttribSelWaypoint(App.SelModifyObjType.routewaypoint)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub cmnSelModifyRte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyRte.Click
+        Try
+            If Not IsNothing(frmAttribSelRoute) Then frmAttribSelRoute.Close()
+            frmAttribSelRoute = New frmAttribSelRoute
+            AddHandler frmAttribSelRoute.Load, AddressOf frmAttribSelRoute_Load
+            AddHandler frmAttribSelRoute.cmdSelectColor.Click, AddressOf frmAttribSelRouteCmdSelectColor
+            AddHandler frmAttribSelRoute.cmdSelectFont.Click, AddressOf frmAttribSelRouteCmdSelectFont
+            AddHandler frmAttribSelRoute.cmdResetColor.Click, AddressOf frmAttribSelRouteCmdResetColor
+            AddHandler frmAttribSelRoute.cmdResetFont.Click, AddressOf frmAttribSelRouteCmdResetFont
+            AddHandler frmAttribSelRoute.cmdOk.Click, AddressOf frmAttribSelRouteCmdOk
+            AddHandler frmAttribSelRoute.cmdCancel.Click, AddressOf frmAttribSelRouteCmdCancel
+            AddHandler frmAttribSelRoute.cmdApply.Click, AddressOf frmAttribSelRouteCmdApply
+            AddOwnedForm(frmAttribSelRoute)
+            frmAttribSelRoute.ShowDialog()
+            picImage.Focus()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub cmnSelModifyTrk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyTrk.Click
+        Try
+            If Not IsNothing(frmAttribSelTrack) Then frmAttribSelTrack.Close()
+            frmAttribSelTrack = New frmAttribSelTrack
+            AddHandler frmAttribSelTrack.Load, AddressOf frmAttribSelTrack_Load
+            AddHandler frmAttribSelTrack.cmdSelectColor.Click, AddressOf frmAttribSelTrackCmdSelectColor
+            AddHandler frmAttribSelTrack.cmdResetColor.Click, AddressOf frmAttribSelTrackCmdResetColor
+            AddHandler frmAttribSelTrack.cmdSelectEndPosBitmap.Click, AddressOf frmAttribSelTrackCmdSelectEndPosBitmap
+            AddHandler frmAttribSelTrack.cmdResetEndPosBitmap.Click, AddressOf frmAttribSelTrackCmdResetEndPosBitmap
+            AddHandler frmAttribSelTrack.cmdSelectProxCircleColor.Click, AddressOf frmAttribSelTrackCmdSelectProxCircleColor
+            AddHandler frmAttribSelTrack.cmdResetProxCircleColor.Click, AddressOf frmAttribSelTrackCmdResetProxCircleColor
+            AddHandler frmAttribSelTrack.cmdSelectBandColor.Click, AddressOf frmAttribSelTrackCmdSelectBandColor
+            AddHandler frmAttribSelTrack.cmdResetBandColor.Click, AddressOf frmAttribSelTrackCmdResetBandColor
+            AddHandler frmAttribSelTrack.cmdSelectBearingColor.Click, AddressOf frmAttribSelTrackCmdSelectBearingColor
+            AddHandler frmAttribSelTrack.cmdResetBearingColor.Click, AddressOf frmAttribSelTrackCmdResetBearingColor
+            AddHandler frmAttribSelTrack.cmdSelectFont.Click, AddressOf frmAttribSelTrackCmdSelectFont
+            AddHandler frmAttribSelTrack.cmdResetFont.Click, AddressOf frmAttribSelTrackCmdResetFont
+            AddHandler frmAttribSelTrack.cmdOk.Click, AddressOf frmAttribSelTrackCmdOk
+            AddHandler frmAttribSelTrack.cmdCancel.Click, AddressOf frmAttribSelTrackCmdCancel
+            AddHandler frmAttribSelTrack.cmdApply.Click, AddressOf frmAttribSelTrackCmdApply
+            AddOwnedForm(frmAttribSelTrack)
+            frmAttribSelTrack.ShowDialog()
+            picImage.Focus()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub cmnSelModifyTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyTop.Click
+        Try
+            If Not IsNothing(frmAttribSelToponym) Then frmAttribSelToponym.Close()
+            frmAttribSelToponym = New frmAttribSelToponym
+            AddHandler frmAttribSelToponym.Load, AddressOf frmAttribSelToponym_Load
+            AddHandler frmAttribSelToponym.cmdOk.Click, AddressOf frmAttribSelToponymCmdOk
+            AddHandler frmAttribSelToponym.cmdCancel.Click, AddressOf frmAttribSelToponymCmdCancel
+            AddHandler frmAttribSelToponym.cmdApply.Click, AddressOf frmAttribSelToponymCmdApply
+            AddOwnedForm(frmAttribSelToponym)
+            frmAttribSelToponym.ShowDialog()
+            picImage.Focus()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub cmnSelModifyPho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyPho.Click
+        Try
+            If Not IsNothing(frmAttribSelPhoto) Then frmAttribSelPhoto.Close()
+            frmAttribSelPhoto = New frmAttribSelPhoto
+            AddHandler frmAttribSelPhoto.Load, AddressOf frmAttribSelPhoto_Load
+            AddHandler frmAttribSelPhoto.cmdOk.Click, AddressOf frmAttribSelPhotoCmdOk
+            AddHandler frmAttribSelPhoto.cmdCancel.Click, AddressOf frmAttribSelPhotoCmdCancel
+            AddHandler frmAttribSelPhoto.cmdApply.Click, AddressOf frmAttribSelPhotoCmdApply
+            AddOwnedForm(frmAttribSelPhoto)
+            frmAttribSelPhoto.ShowDialog()
+            picImage.Focus()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Points and multipoints share the vector shape dialog of cmnSelModifyPli_Click.
+    ''' </summary>
+    Private Sub cmnSelModifyPnt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelModifyPnt.Click, cmnSelModifyMpnt.Click
+        Try
+            If Not IsNothing(frmAttribSelVectShape) Then frmAttribSelVectShape.Close()
+            frmAttribSelVectShape = New frmAttribSelVectShape
+            AddHandler frmAttribSelVectShape.cmdOk.Click, AddressOf frmAttribSelVectShapeCmdOk
+            AddHandler frmAttribSelVectShape.cmdCancel.Click, AddressOf frmAttribSelVectShapeCmdCancel
+            AddHandler frmAttribSelVectShape.cmdApply.Click, AddressOf frmAttribSelVectShapeCmdApply
+            mSelModifyObj = If(sender Is cmnSelModifyMpnt, App.SelModifyObjType.multipoint, App.SelModifyObjType.point)
+            AddOwnedForm(frmAttribSelVectShape)
+            frmAttribSelVectShape.ShowDialog()
+            picImage.Focus()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Selects every object of every kind; the selection flags come back as the layers to redraw.
+    ''' </summary>
+    Private Sub cmnAllSelectAll_Click(sender As Object, e As EventArgs) Handles cmnAllSelectAll.Click
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            Dim lSelected = ObjSelectAll(True)
+            DrawLayers(Me.picImage, lSelected.Item1, lSelected.Item2, lSelected.Item3, lSelected.Item4, lSelected.Item5, False, False)
+            frmMdi.SetMenuMdi(True)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Selects every vector object (points, multipoints, lines, polygons and pies of all themes), as
+    ''' the single-kind entries above it do one kind at a time.
+    ''' </summary>
+    Private Sub cmnAllSelectVct_Click(sender As Object, e As EventArgs) Handles cmnAllSelectVct.Click
+        Try
+            Me.Cursor = Cursors.WaitCursor
+            For Each lTheme In CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection
+                For Each lItem In lTheme.pointsCollection : lItem.selected = True : Next
+                For Each lItem In lTheme.multiPointsCollection : lItem.selected = True : Next
+                For Each lItem In lTheme.polyLinesCollection : lItem.selected = True : Next
+                For Each lItem In lTheme.polygonsCollection : lItem.selected = True : Next
+                For Each lItem In lTheme.piesCollection : lItem.selected = True : Next
+            Next
+            DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
+            frmMdi.SetMenuMdi(True)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Dialog for the selected waypoints"
+
+    ' The buttons of frmAttribSelWaypoint do what those of frmAttribWaypoint do (frmMap.36.vb),
+    ' on the dialog that changes all selected waypoints; Ok and Apply go through AcceptSelWaypoint.
+
+    Private Sub frmAttribSelWaypointCmdSelectPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            With frmAttribSelWaypoint
+                .OpenFileDialog1.Title = ""
+                .OpenFileDialog1.FileName = ""
+                If Not IsNothing(.ToolTip1.GetToolTip(.picPosBitmap)) AndAlso .ToolTip1.GetToolTip(.picPosBitmap) <> "" Then
+                    .OpenFileDialog1.InitialDirectory = App.FileDir(.ToolTip1.GetToolTip(.picPosBitmap), App.FileDir(My.Application.Info.DirectoryPath, "") & "\data\symbols\")
+                Else
+                    .OpenFileDialog1.InitialDirectory = App.FileDir(My.Application.Info.DirectoryPath, "") & "\data\symbols\"
+                End If
+                .OpenFileDialog1.Filter = "Supported Images (*.bmp, *.gif, *.jpg, *.png, *.tif, *.tiff, *.wmf, *.emf)|*.bmp;*.gif;*.jpg;*.png;*.tif;*.tiff;*.wmf;*.emf"
+                .OpenFileDialog1.DefaultExt = App.cExtBmp.Substring(1)
+                .OpenFileDialog1.CheckPathExists = True
+                .OpenFileDialog1.CheckFileExists = True
+                .OpenFileDialog1.Multiselect = False
+                .OpenFileDialog1.ValidateNames = True
+                .OpenFileDialog1.AddExtension = True
+                If .OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                Me.Refresh()
+                .ToolTip1.SetToolTip(.picPosBitmap, .OpenFileDialog1.FileName)
+                Dim bmpFile As New Bitmap(.OpenFileDialog1.FileName)
+                bmpFile.MakeTransparent()
+                .picPosBitmap.Image = bmpFile
+            End With
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdResetPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            frmAttribSelWaypoint.ToolTip1.SetToolTip(frmAttribSelWaypoint.picPosBitmap, Nothing)
+            frmAttribSelWaypoint.picPosBitmap.Image = Nothing
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdSelectFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            With frmAttribSelWaypoint
+                .FontDialog1.ShowColor = True
+                .FontDialog1.FontMustExist = True
+                .FontDialog1.Color = .lblFont.ForeColor
+                .FontDialog1.Font = .lblFont.Font
+                If .FontDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                    If .FontDialog1.Font.Underline Or .FontDialog1.Font.Strikeout Then
+                        Cursor = Cursors.Default
+                        MessageBox.Show(My.Resources.Messages.FontNoUnderlineStrikeout, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+                    .lblFont.Text = "Abc123"
+                    .lblFont.ForeColor = .FontDialog1.Color
+                    .lblFont.Font = .FontDialog1.Font
+                    .lblFont.Visible = True
+                End If
+            End With
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            frmAttribSelWaypoint.lblFont.Text = ""
+            frmAttribSelWaypoint.lblFont.Visible = False
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdSym(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Dim frmListSymbol As New frmListSymbol
+            frmListSymbol.mSymbolDesc = frmAttribSelWaypoint.txtSym.Text
+            frmListSymbol.ShowDialog()
+            If frmListSymbol.mSymbolDesc <> "" Then frmAttribSelWaypoint.txtSym.Text = frmListSymbol.mSymbolDesc
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdSelectProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            With frmAttribSelWaypoint
+                .ColorDialog1.Color = .lblProxCircleColor.BackColor
+                .ColorDialog1.CustomColors = App.GetCustomColors
+                If .ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
+                    .lblProxCircleColor.BackColor = .ColorDialog1.Color
+                    .lblProxCircleColor.Visible = True
+                End If
+                App.SaveCustomColors(.ColorDialog1.CustomColors)
+            End With
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            frmAttribSelWaypoint.lblProxCircleColor.Visible = False
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdOk(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If AcceptSelWaypoint() Then frmAttribSelWaypoint.Close()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        Finally
+            DrawLayers(picImage, False, False, False, False, True, False, False)
+            frmMdi.RefreshFileManager()
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdCancel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            frmAttribSelWaypoint.Close()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribSelWaypointCmdApply(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            AcceptSelWaypoint()
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        Finally
+            DrawLayers(picImage, False, False, False, False, True, False, False)
+            frmMdi.RefreshFileManager()
+        End Try
+    End Sub
+
+#End Region
+
 End Class
