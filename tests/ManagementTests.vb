@@ -40,6 +40,30 @@ Public Class ManagementTests
     Assert.Equal(8, gen.Generate().Cells.Count)
   End Sub
 
+  <Fact>
+  Public Sub Routing_AnswerDecodedIntoRoutePoints()
+    ' The routing stand-in answers on the port of the library's RoutingUrl setting (this machine).
+    Dim server As New RoutingServer
+    server.Start(8766)
+    Try
+      Dim pts As New List(Of FunctionsGeo.AutoroutingCoordinate) From {
+        New FunctionsGeo.AutoroutingCoordinate(9.19, 45.46), New FunctionsGeo.AutoroutingCoordinate(9.2, 45.47), New FunctionsGeo.AutoroutingCoordinate(9.22, 45.465)}
+      Dim result As Object = FunctionsGeo.Autorouting(pts, "foot-walking", "key")
+      Dim route As FunctionsGeo.AutoroutingOutput = Assert.IsType(Of FunctionsGeo.AutoroutingOutput)(result)
+      Assert.Equal("foot-walking", route.metadata.query.profile)
+      Assert.Equal(2, route.routes(0).segments.Count)
+      Dim decoded As List(Of Tuple(Of Double, Double)) = FunctionsGeo.DecodePolyline(route.routes(0).geometry)
+      Assert.Equal(3, decoded.Count)
+      For i As Integer = 0 To 2
+        Assert.Equal(pts(i).Latitude, decoded(i).Item1, 5)
+        Assert.Equal(pts(i).Longitude, decoded(i).Item2, 5)
+      Next
+      Assert.Equal(2, route.routes(0).segments(1).steps(0).way_points(1))
+    Finally
+      server.Stop()
+    End Try
+  End Sub
+
   ' WGS 84 in the program's datum list, metres and degrees in its unit list, and a UTM zone 32 preset.
   Private Shared Function Utm32Map() As XsdMap.map
     Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .name = "WGS 84", .idUnit = 9001, .rMajor = 6378137,
