@@ -559,7 +559,7 @@ Friend Class frmMapOpenStreetMapWpt
             ' minlat and minlon come before maxlat and maxlon. With key "amenity", value
             ' "pharmacy" and a 2 minute timeout this becomes
             ' [timeout:120];node[amenity=pharmacy](minlat,minlon,maxlat,maxlon);out;
-            lUrl = "http://overpass-api.de/api/interpreter?data=[timeout:{timeout}];node[{filter}]({minlat},{minlon},{maxlat},{maxlon});out;"
+            lUrl = My.Settings.OverpassUrl & "?data=[timeout:{timeout}];node[{filter}]({minlat},{minlon},{maxlat},{maxlon});out;"
             lUrl = lUrl.Replace("{timeout}", (timeoutMin * 60).ToString)
             lUrl = lUrl.Replace("{filter}", key & "=" & value)
             ' Bounds are formatted with the US culture so the decimal separator is always a dot;
