@@ -6,6 +6,7 @@ Imports Cartography.Functions
 Imports Cartography.FunctionsCoord
 Imports Cartography.FunctionsProjection
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdMap
 Imports Cartography.XsdWpts
 Imports Cartography.XsdTrkseg
@@ -16,6 +17,7 @@ Imports Cartography.XsdAreas
 Imports Cartography.XsdCoordActive
 Imports Cartography.XsdGpxExtensions
 Imports pointType = Cartography.XsdWpts.wptType
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits DockContent

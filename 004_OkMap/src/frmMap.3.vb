@@ -19,7 +19,6 @@ Imports Newtonsoft.Json
 Imports OziExplorer
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
-Imports AppPub = Cartography.AppPub
 
 Partial Public Class frmMap
 
@@ -27,7 +26,7 @@ Partial Public Class frmMap
 
 #Region " eventi Map"
 
-  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs)
+  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs) Handles picImage.MouseDown
 
     ' The Finally block passes these flags to DrawLayers on every exit path, including each Exit
     ' Sub. A branch that leaves a flag False does not redraw that layer.
@@ -1060,7 +1059,7 @@ Partial Public Class frmMap
             ' that sample is added, so each stored point carries the visibility of the next sample
             ' along the line. The final sample keeps NotApplicable until a later click measures
             ' past it.
-            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.VisibleTrue, VisibleType.VisibleFalse)
+            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.Visible, VisibleType.NotVisible)
 
             Dim dpnt As New DistPoint
             dpnt.Point = c
