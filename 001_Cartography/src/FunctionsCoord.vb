@@ -161,6 +161,21 @@ Public Module FunctionsCoord
       Return New GeoCoordBNG(GridLetter(l1) & GridLetter(l2), CInt(Floor(cart.X)) Mod 100000, CInt(Floor(cart.Y)) Mod 100000, Height)
     End Function
 
+    ''' <summary>
+    ''' Projected length (projection unit) per ground metre at this point (referred to datum), along the
+    ''' map's X axis turned by orientation (radians, counter-clockwise) and across it, measured over a
+    ''' short step; Nothing when the point cannot be projected.
+    ''' </summary>
+    Public Function ComputeLocalProjectionScale(ByVal datum As XsdDatums.datumType, ByVal projection As XsdMap.projectionType, ByVal orientation As Double) As ProjectionScale
+      Const cStep As Double = 10
+      Dim cart As CartMeters = ProjectionForward(datum, projection)
+      If IsNothing(cart) Then Return Nothing
+      Dim alongX As GeoCoordRad = New CartMeters(cart.X + cStep * Cos(orientation), cart.Y + cStep * Sin(orientation), 0).ProjectionInverse(datum, projection)
+      Dim alongY As GeoCoordRad = New CartMeters(cart.X - cStep * Sin(orientation), cart.Y + cStep * Cos(orientation), 0).ProjectionInverse(datum, projection)
+      If IsNothing(alongX) OrElse IsNothing(alongY) Then Return Nothing
+      Return New ProjectionScale With {.ProjectedScaleX = cStep / OrthodromicDistance(Me, alongX, datum), .ProjectedScaleY = cStep / OrthodromicDistance(Me, alongY, datum)}
+    End Function
+
     ''' <summary>Irish Grid reference of a WGS84 point; Nothing outside the grid.</summary>
     Public Function ToGeoCoordIG() As GeoCoordIG
       Dim datum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, Coordinate.cIdDatumIG)

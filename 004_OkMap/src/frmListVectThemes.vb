@@ -585,7 +585,7 @@ Friend Class frmListVectThemes
                 lblMapBackColor.Visible = False
             Else
                 lblMapBackColor.Visible = True
-                lblMapBackColor.BackColor = Functions.RgbToColor(mMap.vect.backColor)
+                lblMapBackColor.BackColor = Cartography.Functions.RgbToColor(mMap.vect.backColor)
             End If
 
             'Carica dati
@@ -608,23 +608,23 @@ Friend Class frmListVectThemes
                 If mMap.vect.themeCollection(i).pmtPixDrawLabelSpecified Then row.Item("MtPixDrawLabel") = mMap.vect.themeCollection(i).mtPixDrawLabel
                 row.Item("ShapeVis") = mMap.vect.themeCollection(i).shapevis
                 row.Item("LabelVis") = mMap.vect.themeCollection(i).labelvis
-                If Not IsNothing(mMap.vect.themeCollection(i).line.color) Then row.Item("Color") = Functions.RgbToColor(mMap.vect.themeCollection(i).line.color).ToArgb()
+                If Not IsNothing(mMap.vect.themeCollection(i).line.color) Then row.Item("Color") = Cartography.Functions.RgbToColor(mMap.vect.themeCollection(i).line.color).ToArgb()
                 If mMap.vect.themeCollection(i).line.pwidthSpecified Then row.Item("LWidth") = mMap.vect.themeCollection(i).line.width
                 If Not IsNothing(mMap.vect.themeCollection(i).line.pattern) Then row.Item("LPattern") = mMap.vect.themeCollection(i).line.pattern
-                If Not IsNothing(mMap.vect.themeCollection(i).fill.color) Then row.Item("FColor") = Functions.RgbToColor(mMap.vect.themeCollection(i).fill.color).ToArgb()
+                If Not IsNothing(mMap.vect.themeCollection(i).fill.color) Then row.Item("FColor") = Cartography.Functions.RgbToColor(mMap.vect.themeCollection(i).fill.color).ToArgb()
                 If mMap.vect.themeCollection(i).fill.popacitySpecified Then row.Item("FOpacity") = mMap.vect.themeCollection(i).fill.opacity
                 If Not IsNothing(mMap.vect.themeCollection(i).text.font) Then
                     ' A font is loaded only when its size is positive. Otherwise the font columns
                     ' stay DBNull and the sample cell shows nothing.
                     If mMap.vect.themeCollection(i).text.font.size > 0 Then
-                        Dim tempFont As Font = Functions.GpxStyleToFont(mMap.vect.themeCollection(i).text.font)
+                        Dim tempFont As Font = Cartography.Functions.GpxStyleToFont(mMap.vect.themeCollection(i).text.font)
                         row.Item("FontFamily") = tempFont.FontFamily.Name
                         row.Item("FontSize") = tempFont.Size
                         row.Item("FontBold") = tempFont.Bold
                         row.Item("FontItalic") = tempFont.Italic
                     End If
                 End If
-                If Not IsNothing(mMap.vect.themeCollection(i).text.color) Then row.Item("FontColor") = Functions.RgbToColor(mMap.vect.themeCollection(i).text.color).ToArgb()
+                If Not IsNothing(mMap.vect.themeCollection(i).text.color) Then row.Item("FontColor") = Cartography.Functions.RgbToColor(mMap.vect.themeCollection(i).text.color).ToArgb()
                 If mMap.vect.themeCollection(i).ptextShiftXSpecified Then row.Item("TextShiftX") = mMap.vect.themeCollection(i).textShiftX
                 If mMap.vect.themeCollection(i).ptextShiftYSpecified Then row.Item("TextShiftY") = mMap.vect.themeCollection(i).textShiftY
                 If mMap.vect.themeCollection(i).ptextRotationSpecified Then row.Item("TextRotation") = mMap.vect.themeCollection(i).textRotation
@@ -689,7 +689,7 @@ Friend Class frmListVectThemes
             If lblMapBackColor.Visible = False Then
                 mMap.vect.backColor = Nothing
             Else
-                mMap.vect.backColor = Functions.ColorToRgb(lblMapBackColor.BackColor)
+                mMap.vect.backColor = Cartography.Functions.ColorToRgb(lblMapBackColor.BackColor)
             End If
             'Salva modifiche temi
             For Each row As DataRow In Dataset11.Themes.Rows
@@ -712,7 +712,7 @@ Friend Class frmListVectThemes
                             ' A value is written only when the cell is neither DBNull nor empty.
                             ' Otherwise the field stays unset on the new theme.
                             If CStr(row.Item("Color")) <> "" Then
-                                newTheme.line.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("Color"))))
+                                newTheme.line.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("Color"))))
                             End If
                         End If
                         If Not IsDBNull(row.Item("LWidth")) Then
@@ -727,7 +727,7 @@ Friend Class frmListVectThemes
                         End If
                         If Not IsDBNull(row.Item("FColor")) Then
                             If CStr(row.Item("FColor")) <> "" Then
-                                newTheme.fill.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FColor"))))
+                                newTheme.fill.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FColor"))))
                             End If
                         End If
                         If Not IsDBNull(row.Item("FOpacity")) Then
@@ -739,11 +739,11 @@ Friend Class frmListVectThemes
                             ' Size, bold and italic are read alongside the family. The font picker
                             ' and CaricaDati always fill these four columns together.
                             Dim newFont As New System.Drawing.Font(CStr(row.Item("FontFamily")), CSng(row.Item("FontSize")), CType(IIf(CBool(row.Item("FontBold")), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CBool(row.Item("FontItalic")), FontStyle.Italic, FontStyle.Regular), FontStyle))
-                            newTheme.text.font = Functions.FontToGpxStyle(newFont)
+                            newTheme.text.font = Cartography.Functions.FontToGpxStyle(newFont)
                         End If
                         If Not IsDBNull(row.Item("FontColor")) Then
                             If CStr(row.Item("FontColor")) <> "" Then
-                                newTheme.text.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FontColor"))))
+                                newTheme.text.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FontColor"))))
                             End If
                         End If
                         If Not IsDBNull(row.Item("TextShiftX")) Then
@@ -808,7 +808,7 @@ Friend Class frmListVectThemes
                         If IsDBNull(row.Item("Color")) OrElse CStr(row.Item("Color")) = "" Then
                             mMap.vect.themeCollection(index).line.color = Nothing
                         Else
-                            mMap.vect.themeCollection(index).line.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("Color"))))
+                            mMap.vect.themeCollection(index).line.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("Color"))))
                         End If
                         If IsDBNull(row.Item("LWidth")) OrElse CStr(row.Item("LWidth")) = "" Then
                             mMap.vect.themeCollection(index).line.width = 0
@@ -824,7 +824,7 @@ Friend Class frmListVectThemes
                         If IsDBNull(row.Item("FColor")) OrElse CStr(row.Item("FColor")) = "" Then
                             mMap.vect.themeCollection(index).fill.color = Nothing
                         Else
-                            mMap.vect.themeCollection(index).fill.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FColor"))))
+                            mMap.vect.themeCollection(index).fill.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FColor"))))
                         End If
                         If IsDBNull(row.Item("FOpacity")) OrElse CStr(row.Item("FOpacity")) = "" Then
                             mMap.vect.themeCollection(index).fill.opacity = 0
@@ -835,12 +835,12 @@ Friend Class frmListVectThemes
                         If IsDBNull(row.Item("FontFamily")) OrElse CStr(row.Item("FontFamily")) = "" Then
                             mMap.vect.themeCollection(index).text.font = Nothing
                         Else
-                            mMap.vect.themeCollection(index).text.font = Functions.FontToGpxStyle(New System.Drawing.Font(CStr(row.Item("FontFamily")), CSng(row.Item("FontSize")), CType(IIf(CBool(row.Item("FontBold")), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CBool(row.Item("FontItalic")), FontStyle.Italic, FontStyle.Regular), FontStyle)))
+                            mMap.vect.themeCollection(index).text.font = Cartography.Functions.FontToGpxStyle(New System.Drawing.Font(CStr(row.Item("FontFamily")), CSng(row.Item("FontSize")), CType(IIf(CBool(row.Item("FontBold")), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CBool(row.Item("FontItalic")), FontStyle.Italic, FontStyle.Regular), FontStyle)))
                         End If
                         If IsDBNull(row.Item("FontColor")) OrElse CStr(row.Item("FontColor")) = "" Then
                             mMap.vect.themeCollection(index).text.color = Nothing
                         Else
-                            mMap.vect.themeCollection(index).text.color = Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FontColor"))))
+                            mMap.vect.themeCollection(index).text.color = Cartography.Functions.ColorToRgb(System.Drawing.Color.FromArgb(CInt(row.Item("FontColor"))))
                         End If
                         If IsDBNull(row.Item("TextShiftX")) OrElse CStr(row.Item("TextShiftX")) = "" Then
                             mMap.vect.themeCollection(index).textShiftX = 0

@@ -84,10 +84,10 @@ Friend Class frmMapUtCreateContourLines
     Private Sub cmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreate.Click
         Try
             'coordinate minima e massime
-            Dim lCartTL As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlon)), Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlat)), 0)
-            Dim lCartTR As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlon)), Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlat)), 0)
-            Dim lCartBR As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlon)), Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlat)), 0)
-            Dim lCartBL As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlon)), Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlat)), 0)
+            Dim lCartTL As New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlon)), Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlat)), 0)
+            Dim lCartTR As New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlon)), Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlat)), 0)
+            Dim lCartBR As New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.maxlon)), Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlat)), 0)
+            Dim lCartBL As New FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlon)), Cartography.Functions.DegToRad(CDbl(mFrmMap.mMap.metadata.bounds.minlat)), 0)
 
             'coordinate minime e massime
             Dim lCoordTL As FunctionsCoord.CartMeters = lCartTL.ProjectionForward(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection)
@@ -160,7 +160,7 @@ Friend Class frmMapUtCreateContourLines
                     If mStop Then GoTo EndProcess
 
                     'elevazione ha la necesita di una coordinata geografica con datum wgs84
-                    Dim lCoordGeog As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(New FunctionsCoord.CartMeters(lY, lX, 0).ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
+                    Dim lCoordGeog As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(New FunctionsCoord.CartMeters(lY, lX, 0).ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
 
                     'quota dal dem
                     Dim lElevation As Short = FunctionsEle.GetElevation(lCoordGeog, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
@@ -208,10 +208,10 @@ Friend Class frmMapUtCreateContourLines
                     Dim lCoordBR2 As New FunctionsCoord.CartMeters(lY + lDelta, lX - lDelta, 0)
 
                     'elevazzione ha la necesita di una coordinata geografica con datum wgs84
-                    Dim lCartTL2 As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(lCoordTL2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
-                    Dim lCartTR2 As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(lCoordTR2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
-                    Dim lCartBL2 As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(lCoordBL2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
-                    Dim lCartBR2 As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(lCoordBR2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
+                    Dim lCartTL2 As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(lCoordTL2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
+                    Dim lCartTR2 As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(lCoordTR2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
+                    Dim lCartBL2 As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(lCoordBL2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
+                    Dim lCartBR2 As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(lCoordBR2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
 
                     'quota dal dem
                     Dim lElevationTL As Short = FunctionsEle.GetElevation(lCartTL2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
@@ -278,10 +278,10 @@ Friend Class frmMapUtCreateContourLines
                                     ' leaves the theme default.
                                     If (lElevation Mod CInt(cboMainContourLines.Text)) = 0 Then
                                         If cboMainContourLinesWidth.Text <> "" Then lThemeNew.line.width = CInt(cboMainContourLinesWidth.Text)
-                                        If lblMainContourLinesColor.BackColor <> Color.FromArgb(255, 255, 255, 255) Then lThemeNew.line.color = Functions.ColorToRgb(lblMainContourLinesColor.BackColor)
+                                        If lblMainContourLinesColor.BackColor <> Color.FromArgb(255, 255, 255, 255) Then lThemeNew.line.color = Cartography.Functions.ColorToRgb(lblMainContourLinesColor.BackColor)
                                     Else
                                         If cboContourLinesWidth.Text <> "" Then lThemeNew.line.width = CInt(cboContourLinesWidth.Text)
-                                        If lblContourLinesColor.BackColor <> Color.FromArgb(255, 255, 255, 255) Then lThemeNew.line.color = Functions.ColorToRgb(lblContourLinesColor.BackColor)
+                                        If lblContourLinesColor.BackColor <> Color.FromArgb(255, 255, 255, 255) Then lThemeNew.line.color = Cartography.Functions.ColorToRgb(lblContourLinesColor.BackColor)
                                     End If
                                     mFrmMap.mMap.vect.themeCollection.Add(lThemeNew)
                                     ' ArrayList.Add appends at the end, so the new theme's index

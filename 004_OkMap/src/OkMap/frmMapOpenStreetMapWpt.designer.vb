@@ -1,3 +1,4 @@
+Namespace OkMap
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmMapOpenStreetMapWpt
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
@@ -326,3 +327,4 @@ Partial Class frmMapOpenStreetMapWpt
     Friend WithEvents lblHelp As System.Windows.Forms.LinkLabel
     Friend WithEvents grdOpenStreetMapFeatures As WinForm.DataGridViewPlus
 End Class
+End Namespace

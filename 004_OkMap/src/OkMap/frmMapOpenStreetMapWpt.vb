@@ -5,6 +5,7 @@ Imports Cartography
 Imports System.ComponentModel
 Imports System.IO
 
+Namespace OkMap
 ''' <summary>
 ''' Docked window that lists map feature types, lets the user filter and check up to
 ''' cMaxNumSelectedFeatures of them, and adds matching nodes inside the map bounds as waypoints to
@@ -570,7 +571,7 @@ Friend Class frmMapOpenStreetMapWpt
             lUrl = lUrl.Replace("{maxlon}", mMap.metadata.bounds.maxlon.ToString(App.gAppUSCultureInfo))
 
             ' A new client is made for every feature, with the proxy settings in Preferences.
-            mHttpClient = New HttpClient.HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
+            mHttpClient = New HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
                     App.gPreferences.proxy.userName, App.gPreferences.proxy.password, 30000)
             ' The same minute value drives both limits: 2 minutes gives 120 seconds in the query
             ' and 120000 ms here, so the client does not give up before the server does.
@@ -581,7 +582,7 @@ Friend Class frmMapOpenStreetMapWpt
             lFileName = IO.Path.Combine(lPath, "osm.xml")
 
             Try
-                mHttpClient.GetPage(lUrl, lFileName, True)
+                mHttpClient.GetPageFile(lUrl, lFileName, True)
             Catch ex As Exception
                 ' A failed request stops the whole run, not only this feature; NumWpt for this and
                 ' every later feature stays empty.
@@ -634,9 +635,9 @@ Friend Class frmMapOpenStreetMapWpt
             Dim lLink As Cartography.XsdGpx.linkType
 
             For i = 0 To lOsm.nodeCollection.Count - 1
-                mCurrentNode = lOsm.nodeCollection(i).id
-                lLon = Decimal.Parse(lOsm.nodeCollection(i).lon, App.gAppUSCultureInfo)
-                lLat = Decimal.Parse(lOsm.nodeCollection(i).lat, App.gAppUSCultureInfo)
+                mCurrentNode = lOsm.nodeCollection(i).id.ToString
+                lLon = CDec(lOsm.nodeCollection(i).lon)
+                lLat = CDec(lOsm.nodeCollection(i).lat)
 
                 ' Nodes outside the map bounds are dropped; the test is inclusive, so a node
                 ' exactly on an edge is kept.
@@ -769,7 +770,7 @@ Friend Class frmMapOpenStreetMapWpt
             If lNum > 0 Then
                 FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
                 App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
-                App.UndoRedoMemoAction()
+                FunctionsGpx.UndoRedoMemoAction()
                 frmMdi.StatusBarGpx()
                 frmMdi.SetMenuMdi(True)
                 frmMdi.RefreshFileManager()
@@ -984,3 +985,4 @@ Friend Class frmMapOpenStreetMapWpt
 #End Region
 
 End Class
+End Namespace
