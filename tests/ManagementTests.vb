@@ -3,6 +3,10 @@ Imports Cartography.FunctionsCoord
 Imports System.IO
 Imports Xunit
 
+' Test classes set the Cartography library's shared lists (units, datums, projections) each to their
+' own needs, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Map management jobs: sweep track and cell grid over an area, routing answer, vector themes to
 ' shapefiles and back, contour lines.
 Public Class ManagementTests
@@ -64,27 +68,28 @@ Public Class ManagementTests
     End Try
   End Sub
 
-  ' WGS 84 in the program's datum list, metres and degrees in its unit list, and a UTM zone 32 preset.
+  ' The program's unit, datum and projection lists (its data/defs files) and a UTM zone 32 preset.
   Private Shared Function Utm32Map() As XsdMap.map
-    Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .name = "WGS 84", .idUnit = 9001, .rMajor = 6378137,
-      .invFlattening = 298.257223563, .flattening = 1 / 298.257223563}
-    wgs84.rMinor = wgs84.rMajor * (1 - wgs84.flattening)
-    wgs84.eccentricity = Math.Sqrt(wgs84.flattening * (2 - wgs84.flattening))
-    wgs84.eccentricitySec = wgs84.eccentricity / Math.Sqrt(1 - wgs84.eccentricity ^ 2)
-    Cartography.App.gDatums = New XsdDatums.datums
-    Cartography.App.gDatums.datumCollection.Add(wgs84)
-    Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .name = "metre", .type = "length", .scale = 1}
-    Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
-    Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
-    Cartography.App.gConversionUnits.conversionUnitCollection.Add(New XsdConversionUnits.conversionUnitType With {.idUnit = 9102, .type = "angle", .scale = Math.PI / 180})
-    Cartography.App.gProjections = New XsdProjections.projections
-    Cartography.App.gProjections.projectionCollection.Add(New XsdProjections.projectionType With {.idProjection = 9807, .wktProjection = "Transverse_Mercator"})
+    Dim lDir As String = Path.GetDirectoryName(New Uri(GetType(ManagementTests).Assembly.CodeBase).LocalPath)
+    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
+      lDir = Path.GetDirectoryName(lDir)
+    Loop
+    lDir = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Cartography.App.gConversionUnits = Load(Of XsdConversionUnits.conversionUnits)(Path.Combine(lDir, "ConversionUnits.xml"))
+    Cartography.App.gDatums = Load(Of XsdDatums.datums)(Path.Combine(lDir, "Datums.xml"))
+    Cartography.App.gProjections = Load(Of XsdProjections.projections)(Path.Combine(lDir, "Projections.xml"))
     Dim map As New XsdMap.map
     map.datum = New XsdMap.datumType With {.idDatum = 6326, .name = "WGS 84"}
     map.projectionPreset = New XsdMap.projectionPresetType With {.name = "UTM 32N", .projection = New XsdMap.projectionType With {
       .idProjection = 9807, .name = "Transverse Mercator", .idUnit = 9001, .centerLon = 9, .centerLat = 0, .scaleX = 0.9996D, .scaleY = 0.9996D, .falseEasting = 500000}}
     map.vect = New XsdMap.vectType
     Return map
+  End Function
+
+  Private Shared Function Load(Of T)(ByVal file As String) As T
+    Using lReader As New StreamReader(file)
+      Return CType(New Xml.Serialization.XmlSerializer(GetType(T)).Deserialize(lReader), T)
+    End Using
   End Function
 
   <Fact>
@@ -103,7 +108,7 @@ Public Class ManagementTests
       Dim back As XsdMap.map = Utm32Map()
       Dim field As FunctionsVect.FieldAttribMapType = FunctionsVect.SetShapeFieldMapDefault()
       field.labelField = "NAME"
-      Dim head As FunctionsVect.ShpHeaderType = FunctionsVectFiles.AddShpToMap(back, FunctionsWkt.CoordSystemType.Projected, Cartography.App.gDatums.datumCollection(0),
+      Dim head As FunctionsVect.ShpHeaderType = FunctionsVectFiles.AddShpToMap(back, FunctionsWkt.CoordSystemType.Projected, Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326),
         back.projectionPreset, FunctionsVect.SetThemeDefault("Imported"), field, shp, Path.Combine(dir, "temp"))
       Assert.Equal(FunctionsVect.ShapeType.Point, head.shapeType)
       Assert.Equal(498000.0, head.xMin, 6)

@@ -1167,9 +1167,9 @@ Determinant_Exit:
 
     Public Function GetShort(chars As Char(), index As Integer, big As Boolean) As Short
         Dim val As Byte() = New Byte(1) {}
-        ' Each char must map to exactly one byte in the system ANSI code page, otherwise the byte
-        ' count differs from 2. Get and Put round-trip only under the same code page.
-        val = System.Text.Encoding.[Default].GetBytes(chars, index, 2)
+        ' Each char holds one byte: ISO-8859-1 maps bytes 0-255 to chars 0-255 one to one, whatever
+        ' the system code page, so Get and Put round-trip and the byte count is 2.
+        val = System.Text.Encoding.GetEncoding(28591).GetBytes(chars, index, 2)
         If big Then
             ' BitConverter works little-endian on Windows, so big-endian data is reversed first.
             Array.Reverse(val)
@@ -1179,7 +1179,7 @@ Determinant_Exit:
 
     Public Function GetInteger(chars As Char(), index As Integer, big As Boolean) As Integer
         Dim val As Byte() = New Byte(3) {}
-        val = System.Text.Encoding.[Default].GetBytes(chars, index, 4)
+        val = System.Text.Encoding.GetEncoding(28591).GetBytes(chars, index, 4)
         If big Then
             Array.Reverse(val)
         End If
@@ -1188,7 +1188,7 @@ Determinant_Exit:
 
     Public Function GetDouble(chars As Char(), index As Integer, big As Boolean) As Double
         Dim val As Byte() = New Byte(7) {}
-        val = System.Text.Encoding.[Default].GetBytes(chars, index, 8)
+        val = System.Text.Encoding.GetEncoding(28591).GetBytes(chars, index, 8)
         If big Then
             Array.Reverse(val)
         End If
@@ -1202,7 +1202,7 @@ Determinant_Exit:
         End If
         ' The bytes overwrite chars from index on. The array is changed in place and also
         ' returned, and it must have room for every byte.
-        System.Text.Encoding.[Default].GetChars(val).CopyTo(chars, index)
+        System.Text.Encoding.GetEncoding(28591).GetChars(val).CopyTo(chars, index)
         Return chars
     End Function
 
@@ -1211,7 +1211,7 @@ Determinant_Exit:
         If big Then
             Array.Reverse(val)
         End If
-        System.Text.Encoding.[Default].GetChars(val).CopyTo(chars, index)
+        System.Text.Encoding.GetEncoding(28591).GetChars(val).CopyTo(chars, index)
         Return chars
     End Function
 
@@ -1220,7 +1220,7 @@ Determinant_Exit:
         If big Then
             Array.Reverse(val)
         End If
-        System.Text.Encoding.[Default].GetChars(val).CopyTo(chars, index)
+        System.Text.Encoding.GetEncoding(28591).GetChars(val).CopyTo(chars, index)
         Return chars
     End Function
 

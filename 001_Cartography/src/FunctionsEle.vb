@@ -82,7 +82,7 @@ Public Class FunctionsEle
                     End Using
                 End Using
 
-                demData = Encoding.Default.GetChars(bytes)
+                demData = Encoding.GetEncoding(28591).GetChars(bytes)
 
             Catch ex As Exception
                 Return Short.MinValue

@@ -52,7 +52,7 @@ Module FunctionsVectFiles
             fsShp = New System.IO.FileStream(fileShp, FileMode.Open, FileAccess.Read)
 
             'Read .shp via StreamReader
-            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.Default)
+            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.GetEncoding(28591))
 
             ' The .shp header is always 100 bytes, and the indices into hArray are used as byte
             ' offsets.
@@ -461,7 +461,7 @@ Module FunctionsVectFiles
             fsShp = New System.IO.FileStream(fileShp, FileMode.Open, FileAccess.Read)
 
             'Read .shp via StreamReader
-            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.Default)
+            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.GetEncoding(28591))
 
             Dim head As New ShpHeaderType
             Dim hArray(100 - 1) As Char
@@ -746,7 +746,7 @@ Module FunctionsVectFiles
             fsShp = New System.IO.FileStream(fileShp, FileMode.Open, FileAccess.Read)
 
             'Read .shp via StreamReader
-            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.Default)
+            strReadShp = New System.IO.StreamReader(New System.IO.StreamReader(fsShp).BaseStream, Encoding.GetEncoding(28591))
 
             Dim hArray(100 - 1) As Char
             'Read header
@@ -1005,8 +1005,8 @@ Module FunctionsVectFiles
                 fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Point) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
-                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
-                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.Default)
+                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.GetEncoding(28591))
+                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.GetEncoding(28591))
 
                 ' One DataTable is reused for every file set. Clearing it keeps each .dbf down to
                 ' the rows of its own file's records.
@@ -1129,8 +1129,8 @@ Module FunctionsVectFiles
                 fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Multipoint) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
-                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
-                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.Default)
+                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.GetEncoding(28591))
+                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.GetEncoding(28591))
 
                 dtReadDBF.Clear()
 
@@ -1261,8 +1261,8 @@ Module FunctionsVectFiles
                 fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polyline) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
-                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
-                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.Default)
+                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.GetEncoding(28591))
+                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.GetEncoding(28591))
 
                 'clear dbf
                 dtReadDBF.Clear()
@@ -1424,8 +1424,8 @@ Module FunctionsVectFiles
                 fsShx = New System.IO.FileStream(dirShp & "\" & FunctionsVect.GetThemeFilename(vectConverted.themeCollection(T).desc, T, OkMapShapeType.Polygon) & App.cExtShx, FileMode.Create, FileAccess.Write)
 
                 'Write .shp & .shx via StreamWriter
-                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.Default)
-                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.Default)
+                sReadShp = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShp).BaseStream, Encoding.GetEncoding(28591))
+                sReadShx = New System.IO.StreamWriter(New System.IO.StreamWriter(fsShx).BaseStream, Encoding.GetEncoding(28591))
 
                 'clear dbf
                 dtReadDBF.Clear()
