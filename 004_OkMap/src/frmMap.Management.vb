@@ -180,15 +180,14 @@ Partial Public Class frmMap
       Do
         App.gTmpOperation = App.eOperation.Cancel
         App.gTmpFirst = lIndice = 0
-        App.gTmpLast = lIndice = lForm.Length - 1
+        ' A geographic file has no projection to choose, so the datum is its last page.
+        App.gTmpLast = lIndice = If(App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Geographic, 2, 3)
         App.gTmpCancel = True : App.gTmpEnd = True
         lForm(lIndice).ShowDialog()
         If App.gTmpOperation = App.eOperation.PreviousStep Then
           lIndice -= 1
         ElseIf App.gTmpOperation = App.eOperation.NextStep Then
           lIndice += 1
-          ' A geographic file has no projection to choose.
-          If lIndice = 3 AndAlso App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Geographic Then lIndice = 2
         Else
           Exit Do
         End If
