@@ -35,13 +35,62 @@ Friend Module App
     Friend gPreferences As XsdPreferences.preferences
     Friend gElevationScale As Double
     Friend gElevationNick As String
-    Friend gStdDatum As datumType
-    Friend gGpxDatum As datumType
-    Friend gMapDatum As datumType
+    Friend gStdDatum As Cartography.XsdDatums.datumType
+    Friend gGpxDatum As Cartography.XsdDatums.datumType
+    Friend gMapDatum As Cartography.XsdDatums.datumType
     Friend gMap As map
     Friend gDirOSGeo4W As String
     Friend gOSGeo4WPrerequisites As String 'path del file contenente i programmi installati con OSGeo4W
     Friend gDemManager As New GdalDemManager
+
+    ''' <summary>
+    ''' Start of OkMap3D.exe. The map window's 3D button runs it with two arguments: the folder where
+    ''' it wrote the map (.okm) and GPX files, and OkMap's user data folder (defs, data\dem).
+    ''' </summary>
+    Friend Sub Main(ByVal args() As String)
+        Try
+            ReadArguments(args)
+            LoadSettings()
+            Application.EnableVisualStyles()
+            Application.Run(New frmMap3D)
+        Catch ex As Exception
+            FatalError(New WinForm.ErrorMessage(ex))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The first argument is the folder of the map and GPX files (all its .okm and .gpx files), the
+    ''' second OkMap's user data folder.
+    ''' </summary>
+    Friend Sub ReadArguments(ByVal args() As String)
+        gTmpFolder = args(0)
+        gOkMapVersionFolder = args(1)
+        gMapFiles = Directory.GetFiles(gTmpFolder, "*" & cExtOkm)
+        gGpxFiles = Directory.GetFiles(gTmpFolder, "*" & cExtGpx)
+    End Sub
+
+    ''' <summary>
+    ''' What frmMap3D reads besides the files: OkMap's preferences, datums and units (defs of the user
+    ''' data folder), the first map and its datum, the elevation unit and the elevation models.
+    ''' </summary>
+    Friend Sub LoadSettings()
+        gPreferences = FunctionsXml.LoadPreferences(gOkMapVersionFolder & cDirDefs & cFilePreferences)
+        SetLanguage()
+        ' Cartography's projections and datum shifts read these two.
+        Cartography.App.gDatums = FunctionsXml.LoadDatums(gOkMapVersionFolder & cDirDefs & cFileDatums)
+        Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(gOkMapVersionFolder & cDirDefs & cFileConversionUnits)
+        gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+        gGpxDatum = gStdDatum
+        gMap = FunctionsXml.LoadMap(gMapFiles(0))
+        gMapDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, gMap.datum.idDatum)
+        Dim unit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(
+            Cartography.App.gConversionUnits, gPreferences.elevation.idUnit, "length")
+        gElevationScale = unit.scale
+        gElevationNick = unit.nick
+        gDirDem = gOkMapVersionFolder & cDirDataDem
+        If gPreferences.demAv.directorySRTM <> "" AndAlso Directory.Exists(gPreferences.demAv.directorySRTM) Then gDirDem = DirSlash(gPreferences.demAv.directorySRTM)
+        If gPreferences.demAv.directoryOthers <> "" Then Cartography.FunctionsDem.OpenDemFilesOfPath(gDemManager, gPreferences.demAv.directoryOthers, gPreferences.demAv.directoryOthersSubdir)
+    End Sub
 
     Friend Sub SetLanguage()
         Try
@@ -126,7 +175,7 @@ Friend Module App
     ''' <summary>
     ''' Joins hrefs with "|": links "a" and "b" give "a|b"; Nothing or an empty collection gives "".
     ''' </summary>
-    Friend Function EncodeGpxLinks(ByVal links As linkTypeCollection) As String
+    Friend Function EncodeGpxLinks(ByVal links As Cartography.XsdGpx.linkTypeCollection) As String
 
         Try
 
