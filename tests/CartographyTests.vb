@@ -21,7 +21,7 @@ Public Class CartographyTests
 
   Shared Sub New()
     Dim metre As New XsdConversionUnits.conversionUnitType
-    metre.idUnit = 9001 : metre.type = "length" : metre.scale = 1
+    metre.idUnit = 9001 : metre.type = "length" : metre.scale = 1 : metre.name = "Metre" : metre.nick = "m"
     App.gConversionUnits = New XsdConversionUnits.conversionUnits
     App.gConversionUnits.conversionUnitCollection.Add(metre)
   End Sub

@@ -5,7 +5,6 @@ Imports Xunit
 
 ' Test classes set the Cartography library's shared lists (units, datums, projections) each to their
 ' own needs, so they run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Map management jobs: sweep track and cell grid over an area, routing answer, vector themes to
 ' shapefiles and back, contour lines.
