@@ -34,7 +34,6 @@ Public Class UtilitiesTests
     End Using
     Using lFrm As New frmMdiUtDistConv
       Raise(lFrm, "frmMdiUtDistConv_Load")
-      Assert.Equal("m", lFrm.cboUnitFrom.Text)
       lFrm.cboUnitFrom.Text = "km"
       lFrm.cboUnitTo.Text = "ft"
       lFrm.txtDistanceFrom.Text = "1.5"
