@@ -19,7 +19,6 @@ Imports Newtonsoft.Json
 Imports OziExplorer
 Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
-Imports AppPub = Cartography.AppPub
 
 Partial Public Class frmMap
 
@@ -27,7 +26,7 @@ Partial Public Class frmMap
 
 #Region " eventi Map"
 
-  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs)
+  Private Sub picImage_MouseDown(sender As Object, e As MouseEventArgs) Handles picImage.MouseDown
 
     ' The Finally block passes these flags to DrawLayers on every exit path, including each Exit
     ' Sub. A branch that leaves a flag False does not redraw that layer.
@@ -733,8 +732,8 @@ Partial Public Class frmMap
           mNewPie.point.y = coordMeters.Y
           ' The pie angles are kept in radians, converted from the degree values in the
           ' preferences.
-          mNewPie.startAngle = App.gPreferences.vectorial.pie.startAngleDeg.DegToRad()
-          mNewPie.totAngle = App.gPreferences.vectorial.pie.totAngleDeg.DegToRad()
+          mNewPie.startAngle = DegToRad(App.gPreferences.vectorial.pie.startAngleDeg)
+          mNewPie.totAngle = DegToRad(App.gPreferences.vectorial.pie.totAngleDeg)
           mNewPie.ray = App.gPreferences.vectorial.pie.ray
           mNewPie.circles = App.gPreferences.vectorial.pie.circles
           mNewPie.parts = App.gPreferences.vectorial.pie.parts
@@ -1060,7 +1059,7 @@ Partial Public Class frmMap
             ' that sample is added, so each stored point carries the visibility of the next sample
             ' along the line. The final sample keeps NotApplicable until a later click measures
             ' past it.
-            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.VisibleTrue, VisibleType.VisibleFalse)
+            mDistPoints(mDistPoints.Count - 1).Visible = If(flVisible, VisibleType.Visible, VisibleType.NotVisible)
 
             Dim dpnt As New DistPoint
             dpnt.Point = c

@@ -14,8 +14,8 @@ Imports Cartography.FunctionsCoord
 Imports Cartography.FunctionsProjection
 Imports Cartography.FunctionsJnx
 Imports Cartography.XsdMap
+Imports Functions = Cartography.Functions
 
-Namespace OkMap
 Partial Module FunctionsMapLoad
 
     ''' <summary>
@@ -389,4 +389,3 @@ Partial Module FunctionsMapLoad
 #End Region
 
 End Module
-End Namespace
