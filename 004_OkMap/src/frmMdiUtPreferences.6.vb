@@ -112,11 +112,11 @@ Partial Friend Class frmMdiUtPreferences
             cntHomeCoordinate.PerformConversions(3)
 
             ' associo evento al menu contestuale
-            AddHandler cntHomeCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
+            AddHandler cntHomeCoordinate.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
             ' AddHandler does not check for an existing subscription. Each run of this method on
             ' the same form adds one more pair of context menu handlers, so run it once per
             ' instance.
-            AddHandler cntHomeCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntHomeCoordinate.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
 
             chkViewNavProxCircle.Checked = gPreferences.view.viewNavProxCircle
             chkViewNavBearing.Checked = gPreferences.view.viewNavBearing
