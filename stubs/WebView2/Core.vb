@@ -25,6 +25,10 @@ Namespace Microsoft.Web.WebView2.Core
       Return Task.FromResult(New CoreWebView2Environment())
     End Function
 
+    Public Function CreateWebResourceResponse(ByVal content As Stream, ByVal statusCode As Integer, ByVal reasonPhrase As String, ByVal headers As String) As CoreWebView2WebResourceResponse
+      Return New CoreWebView2WebResourceResponse With {.StatusCode = statusCode, .Content = content}
+    End Function
+
   End Class
 
   Public Class CoreWebView2Settings
@@ -50,6 +54,8 @@ Namespace Microsoft.Web.WebView2.Core
       mView = view
       mBackColor = backColor
     End Sub
+
+    Public ReadOnly Property Environment As CoreWebView2Environment = CoreWebView2Environment.CreateAsync().Result
 
     Public ReadOnly Property Settings As CoreWebView2Settings
       Get
@@ -106,11 +112,19 @@ Namespace Microsoft.Web.WebView2.Core
       mHeaders(name) = value
     End Sub
 
+    Public Function GetHeader(ByVal name As String) As String
+      Dim lValue As String = ""
+      mHeaders.TryGetValue(name, lValue)
+      Return lValue
+    End Function
+
   End Class
 
   Public Class CoreWebView2WebResourceRequest
 
     Private mHeaders As New CoreWebView2HttpRequestHeaders()
+    Public Property Method As String = "GET"
+    Public Property Uri As String = ""
 
     Public ReadOnly Property Headers As CoreWebView2HttpRequestHeaders
       Get
@@ -131,10 +145,25 @@ Namespace Microsoft.Web.WebView2.Core
       End Get
     End Property
 
+    Public Property Response As CoreWebView2WebResourceResponse
+
+  End Class
+
+  ' A response to a web request: its status, headers and content.
+  Public Class CoreWebView2WebResourceResponse
+    Public Property StatusCode As Integer
+    Public Property Content As Stream
+    Public ReadOnly Property Headers As New CoreWebView2HttpRequestHeaders()
+
+    Public Function GetContentAsync() As Task(Of Stream)
+      Return Task.FromResult(Content)
+    End Function
   End Class
 
   Public Class CoreWebView2WebResourceResponseReceivedEventArgs
     Inherits EventArgs
+    Public ReadOnly Property Request As New CoreWebView2WebResourceRequest()
+    Public ReadOnly Property Response As New CoreWebView2WebResourceResponse()
   End Class
 
 End Namespace

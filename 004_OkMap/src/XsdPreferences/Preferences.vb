@@ -71,12 +71,12 @@ Public Class generalType
     
     <System.Xml.Serialization.XmlElementAttribute("receiveBelriFenRemoteDataOnStartup", DataType:="boolean", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="receiveBelriFenRemoteDataOnStartup"),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public preceiveBelriFenRemoteDataOnStartup As  _
+    Public preceiveOkMapRemoteDataOnStartup As  _
             Boolean
     
     <System.Xml.Serialization.XmlIgnoreAttribute(),  _
      System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Public preceiveBelriFenRemoteDataOnStartupSpecified As  _
+    Public preceiveOkMapRemoteDataOnStartupSpecified As  _
             Boolean
     
     <System.Xml.Serialization.XmlElementAttribute("GPSWithProprietaryProtocol", DataType:="boolean", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="GPSWithProprietaryProtocol"),  _
@@ -275,6 +275,14 @@ Public Class generalType
             String
     
     ''' <summary>
+    ''' Scale of the forms in percent, as FunctionsResolution takes it; 100 when the file has none.
+    ''' </summary>
+    <System.Xml.Serialization.XmlElementAttribute("scalePercent", DataType:="int", [Namespace]:="http://www.mapsuite.example/xsd/preferences/1/1", Form:=System.Xml.Schema.XmlSchemaForm.Qualified, IsNullable:=false, ElementName:="scalePercent"),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Public pscalePercent As  _
+            Integer = 100
+    
+    ''' <summary>
     ''' A nested element. Its content is defined by gridLonType, and the gridLon property creates an
     ''' empty one on first read.
     ''' </summary>
@@ -413,13 +421,13 @@ Public Class generalType
     End Property
     
     <System.Xml.Serialization.XmlIgnoreAttribute()>  _
-    Public Property receiveBelriFenRemoteDataOnStartup() As Boolean
+    Public Property receiveOkMapRemoteDataOnStartup() As Boolean
         Get
-            Return Me.preceiveBelriFenRemoteDataOnStartup
+            Return Me.preceiveOkMapRemoteDataOnStartup
         End Get
         Set
-            Me.preceiveBelriFenRemoteDataOnStartup = value
-            Me.preceiveBelriFenRemoteDataOnStartupSpecified = true
+            Me.preceiveOkMapRemoteDataOnStartup = value
+            Me.preceiveOkMapRemoteDataOnStartupSpecified = true
         End Set
     End Property
     
@@ -635,6 +643,16 @@ Public Class generalType
         End Get
         Set
             Me.ptheme = value
+        End Set
+    End Property
+    
+    <System.Xml.Serialization.XmlIgnoreAttribute()>  _
+    Public Property scalePercent() As Integer
+        Get
+            Return Me.pscalePercent
+        End Get
+        Set
+            Me.pscalePercent = value
         End Set
     End Property
     
