@@ -56,7 +56,7 @@ Public Class Satellites
     ''' Imposta o recupera le informazioni sui satelliti da visualizzare.
     ''' </summary>
     <Description("I satelliti e le loro posizioni"), Browsable(False)> _
-    Public Property go() As SatellitesType
+    Public Property Satellites() As SatellitesType
         Get
             Return mSatellites
         End Get

@@ -1,5 +1,6 @@
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 Imports WeifenLuo.WinFormsUI.Docking
 Imports System.ComponentModel
 
@@ -109,7 +110,7 @@ Friend Class frmNavNavigationData
 
             ' A stopped receiver takes precedence over gpsStatus. A status not listed below leaves
             ' the label empty.
-            If App.gNavigation.active = GPSComm.ActiveType.stopped Then
+            If App.gNavigation.active = GPSComm.ActiveType.NoActive Then
                 MyGPSStatus = My.Resources.Messages.GPSStopped
             Else
                 Select Case App.gNavigation.gpsStatus

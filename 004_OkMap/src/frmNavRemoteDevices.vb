@@ -5,6 +5,7 @@ Imports System.ComponentModel
 Imports Cartography
 Imports Cartography.XsdGpx
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 #End Region
 
@@ -839,7 +840,7 @@ Friend Class frmNavRemoteDevices
             toponym.lat = Functions.RadToDeg(geoCoord.Latitude)
             toponym.lon = Functions.RadToDeg(geoCoord.Longitude)
             ' Nome
-            toponym.name = FunctionsTop.GetNewToponymNum(gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms).ToString
+            toponym.name = Cartography.FunctionsTop.GetNewToponymNum(gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms).ToString
             ' Ele
             Dim ele As Short = FunctionsEle.GetElevation(geoCoord, gDirDem, gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
             ' Short.MinValue means no elevation. In that case ele stays unset.

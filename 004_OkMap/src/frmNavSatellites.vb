@@ -89,7 +89,7 @@ Friend Class frmNavSatellites
             mRefreshActive = True
             Me.SuspendLayout()
             'Obtener estado del GPS
-            If App.gNavigation.active = Cartography.GPSComm.ActiveType.none Then
+            If App.gNavigation.active = Cartography.GPSComm.ActiveType.NoActive Then
                 gpsStatusMsg = My.Resources.Messages.GPSStopped
             Else
                 Select Case App.gNavigation.gpsStatus

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Friend Class frmNavSatellitesMap
 
