@@ -231,9 +231,9 @@ Friend Class frmNavNavigateTo
                         '--> Calcul des deux ETE/ETA
                         If App.gNavigation.speed > 0 Then
                             'Calcul de la l'eta et de l'ete
-                            Dim eTripHour As Double = dDistance / App.gNavigation.speed
+                            Dim eTripHour As Double = dDistance / (App.gNavigation.speed * 1000)
                             ' Distance divided by speed gives hours, so both must use the same
-                            ' length unit. Example: 15000 at 6000 per hour is 2.5 h, which is 9000
+                            ' length unit: metres, and km/h times 1000. Example: 15000 at 6 km/h is 2.5 h, which is 9000
                             ' s shown as 02:30:00, and the ETA is now plus 2.5 h. This runs only
                             ' when speed is above 0; otherwise ETE and ETA stay blank.
                             txtNavWaypointEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
@@ -340,10 +340,10 @@ Friend Class frmNavNavigateTo
                         If App.gNavigation.speed > 0 Then
                             'Calcul de la l'eta et de l'ete
                             Dim eTripHour As Double
-                            eTripHour = dWptDistance / App.gNavigation.speed
+                            eTripHour = dWptDistance / (App.gNavigation.speed * 1000)
                             txtNavWptEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
                             txtNavWptEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
-                            eTripHour = dNavDistance / App.gNavigation.speed
+                            eTripHour = dNavDistance / (App.gNavigation.speed * 1000)
                             txtNavEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
                             txtNavEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                         End If
@@ -462,10 +462,10 @@ Friend Class frmNavNavigateTo
                             ' There are two ETE/ETA pairs: dWptDistance gives the time to the
                             ' target point, and dNavDistance gives the time to the end of the
                             ' track.
-                            eTripHour = dWptDistance / App.gNavigation.speed
+                            eTripHour = dWptDistance / (App.gNavigation.speed * 1000)
                             txtNavTrkPntEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
                             txtNavTrkPntEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
-                            eTripHour = dNavDistance / App.gNavigation.speed
+                            eTripHour = dNavDistance / (App.gNavigation.speed * 1000)
                             txtNavTrkEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
                             txtNavTrkEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                         End If
