@@ -72,6 +72,34 @@ Public Class NavigationTests
   End Sub
 
   <Fact>
+  Public Sub SimulatorMovesAlongItsCourseUntilStopped()
+    Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .type = "length", .scale = 1}
+    Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
+    Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
+    Dim f As Double = 1 / 298.257223563
+    Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .idUnit = 9001, .rMajor = 6378137, .rMinor = 6378137 * (1 - f), .invFlattening = 298.257223563, .flattening = f}
+    Dim positions As New ConcurrentQueue(Of Double())
+    Dim comm As New GPSComm
+    AddHandler comm.PositionReceived, Sub(lat, lon, acc) positions.Enqueue({lat, lon})
+    Try
+      ' Due north at 360 km/h: a tenth of a metre a millisecond.
+      comm.StartReceiveNMEASimulation(New FunctionsCoord.GeoCoordRad(Rad(9), Rad(45), 0), 0, 360, wgs84, 20)
+      Assert.True(WaitFor(Function() positions.Count >= 4, 5000), "no simulated position")
+      comm.StopReceive()
+      Thread.Sleep(200)
+      Dim got As Double()() = positions.ToArray
+      Thread.Sleep(300)
+      Assert.Equal(got.Length, positions.Count)
+      For i As Integer = 1 To got.Length - 1
+        Assert.True(got(i)(0) > got(i - 1)(0), "latitude does not grow")
+        Assert.Equal(got(0)(1), got(i)(1), 6)
+      Next
+    Finally
+      comm.StopReceive()
+    End Try
+  End Sub
+
+  <Fact>
   Public Sub PositionPostedByTalkerApiReachesListenerApi()
     Dim l As New TcpListener(IPAddress.Loopback, 0)
     l.Start()

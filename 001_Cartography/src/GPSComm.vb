@@ -265,6 +265,8 @@ Public Class GPSComm
                         End Try
                         mRS232.Dispose()
                     End If
+                Case ActiveType.ActiveSim
+                    mBackgroundWorker1.CancelAsync()
                 Case ActiveType.ActiveSimFile
                     mBackgroundWorker1.CancelAsync()
                     mSwFile.Close()
