@@ -373,6 +373,8 @@ Public Class GPSComm
                     'Patch to avoid the bug of Trimble Ag132 which sends messages without the ending
                     If NmeaStrings(NmeaStrings.Length - 1) <> "" AndAlso IsValid(NmeaStrings(NmeaStrings.Length - 1)) = False Then
                         mOldString = NmeaStrings(NmeaStrings.Length - 1)
+                    Else
+                        mOldString = "" 'All parsed: a pass that reads nothing parses nothing again
                     End If
                     ' Data arriving during the sleep collects in the port's read buffer of
                     ' ReadBufferSize bytes.
