@@ -174,7 +174,7 @@ Partial Public Class Coordinate
     ''' Checks the fields of the tab: each filled number must be numeric and within its range, and UTM
     ''' needs a zone. The first wrong field gets a message and the focus, and False is returned.
     ''' </summary>
-    Private Function ValidateFields(ByVal SelectedTab As Integer) As Boolean
+    Public Function ValidateFields(ByVal SelectedTab As Integer) As Boolean
         Dim fields As New List(Of Tuple(Of TextBox, Double, Double))
         Select Case SelectedTab
             Case TabCoordinate.Deg

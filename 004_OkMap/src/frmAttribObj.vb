@@ -129,7 +129,7 @@ Public Class frmAttribObj
             ' This is a fit-inside scale that keeps the aspect ratio. A 200x150 box and an 800x400
             ' image give min(0.25, 0.375) = 0.25, passed as 25 percent to give 200x100.
             Dim lScale As Double = Math.Min(lRsizeX, lResizeY)
-            lImg.Rescale(lScale * 100, ImageFilter.FILTER_BICUBIC)
+            lImg.Rescale(lScale * 100, ImageFilter.BiCubic)
             'get bitmap
             Dim lBmp As Bitmap
             ' GetSize is read after Rescale, so the bitmap covers the scaled size. It must be

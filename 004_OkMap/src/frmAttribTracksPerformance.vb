@@ -437,7 +437,7 @@ Public Class frmAttribTracksPerformance
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraTime Then
                 graGraph.YMeasureUnit = MeasureUnit.Minutes
             Else
-                graGraph.YMeasureUnit = MeasureUnit.Numeric
+                graGraph.YMeasureUnit = MeasureUnit.Number
             End If
 
             'definisco unita di misura dell'asse y
@@ -887,7 +887,7 @@ Public Class frmAttribTracksPerformance
         Try
 
             ' Only sets the flag. No map redraw is triggered here.
-            CType(CType(App.gGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).extensions, extensionsType).trkoptions.selected = True
+            CType(CType(App.gGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).extensions, extensionsTrkType).trkoptions.selected = True
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))

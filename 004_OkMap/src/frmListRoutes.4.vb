@@ -83,8 +83,8 @@ Partial Friend Class frmListRoutes
                                 ' Italic.
                                 e.CellStyle.Font = New Font(CStr(grd.Rows(e.RowIndex).Cells(rteFontFamilyDataGridViewTextBoxColumn.Name).Value),
                                                             CSng(grd.Rows(e.RowIndex).Cells(rteFontSizeDataGridViewTextBoxColumn.Name).Value),
-                                                            CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rteFontBoldDataGridViewCheckBoxColumn.Name).Value),
-                                                                     FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rteFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)))
+                                                            CType(CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rteFontBoldDataGridViewCheckBoxColumn.Name).Value),
+                                                                     FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rteFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)), FontStyle))
                                 e.CellStyle.ForeColor = Color.FromArgb(CType(grd.Rows(e.RowIndex).Cells(rteFontColorDataGridViewTextBoxColumn.Name).Value, Integer))
                             Else
                                 ' With no usable font, the cell shows blank text rather than a
@@ -134,7 +134,7 @@ Partial Friend Class frmListRoutes
                             If (Not IsDBNull(grd.Rows(e.RowIndex).Cells(rtewptFontFamilyDataGridViewTextBoxColumn.Name).Value)) AndAlso (CDec(grd.Rows(e.RowIndex).Cells(rtewptFontSizeDataGridViewTextBoxColumn.Name).Value) > 0) Then
                                 e.Value = "Abc123"
                                 e.CellStyle.Font = New Font(CStr(grd.Rows(e.RowIndex).Cells(rtewptFontFamilyDataGridViewTextBoxColumn.Name).Value), CSng(grd.Rows(e.RowIndex).Cells(rtewptFontSizeDataGridViewTextBoxColumn.Name).Value),
-                                                            CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rtewptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rtewptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)))
+                                                            CType(CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rtewptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(grd.Rows(e.RowIndex).Cells(rtewptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)), FontStyle))
                                 e.CellStyle.ForeColor = Color.FromArgb(CType(grd.Rows(e.RowIndex).Cells(rtewptFontColorDataGridViewTextBoxColumn.Name).Value, Integer))
                             Else
                                 e.Value = ""

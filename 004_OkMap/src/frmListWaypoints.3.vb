@@ -146,7 +146,7 @@ Partial Friend Class frmListWaypoints
                             e.Value = "Abc123"
                             ' Bold and italic are combined with Or, so a row can show both styles
                             ' at once.
-                            e.CellStyle.Font = New Font(CStr(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value), CSng(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value), CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)))
+                            e.CellStyle.Font = New Font(CStr(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value), CSng(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value), CType(CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)), FontStyle))
                             e.CellStyle.ForeColor = Color.FromArgb(CInt(dgv.Rows(e.RowIndex).Cells(Me.wptFontColorDataGridViewTextBoxColumn.Name).Value))
                         Else
                             ' Without a family or a positive size, the cell shows nothing instead
@@ -283,7 +283,7 @@ Partial Friend Class frmListWaypoints
                                 End If
 
                                 '--- resize photo
-                                photo.Rescale(grdRatio * 100, FunctionsFreeimage.ImageFilter.FILTER_BILINEAR)
+                                photo.Rescale(grdRatio * 100, FunctionsFreeimage.ImageFilter.Bilinear)
                                 ' The rectangle uses the size read after Rescale, so it covers the
                                 ' whole scaled image.
                                 Dim bmp As Bitmap = photo.GetBitmap(New Drawing.Rectangle(0, 0, photo.GetSize.Width, photo.GetSize.Height))

@@ -523,11 +523,11 @@ Friend Class frmMdiUtCreatePhotos
 
         'Longitudine
         lLongitude = lSpecificMetadata.lon
-        If lSpecificMetadata.lonRef = "S" Then lLongitude = -lLongitude
+        If lSpecificMetadata.lonRef = "W" Then lLongitude = -lLongitude
 
         'Latitudine
         lLatitude = lSpecificMetadata.lat
-        If lSpecificMetadata.latRef = "W" Then lLatitude = -lLatitude
+        If lSpecificMetadata.latRef = "S" Then lLatitude = -lLatitude
 
         'Limiti 1
         If cntCoordinate1.LongitudeRad <> Double.MinValue And cntCoordinate1.LatitudeRad <> Double.MinValue Then
@@ -585,9 +585,9 @@ Friend Class frmMdiUtCreatePhotos
         If lSpecificMetadata.orientation <> 0 Then lPhoto.orientation = CInt(lSpecificMetadata.orientation)
         If lSpecificMetadata.time <> Nothing Then lPhoto.time = CDate(lSpecificMetadata.time)
         lPhoto.lon = lSpecificMetadata.lon
-        If lSpecificMetadata.lonRef = "S" Then lPhoto.lon = -lPhoto.lon
+        If lSpecificMetadata.lonRef = "W" Then lPhoto.lon = -lPhoto.lon
         lPhoto.lat = lSpecificMetadata.lat
-        If lSpecificMetadata.latRef = "W" Then lPhoto.lat = -lPhoto.lat
+        If lSpecificMetadata.latRef = "S" Then lPhoto.lat = -lPhoto.lat
         If lSpecificMetadata.ele <> -1 Then lPhoto.ele = lSpecificMetadata.ele
         lPhoto.eleRef = lSpecificMetadata.eleRef
         If lSpecificMetadata.direction <> -1 Then lPhoto.direction = lSpecificMetadata.direction
@@ -625,14 +625,14 @@ Friend Class frmMdiUtCreatePhotos
         lWpt.name = TruncateTrim(lName, App.gPreferences.waypoint.nameMaxLen)
         ' The link list is replaced by a single link. Its first href is the photo path that the
         ' update lookup and the missing-file cleanup rely on.
-        lWpt.linkCollection = New linkTypeCollection
-        Dim lLink As New linkType
+        lWpt.linkCollection = New XsdGpx.linkTypeCollection
+        Dim lLink As New XsdGpx.linkType
         lLink.href = lFile
         lWpt.linkCollection.Add(lLink)
         lWpt.lon = lSpecificMetadata.lon
-        If lSpecificMetadata.lonRef = "S" Then lWpt.lon = -lWpt.lon
+        If lSpecificMetadata.lonRef = "W" Then lWpt.lon = -lWpt.lon
         lWpt.lat = lSpecificMetadata.lat
-        If lSpecificMetadata.latRef = "W" Then lWpt.lat = -lWpt.lat
+        If lSpecificMetadata.latRef = "S" Then lWpt.lat = -lWpt.lat
         If lSpecificMetadata.time <> Nothing Then lWpt.time = CDate(lSpecificMetadata.time)
         If lSpecificMetadata.ele <> -1 Then lWpt.ele = lSpecificMetadata.ele
         ' If only make or only model is set, the result has a leading or trailing space.

@@ -75,6 +75,17 @@ Partial Class frmListWaypoints
         Me.wptProxCircleColorDataGridViewTextBoxColumn = New WinForm.DataGridViewCustomComboColumn()
         Me.wptProxCircleOpacityDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.wptProxCircleWidthDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.OpenLinkToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ShowPropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.wptImageDataGridViewImageColumn = New System.Windows.Forms.DataGridViewImageColumn()
+        Me.wptWidthDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptHeightDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptDirectionDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptDirectionRefDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptTextShiftXDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptTextShiftYDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.wptTextRotationDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.WaypointsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
         Me.Dataset11 = New Dataset1()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
@@ -96,7 +107,7 @@ Partial Class frmListWaypoints
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.UnselectAllToolStripMenuItem, Me.SelectHighlightedToolStripMenuItem, Me.UnselectHighlightedToolStripMenuItem, Me.ToolStripSeparator0, Me.CopyCoordinatesToolStripMenuItem, Me.FindOnMapsToolStripMenuItem, Me.DistancesToolStripMenuItem, Me.ToolStripSeparator1, Me.SetDemAltitudeToolStripMenuItem, Me.SetDemAltitudeForSelectedToolStripMenuItem, Me.ToolStripSeparator2, Me.DefaultGridLayoutToolStripMenuItem, Me.GridPrintToolStripMenuItem, Me.GridExportToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.UnselectAllToolStripMenuItem, Me.SelectHighlightedToolStripMenuItem, Me.UnselectHighlightedToolStripMenuItem, Me.ToolStripSeparator0, Me.CopyCoordinatesToolStripMenuItem, Me.FindOnMapsToolStripMenuItem, Me.DistancesToolStripMenuItem, Me.ToolStripSeparator3, Me.OpenLinkToolStripMenuItem, Me.ShowPropertiesToolStripMenuItem, Me.ToolStripSeparator1, Me.SetDemAltitudeToolStripMenuItem, Me.SetDemAltitudeForSelectedToolStripMenuItem, Me.ToolStripSeparator2, Me.DefaultGridLayoutToolStripMenuItem, Me.GridPrintToolStripMenuItem, Me.GridExportToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         resources.ApplyResources(Me.ContextMenuStrip1, "ContextMenuStrip1")
         '
@@ -231,7 +242,7 @@ Partial Class frmListWaypoints
         Me.grdWaypoints.AutoGenerateColumns = False
         Me.grdWaypoints.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.grdWaypoints.ColumnReadOnlyColor = System.Drawing.Color.LightGray
-        Me.grdWaypoints.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.wptIndexFilDataGridViewTextBoxColumn, Me.wptIndexWptDataGridViewTextBoxColumn, Me.wptNameDataGridViewTextBoxColumn, Me.wptSelectedDataGridViewCheckBoxColumn, Me.wptCommentDataGridViewTextBoxColumn, Me.wptDescriptionDataGridViewTextBoxColumn, Me.wptSourceDataGridViewTextBoxColumn, Me.wptLinkDataGridViewTextBoxColumn, Me.wptSymbolDataGridViewTextBoxColumn, Me.wptTypeDataGridViewTextBoxColumn, Me.wptLongitudeRadDataGridViewTextBoxColumn, Me.wptLatitudeRadDataGridViewTextBoxColumn, Me.wptCoordinatesDataGridViewCustomComboColumn, Me.wptElevationDataGridViewTextBoxColumn, Me.wptDatetimeDataGridViewTextBoxColumn, Me.wptMagVarDataGridViewTextBoxColumn, Me.wptGeoidHeightDataGridViewTextBoxColumn, Me.wptFixDataGridViewTextBoxColumn, Me.wptSatDataGridViewTextBoxColumn, Me.wptHDopDataGridViewTextBoxColumn, Me.wptVDopDataGridViewTextBoxColumn, Me.wptPDopDataGridViewTextBoxColumn, Me.wptAgeofDgpsDataDataGridViewTextBoxColumn, Me.wptDgpsIdDataGridViewTextBoxColumn, Me.wptShapeVisDataGridViewCheckBoxColumn, Me.wptLabelVisDataGridViewCheckBoxColumn, Me.wptProxCircleVisDataGridViewCheckBoxColumn, Me.wptPosBitmapDataGridViewTextBoxColumn, Me.wptFontFamilyDataGridViewTextBoxColumn, Me.wptFontSizeDataGridViewTextBoxColumn, Me.wptFontBoldDataGridViewCheckBoxColumn, Me.wptFontItalicDataGridViewCheckBoxColumn, Me.wptFontColorDataGridViewTextBoxColumn, Me.wptDistSelDataGridViewTextBoxColumn, Me.wptAziSelDataGridViewTextBoxColumn, Me.wptPosBitmapDataGridViewImageColumn, Me.wptFontDataGridViewTextBoxColumn, Me.wptProxCircleColorDataGridViewTextBoxColumn, Me.wptProxCircleOpacityDataGridViewTextBoxColumn, Me.wptProxCircleWidthDataGridViewTextBoxColumn})
+        Me.grdWaypoints.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.wptIndexFilDataGridViewTextBoxColumn, Me.wptIndexWptDataGridViewTextBoxColumn, Me.wptNameDataGridViewTextBoxColumn, Me.wptImageDataGridViewImageColumn, Me.wptSelectedDataGridViewCheckBoxColumn, Me.wptCommentDataGridViewTextBoxColumn, Me.wptDescriptionDataGridViewTextBoxColumn, Me.wptSourceDataGridViewTextBoxColumn, Me.wptLinkDataGridViewTextBoxColumn, Me.wptSymbolDataGridViewTextBoxColumn, Me.wptTypeDataGridViewTextBoxColumn, Me.wptLongitudeRadDataGridViewTextBoxColumn, Me.wptLatitudeRadDataGridViewTextBoxColumn, Me.wptCoordinatesDataGridViewCustomComboColumn, Me.wptElevationDataGridViewTextBoxColumn, Me.wptDatetimeDataGridViewTextBoxColumn, Me.wptMagVarDataGridViewTextBoxColumn, Me.wptGeoidHeightDataGridViewTextBoxColumn, Me.wptFixDataGridViewTextBoxColumn, Me.wptSatDataGridViewTextBoxColumn, Me.wptHDopDataGridViewTextBoxColumn, Me.wptVDopDataGridViewTextBoxColumn, Me.wptPDopDataGridViewTextBoxColumn, Me.wptAgeofDgpsDataDataGridViewTextBoxColumn, Me.wptDgpsIdDataGridViewTextBoxColumn, Me.wptShapeVisDataGridViewCheckBoxColumn, Me.wptLabelVisDataGridViewCheckBoxColumn, Me.wptProxCircleVisDataGridViewCheckBoxColumn, Me.wptPosBitmapDataGridViewTextBoxColumn, Me.wptFontFamilyDataGridViewTextBoxColumn, Me.wptFontSizeDataGridViewTextBoxColumn, Me.wptFontBoldDataGridViewCheckBoxColumn, Me.wptFontItalicDataGridViewCheckBoxColumn, Me.wptFontColorDataGridViewTextBoxColumn, Me.wptDistSelDataGridViewTextBoxColumn, Me.wptAziSelDataGridViewTextBoxColumn, Me.wptPosBitmapDataGridViewImageColumn, Me.wptFontDataGridViewTextBoxColumn, Me.wptProxCircleColorDataGridViewTextBoxColumn, Me.wptProxCircleOpacityDataGridViewTextBoxColumn, Me.wptProxCircleWidthDataGridViewTextBoxColumn, Me.wptWidthDataGridViewTextBoxColumn, Me.wptHeightDataGridViewTextBoxColumn, Me.wptDirectionDataGridViewTextBoxColumn, Me.wptDirectionRefDataGridViewTextBoxColumn, Me.wptTextShiftXDataGridViewTextBoxColumn, Me.wptTextShiftYDataGridViewTextBoxColumn, Me.wptTextRotationDataGridViewTextBoxColumn})
         Me.grdWaypoints.ContextMenuStrip = Me.ContextMenuStrip1
         Me.grdWaypoints.Cursor = System.Windows.Forms.Cursors.Default
         Me.grdWaypoints.DataSource = Me.WaypointsBindingSource
@@ -518,6 +529,76 @@ Partial Class frmListWaypoints
         Me.wptProxCircleWidthDataGridViewTextBoxColumn.DataPropertyName = "ProxCircleWidthMeters"
         resources.ApplyResources(Me.wptProxCircleWidthDataGridViewTextBoxColumn, "wptProxCircleWidthDataGridViewTextBoxColumn")
         Me.wptProxCircleWidthDataGridViewTextBoxColumn.Name = "wptProxCircleWidthDataGridViewTextBoxColumn"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        resources.ApplyResources(Me.ToolStripSeparator3, "ToolStripSeparator3")
+        '
+        'OpenLinkToolStripMenuItem
+        '
+        Me.OpenLinkToolStripMenuItem.Image = My.Resources.imgMap.ContextOpen
+        Me.OpenLinkToolStripMenuItem.Name = "OpenLinkToolStripMenuItem"
+        resources.ApplyResources(Me.OpenLinkToolStripMenuItem, "OpenLinkToolStripMenuItem")
+        '
+        'ShowPropertiesToolStripMenuItem
+        '
+        Me.ShowPropertiesToolStripMenuItem.Image = My.Resources.imgMap.ContextProperties
+        Me.ShowPropertiesToolStripMenuItem.Name = "ShowPropertiesToolStripMenuItem"
+        resources.ApplyResources(Me.ShowPropertiesToolStripMenuItem, "ShowPropertiesToolStripMenuItem")
+        '
+        'wptImageDataGridViewImageColumn
+        '
+        Me.wptImageDataGridViewImageColumn.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
+        resources.ApplyResources(Me.wptImageDataGridViewImageColumn, "wptImageDataGridViewImageColumn")
+        Me.wptImageDataGridViewImageColumn.Name = "wptImageDataGridViewImageColumn"
+        Me.wptImageDataGridViewImageColumn.ReadOnly = True
+        '
+        'wptWidthDataGridViewTextBoxColumn
+        '
+        Me.wptWidthDataGridViewTextBoxColumn.DataPropertyName = "Width"
+        resources.ApplyResources(Me.wptWidthDataGridViewTextBoxColumn, "wptWidthDataGridViewTextBoxColumn")
+        Me.wptWidthDataGridViewTextBoxColumn.Name = "wptWidthDataGridViewTextBoxColumn"
+        Me.wptWidthDataGridViewTextBoxColumn.ReadOnly = True
+        '
+        'wptHeightDataGridViewTextBoxColumn
+        '
+        Me.wptHeightDataGridViewTextBoxColumn.DataPropertyName = "Height"
+        resources.ApplyResources(Me.wptHeightDataGridViewTextBoxColumn, "wptHeightDataGridViewTextBoxColumn")
+        Me.wptHeightDataGridViewTextBoxColumn.Name = "wptHeightDataGridViewTextBoxColumn"
+        Me.wptHeightDataGridViewTextBoxColumn.ReadOnly = True
+        '
+        'wptDirectionDataGridViewTextBoxColumn
+        '
+        Me.wptDirectionDataGridViewTextBoxColumn.DataPropertyName = "Direction"
+        resources.ApplyResources(Me.wptDirectionDataGridViewTextBoxColumn, "wptDirectionDataGridViewTextBoxColumn")
+        Me.wptDirectionDataGridViewTextBoxColumn.Name = "wptDirectionDataGridViewTextBoxColumn"
+        Me.wptDirectionDataGridViewTextBoxColumn.ReadOnly = True
+        '
+        'wptDirectionRefDataGridViewTextBoxColumn
+        '
+        Me.wptDirectionRefDataGridViewTextBoxColumn.DataPropertyName = "DirectionRef"
+        resources.ApplyResources(Me.wptDirectionRefDataGridViewTextBoxColumn, "wptDirectionRefDataGridViewTextBoxColumn")
+        Me.wptDirectionRefDataGridViewTextBoxColumn.Name = "wptDirectionRefDataGridViewTextBoxColumn"
+        Me.wptDirectionRefDataGridViewTextBoxColumn.ReadOnly = True
+        '
+        'wptTextShiftXDataGridViewTextBoxColumn
+        '
+        Me.wptTextShiftXDataGridViewTextBoxColumn.DataPropertyName = "TextShiftX"
+        resources.ApplyResources(Me.wptTextShiftXDataGridViewTextBoxColumn, "wptTextShiftXDataGridViewTextBoxColumn")
+        Me.wptTextShiftXDataGridViewTextBoxColumn.Name = "wptTextShiftXDataGridViewTextBoxColumn"
+        '
+        'wptTextShiftYDataGridViewTextBoxColumn
+        '
+        Me.wptTextShiftYDataGridViewTextBoxColumn.DataPropertyName = "TextShiftY"
+        resources.ApplyResources(Me.wptTextShiftYDataGridViewTextBoxColumn, "wptTextShiftYDataGridViewTextBoxColumn")
+        Me.wptTextShiftYDataGridViewTextBoxColumn.Name = "wptTextShiftYDataGridViewTextBoxColumn"
+        '
+        'wptTextRotationDataGridViewTextBoxColumn
+        '
+        Me.wptTextRotationDataGridViewTextBoxColumn.DataPropertyName = "TextRotation"
+        resources.ApplyResources(Me.wptTextRotationDataGridViewTextBoxColumn, "wptTextRotationDataGridViewTextBoxColumn")
+        Me.wptTextRotationDataGridViewTextBoxColumn.Name = "wptTextRotationDataGridViewTextBoxColumn"
         '
         'WaypointsBindingSource
         '
