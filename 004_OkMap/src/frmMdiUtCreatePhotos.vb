@@ -625,8 +625,8 @@ Friend Class frmMdiUtCreatePhotos
         lWpt.name = TruncateTrim(lName, App.gPreferences.waypoint.nameMaxLen)
         ' The link list is replaced by a single link. Its first href is the photo path that the
         ' update lookup and the missing-file cleanup rely on.
-        lWpt.linkCollection = New XsdGpx.linkTypeCollection
-        Dim lLink As New XsdGpx.linkType
+        lWpt.linkCollection = New Cartography.XsdGpx.linkTypeCollection
+        Dim lLink As New Cartography.XsdGpx.linkType
         lLink.href = lFile
         lWpt.linkCollection.Add(lLink)
         lWpt.lon = lSpecificMetadata.lon
