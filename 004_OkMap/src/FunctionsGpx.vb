@@ -665,7 +665,7 @@ Friend Module FunctionsGpx
                                 Else
                                     lScale = gPreferences.photo.previewWidth / lImgFree.GetSize().Height
                                 End If
-                                lImgFree.Rescale(lScale * 100, ImgFreeimage.FunctionsFreeimage.ImageFilter.FILTER_BICUBIC)
+                                lImgFree.Rescale(lScale * 100, ImgFreeimage.FunctionsFreeimage.ImageFilter.BiCubic)
                                 Dim img2 As Bitmap = lImgFree.GetBitmap(New Rectangle(0, 0, lImgFree.GetSize().Width, lImgFree.GetSize().Height))
                                 Dim mstream As New MemoryStream()
                                 img2.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
