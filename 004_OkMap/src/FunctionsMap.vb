@@ -327,21 +327,21 @@ Friend Module FunctionsMap
         Dim lProjection As Cartography.XsdProjections.projectionType
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumByNameOkMap11(Cartography.App.gDatums, lMap11.datum)
+        lDatum = Cartography.FunctionsXml.GetDatumByNameOkMap11(Cartography.App.gDatums, lMap11.datum)
         If IsNothing(lDatum) Then
             Throw New System.Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", lMap11.datum))
         End If
 
         ' get the projection preset
         If lMap11.projectionPredef <> "Customized" Then
-            lProjectionPreset = FunctionsXml.GetProjectionPresetByNameOkMap11(Cartography.App.gProjectionPresets, lMap11.projectionPredef)
+            lProjectionPreset = Cartography.FunctionsXml.GetProjectionPresetByNameOkMap11(Cartography.App.gProjectionPresets, lMap11.projectionPredef)
             If IsNothing(lProjectionPreset) Then
                 Throw New System.Exception(My.Resources.Messages.PredefProjNotSupp.Replace("{0}", lMap11.projectionPredef))
             End If
         End If
 
         ' get the projection
-        lProjection = FunctionsXml.GetProjectionByNameOkMap11(Cartography.App.gProjections, lMap11.proj.name)
+        lProjection = Cartography.FunctionsXml.GetProjectionByNameOkMap11(Cartography.App.gProjections, lMap11.proj.name)
         If IsNothing(lProjection) Then
             Throw New System.Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", lMap11.proj.name))
         End If
@@ -522,7 +522,7 @@ Friend Module FunctionsMap
         End If
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lOrientedMap.lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lOrientedMap.lMap.datum.idDatum)
 
         ' get rotation angle of that map
         lOrientedMap.lRotation = Cartography.FunctionsMap.GetMapRotation(lOrientedMap.lMap, lDatum)
@@ -640,7 +640,7 @@ Friend Module FunctionsMap
         lCroppedMap.lMap.size.height = lCropAreaAbs.Height
 
         ' get some info
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lCroppedMap.lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lCroppedMap.lMap.datum.idDatum)
 
         ' define georef points
         lCroppedMap.lMap.gref.grefpntCollection.Clear()
@@ -953,7 +953,7 @@ Friend Module FunctionsMap
         End If
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lMap.datum.idDatum)
 
         ' get the rotation of the  to be oriented map
         lRotationDeg = Functions.RadToDeg(Cartography.FunctionsMap.GetMapRotation(lMap2, lDatum))

@@ -227,11 +227,11 @@ Friend Module FunctionsXml
         'se la mappa non è vuota, valuta coefficienti
         If Not IsNothing(map.filename) Then
             'calcola coefficienti per calcolo delle coordinate DATUM dalla geografica
-            FunctionsMap.EvaluateCoeffFor(map)
+            Cartography.FunctionsMap.EvaluateCoeffFor(map)
             'calcola coefficienti per calcolo delle geografiche dalla coordinate DATUM 
-            FunctionsMap.EvaluateCoeffInv(map)
+            Cartography.FunctionsMap.EvaluateCoeffInv(map)
             'calcola mappa di copertura
-            FunctionsMap.EvaluateCoverMap(map)
+            Cartography.FunctionsMap.EvaluateCoverMap(map)
         End If
         Return map
     End Function

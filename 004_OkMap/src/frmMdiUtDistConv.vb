@@ -41,7 +41,7 @@ Partial Friend Class frmMdiUtDistConv
 
             ' Both lists start on the same unit, so a first conversion returns the input
             ' unchanged.
-            cu = FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, 9001, "length")
+            cu = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, 9001, "length")
 
             cboUnitFrom.Text = cu.nick
             cboUnitTo.Text = cu.nick
@@ -88,8 +88,8 @@ Partial Friend Class frmMdiUtDistConv
             End If
 
             ' get the conversion factor
-            Dim factorFrom As Double = FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitFrom.Text, "length").scale
-            Dim factorTo As Double = FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitTo.Text, "length").scale
+            Dim factorFrom As Double = Cartography.FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitFrom.Text, "length").scale
+            Dim factorTo As Double = Cartography.FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitTo.Text, "length").scale
 
             ' The value is scaled into the common base by factorFrom, then out by factorTo. For
             ' example, 2.5 with factorFrom 1000 and factorTo 1 gives 2500. A factorTo of zero
@@ -117,8 +117,8 @@ Partial Friend Class frmMdiUtDistConv
             End If
 
             ' get the conversion factor
-            Dim factorFrom As Double = FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitFrom.Text, "length").scale
-            Dim factorTo As Double = FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitTo.Text, "length").scale
+            Dim factorFrom As Double = Cartography.FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitFrom.Text, "length").scale
+            Dim factorTo As Double = Cartography.FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboUnitTo.Text, "length").scale
 
             ' This is the inverse of the forward conversion. For example, 2500 with factorTo 1 and
             ' factorFrom 1000 gives 2.5.

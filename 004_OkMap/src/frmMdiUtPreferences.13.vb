@@ -316,7 +316,7 @@ Partial Friend Class frmMdiUtPreferences
     Private Sub ConvertValueShortDistance()
         Try
             Dim cu As XsdConversionUnits.conversionUnitType
-            cu = FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboShortDistanceUnit.SelectedItem.ToString, "length")
+            cu = Cartography.FunctionsXml.GetConversionUnitByNick(Cartography.App.gConversionUnits, Me.cboShortDistanceUnit.SelectedItem.ToString, "length")
             ' scale must be non-zero. Dividing by zero yields an infinite Double that cannot
             ' become a Decimal, and the resulting exception ends the program through the handler
             ' below.

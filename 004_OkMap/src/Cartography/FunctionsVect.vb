@@ -23,7 +23,7 @@ Module FunctionsVectFiles
         Try
             ' The map's own datum is the target of every conversion below. The datum and
             ' projectionPreset parameters describe the file's coordinates.
-            Dim mapDatum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, map.datum.idDatum)
+            Dim mapDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(gDatums, map.datum.idDatum)
 
             'Load DBF info
             If fieldAttrib.labelField <> "" Then
@@ -529,7 +529,7 @@ Module FunctionsVectFiles
         Next
 
         'Load osm
-        Dim osm As XsdOsm.osm = FunctionsXml.LoadOsm(osmFilename)
+        Dim osm As XsdOsm.osm = Cartography.FunctionsXml.LoadOsm(osmFilename)
 
         '1. load ways
         ManageAllWays(map, mapDatum, osmDatum, osm, osmFeatures, listKey, themeMaxLen)
@@ -669,7 +669,7 @@ Module FunctionsVectFiles
         For Each tagFeature As XsdOsm.tag In tagCollection
             'Only keys present in the list
             If keyArray.Contains(tagFeature.k) Then
-                lFeature = FunctionsXml.GetOsmFeature(osmFeatures, tagFeature.k, tagFeature.v)
+                lFeature = Cartography.FunctionsXml.GetOsmFeature(osmFeatures, tagFeature.k, tagFeature.v)
 
                 If Not IsNothing(lFeature) Then
                     ' The description has the form key=value, for example "highway=residential".
@@ -983,7 +983,7 @@ Module FunctionsVectFiles
         Dim vectConverted As New XsdMap.vectType
 
         ' Get datum
-        Dim mapDatum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, map.datum.idDatum)
+        Dim mapDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(gDatums, map.datum.idDatum)
 
         'Convert coordinates
         vectConverted = VectConvertCoord(map.vect, mapDatum, map.projectionPreset.projection)

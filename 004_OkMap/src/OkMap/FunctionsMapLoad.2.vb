@@ -1,16 +1,11 @@
 Imports Cartography
-Imports Cartography.XsdCoordinateSystem
 Imports Cartography.XsdConversionUnits
 Imports Cartography.XsdDatums
 Imports Cartography.XsdMap
-Imports Cartography.XsdProjection
 Imports Cartography.FunctionsCoord
-Imports Cartography.FunctionsImg
-Imports Cartography.FunctionsProj
-Imports Cartography.FunctionsVect
-Imports Cartography.FunctionsGrid
 Imports Cartography.FunctionsMap
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Partial Module FunctionsMapLoad
 
@@ -18,7 +13,7 @@ Partial Module FunctionsMapLoad
     ''' Carica in memoria la mappa caricato da world file e ritorna i parametri di ancoraggio.
     ''' </summary>
     ''' <param name="lFilename">Nome del file generico di cui carica la mappa.</param>
-    Friend Function LoadMapFromWorldFile(ByVal lFilename As String) As map
+    Friend Function LoadMapFromWorldFile(ByVal lFilename As String) As MapAndImage
         ' Builds a map from a world file. The four reference points are computed from the image
         ' corners and two inner points after the wizard has fixed the coordinate system, datum and
         ' projection. Errors throw with a message, and a cancelled wizard returns Nothing.
@@ -46,7 +41,7 @@ Partial Module FunctionsMapLoad
         lFinfo = New System.IO.FileInfo(lFilename)
         ' The world-file extension is mapped to its image extension, and an empty result means no
         ' supported image type.
-        lExtension = FunctionsMap.GetImgFromWorldFileExtension(lFinfo.Extension.ToLower)
+        lExtension = Cartography.FunctionsMap.GetImgFromWorldFileExtension(lFinfo.Extension.ToLower)
         If lExtension = "" Then
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.NoSuppImageType.Replace("{0}", lFinfo.Extension))
@@ -69,12 +64,11 @@ Partial Module FunctionsMapLoad
 
         ' The wizard forms share these globals. They are seeded with defaults before the first
         ' dialog, and their values are read back after Confirm.
-        App.gTmpCoordSystem = FunctionsMap.SetCoordSystemDefault()
-        App.gTmpProjectionPredef = "Customized"
-        App.gTmpDatum = ObjectCopy(App.gStdDatum)
-        App.gTmpProjection = FunctionsMap.SetProjDefault()
-        App.gTmpGrid = FunctionsMap.SetGridDefault()
-        App.gTmpAltGrid = FunctionsMap.SetAltGridDefault()
+        App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Geographic
+        App.gTmpProjectionPreset = Cartography.FunctionsMap.SetProjectionPresetDefault()
+        App.gTmpDatum = Functions.ObjectCopy(App.gStdDatum)
+        App.gTmpGridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+        App.gTmpGridMet = Cartography.FunctionsMap.SetGridMetDefault()
         n = 0
         ' Previous and Next move n between the forms. Any other result ends the loop, and only
         ' Confirm lets the load continue.
@@ -102,10 +96,10 @@ Partial Module FunctionsMapLoad
 
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-        ' The conversion unit is looked up only for metric systems, and only the metric branches
-        ' below use it.
-        If App.gTmpCoordSystem.coordUnit = FunctionsVect.coordUnitType.metricUnit Then
-            lConversionUnit = GetConversionUnit(Cartography.App.gConversionUnits, App.gTmpCoordSystem.metricUnit)
+        ' The conversion unit is looked up only for projected systems (the unit of the chosen
+        ' projection), and only the metric branches below use it.
+        If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
+            lConversionUnit = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, App.gTmpProjectionPreset.projection.idUnit, "length")
         End If
         Try
             lWorldFile = New FunctionsWorldFile(lFilename)
@@ -118,10 +112,9 @@ Partial Module FunctionsMapLoad
         lMapOut.filename = lImgFileName
 
         Try
-            ' The image is opened only to read its pixel size and is disposed straight away.
+            ' The image is opened to read its pixel size and is handed back with the map.
             lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lMapOut.filename)
             lSize = lImg.GetSize
-            lImg.Dispose()
         Catch ex As Exception
             If Not IsNothing(lImg) Then lImg.Dispose()
             Windows.Forms.Cursor.Current = Cursors.Default
@@ -130,12 +123,11 @@ Partial Module FunctionsMapLoad
         lMapOut.size.width = lSize.Width
         lMapOut.size.height = lSize.Height
 
-        lMapOut.grid = App.gTmpGrid
-        lMapOut.altGrid = App.gTmpAltGrid
+        lMapOut.gridGeo = App.gTmpGridGeo
+        lMapOut.gridMet = App.gTmpGridMet
 
-        lMapOut.projectionPredef = App.gTmpProjectionPredef
-        lMapOut.datum = App.gTmpDatum.name
-        lMapOut.proj = App.gTmpProjection
+        lMapOut.datum = Cartography.FunctionsMap.CopyDatum(App.gTmpDatum)
+        lMapOut.projectionPreset = App.gTmpProjectionPreset
 
         Dim lPntTmp As grefpntType
 
@@ -144,14 +136,14 @@ Partial Module FunctionsMapLoad
         ' the world-file origin.
         Dim lpix_Xmp1 As Integer = 0
         Dim lpix_ymp1 As Integer = 0
-        If App.gTmpCoordSystem.coordUnit = FunctionsVect.coordUnitType.metricUnit Then
+        If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             ' Standard world-file affine mapping: X = x*PixelSizeX + y*RotationX + CoordinateX, Y
             ' = y*PixelSizeY + x*RotationY + CoordinateY. In metric mode, pixel size and origin
             ' are multiplied by the unit scale before the inverse projection turns the point into
             ' latitude and longitude.
             Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
                                                      lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
-            lPix1 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjection)
+            lPix1 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix1 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
                                                    DegToRad(lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY))
@@ -171,10 +163,10 @@ Partial Module FunctionsMapLoad
         lPntTmp = New grefpntType()
         lpix_Xmp1 = lSize.Width
         lpix_ymp1 = lSize.Height
-        If App.gTmpCoordSystem.coordUnit = FunctionsVect.coordUnitType.metricUnit Then
+        If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
                                                      lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
-            lPix2 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjection)
+            lPix2 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix2 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
                                                    DegToRad(lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY))
@@ -196,10 +188,10 @@ Partial Module FunctionsMapLoad
         ' collinear.
         lpix_Xmp1 = lSize.Width * 3 / 4
         lpix_ymp1 = lSize.Height / 4
-        If App.gTmpCoordSystem.coordUnit = FunctionsVect.coordUnitType.metricUnit Then
+        If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
                                                      lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
-            lPix3 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjection)
+            lPix3 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix3 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
                                                    DegToRad(lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY))
@@ -217,10 +209,10 @@ Partial Module FunctionsMapLoad
         lPntTmp = New grefpntType()
         lpix_Xmp1 = lSize.Width / 4
         lpix_ymp1 = lSize.Height * 3 / 4
-        If App.gTmpCoordSystem.coordUnit = FunctionsVect.coordUnitType.metricUnit Then
+        If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
                                                      lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
-            lPix4 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjection)
+            lPix4 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix4 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
                                                    DegToRad(lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY))
@@ -238,8 +230,8 @@ Partial Module FunctionsMapLoad
         Try
             ' Forward coefficients are evaluated before inverse ones, both from the reference
             ' points collected above.
-            FunctionsMap.EvaluateCoeffFor(lMapOut)
-            FunctionsMap.EvaluateCoeffInv(lMapOut)
+            Cartography.FunctionsMap.EvaluateCoeffFor(lMapOut)
+            Cartography.FunctionsMap.EvaluateCoeffInv(lMapOut)
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(ex.Message)
@@ -252,7 +244,7 @@ Partial Module FunctionsMapLoad
         End If
 
         Windows.Forms.Cursor.Current = Cursors.Default
-        Return lMapOut
+        Return New MapAndImage With {.lMap = lMapOut, .lMapImage = lImg}
 
     End Function
 
@@ -264,7 +256,7 @@ Partial Module FunctionsMapLoad
     ''' Se l'immagine di cui è allegato il file .Map è esterna alla cartella mappa
     ''' allora se lCreateImage=True allora copia l'immagine nella cartella mappa altrimenti non fa niente.
     ''' </param>
-    Friend Function LoadMapFromOzi(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As map
+    Friend Function LoadMapFromOzi(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As MapAndImage
         ' Builds a map from an OziExplorer .map file. The image must exist and have a supported
         ' type, and the projection and datum must be known, or the function throws. It returns
         ' Nothing when the user refuses to overwrite an image or a grid point cannot be converted.
@@ -274,7 +266,8 @@ Partial Module FunctionsMapLoad
         Dim lOut As String
         Dim lIn As String
         Dim lProj As projType
-        Dim lDatum As datumType
+        Dim lProjectionPreset As projectionPresetType
+        Dim lDatum As XsdDatums.datumType
         Dim i As Integer
         Dim lWidth As Integer
         Dim lHeight As Integer
@@ -316,11 +309,12 @@ Partial Module FunctionsMapLoad
         End If
 
         lProj = ImpostaProiezioniOzi(lOzi)
-        If IsNothing(lProj) OrElse Not FunctionsMap.IsValidProjection(lProj.name) Then
+        lProjectionPreset = CopyProjectionPreset11(lProj)
+        If IsNothing(lProjectionPreset) OrElse Not Cartography.FunctionsMap.IsValidProjection(lProjectionPreset.projection.idProjection) Then
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", lProj.name))
         End If
-        lDatum = GetDatumByNameOzi(Cartography.App.gDatums, lOzi.OziDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumByNameOzi(Cartography.App.gDatums, lOzi.OziDatum)
         If IsNothing(lDatum) Then
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", lOzi.OziDatum))
@@ -376,7 +370,6 @@ Partial Module FunctionsMapLoad
             Try
                 lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFinfo.DirectoryName) & lImgFinfo.Name)
                 lSize = lImg.GetSize
-                lImg.Dispose()
             Catch ex As Exception
                 If Not IsNothing(lImg) Then lImg.Dispose()
                 Windows.Forms.Cursor.Current = Cursors.Default
@@ -392,14 +385,13 @@ Partial Module FunctionsMapLoad
         lMapOut.size.width = lWidth
         lMapOut.size.height = lHeight
 
-        lMapOut.grid = FunctionsMap.SetGridDefault()
-        lMapOut.altGrid = FunctionsMap.SetAltGridDefault()
+        lMapOut.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+        lMapOut.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
         ' No wizard runs for Ozi maps. The .map file supplies projection and datum, and the preset
         ' and grids take their defaults.
-        lMapOut.projectionPredef = "Customized"
-        lMapOut.datum = lDatum.name
-        lMapOut.proj = lProj
+        lMapOut.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+        lMapOut.projectionPreset = lProjectionPreset
 
         For i = 0 To lOzi.OziGrefPntCollection.Length - 1
             ' Calibration points marked "ex" are left out of the reference set.
@@ -448,7 +440,7 @@ Partial Module FunctionsMapLoad
                     ' datum.
                     Dim lCM As New FunctionsCoord.CartMeters(Convert.ToDouble(lOzi.OziGrefPntCollection(i).coordX), _
                                                              Convert.ToDouble(lOzi.OziGrefPntCollection(i).coordY))
-                    Dim pntTmp As FunctionsCoord.GeoCoordRad = lCM.ProjectionInverse(lDatum, lProj)
+                    Dim pntTmp As FunctionsCoord.GeoCoordRad = lCM.ProjectionInverse(lDatum, lProjectionPreset.projection)
                     lPntTmp.lon = RadToDeg(pntTmp.Longitude)
                     lPntTmp.lat = RadToDeg(pntTmp.Latitude)
                 End If
@@ -459,8 +451,8 @@ Partial Module FunctionsMapLoad
         Try
             ' The same order as for world files applies: forward coefficients, then inverse, then
             ' bounds.
-            FunctionsMap.EvaluateCoeffFor(lMapOut)
-            FunctionsMap.EvaluateCoeffInv(lMapOut)
+            Cartography.FunctionsMap.EvaluateCoeffFor(lMapOut)
+            Cartography.FunctionsMap.EvaluateCoeffInv(lMapOut)
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(ex.Message)
@@ -472,7 +464,7 @@ Partial Module FunctionsMapLoad
         End If
 
         Windows.Forms.Cursor.Current = Cursors.Default
-        Return lMapOut
+        Return New MapAndImage With {.lMap = lMapOut, .lMapImage = lImg}
     End Function
 
 End Module

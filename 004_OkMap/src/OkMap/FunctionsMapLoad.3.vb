@@ -215,21 +215,21 @@ Partial Module FunctionsMapLoad
     ''' declines to overwrite an existing image. Every failure resets the wait cursor before
     ''' throwing, so the cursor is never left busy.
     ''' </summary>
-    Friend Function LoadMapFromCompeGps(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As XsdMap.map
+    Friend Function LoadMapFromCompeGps(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As MapAndImage
 
         Cursor.Current = Cursors.WaitCursor
 
-        Dim l As Cartography.FunctionsCompeGps.CompeGpsMaps
+        Dim l As Cartography.FunctionsMap.CompeGpsInfoType
         Dim lFile As New IO.FileInfo(lFilename)
 
         Try
-            l = New Cartography.FunctionsCompeGps.CompeGpsMaps(lFilename)
+            l = New Cartography.FunctionsCompeGps(lFilename).CompeGpsInfo
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenCompeGpsFile & " - " & ex.Message)
         End Try
 
-        Dim lImgFile As New IO.FileInfo(l.CompeBitmap)
+        Dim lImgFile As New IO.FileInfo(l.CompeGpsBitmap)
 
 
         Dim lLoadableImg() As String = ImgFreeimage.FunctionsFreeimage.GetLoadExtensions(True)
@@ -251,19 +251,19 @@ Partial Module FunctionsMapLoad
             End If
         End If
 
-        Dim lProj As XsdMap.projType = ImpostaProiezioniCompeGps(l.CompeProjection)
+        Dim lProj As XsdMap.projectionPresetType = ImpostaProiezioniCompeGps(l)
 
-        ' OrElse stops the name check when no projection was built.
-        If IsNothing(lProj) OrElse Not FunctionsMap.IsValidProjection(lProj.name) Then
+        ' OrElse stops the id check when no projection was built.
+        If IsNothing(lProj) OrElse Not Cartography.FunctionsMap.IsValidProjection(lProj.projection.idProjection) Then
             Cursor.Current = Cursors.Default
-            Throw New Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", lProj.name))
+            Throw New Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", l.CompeGpsProjection))
         End If
 
-        Dim lDatum As XsdDatums.datumType = Functions.GetDatumByNameCompeGPS(Cartography.App.gDatums, l.CompeDatum)
+        Dim lDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumByNameCompeGPS(Cartography.App.gDatums, l.CompeGpsDatum)
 
         If IsNothing(lDatum) Then
             Cursor.Current = Cursors.Default
-            Throw New Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", l.CompeDatum))
+            Throw New Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", l.CompeGpsDatum))
         End If
 
         If lCreateImage Then
@@ -304,6 +304,7 @@ Partial Module FunctionsMapLoad
 
         Dim w As Integer = 0
         Dim h As Integer = 0
+        Dim lImgFreeimage As ImgFreeimage.ImgFreeimage = Nothing
         ' ECW images are measured through the picture control, and every other type through
         ' FreeImage. Both read the copy beside the calibration file.
         If lImgFile.Extension.ToLower = cExtEcw Then
@@ -322,13 +323,11 @@ Partial Module FunctionsMapLoad
             h = lEcwInfo.ImageHeight
         Else
 
-            Dim lImgFreeimage As ImgFreeimage.ImgFreeimage = Nothing
             Dim lSize As Size
 
             Try
                 lImgFreeimage = New ImgFreeimage.ImgFreeimage(DirSlash(lFile.DirectoryName) & lImgFile.Name)
                 lSize = lImgFreeimage.GetSize()
-                lImgFreeimage.Dispose()
             Catch ex As Exception
                 If Not IsNothing(lImgFreeimage) Then lImgFreeimage.Dispose()
                 Cursor.Current = Cursors.Default
@@ -344,58 +343,19 @@ Partial Module FunctionsMapLoad
         lMap.filename = lImgFile.Name
         lMap.size.width = w
         lMap.size.height = h
-        lMap.grid = FunctionsMap.SetGridDefault()
-        lMap.altGrid = FunctionsMap.SetAltGridDefault()
-        lMap.projectionPredef = "Customized"
-        lMap.datum = lDatum.name
-        lMap.proj = lProj
+        lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+        lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+        lMap.projectionPreset = lProj
 
-        For i As Integer = 0 To l.CompeGrefPntCollection.Length - 1
-            Dim g As New XsdMap.grefpntType
-            ' CInt rounds pixel positions to the nearest integer, with halves going to even.
-            g.x = CInt(l.CompeGrefPntCollection(i).x)
-            g.y = CInt(l.CompeGrefPntCollection(i).y)
-
-            ' CompeCoordinates selects how the point is stored: 1 means geographic degrees, 0
-            ' means UTM, and any other value means projected metres in this map's projection.
-            If l.CompeCoordinates = 1 Then
-                'Coordinate grafiche
-                g.lon = l.CompeGrefPntCollection(i).coordX
-                g.lat = l.CompeGrefPntCollection(i).coordY
-            ElseIf l.CompeCoordinates = 0 Then
-                'Coordinate UTM
-                Dim d As Decimal
-                ' A non-numeric zone cannot build a UTM coordinate, so the whole load fails
-                ' instead of skipping the point.
-                If Not IsNumeric(l.CompeGrefPntCollection(i).zone) Then
-                    Cursor.Current = Cursors.Default
-                    Throw New Exception(My.Resources.Messages.NotSuppZone)
-                End If
-
-                Dim lUtm As New FunctionsCoord.GeoCoordUTM(CInt(l.CompeGrefPntCollection(i).zone), l.CompeGrefPntCollection(i).zoneNS, CDbl(l.CompeGrefPntCollection(i).coordX), CDbl(l.CompeGrefPntCollection(i).coordY), 0)
-                d = Functions.RadToDeg(lUtm.ToGeoCoordRad(lDatum).Longitude)
-                g.lon = d
-                d = Functions.RadToDeg(lUtm.ToGeoCoordRad(lDatum).Latitude)
-                g.lat = d
-            Else
-                'Coordinate metriche: converto
-                Dim lCart As New FunctionsCoord.CartMeters(CDbl(l.CompeGrefPntCollection(i).coordX), CDbl(l.CompeGrefPntCollection(i).coordY), 0)
-                ' Metre coordinates are unprojected with the same projection and datum that were
-                ' stored on the map, so the points agree with the map's own conversions.
-                Dim lGeo As FunctionsCoord.GeoCoordRad = lCart.ProjectionInverse(lDatum, lProj)
-                g.lon = Functions.RadToDeg(lGeo.Longitude)
-                g.lat = Functions.RadToDeg(lGeo.Latitude)
-            End If
-            lMap.gref.grefpntCollection.Add(g)
-
-        Next
+        AddCompeGpsCalibration(lMap, l, lDatum)
 
         Try
             ' Both pixel-to-coordinate and coordinate-to-pixel conversions are computed from the
             ' reference points added above. Any failure is rethrown with its message after the
             ' cursor is reset.
-            FunctionsMap.EvaluateCoeffFor(lMap)
-            FunctionsMap.EvaluateCoeffInv(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffFor(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffInv(lMap)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(ex.Message)
@@ -403,15 +363,80 @@ Partial Module FunctionsMapLoad
 
 
         ' Bounds are computed last, because they rely on the conversions just evaluated.
-        If Not FunctionsMap.EvaluateCoverMap(lMap) Then
+        If Not Cartography.FunctionsMap.EvaluateCoverMap(lMap) Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.UnableComputeMapBounds)
         End If
 
         Cursor.Current = Cursors.Default
 
-        Return lMap
+        Return New MapAndImage With {.lMap = lMap, .lMapImage = lImgFreeimage}
 
+    End Function
+
+    ''' <summary>
+    ''' Adds the calibration points of a CompeGPS calibration (also the one inside a TwoNav map) to
+    ''' the map, converted to longitude and latitude on the datum.
+    ''' </summary>
+    Private Sub AddCompeGpsCalibration(ByVal lMap As XsdMap.map, ByVal l As Cartography.FunctionsMap.CompeGpsInfoType, ByVal lDatum As XsdDatums.datumType)
+
+        For i As Integer = 0 To l.CompeGpsCalibration.Count - 1
+            Dim g As New XsdMap.grefpntType
+            ' CInt rounds pixel positions to the nearest integer, with halves going to even.
+            g.x = CInt(l.CompeGpsCalibration(i).x)
+            g.y = CInt(l.CompeGpsCalibration(i).y)
+
+            ' CompeCoordinates selects how the point is stored: 1 means geographic degrees, 0
+            ' means UTM, and any other value means projected metres in this map's projection.
+            If l.CompeGpsCoordinates = Cartography.FunctionsMap.CompeGpsCoordinatesType.LatLon Then
+                'Coordinate grafiche
+                g.lon = l.CompeGpsCalibration(i).coordX
+                g.lat = l.CompeGpsCalibration(i).coordY
+            ElseIf l.CompeGpsCoordinates = Cartography.FunctionsMap.CompeGpsCoordinatesType.UTM Then
+                'Coordinate UTM
+                Dim d As Decimal
+                ' A non-numeric zone cannot build a UTM coordinate, so the whole load fails
+                ' instead of skipping the point.
+                If Not IsNumeric(l.CompeGpsCalibration(i).zone) Then
+                    Cursor.Current = Cursors.Default
+                    Throw New Exception(My.Resources.Messages.NotSuppZone)
+                End If
+
+                Dim lUtm As New FunctionsCoord.GeoCoordUTM(CInt(l.CompeGpsCalibration(i).zone), l.CompeGpsCalibration(i).band, CDbl(l.CompeGpsCalibration(i).coordX), CDbl(l.CompeGpsCalibration(i).coordY), 0)
+                d = Functions.RadToDeg(lUtm.ToGeoCoordRad(lDatum).Longitude)
+                g.lon = d
+                d = Functions.RadToDeg(lUtm.ToGeoCoordRad(lDatum).Latitude)
+                g.lat = d
+            Else
+                'Coordinate metriche: converto
+                Dim lCart As New FunctionsCoord.CartMeters(CDbl(l.CompeGpsCalibration(i).coordX), CDbl(l.CompeGpsCalibration(i).coordY), 0)
+                ' Metre coordinates are unprojected with the same projection and datum that were
+                ' stored on the map, so the points agree with the map's own conversions.
+                Dim lGeo As FunctionsCoord.GeoCoordRad = lCart.ProjectionInverse(lDatum, lMap.projectionPreset.projection)
+                g.lon = Functions.RadToDeg(lGeo.Longitude)
+                g.lat = Functions.RadToDeg(lGeo.Latitude)
+            End If
+            lMap.gref.grefpntCollection.Add(g)
+
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' The projection of a CompeGPS calibration: the preset whose CompeGPS names hold the
+    ''' Projection value (whole, or its name after the leading code, e.g. "2,UTM,32,N" or "UTM").
+    ''' Latitude/longitude points need no projection of their own and take the default one; any
+    ''' other unknown value gives Nothing.
+    ''' </summary>
+    Private Function ImpostaProiezioniCompeGps(ByVal lInfo As Cartography.FunctionsMap.CompeGpsInfoType) As XsdMap.projectionPresetType
+        Dim lName As String = If(lInfo.CompeGpsProjection, "").Trim
+        Dim lPreset As XsdProjectionPresets.projectionPresetType = Cartography.FunctionsXml.GetProjectionPresetByNameCompeGPS(Cartography.App.gProjectionPresets, lName)
+        If IsNothing(lPreset) AndAlso lName.Split(","c).Length > 1 Then
+            lPreset = Cartography.FunctionsXml.GetProjectionPresetByNameCompeGPS(Cartography.App.gProjectionPresets, lName.Split(","c)(1).Trim)
+        End If
+        If Not IsNothing(lPreset) Then Return Cartography.FunctionsMap.CopyProjectionPreset(lPreset)
+        If lInfo.CompeGpsCoordinates = Cartography.FunctionsMap.CompeGpsCoordinatesType.LatLon Then Return Cartography.FunctionsMap.SetProjectionPresetDefault()
+        Return Nothing
     End Function
 
 #End Region

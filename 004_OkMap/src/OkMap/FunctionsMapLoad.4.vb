@@ -13,7 +13,7 @@ Partial Module FunctionsMapLoad
     ''' map description is returned. Returns Nothing when the user cancels or declines an overwrite.
     ''' Throws when the file, projection, datum, image type or transform is unusable.
     ''' </summary>
-    Friend Function LoadMapFromTrackMaker(lFilename As String, Optional lCreateImage As Boolean = True, Optional lBatchMode As Boolean = False) As XsdMap.map
+    Friend Function LoadMapFromTrackMaker(lFilename As String, Optional lBatchMode As Boolean = False, Optional lCreateImage As Boolean = True) As MapAndImage
         ' Every exit path below resets the cursor to Default before returning or throwing.
         Cursor.Current = Cursors.WaitCursor
 
@@ -33,13 +33,14 @@ Partial Module FunctionsMapLoad
         End If
 
         Dim lProj As projType = ImpostaProiezioniTrackMaker(lTrackMakerMaps.Grids, lTrackMakerMaps.Images)
-        If IsNothing(lProj) OrElse Not FunctionsMap.IsValidProjection(lProj.name) Then
+        Dim lProjectionPreset As projectionPresetType = CopyProjectionPreset11(lProj)
+        If IsNothing(lProjectionPreset) OrElse Not Cartography.FunctionsMap.IsValidProjection(lProjectionPreset.projection.idProjection) Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", lProj.name))
         End If
 
         ' Datum is matched by the file's numeric datum code as text.
-        Dim lDatum = Functions.GetDatumByNameTrackMaker(App.gDatums, lTrackMakerMaps.Grids.ndatum.ToString)
+        Dim lDatum = Cartography.FunctionsXml.GetDatumByNameTrackMaker(App.gDatums, lTrackMakerMaps.Grids.ndatum.ToString)
         If IsNothing(lDatum) Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", lTrackMakerMaps.Grids.ndatum.ToString))
@@ -105,12 +106,11 @@ Choose:
         lMap.metadata.desc = lTrackMakerMaps.Images(lIndexOfMap).comments
         lMap.size.width = lImgWidth
         lMap.size.height = lImgHeight
-        lMap.grid = FunctionsMap.SetGridDefault
-        lMap.altGrid = FunctionsMap.SetAltGridDefault
-        ' Projection is set field by field below rather than from a predefined one.
-        lMap.projectionPredef = "Customized"
-        lMap.datum = lDatum.name
-        lMap.proj = lProj
+        lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault
+        lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault
+        ' Projection is set field by field rather than from a predefined one.
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+        lMap.projectionPreset = lProjectionPreset
 
         Dim lGrefPnt As New XsdMap.grefpntType
         lGrefPnt.x = 0
@@ -131,20 +131,22 @@ Choose:
 
         ' Only the message is rethrown, so callers lose the inner exception type and stack.
         Try
-            FunctionsMap.EvaluateCoeffFor(lMap)
-            FunctionsMap.EvaluateCoeffInv(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffFor(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffInv(lMap)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(ex.Message)
         End Try
 
-        If Not FunctionsMap.EvaluateCoverMap(lMap) Then
+        If Not Cartography.FunctionsMap.EvaluateCoverMap(lMap) Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.UnableComputeMapBounds)
         End If
 
         Cursor.Current = Cursors.Default
-        Return lMap
+        Dim lMapImage As ImgFreeimage.ImgFreeimage = Nothing
+        If lCreateImage Then lMapImage = New ImgFreeimage.ImgFreeimage(lImgFilenameToCreate.FullName)
+        Return New MapAndImage With {.lMap = lMap, .lMapImage = lMapImage}
 
     End Function
 
@@ -277,14 +279,14 @@ Choose:
     ''' Imports a map whose image and calibration points come from the file. Datum and projection
     ''' are the application defaults. Returns Nothing if the user declines an overwrite.
     ''' </summary>
-    Friend Function LoadMapFromGpsTuner(lFilename As String, Optional lCreateImage As Boolean = True, Optional lBatchMode As Boolean = False) As XsdMap.map
+    Friend Function LoadMapFromGpsTuner(lFilename As String, Optional lCreateImage As Boolean = True, Optional lBatchMode As Boolean = False) As MapAndImage
         Cursor.Current = Cursors.WaitCursor
 
-        Dim lGt As FunctionsGpsTuner.GpsTunerMaps
+        Dim lGt As FunctionsGpsTuner
         Dim lFileInfo = New FileInfo(lFilename)
 
         Try
-            lGt = New FunctionsGpsTuner.GpsTunerMaps(lFilename)
+            lGt = New FunctionsGpsTuner(lFilename)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenGpsTunerFile + " - " + ex.Message)
@@ -338,11 +340,10 @@ Choose:
         Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
         Dim lImgSize As Size = Nothing
         Try
-            ' Image is opened only to read its size and is released at once. The failure path
-            ' releases it too.
+            ' Image is opened to read its size and is handed back with the map. The failure path
+            ' releases it.
             lImg = New ImgFreeimage.ImgFreeimage(App.DirSlash(lFileInfo.DirectoryName) + lImgFile.Name)
             lImgSize = lImg.GetSize
-            lImg.Dispose()
         Catch ex As Exception
             If Not IsNothing(lImg) Then lImg.Dispose()
             Cursor.Current = Cursors.Default
@@ -353,11 +354,11 @@ Choose:
         lMap.filename = lImgFile.Name
         lMap.size.width = lImgSize.Width
         lMap.size.height = lImgSize.Height
-        lMap.grid = FunctionsMap.SetGridDefault
-        lMap.altGrid = FunctionsMap.SetAltGridDefault
+        lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault
+        lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault
         ' The file gives no datum or projection, so application defaults are used.
-        lMap.datum = App.gStdDatum.name
-        lMap.proj = FunctionsMap.SetProjDefault
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(App.gStdDatum)
+        lMap.projectionPreset = Cartography.FunctionsMap.SetProjectionPresetDefault
 
         Dim i As Integer
         ' Calibration points are copied in file order without validation.
@@ -371,20 +372,20 @@ Choose:
         Next
 
         Try
-            FunctionsMap.EvaluateCoeffFor(lMap)
-            FunctionsMap.EvaluateCoeffInv(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffFor(lMap)
+            Cartography.FunctionsMap.EvaluateCoeffInv(lMap)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             Throw New Exception(ex.Message)
         End Try
 
-        If Not FunctionsMap.EvaluateCoverMap(lMap) Then
+        If Not Cartography.FunctionsMap.EvaluateCoverMap(lMap) Then
             Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.UnableComputeMapBounds)
         End If
 
         Cursor.Current = Cursors.Default
-        Return lMap
+        Return New MapAndImage With {.lMap = lMap, .lMapImage = lImg}
 
     End Function
 

@@ -8,10 +8,8 @@ Imports WinForm
 Imports ImgFreeimage.FunctionsFreeimage
 Imports Cartography.XsdProjectionPresets
 Imports Cartography.XsdDatums
-Imports OkMap.FunctionsMap
 Imports Cartography.FunctionsKml
 Imports Cartography.FunctionsCoord
-Imports Cartography.FunctionsProjection
 Imports Cartography.FunctionsJnx
 Imports Cartography.XsdMap
 Imports Functions = Cartography.Functions
@@ -37,7 +35,7 @@ Partial Module FunctionsMapLoad
     ''' <param name="lCreateImage"></param>
     ''' <param name="lBatchMode">Overwrite silently</param>
     ''' <remarks></remarks>
-    Friend Function LoadMapTiledFromKmlKmz(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As map
+    Friend Function LoadMapTiledFromKmlKmz(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As MapAndImage
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         ' Reset here so that a cancel from an earlier load does not stop this one at its first
@@ -60,6 +58,9 @@ Partial Module FunctionsMapLoad
         '**** Check the extension
         If lFileInfoKmz.Extension = App.cExtKmz Then
             Dim lProgram1 As String = Application.StartupPath & "\..\7zip\7za.exe"
+            ' Without the 7-Zip shipped beside the program, the 7za installed on the system (PATH)
+            ' is used.
+            If Not File.Exists(lProgram1) Then lProgram1 = "7za"
             ' The 7-Zip "x" command extracts with folder paths, -tzip forces the zip format, -y
             ' answers yes to every overwrite prompt, and -o takes the output folder with no space
             ' before it. Paths are quoted so spaces survive.
@@ -110,9 +111,9 @@ Partial Module FunctionsMapLoad
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         '***** Open the .kml file
-        Dim lKmlMaps As KmlMaps
+        Dim lKmlMaps As FunctionsKml
         Try   '20130418
-            lKmlMaps = New KmlMaps(lFileInfoKml.FullName)
+            lKmlMaps = New FunctionsKml(lFileInfoKml.FullName)
         Catch ex As Exception
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenKmlFile & " - " & ex.Message)
@@ -125,12 +126,12 @@ Partial Module FunctionsMapLoad
         End If
 
         '**** Get the projection and datum
-        Dim lProjectionPreset As XsdProjectionPresets.projectionPresetType = GetProjectionPreset(Cartography.App.gProjectionPresets, "Popular Visualisation CRS / Mercator")
+        ' The web Mercator preset (EPSG:3857, once named "Popular Visualisation CRS / Mercator").
+        Dim lProjectionPreset As XsdMap.projectionPresetType = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 3857))
         ' Every ground overlay's corners are projected with this one preset, so all tiles share
         ' one metric plane.
-        Dim lProjection As XsdMap.projType = FunctionsMap.CopyProj(lProjectionPreset.projection)
-        Dim lProjName As String = lProjectionPreset.name
-        Dim lDatum As XsdDatums.datumType = Functions.GetDatum(Cartography.App.gDatums, lProjectionPreset.datum)
+        Dim lProjection As XsdMap.projectionType = lProjectionPreset.projection
+        Dim lDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 3857).idDatum)
 
         '**** Loop into all images
         Dim lTiles As New ArrayList
@@ -182,7 +183,7 @@ Partial Module FunctionsMapLoad
                 '**** See http://code.google.com/p/earth-api-samples/wiki/GroundOverlays
 
                 '****** KmlQuad 
-                Dim lKmlQuad As KmlMaps.KmlLatLonQuadType = lKmlMaps.KmlGroundOverlays(I).KmlLatLonQuad
+                Dim lKmlQuad As FunctionsKml.KmlLatLonQuadType = lKmlMaps.KmlGroundOverlays(I).KmlLatLonQuad
                 ' KML gives degrees. GeoCoordRad takes longitude first, then latitude, in radians.
                 lTile.lGeoCoordRadNW = New GeoCoordRad(Functions.DegToRad(CDbl(lKmlQuad.KmlQuadNWLon)), Functions.DegToRad(CDbl(lKmlQuad.KmlQuadNWLat)), 0)
                 lTile.lGeoCoordRadNE = New GeoCoordRad(Functions.DegToRad(CDbl(lKmlQuad.KmlQuadNELon)), Functions.DegToRad(CDbl(lKmlQuad.KmlQuadNELat)), 0)
@@ -215,7 +216,7 @@ Partial Module FunctionsMapLoad
                 '**** See http://en.wikipedia.org/wiki/KML
 
                 '******* Rotated by KmlBoxRotation around its center
-                Dim lKmlLatLonBox As KmlMaps.KmlLatLonBoxType = lKmlMaps.KmlGroundOverlays(I).KmlLatLonBox
+                Dim lKmlLatLonBox As FunctionsKml.KmlLatLonBoxType = lKmlMaps.KmlGroundOverlays(I).KmlLatLonBox
                 ' KML's LatLonBox rotation is in degrees and is applied around the box centre.
                 lTile.lRotation = Functions.DegToRad(CDbl(lKmlLatLonBox.KmlBoxRotation))
 
@@ -242,10 +243,10 @@ Partial Module FunctionsMapLoad
                                                         lTile.lCartMetersSW.Y + (lTile.lCartMetersNW.Y - lTile.lCartMetersSW.Y) / 2, 0)
 
                 '**** Rotate the point by InteriorAngle around the center
-                lTile.lCartMetersNW = RotatePointMeters(lTile.lCartMetersNW, lCartMetersCenter, lTile.lRotation)
-                lTile.lCartMetersNE = RotatePointMeters(lTile.lCartMetersNE, lCartMetersCenter, lTile.lRotation)
-                lTile.lCartMetersSE = RotatePointMeters(lTile.lCartMetersSE, lCartMetersCenter, lTile.lRotation)
-                lTile.lCartMetersSW = RotatePointMeters(lTile.lCartMetersSW, lCartMetersCenter, lTile.lRotation)
+                lTile.lCartMetersNW = Functions2D.RotatePoint(lTile.lCartMetersNW, lCartMetersCenter, lTile.lRotation)
+                lTile.lCartMetersNE = Functions2D.RotatePoint(lTile.lCartMetersNE, lCartMetersCenter, lTile.lRotation)
+                lTile.lCartMetersSE = Functions2D.RotatePoint(lTile.lCartMetersSE, lCartMetersCenter, lTile.lRotation)
+                lTile.lCartMetersSW = Functions2D.RotatePoint(lTile.lCartMetersSW, lCartMetersCenter, lTile.lRotation)
 
                 '**** Calculate the GeoCoord
                 lTile.lGeoCoordRadNW = lTile.lCartMetersNW.ProjectionInverse(lDatum, lProjection)
@@ -278,7 +279,7 @@ Partial Module FunctionsMapLoad
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
         ' JPEG quality comes from the tiling preferences.
-        Return GetImageFromTiles(lTiles, lProjName, lDatum, lProjection, lFilenameJpg, lCreateImage, App.gPreferences.tiling.tilJpegQuality)
+        Return GetImageFromTiles(lTiles, lProjectionPreset, lDatum, lFilenameJpg, lCreateImage, App.gPreferences.tiling.tilJpegQuality)
 
     End Function
 
@@ -291,7 +292,7 @@ Partial Module FunctionsMapLoad
     ''' image builder as the KML path. Nothing is returned on cancel or when overwriting is
     ''' declined.
     ''' </summary>
-    Friend Function LoadMapTiledFromJnx(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As map
+    Friend Function LoadMapTiledFromJnx(ByVal lFilename As String, Optional ByVal lCreateImage As Boolean = True, Optional ByVal lBatchMode As Boolean = False) As MapAndImage
 
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         mStop = False
@@ -323,17 +324,18 @@ Partial Module FunctionsMapLoad
 
 
         '***** Map
-        Dim lJnxMaps As JnxMaps
+        Dim lJnxMaps As FunctionsJnx
         Try   '20130418
-            lJnxMaps = New JnxMaps(lFilename)
+            ' No tile limit: the most detailed level of the file is read.
+            lJnxMaps = New FunctionsJnx(Integer.MaxValue, lFilename)
         Catch ex As Exception
             System.Windows.Forms.Cursor.Current = Cursors.Default
             Throw New Exception(My.Resources.Messages.CannotOpenJnxFile & " - " & ex.Message)
         End Try
 
         '**** Get the projection and datum
-        Dim lProjection As XsdMap.projType = Cartography.FunctionsMap.SetProjDefault()
-        Dim lProjName As String = "Customized"
+        Dim lProjectionPreset As XsdMap.projectionPresetType = Cartography.FunctionsMap.SetProjectionPresetDefault()
+        Dim lProjection As XsdMap.projectionType = lProjectionPreset.projection
         Dim lDatum As XsdDatums.datumType = App.gStdDatum
 
         '**** Loop into all images
@@ -382,7 +384,7 @@ Partial Module FunctionsMapLoad
 
         '**** Create the Jpeg and Png
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        Return GetImageFromTiles(lTiles, lProjName, lDatum, lProjection, lFilenameJpg, lCreateImage, App.gPreferences.tiling.tilJpegQuality)
+        Return GetImageFromTiles(lTiles, lProjectionPreset, lDatum, lFilenameJpg, lCreateImage, App.gPreferences.tiling.tilJpegQuality)
 
     End Function
 

@@ -15,7 +15,7 @@ Partial Module FunctionsMapLoad
     ''' </summary>
     Friend Function LoadMapTiledFromRMapMBTiles(ByVal lFilename As String, _
                                  Optional ByVal lCreateImage As Boolean = True, _
-                                 Optional ByVal lBatchMode As Boolean = False) As XsdMap.map
+                                 Optional ByVal lBatchMode As Boolean = False) As MapAndImage
 
 
         Cursor.Current = Cursors.WaitCursor
@@ -258,11 +258,16 @@ Partial Module FunctionsMapLoad
             End Try
             lReader.Close()
             lReader.Dispose()
-            lFreeImage.Save(lNameWriteImage, 100)
+            lFreeImage.Save(lNameWriteImage, 0, 100)
         End If 'If lCreateImage Then
         ' ######################################################################################################
 
-        lFreeImage.Dispose()
+        ' Without an image (index only) the allocated one is released; otherwise it goes back with
+        ' the map.
+        If Not lCreateImage Then
+            lFreeImage.Dispose()
+            lFreeImage = Nothing
+        End If
         Try
             lConn.Close()
             lCmd.Dispose()
@@ -272,23 +277,22 @@ Partial Module FunctionsMapLoad
         End Try
 
 
-        ' Looked up by name, so the preset must exist under exactly this name.
+        ' The web Mercator preset (EPSG:3857, once named "Popular Visualisation CRS / Mercator").
         Dim lProjectionPreset As Cartography.XsdProjectionPresets.projectionPresetType = _
-               Cartography.Functions.GetProjectionPreset(Cartography.App.gProjectionPresets, "Popular Visualisation CRS / Mercator")
+               Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 3857)
 
-        Dim lDatum As XsdDatums.datumType = Cartography.Functions.GetDatum(Cartography.App.gDatums, lProjectionPreset.datum)
+        Dim lDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lProjectionPreset.idDatum)
 
         ' ******** Constructs map with tiles ************
         Dim lMap As New XsdMap.map
         lMap.filename = New System.IO.FileInfo(lNameWriteImage).Name
         lMap.size.width = lWidth
         lMap.size.height = lHeight
-        lMap.grid = Cartography.FunctionsMap.SetGridDefault()
-        lMap.altGrid = Cartography.FunctionsMap.SetAltGridDefault()
+        lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+        lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
-        lMap.projectionPredef = lProjectionPreset.name
-        lMap.datum = lProjectionPreset.datum
-        lMap.proj = FunctionsMap.CopyProj(lProjectionPreset.projection)
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+        lMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(lProjectionPreset)
         ' RMap z is converted to a standard zoom as 17 - z before computing tile corners.
         If lExt = App.cExtRmap Then lLod = 17 - lLod
         Dim lSwap As Integer = lMinLin
@@ -340,7 +344,7 @@ Partial Module FunctionsMapLoad
         End If
 
         Cursor.Current = Cursors.Default
-        Return (lMap)
+        Return New MapAndImage With {.lMap = lMap, .lMapImage = lFreeImage}
 
     End Function
 

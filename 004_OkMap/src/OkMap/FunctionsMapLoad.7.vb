@@ -1,7 +1,6 @@
 Imports System.IO
 Imports Cartography
 Imports Cartography.Functions
-Imports Cartography.FunctionsProj
 Imports Cartography.XsdMap
 
 Partial Module FunctionsMapLoad
@@ -15,7 +14,7 @@ Partial Module FunctionsMapLoad
     ''' stitched image to lMapFilename, and calibrates it from four corner points. At least one tile
     ''' is required, because the corner lookup reads index 0.
     ''' </summary>
-    Private Function GetImageFromTiles(ByVal lTiles As ArrayList, ByVal lProjPredef As String, ByVal lDatum As XsdDatums.datumType, ByVal lProj As ProjType, ByVal lMapFilename As String, ByVal lCreateImage As Boolean, Optional ByVal lQuality As Integer = 100) As map
+    Private Function GetImageFromTiles(ByVal lTiles As ArrayList, ByVal lProjectionPreset As XsdMap.projectionPresetType, ByVal lDatum As XsdDatums.datumType, ByVal lMapFilename As String, ByVal lCreateImage As Boolean, Optional ByVal lQuality As Integer = 100) As MapAndImage
         Dim lMap As New Cartography.XsdMap.map()
         Dim lTile As Tile
         Dim lImg As ImgFreeimage.ImgFreeimage = Nothing
@@ -26,11 +25,10 @@ Partial Module FunctionsMapLoad
         Dim lSWTile As Tile
 
         lMap.filename = New FileInfo(lMapFilename).Name
-        lMap.grid = Cartography.FunctionsMap.SetGridDefault
-        lMap.altGrid = Cartography.FunctionsMap.SetAltGridDefault
-        lMap.projectionPredef = lProjPredef
-        lMap.datum = lDatum.name
-        lMap.proj = lProj
+        lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault
+        lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+        lMap.projectionPreset = lProjectionPreset
 
         Dim lMetXmin As Double = Double.MaxValue
         Dim lMetYMax As Double = Double.MinValue
@@ -169,8 +167,8 @@ Partial Module FunctionsMapLoad
                 RaiseEvent ProgressChanged(CInt((lIdx * 100) / lTiles.Count), My.Resources.Messages.LoadingMap2)
             Next
 
-            lImg.Save(lMapFilename, lQuality)
-            lImg.Dispose()
+            ' The stitched image is saved and handed back with the map.
+            lImg.Save(lMapFilename, 0, lQuality)
         End If
 
         ' Top-row tiles start within lDifY of row 0, and bottom-row tiles end within lDifY of the
@@ -255,7 +253,7 @@ Partial Module FunctionsMapLoad
             Throw New Exception(My.Resources.Messages.UnableComputeMapBounds)
         End If
 
-        Return lMap
+        Return New MapAndImage With {.lMap = lMap, .lMapImage = lImg}
     End Function
 
 End Module
