@@ -20,9 +20,9 @@ Friend Class frmSelectCoordSystem
     Private Sub frmSelectUnit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' A stored value of any other type leaves both options unchecked.
-            If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.tGeographic Then
+            If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Geographic Then
                 optGeographic.Checked = True
-            ElseIf App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.tProjected Then
+            ElseIf App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
                 optProjected.Checked = True
             End If
             ' The first step hides Previous and the last step hides Next.
@@ -91,9 +91,9 @@ Friend Class frmSelectCoordSystem
     Public Sub AcceptData()
         Try
             If optGeographic.Checked = True Then
-                App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.tGeographic
+                App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Geographic
             ElseIf optProjected.Checked = True Then
-                App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.tProjected
+                App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected
             End If
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
