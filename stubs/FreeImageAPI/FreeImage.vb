@@ -197,7 +197,17 @@ Namespace FreeImageAPI
     End Function
 
     Public Shared Function Load(fif As FREE_IMAGE_FORMAT, filename As String, flags As FREE_IMAGE_LOAD_FLAGS) As FIBITMAP
-      Return FreeImage_Load(fif, filename, flags)
+      Return FreeImage_Load(fif, NativePath(filename), flags)
+    End Function
+
+    ''' <summary>
+    ''' The file name as the C library opens it: the program's paths use backslashes, which the
+    ''' Windows wrapper accepts (and Mono's MONO_IOMAP maps for the program's own file access);
+    ''' elsewhere they become the system's separator.
+    ''' </summary>
+    Private Shared Function NativePath(filename As String) As String
+      If Path.DirectorySeparatorChar = "\"c OrElse IsNothing(filename) Then Return filename
+      Return filename.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
     ''' <summary> Loads an image from the stream, from its current position to its end </summary>
@@ -230,7 +240,7 @@ Namespace FreeImageAPI
         Dim lDib As FIBITMAP = dib
         If colorDepth <> 0 AndAlso GetBPP(dib) <> colorDepth Then lDib = ConvertColorDepth(dib, colorDepth)
         If Not lDib.IsNull AndAlso FIFSupportsExportBPP(format, GetBPP(lDib)) Then
-          lSaved = FreeImage_Save(format, lDib, filename, flags)
+          lSaved = FreeImage_Save(format, lDib, NativePath(filename), flags)
         End If
         If lDib.Ptr <> dib.Ptr Then Unload(lDib)
       End If
