@@ -386,8 +386,9 @@ Public Class FunctionsCompeGpsTwoNav
         iBinaryWriter.Write(lUnknown7)
         lOffset = lOffset + 4
         ' With ASCII encoding each character is one byte, so the character count equals the number
-        ' of bytes written.
-        iBinaryWriter.Write(sInfo.Length)
+        ' of bytes written. The length counts the text after the "CompeGPS MAP File" marker, as
+        ' ReadFile reads it (the marker, then that many bytes).
+        iBinaryWriter.Write(sInfo.Length - FunctionsMap.cCompeGpsMapCalibHeader.Length)
         lOffset = lOffset + 4
         iBinaryWriter.Write(System.Text.Encoding.ASCII.GetBytes(sInfo))
         lOffset = lOffset + sInfo.Length

@@ -46,7 +46,8 @@ Partial Module FunctionsMapLoad
             Throw New Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", lTrackMakerMaps.Grids.ndatum.ToString))
         End If
 
-        Dim lIndexOfMap As Integer = 1
+        ' 0-based: the first map unless the user picks another.
+        Dim lIndexOfMap As Integer = 0
         Dim s As String = ""
         If Not lBatchMode And lTrackMakerMaps.Header.map AndAlso lTrackMakerMaps.Header.n_maps > 1 Then
             Dim msg As String = My.Resources.Messages.ChooseMap + vbCrLf

@@ -64,7 +64,9 @@ Partial Module FunctionsMapLoad
             ' The 7-Zip "x" command extracts with folder paths, -tzip forces the zip format, -y
             ' answers yes to every overwrite prompt, and -o takes the output folder with no space
             ' before it. Paths are quoted so spaces survive.
-            Dim lArguments1 As String = "x " & "-tzip" & " " & Chr(34) & lFileInfoKmz.FullName & Chr(34) & " " & "-y" & " " & "-o" & Chr(34) & lSourceDirectory & Chr(34)
+            ' The output folder goes without its closing backslash, which would escape the quote, and
+            ' with the system's separators, as 7-Zip opens it itself.
+            Dim lArguments1 As String = "x " & "-tzip" & " " & Chr(34) & lFileInfoKmz.FullName & Chr(34) & " " & "-y" & " " & "-o" & Chr(34) & lSourceDirectory.Replace("\"c, Path.DirectorySeparatorChar).TrimEnd(Path.DirectorySeparatorChar) & Chr(34)
             Dim lProcess As New System.Diagnostics.Process
             lProcess.StartInfo.FileName = lProgram1
             lProcess.StartInfo.Arguments = lArguments1
