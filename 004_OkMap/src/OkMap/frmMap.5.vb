@@ -46,7 +46,6 @@ Partial Class frmMap
 
                     AddHandler frmAttribWaypoint.cmdSym.Click, AddressOf frmAttribWaypointCmdSym
 
-                    AddHandler frmAttribWaypoint.cmdSelLocation.Click, AddressOf frmAttribWaypointCmdSelLocation
 
                     AddHandler frmAttribWaypoint.cmdSelectProxCircleColor.Click, AddressOf frmAttribWaypointCmdSelectProxCircleColor
                     AddHandler frmAttribWaypoint.cmdResetProxCircleColor.Click, AddressOf frmAttribWaypointCmdResetProxCircleColor
@@ -83,12 +82,12 @@ Partial Class frmMap
                     frmAttribWaypoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribWaypoint.CntCoordinateWpt.DatumRif = gGpxDatum
-                    frmAttribWaypoint.CntCoordinateWpt.DatumAlt = mMapAltDatum
-                    frmAttribWaypoint.CntCoordinateWpt.ProjectionAlt = mMap.altGrid.proj
+                    frmAttribWaypoint.CntCoordinateWpt.DatumMet = mMapDatum
+                    frmAttribWaypoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribWaypoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
                     frmAttribWaypoint.CntCoordinateWpt.DecimalMin = gPreferences.general.viewDecimalMin
                     frmAttribWaypoint.CntCoordinateWpt.DecimalSec = gPreferences.general.viewDecimalSec
-                    frmAttribWaypoint.CntCoordinateWpt.DecimalAlt = gPreferences.general.viewDecimalAlt
+                    frmAttribWaypoint.CntCoordinateWpt.DecimalMet = gPreferences.general.viewDecimalMet
                     frmAttribWaypoint.CntCoordinateWpt.DecimalRad = gPreferences.general.viewDecimalRad
 
                     ' lon and lat are converted to Double for the coordinate control. The control
@@ -100,13 +99,12 @@ Partial Class frmMap
                     ' The Specified flag separates an absent elevation from a stored 0. Absent
                     ' leaves the box empty, so 0 is not shown as a real value.
                     If lwptType.peleSpecified Then
-                        frmAttribWaypoint.txtEle.Text = lwptType.ele
+                        frmAttribWaypoint.txtEle.Text = lwptType.ele / gElevationScale
                     Else
                         frmAttribWaypoint.txtEle.Text = ""
                     End If
-                    ' Elevation is shown as stored, without gShortDistanceScale, so this unit
-                    ' label is fixed and does not follow gShortDistanceNick.
-                    frmAttribWaypoint.lblScale.Text = "(mt.)"
+                    ' Elevation is shown in the user's elevation unit, as the Accept code reads it back.
+                    frmAttribWaypoint.lblEleUM.Text = gElevationNick
 
                     If lwptType.ptimeSpecified Then
                         ' The stored time is converted to local time for display. The "G" format
@@ -289,7 +287,6 @@ Partial Class frmMap
                     AddHandler frmAttribWaypoint.cmdResetFont.Click, AddressOf frmAttribWaypointCmdResetFont
 
                     AddHandler frmAttribWaypoint.cmdSym.Click, AddressOf frmAttribWaypointCmdSym
-                    AddHandler frmAttribWaypoint.cmdSelLocation.Click, AddressOf frmAttribWaypointCmdSelLocation
 
                     AddHandler frmAttribWaypoint.cmdSelectProxCircleColor.Click, AddressOf frmAttribWaypointCmdSelectProxCircleColor
                     AddHandler frmAttribWaypoint.cmdResetProxCircleColor.Click, AddressOf frmAttribWaypointCmdResetProxCircleColor
@@ -323,23 +320,23 @@ Partial Class frmMap
                     frmAttribWaypoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribWaypoint.CntCoordinateWpt.DatumRif = gGpxDatum
-                    frmAttribWaypoint.CntCoordinateWpt.DatumAlt = mMapAltDatum
-                    frmAttribWaypoint.CntCoordinateWpt.ProjectionAlt = mMap.altGrid.proj
+                    frmAttribWaypoint.CntCoordinateWpt.DatumMet = mMapDatum
+                    frmAttribWaypoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribWaypoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
                     frmAttribWaypoint.CntCoordinateWpt.DecimalMin = gPreferences.general.viewDecimalMin
                     frmAttribWaypoint.CntCoordinateWpt.DecimalSec = gPreferences.general.viewDecimalSec
-                    frmAttribWaypoint.CntCoordinateWpt.DecimalAlt = gPreferences.general.viewDecimalAlt
+                    frmAttribWaypoint.CntCoordinateWpt.DecimalMet = gPreferences.general.viewDecimalMet
                     frmAttribWaypoint.CntCoordinateWpt.DecimalRad = gPreferences.general.viewDecimalRad
 
                     frmAttribWaypoint.CntCoordinateWpt.LongitudeDeg = Convert.ToDouble(lwptType.lon)
                     frmAttribWaypoint.CntCoordinateWpt.LatitudeDeg = Convert.ToDouble(lwptType.lat)
                     frmAttribWaypoint.CntCoordinateWpt.PerformConversions(0)
                     If lwptType.peleSpecified Then
-                        frmAttribWaypoint.txtEle.Text = lwptType.ele
+                        frmAttribWaypoint.txtEle.Text = lwptType.ele / gElevationScale
                     Else
                         frmAttribWaypoint.txtEle.Text = ""
                     End If
-                    frmAttribWaypoint.lblScale.Text = "(mt.)"
+                    frmAttribWaypoint.lblEleUM.Text = gElevationNick
 
                     If lwptType.ptimeSpecified Then
                         frmAttribWaypoint.txtDateTime.Text = Format(lwptType.time.ToLocalTime(), "G")
@@ -602,7 +599,6 @@ Partial Class frmMap
                     AddHandler frmAttribTrackPoint.CntCoordinateWpt.Leave, AddressOf frmAttribTrackPointCntCoordinateWptLeave
 
                     AddHandler frmAttribTrackPoint.cmdSym.Click, AddressOf frmAttribTrackPointCmdSym
-                    AddHandler frmAttribTrackPoint.cmdSelLocation.Click, AddressOf frmAttribTrackPointCmdSelLocation
 
                     AddHandler frmAttribTrackPoint.cmdOk.Click, AddressOf frmAttribTrackPointCmdOk
                     AddHandler frmAttribTrackPoint.cmdCancel.Click, AddressOf frmAttribTrackPointCmdCancel
@@ -626,12 +622,12 @@ Partial Class frmMap
                     frmAttribTrackPoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribTrackPoint.CntCoordinateWpt.DatumRif = gGpxDatum
-                    frmAttribTrackPoint.CntCoordinateWpt.DatumAlt = mMapAltDatum
-                    frmAttribTrackPoint.CntCoordinateWpt.ProjectionAlt = mMap.altGrid.proj
+                    frmAttribTrackPoint.CntCoordinateWpt.DatumMet = mMapDatum
+                    frmAttribTrackPoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribTrackPoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
                     frmAttribTrackPoint.CntCoordinateWpt.DecimalMin = gPreferences.general.viewDecimalMin
                     frmAttribTrackPoint.CntCoordinateWpt.DecimalSec = gPreferences.general.viewDecimalSec
-                    frmAttribTrackPoint.CntCoordinateWpt.DecimalAlt = gPreferences.general.viewDecimalAlt
+                    frmAttribTrackPoint.CntCoordinateWpt.DecimalMet = gPreferences.general.viewDecimalMet
                     frmAttribTrackPoint.CntCoordinateWpt.DecimalRad = gPreferences.general.viewDecimalRad
 
                     frmAttribTrackPoint.CntCoordinateWpt.LongitudeDeg = Convert.ToDouble(ltrkptType.lon)
@@ -639,11 +635,11 @@ Partial Class frmMap
                     frmAttribTrackPoint.CntCoordinateWpt.PerformConversions(0)
                     ' An absent elevation is shown as empty rather than 0.
                     If ltrkptType.peleSpecified Then
-                        frmAttribTrackPoint.txtEle.Text = ltrkptType.ele
+                        frmAttribTrackPoint.txtEle.Text = ltrkptType.ele / gElevationScale
                     Else
                         frmAttribTrackPoint.txtEle.Text = ""
                     End If
-                    frmAttribTrackPoint.lblScale.Text = "(mt.)"
+                    frmAttribTrackPoint.lblEleUM.Text = gElevationNick
 
                     If ltrkptType.ptimeSpecified Then
                         ' The time is shown in local time using the current culture's "G" format.
@@ -664,7 +660,6 @@ Partial Class frmMap
 
                     AddHandler frmAttribToponym.CntCoordinateTop.Leave, AddressOf frmAttribToponymCntCoordinateTopLeave
 
-                    AddHandler frmAttribToponym.cmdSelLocation.Click, AddressOf frmAttribToponymCmdSelLocation
 
                     AddHandler frmAttribToponym.cmdOk.Click, AddressOf frmAttribToponymCmdOk
                     AddHandler frmAttribToponym.cmdCancel.Click, AddressOf frmAttribToponymCmdCancel
@@ -685,23 +680,23 @@ Partial Class frmMap
                     frmAttribToponym.CntCoordinateTop.TabSelected = 0
                     'Internal variables
                     frmAttribToponym.CntCoordinateTop.DatumRif = gGpxDatum
-                    frmAttribToponym.CntCoordinateTop.DatumAlt = mMapAltDatum
-                    frmAttribToponym.CntCoordinateTop.ProjectionAlt = mMap.altGrid.proj
+                    frmAttribToponym.CntCoordinateTop.DatumMet = mMapDatum
+                    frmAttribToponym.CntCoordinateTop.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribToponym.CntCoordinateTop.DecimalDeg = gPreferences.general.viewDecimalDeg
                     frmAttribToponym.CntCoordinateTop.DecimalMin = gPreferences.general.viewDecimalMin
                     frmAttribToponym.CntCoordinateTop.DecimalSec = gPreferences.general.viewDecimalSec
-                    frmAttribToponym.CntCoordinateTop.DecimalAlt = gPreferences.general.viewDecimalAlt
+                    frmAttribToponym.CntCoordinateTop.DecimalMet = gPreferences.general.viewDecimalMet
                     frmAttribToponym.CntCoordinateTop.DecimalRad = gPreferences.general.viewDecimalRad
 
                     frmAttribToponym.CntCoordinateTop.LongitudeDeg = Convert.ToDouble(ltopType.lon)
                     frmAttribToponym.CntCoordinateTop.LatitudeDeg = Convert.ToDouble(ltopType.lat)
                     frmAttribToponym.CntCoordinateTop.PerformConversions(0)
                     If ltopType.peleSpecified Then
-                        frmAttribToponym.txtEle.Text = ltopType.ele
+                        frmAttribToponym.txtEle.Text = ltopType.ele / gElevationScale
                     Else
                         frmAttribToponym.txtEle.Text = ""
                     End If
-                    frmAttribToponym.lblScale.Text = "(mt.)"
+                    frmAttribToponym.lblEleUM.Text = gElevationNick
 
                     ' An unspecified visibility shows as Indeterminate.
                     If ltopType.pvisibleSpecified Then
@@ -817,8 +812,6 @@ Partial Class frmMap
 
                     frmAttribMapComment = New frmAttribMapComment
 
-                    AddHandler frmAttribMapComment.cmdSelectFile.Click, AddressOf frmAttribMapCommentCmdSelectFile
-                    AddHandler frmAttribMapComment.cmdOpenFile.Click, AddressOf frmAttribMapCommentCmdOpenFile
 
                     AddHandler frmAttribMapComment.cmdSelectFont.Click, AddressOf frmAttribMapCommentCmdSelectFont
                     AddHandler frmAttribMapComment.cmdResetFont.Click, AddressOf frmAttribMapCommentCmdResetFont
@@ -848,7 +841,6 @@ Partial Class frmMap
                     ' index1 selects the comment in the current map's vector data.
                     frmAttribMapComment.txtDesc.Text = mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).desc
                     frmAttribMapComment.txtCmt.Text = mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).cmt
-                    frmAttribMapComment.txtFile.Text = mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).file
                     frmAttribMapComment.txtHref.Text = EncodeMapLinks(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).linkCollection)
 
                     If mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).pvisibleSpecified Then
