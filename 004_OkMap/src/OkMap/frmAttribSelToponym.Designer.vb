@@ -48,7 +48,18 @@ Partial Class frmAttribSelToponym
         Me.lblDesc = New System.Windows.Forms.Label
         Me.lblCmt = New System.Windows.Forms.Label
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+        Me.lblMtPixDraw = New System.Windows.Forms.Label
+        Me.txtMtPixDraw = New System.Windows.Forms.TextBox
+        Me.lblShiftX = New System.Windows.Forms.Label
+        Me.numShiftX = New System.Windows.Forms.NumericUpDown
+        Me.lblShiftY = New System.Windows.Forms.Label
+        Me.numShiftY = New System.Windows.Forms.NumericUpDown
+        Me.lblRotation = New System.Windows.Forms.Label
+        Me.numRotation = New System.Windows.Forms.NumericUpDown
         CType(Me.picImage, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.numShiftX, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.numShiftY, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.numRotation, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'picImage
@@ -132,10 +143,67 @@ Partial Class frmAttribSelToponym
         '
         Me.OpenFileDialog1.FileName = "OpenFileDialog1"
         '
+        'lblMtPixDraw
+        '
+        resources.ApplyResources(Me.lblMtPixDraw, "lblMtPixDraw")
+        Me.lblMtPixDraw.BackColor = System.Drawing.Color.Yellow
+        Me.lblMtPixDraw.Name = "lblMtPixDraw"
+        '
+        'txtMtPixDraw
+        '
+        resources.ApplyResources(Me.txtMtPixDraw, "txtMtPixDraw")
+        Me.txtMtPixDraw.Name = "txtMtPixDraw"
+        '
+        'lblShiftX
+        '
+        resources.ApplyResources(Me.lblShiftX, "lblShiftX")
+        Me.lblShiftX.BackColor = System.Drawing.Color.Yellow
+        Me.lblShiftX.Name = "lblShiftX"
+        '
+        'numShiftX
+        '
+        resources.ApplyResources(Me.numShiftX, "numShiftX")
+        Me.numShiftX.Minimum = New Decimal(New Integer() {100, 0, 0, -2147483648})
+        Me.numShiftX.Name = "numShiftX"
+        '
+        'lblShiftY
+        '
+        resources.ApplyResources(Me.lblShiftY, "lblShiftY")
+        Me.lblShiftY.BackColor = System.Drawing.Color.Yellow
+        Me.lblShiftY.Name = "lblShiftY"
+        '
+        'numShiftY
+        '
+        resources.ApplyResources(Me.numShiftY, "numShiftY")
+        Me.numShiftY.Minimum = New Decimal(New Integer() {100, 0, 0, -2147483648})
+        Me.numShiftY.Name = "numShiftY"
+        '
+        'lblRotation
+        '
+        resources.ApplyResources(Me.lblRotation, "lblRotation")
+        Me.lblRotation.BackColor = System.Drawing.Color.Yellow
+        Me.lblRotation.Name = "lblRotation"
+        '
+        'numRotation
+        '
+        Me.numRotation.DecimalPlaces = 1
+        resources.ApplyResources(Me.numRotation, "numRotation")
+        Me.numRotation.Maximum = New Decimal(New Integer() {180, 0, 0, 0})
+        Me.numRotation.Minimum = New Decimal(New Integer() {180, 0, 0, -2147483648})
+        Me.numRotation.Name = "numRotation"
+        '
         'frmAttribSelToponym
         '
         resources.ApplyResources(Me, "$this")
         Me.BackColor = System.Drawing.SystemColors.Control
+        Me.Controls.Add(Me.numRotation)
+        Me.Controls.Add(Me.lblRotation)
+        Me.Controls.Add(Me.numShiftY)
+        Me.Controls.Add(Me.lblShiftY)
+        Me.Controls.Add(Me.numShiftX)
+        Me.Controls.Add(Me.lblShiftX)
+        Me.Controls.Add(Me.txtMtPixDraw)
+        Me.Controls.Add(Me.lblMtPixDraw)
         Me.Controls.Add(Me.txtType3)
         Me.Controls.Add(Me.txtType2)
         Me.Controls.Add(Me.txtType1)
@@ -156,6 +224,9 @@ Partial Class frmAttribSelToponym
         Me.ShowInTaskbar = False
         Me.TransparencyKey = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer))
         CType(Me.picImage, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.numShiftX, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.numShiftY, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.numRotation, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -169,4 +240,12 @@ Partial Class frmAttribSelToponym
     Friend WithEvents lblDesc As System.Windows.Forms.Label
     Friend WithEvents lblCmt As System.Windows.Forms.Label
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents lblMtPixDraw As System.Windows.Forms.Label
+    Friend WithEvents txtMtPixDraw As System.Windows.Forms.TextBox
+    Friend WithEvents lblShiftX As System.Windows.Forms.Label
+    Friend WithEvents numShiftX As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblShiftY As System.Windows.Forms.Label
+    Friend WithEvents numShiftY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblRotation As System.Windows.Forms.Label
+    Friend WithEvents numRotation As System.Windows.Forms.NumericUpDown
 End Class
