@@ -17,6 +17,9 @@ Public Class FunctionsEle
 
     Private Shared mFileDems As New List(Of FileDemType)
 
+    ''' <summary>The elevation GetElevation returns where no source has a value.</summary>
+    Public Const NoDataElevInt16 As Short = Short.MinValue
+
     Public Shared Function GetElevation(geoCoordRadWGS84 As FunctionsCoord.GeoCoordRad, pathFileDem As String, demManager As GdalDemManager, demPriority As String, demInterpolation As String) As Short
         ' Short.MinValue means that no source gave a value, and callers must test for it.
         Dim elevation As Short = Short.MinValue

@@ -69,7 +69,7 @@ Partial Public Class frmMap
                 .size.width = picImage.ImageSize.Width
                 .size.height = picImage.ImageSize.Height
                 '
-                .datum = CopyDatum(gGpxDatum)
+                .datum = Cartography.FunctionsMap.CopyDatum(gGpxDatum)
                 '
                 .projectionPreset = SetProjectionPresetDefault()
                 '
@@ -114,8 +114,8 @@ Partial Public Class frmMap
                 .ProxyPassword = gPreferences.proxy.password
                 .DatumStd = gStdDatum
                 '
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
                 '
                 .ResetAll()
             End With
@@ -235,7 +235,7 @@ Partial Public Class frmMap
             'Carica mappa:
             mMap = New map With {
                 .metadata = gTmpMetadata,
-                .datum = CopyDatum(gTmpDatum),
+                .datum = Cartography.FunctionsMap.CopyDatum(gTmpDatum),
                 .projectionPreset = gTmpProjectionPreset,
                 .gridGeo = gTmpGridGeo,
                 .gridMet = gTmpGridMet
@@ -628,7 +628,7 @@ Partial Public Class frmMap
             'carica mappa
             mMap = New map With {
                 .metadata = SetMetadataDefault(),
-                .datum = CopyDatum(gGpxDatum),
+                .datum = Cartography.FunctionsMap.CopyDatum(gGpxDatum),
                 .projectionPreset = SetProjectionPresetDefault(),
                 .gridGeo = SetGridGeoDefault(),
                 .gridMet = SetGridMetDefault()

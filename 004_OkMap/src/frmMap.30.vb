@@ -250,7 +250,7 @@ Partial Public Class frmMap
 				Next
 				' Bounds are recomputed for every GPX file, including files where nothing was
 				' hidden.
-				FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(g).gpxs)
+				Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(g).gpxs)
 			Next
 			For g As Integer = 0 To gToponyms.toponymFileCollection.Count - 1
 				For t As Integer = 0 To gToponyms.toponymFileCollection(g).toponyms.toponymCollection.Count - 1
@@ -368,7 +368,7 @@ Partial Public Class frmMap
 				Next
 				' Bounds are recomputed for each file after its removals, so they reflect only the
 				' remaining waypoints.
-				FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(g).gpxs)
+				Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(g).gpxs)
 			Next
 			' Recorded once after all files are processed, not once per removed waypoint.
 			FunctionsGpx.UndoRedoMemoAction()

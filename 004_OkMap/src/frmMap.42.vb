@@ -140,7 +140,7 @@ Partial Public Class frmMap
             ' The name is the next waypoint number of the current file, taken before the new point
             ' is added.
             wptTypeCurrent.name = GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
-            Dim Ele As Short = GetElevation(newPoint, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
+            Dim Ele As Short = FunctionsEle.GetElevation(newPoint, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
             ' Short.MinValue means no elevation was found, and ele then stays unset.
             If Ele <> Short.MinValue Then
                 wptTypeCurrent.ele = CDec(Ele)

@@ -69,7 +69,7 @@ Partial Public Class frmMap
                     ' even when the move was refused. Bounds are recalculated only after the
                     ' coordinates change, so they cover the new position.
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     ' Flags the GPX data as changed.
@@ -96,7 +96,7 @@ Partial Public Class frmMap
                         End If
                     Next
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -118,7 +118,7 @@ Partial Public Class frmMap
                         End If
                     End If
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -145,7 +145,7 @@ Partial Public Class frmMap
                         Next
                     Next
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -166,7 +166,7 @@ Partial Public Class frmMap
                         End If
                     End If
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True

@@ -64,7 +64,7 @@ Partial Public Class frmMap
 
             'Check rotation
             If cboTilOutput.Text = "JNX BirdsEye 3" Or cboTilOutput.Text = "JNX BirdsEye 4" Then
-                Dim mapRotation As Double = FunctionsMap.GetMapRotation(mMap, mMapDatum)
+                Dim mapRotation As Double = Cartography.FunctionsMap.GetMapRotation(mMap, mMapDatum)
                 ' Double.MinValue is treated as a rotation that could not be computed, and the
                 ' save stops.
                 If mapRotation = Double.MinValue Then

@@ -241,17 +241,17 @@ Partial Public Class frmMap
             Next
 
             mMap.projectionPreset = CopyProjectionPreset(mWebMapProj)
-            mMap.datum = CopyDatum(mMapDatum)
+            mMap.datum = Cartography.FunctionsMap.CopyDatum(mMapDatum)
 
             ' Set Grids
             If mWebMapZoom <> 0 Then
                 ' Increment tables start at zoom 1, so zoom 12 reads element 11; zoom 0 keeps the
                 ' previous grid increments, and a zoom past the table end throws into the outer
                 ' handler.
-                mMap.gridMet.eastIncrement = CDec(Me.mEastNorthIncrement(mWebMapZoom - 1))
-                mMap.gridMet.northIncrement = CDec(Me.mEastNorthIncrement(mWebMapZoom - 1))
-                mMap.gridGeo.latIncrement = CDec(Me.mLatLonIncrement(mWebMapZoom - 1))
-                mMap.gridGeo.lonIncrement = CDec(Me.mLatLonIncrement(mWebMapZoom - 1))
+                mMap.gridMet.eastIncrement = Me.mEastNorthIncrement(mWebMapZoom - 1)
+                mMap.gridMet.northIncrement = Me.mEastNorthIncrement(mWebMapZoom - 1)
+                mMap.gridGeo.latIncrement = Me.mLatLonIncrement(mWebMapZoom - 1)
+                mMap.gridGeo.lonIncrement = Me.mLatLonIncrement(mWebMapZoom - 1)
             End If
 
 

@@ -64,7 +64,7 @@ Partial Public Class frmMap
                     Case AnnotationType.waypoint
                         flDelGpx = True
                         gGpxs.gpxFileCollection(.indexF).gpxs.wptCollection.RemoveAt(.index1)
-                        Call FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
+                        Call Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
                         gGpxs.gpxFileCollection(.indexF).flModGpx = True
                         g = True
                     Case AnnotationType.routewaypoint
@@ -73,7 +73,7 @@ Partial Public Class frmMap
                         If gGpxs.gpxFileCollection(.indexF).gpxs.rteCollection(.index1).prteptCollection.Count = 0 Then
                             gGpxs.gpxFileCollection(.indexF).gpxs.rteCollection.RemoveAt(.index1)
                         End If
-                        Call FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
+                        Call Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
                         gGpxs.gpxFileCollection(.indexF).flModGpx = True
                         g = True
                     Case AnnotationType.trackpoint
@@ -87,7 +87,7 @@ Partial Public Class frmMap
                         If gGpxs.gpxFileCollection(.indexF).gpxs.trkCollection(.index1).ptrksegCollection.Count = 0 Then
                             gGpxs.gpxFileCollection(.indexF).gpxs.trkCollection.RemoveAt(.index1)
                         End If
-                        Call FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
+                        Call Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(.indexF).gpxs)
                         gGpxs.gpxFileCollection(.indexF).flModGpx = True
                         g = True
                     Case AnnotationType.point
