@@ -57,7 +57,7 @@ Friend Class frmMapTrackGen
             FunctionsFrm.LoadLayout(Me, "")
 
             ' Unità di Misura corrente
-            Dim cUnit As Cartography.XsdConversionUnits.conversionUnitType = FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, App.gPreferences.shortDistance.idUnit, "length")
+            Dim cUnit As Cartography.XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, App.gPreferences.shortDistance.idUnit, "length")
             mShortDistanceNick = cUnit.nick
             mShortDistanceNickArea = cUnit.nickArea
             mShortDistanceScale = cUnit.scale

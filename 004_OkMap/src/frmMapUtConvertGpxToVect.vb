@@ -154,7 +154,7 @@ Friend Class frmMapUtConvertGpxToVect
             Dim datumUs As New XsdDatums.datumType
             ' Looked up once for the whole run; every GPX coordinate is shifted from gGpxDatum
             ' into this datum and then projected with the map's projection.
-            datumUs = FunctionsXml.GetDatumById(Cartography.App.gDatums, mMap.datum.idDatum)
+            datumUs = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, mMap.datum.idDatum)
 
             For p As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
                 Dim mGpx As XsdGpx.gpx = gGpxs.gpxFileCollection.Item(p).gpxs

@@ -123,7 +123,7 @@ Friend Class frmMapUtCreateContourLines
 
             ' The map datum is used to convert each sample to gStdDatum before the elevation
             ' lookup.
-            Dim lMapDatum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, mFrmMap.mMap.datum.idDatum)
+            Dim lMapDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(gDatums, mFrmMap.mMap.datum.idDatum)
 
             proStatus.Visible = True
             proStatus.Value = 0
@@ -416,7 +416,7 @@ EndProcess:
     ''' </summary>
     Private Sub cboElevationUnit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboElevationUnit.SelectedIndexChanged
         Try
-            Dim lConversionUnitType As XsdConversionUnits.conversionUnitType = FunctionsXml.GetConversionUnitByNick(gConversionUnits, cboElevationUnit.Text, "length")
+            Dim lConversionUnitType As XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitByNick(gConversionUnits, cboElevationUnit.Text, "length")
             mElevationScale = lConversionUnitType.scale
             mElevationNick = lConversionUnitType.nick
 

@@ -402,7 +402,7 @@ Friend Class frmMdiMapsList
 
                     Dim aggiungiMappa As Boolean = True
 
-                    Dim vDatum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, App.gIndexedMaps.indexedMapCollection(i).datum.idDatum)
+                    Dim vDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(gDatums, App.gIndexedMaps.indexedMapCollection(i).datum.idDatum)
 
                     'verifico se dentro il box se richiesto
                     If Not IsNothing(mGeoCoordRad) Then

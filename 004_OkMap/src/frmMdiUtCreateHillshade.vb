@@ -304,8 +304,8 @@ Friend Class frmMdiUtCreateHillshade
             xMap.size.height = xImageHeight
             xMap.datum = FunctionsMap.CopyDatum(xDatumType)
             xMap.projectionPreset = FunctionsMap.CopyProjectionPreset(xProjectionPresetType)
-            xMap.gridGeo = FunctionsMap.SetGridGeoDefault()
-            xMap.gridMet = FunctionsMap.SetGridMetDefault()
+            xMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+            xMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
             ' Get bounds
             Dim xBonds As ((Double, Double), (Double, Double), (Double, Double), (Double, Double)) = GdalFunctions.GDalGetFileBounds(txtDemFile.Text)
@@ -359,8 +359,8 @@ Friend Class frmMdiUtCreateHillshade
             ' If coefficient evaluation fails, the map is not saved, but the PNG already written
             ' stays on disk.
             Try
-                FunctionsMap.EvaluateCoeffFor(xMap)
-                FunctionsMap.EvaluateCoeffInv(xMap)
+                Cartography.FunctionsMap.EvaluateCoeffFor(xMap)
+                Cartography.FunctionsMap.EvaluateCoeffInv(xMap)
 
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
@@ -371,7 +371,7 @@ Friend Class frmMdiUtCreateHillshade
 
             ' If no cover can be computed, the method stops before SaveMap, so no .okm file is
             ' written.
-            If Not FunctionsMap.EvaluateCoverMap(xMap) Then
+            If Not Cartography.FunctionsMap.EvaluateCoverMap(xMap) Then
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(My.Resources.Messages.UnableComputeMapBounds, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub

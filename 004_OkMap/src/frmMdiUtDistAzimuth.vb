@@ -38,7 +38,7 @@ Friend Class frmMdiUtDistAzimuth
             End If
             If IsNothing(mProjectionPreset) Then
                 ' With no preset given, the default projection preset is used.
-                mProjectionPresetFromTo = FunctionsMap.SetProjectionPresetDefault()
+                mProjectionPresetFromTo = Cartography.FunctionsMap.SetProjectionPresetDefault()
             Else
                 mProjectionPresetFromTo = Functions.ObjectCopy(mProjectionPreset)
             End If
@@ -249,7 +249,7 @@ Friend Class frmMdiUtDistAzimuth
 
             If IsNothing(App.gTmpProjectionPreset) Then
                 'valori default della Projection
-                App.gTmpProjectionPreset = FunctionsMap.SetProjectionPresetDefault()
+                App.gTmpProjectionPreset = Cartography.FunctionsMap.SetProjectionPresetDefault()
             End If
             ' With no datum yet, the wizard starts from the standard datum.
             If IsNothing(App.gTmpDatum) Then

@@ -1983,8 +1983,8 @@ Public Class frmMdiUtMapsServer
             ' Aggiorna proiezione e datum
             lMap.datum = FunctionsMap.CopyDatum(lDatum)
             lMap.projectionPreset = FunctionsMap.CopyProjectionPreset(lProjectionPreset)
-            lMap.gridGeo = FunctionsMap.SetGridGeoDefault()
-            lMap.gridMet = FunctionsMap.SetGridMetDefault()
+            lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+            lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
             ' Aggiorna configurazione georeferential points
             ' ---------------------------------------------
@@ -2044,8 +2044,8 @@ Public Class frmMdiUtMapsServer
             Try
                 ' The saved map needs both directions, pixel to lon/lat and back. On failure the
                 ' image file already written stays on disk and no calibration file is made.
-                FunctionsMap.EvaluateCoeffFor(lMap)
-                FunctionsMap.EvaluateCoeffInv(lMap)
+                Cartography.FunctionsMap.EvaluateCoeffFor(lMap)
+                Cartography.FunctionsMap.EvaluateCoeffInv(lMap)
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -2054,7 +2054,7 @@ Public Class frmMdiUtMapsServer
 
             ' Aggiorna limiti
             ' ---------------
-            If Not FunctionsMap.EvaluateCoverMap(lMap) Then
+            If Not Cartography.FunctionsMap.EvaluateCoverMap(lMap) Then
                 Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
                 MessageBox.Show(My.Resources.Messages.UnableComputeMapBounds, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
