@@ -182,6 +182,7 @@ Friend Module FunctionsMapSave
   ''' image name, unless a file of that name is already there (the map's own image).
   ''' </summary>
   Friend Function SaveMapToOkMap(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileName As String) As Boolean
+    mStop = False
     If String.IsNullOrEmpty(lMap.version) Then lMap.version = "2.1"
     lMap.creator = Application.ProductName & " " & Application.ProductVersion
     If Not String.IsNullOrEmpty(lMap.filename) AndAlso lPicImage.IsImageLoaded Then
@@ -235,6 +236,7 @@ Friend Module FunctionsMapSave
 
   ''' <summary>Saves the map image as GeoTIFF, with the GeoTIFF tags of the map (Cartography's FunctionsGeotiff).</summary>
   Friend Function SaveMapToGeoTiff(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileName As String) As Boolean
+    mStop = False
     Using lImg As ImgFreeimage.ImgFreeimage = lPicImage.GetFreeImage(0, 0, lPicImage.ImageSize.Width, lPicImage.ImageSize.Height)
       lImg.SetImageMetadata(FunctionsGeotiff.GetGeoTiffTagsFromMap(lMap))
       If Not lImg.Save(lFileName) Then Throw New Exception(My.Resources.Messages.UnableSaveImage.Replace("{0}", lFileName))
@@ -248,6 +250,7 @@ Friend Module FunctionsMapSave
   ''' map in degrees (the default projection) holds degrees.
   ''' </summary>
   Friend Function SaveMapToWorldFile(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileNameMap As String, ByVal lFileName As String, ByVal lBatchMode As Boolean) As Boolean
+    mStop = False
     Dim lImageFile As String = Path.ChangeExtension(lFileName, Cartography.FunctionsMap.GetImgFromWorldFileExtension(Path.GetExtension(lFileName).ToLower))
     If Not lBatchMode AndAlso File.Exists(lImageFile) AndAlso MessageBox.Show(My.Resources.Messages.FileExists.Replace("{0}", lImageFile), My.Resources.Messages.SaveMap, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then Return False
     SaveMapImage(lMap, lPicImage, lFileNameMap, lImageFile)
@@ -275,6 +278,7 @@ Friend Module FunctionsMapSave
   ''' GeoTIFF and gdal_translate turns it into that format with its save parameters.
   ''' </summary>
   Friend Function SaveMapViaGdal(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileName As String, ByVal lIndex As Integer, ByVal lBatchMode As Boolean) As Boolean
+    mStop = False
     Dim lSave As XsdGdalSaves.gdalSaveType = App.gGdalSaves.gdalSaveCollection(lIndex - 1)
     Dim lFileTif As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & App.cExtTif)
     Try
@@ -295,6 +299,7 @@ Friend Module FunctionsMapSave
   ''' four corners in degrees; projection and datum by their OziExplorer names.
   ''' </summary>
   Friend Function SaveMapToOzi(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileNameMap As String, ByVal lFileName As String) As Boolean
+    mStop = False
     Dim lImageFile As String = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(lFileName)), lMap.filename)
     SaveMapImage(lMap, lPicImage, lFileNameMap, lImageFile)
     Dim lProj As XsdMap.projectionType = lMap.projectionPreset.projection
@@ -360,6 +365,7 @@ Friend Module FunctionsMapSave
 
   ''' <summary>Saves the map as CompeGPS calibration (.imp) with the image beside it.</summary>
   Friend Function SaveMapToCompeGps(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileNameMap As String, ByVal lFileName As String) As Boolean
+    mStop = False
     SaveMapImage(lMap, lPicImage, lFileNameMap, Path.Combine(Path.GetDirectoryName(Path.GetFullPath(lFileName)), lMap.filename))
     Dim lCompe As New FunctionsCompeGps
     lCompe.CompeGpsInfo = GetCompeGpsInfo(lMap, lMap.filename, lMap.size.width, lMap.size.height)
@@ -372,6 +378,7 @@ Friend Module FunctionsMapSave
   ''' degrees (north-west corner and extent).
   ''' </summary>
   Friend Function SaveMapToTrackMaker(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileName As String) As Boolean
+    mStop = False
     Dim lNW As FunctionsCoord.GeoCoordRad = PixToGeo(lMap, New Point(0, 0))
     Dim lSE As FunctionsCoord.GeoCoordRad = PixToGeo(lMap, New Point(lMap.size.width, lMap.size.height))
     Dim lTm As New FunctionsTrackMaker
@@ -405,6 +412,7 @@ Friend Module FunctionsMapSave
 
   ''' <summary>Saves the map as GPSTuner calibration (.gmi) with the image beside it, calibrated on the four corners.</summary>
   Friend Function SaveMapToGpsTuner(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileNameMap As String, ByVal lFileName As String) As Boolean
+    mStop = False
     SaveMapImage(lMap, lPicImage, lFileNameMap, Path.Combine(Path.GetDirectoryName(Path.GetFullPath(lFileName)), lMap.filename))
     Dim lGt As New FunctionsGpsTuner
     lGt.GpsTunerImageFileName = lMap.filename
