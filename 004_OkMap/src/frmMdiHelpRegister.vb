@@ -100,7 +100,7 @@ Friend Class frmMdiHelpRegister
 
             Try
                 myHttpClient = New HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, App.gPreferences.proxy.userName, App.gPreferences.proxy.password, 30000, "", "", "", "", "")
-                resultJson = myHttpClient.GetPageText(("https://www.registration.example/common/registerDesktop.aspx?txn_id=@CODE@&proc_id=@PROC@").Replace("@CODE@", txtRegistrationCode.Text).Replace("@PROC@", App.GET_PROC_ID()))
+                resultJson = myHttpClient.GetPageText((My.Settings.RegistrationUrl).Replace("@CODE@", txtRegistrationCode.Text).Replace("@PROC@", App.GET_PROC_ID()))
 
             Catch ex As Exception
                 Return My.Resources.Messages.ConnectionError + " " + ex.Message
