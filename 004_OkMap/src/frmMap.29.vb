@@ -129,7 +129,7 @@ Partial Public Class frmMap
     ''' This has no Handles clause, so it runs only when attached with AddHandler. Apart from that
     ''' it matches cmnSelMove_click.
     ''' </summary>
-    Private Sub cmnSelMoveLab_click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmnSelMoveLab_click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmnSelMoveLabWpt.Click, cmnSelMoveLabRte.Click, cmnSelMoveLabRteWpt.Click, cmnSelMoveLabTrk.Click, cmnSelMoveLabGpx.Click, cmnSelMoveLabTop.Click
         Try
 
             If Not IsNothing(frmAttribObjMove) Then frmAttribObjMove.Close()

@@ -64,7 +64,7 @@ Partial Public Class frmMap
     ''' Same steps as cmnAllMove_click. There is no Handles clause, so this runs only when attached
     ''' with AddHandler.
     ''' </summary>
-    Private Sub cmnAllMoveLab_click(sender As Object, e As EventArgs)
+    Private Sub cmnAllMoveLab_click(sender As Object, e As EventArgs) Handles cmnAllMoveLabWpt.Click, cmnAllMoveLabRte.Click, cmnAllMoveLabRteWpt.Click, cmnAllMoveLabTrk.Click, cmnAllMoveLabGpx.Click, cmnAllMoveLabTop.Click
 
         Try
             ' Close dialog box

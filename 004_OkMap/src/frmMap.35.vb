@@ -453,7 +453,7 @@ Partial Class frmMap
   ''' form fits to the left (500 &gt; 300) but not above (120 &lt;= 200). It goes to (200, 120) and
   ''' shows the top-right marker.
   ''' </summary>
-  Private Sub frmAttribObj_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub frmAttribObj_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles frmAttribObj.Load
 
     Try
 
@@ -525,7 +525,7 @@ Partial Class frmMap
   ''' Shared KeyPress handler for the attribute pop-ups. The sender must be a Form, or DirectCast
   ''' throws and the application ends.
   ''' </summary>
-  Private Sub frmAttrib_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs)
+  Private Sub frmAttrib_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles frmAttribObj.KeyPress, frmAttribWaypoint.KeyPress, frmAttribRoute.KeyPress, frmAttribTrack.KeyPress, frmAttribTrackPoint.KeyPress, frmAttribToponym.KeyPress, frmAttribMapIcon.KeyPress, frmAttribMapComment.KeyPress, frmAttribVectShape.KeyPress, frmAttribSelWaypoint.KeyPress, frmAttribSelRoute.KeyPress, frmAttribSelTrack.KeyPress, frmAttribSelToponym.KeyPress, frmAttribSelPhoto.KeyPress, frmAttribSelVectShape.KeyPress, frmAttribGenerate.KeyPress, frmAttribObjMove.KeyPress
 
     Try
 
@@ -549,7 +549,7 @@ Partial Class frmMap
   ''' <summary>
   ''' Uses the same corner placement as frmAttribObj_Load, here for the waypoint pop-up.
   ''' </summary>
-  Private Sub frmAttribWaypoint_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub frmAttribWaypoint_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles frmAttribWaypoint.Load
 
     Try
 

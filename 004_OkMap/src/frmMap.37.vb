@@ -381,7 +381,7 @@ Partial Public Class frmMap
     ''' (500,100), it goes to the left (500 &gt; 300) and below (100 &lt;= 200). It is placed at
     ''' (200,100) with the top-right corner shown.
     ''' </summary>
-    Private Sub frmAttribRoute_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmAttribRoute_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles frmAttribRoute.Load
         Try
             'Check location of current cursor to place frmAttrib right from there
             If mCurrentCursor.X > Me.frmAttribRoute.Width Then

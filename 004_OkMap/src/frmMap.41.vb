@@ -110,7 +110,7 @@ Partial Public Class frmMap
 #End Region
 
 #Region "ModifySelVectShape"
-    Private Sub frmAttribSelVectShape_Load(sender As Object, e As EventArgs)
+    Private Sub frmAttribSelVectShape_Load(sender As Object, e As EventArgs) Handles frmAttribSelVectShape.Load
         Try
             ' The dialog is centred over picImage, and the client point is converted to screen
             ' coordinates. For example, an 800x600 picture and a 300x200 dialog give the client
@@ -263,7 +263,7 @@ Partial Public Class frmMap
 #End Region  'Cartographic Reference Point
 
 #Region "Menu Generate"
-    Private Sub frmAttribGenerate_Load(sender As Object, e As EventArgs)
+    Private Sub frmAttribGenerate_Load(sender As Object, e As EventArgs) Handles frmAttribGenerate.Load
         Try
             ' The dialog opens at the cursor, on whichever side has room. The visible corner image
             ' marks the corner that touches the cursor. For example, with the cursor at (500,100)

@@ -178,7 +178,7 @@ Partial Public Class frmMap
     ''' size when the cursor has that much room. Example: cursor (500, 100) and form 200 x 300 give
     ''' location (300, 100).
     ''' </summary>
-    Private Sub frmAttribObjMove_Load(sender As Object, e As EventArgs)
+    Private Sub frmAttribObjMove_Load(sender As Object, e As EventArgs) Handles frmAttribObjMove.Load
         Try
             Select Case frmAttribObjMove.mToolstripItem.Name
                 Case "cmnObjMove", "cmnObjMoveLab"
