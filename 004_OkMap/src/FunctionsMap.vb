@@ -1,6 +1,8 @@
 Option Strict On
 Option Explicit On
 Imports Cartography
+Imports Cartography.Functions2D
+Imports Functions = Cartography.Functions
 Imports ImgFreeimage.FunctionsFreeimage
 Imports WinForm
 
@@ -325,21 +327,21 @@ Friend Module FunctionsMap
         Dim lProjection As Cartography.XsdProjections.projectionType
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumByNameOkMap11(Cartography.App.gDatums, lMap11.datum)
+        lDatum = Cartography.FunctionsXml.GetDatumByNameOkMap11(Cartography.App.gDatums, lMap11.datum)
         If IsNothing(lDatum) Then
             Throw New System.Exception(My.Resources.Messages.DatumNotSupp.Replace("{0}", lMap11.datum))
         End If
 
         ' get the projection preset
         If lMap11.projectionPredef <> "Customized" Then
-            lProjectionPreset = FunctionsXml.GetProjectionPresetByNameOkMap11(Cartography.App.gProjectionPresets, lMap11.projectionPredef)
+            lProjectionPreset = Cartography.FunctionsXml.GetProjectionPresetByNameOkMap11(Cartography.App.gProjectionPresets, lMap11.projectionPredef)
             If IsNothing(lProjectionPreset) Then
                 Throw New System.Exception(My.Resources.Messages.PredefProjNotSupp.Replace("{0}", lMap11.projectionPredef))
             End If
         End If
 
         ' get the projection
-        lProjection = FunctionsXml.GetProjectionByNameOkMap11(Cartography.App.gProjections, lMap11.proj.name)
+        lProjection = Cartography.FunctionsXml.GetProjectionByNameOkMap11(Cartography.App.gProjections, lMap11.proj.name)
         If IsNothing(lProjection) Then
             Throw New System.Exception(My.Resources.Messages.ProjNotSupp.Replace("{0}", lMap11.proj.name))
         End If
@@ -520,7 +522,7 @@ Friend Module FunctionsMap
         End If
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lOrientedMap.lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lOrientedMap.lMap.datum.idDatum)
 
         ' get rotation angle of that map
         lOrientedMap.lRotation = Cartography.FunctionsMap.GetMapRotation(lOrientedMap.lMap, lDatum)
@@ -638,7 +640,7 @@ Friend Module FunctionsMap
         lCroppedMap.lMap.size.height = lCropAreaAbs.Height
 
         ' get some info
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lCroppedMap.lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lCroppedMap.lMap.datum.idDatum)
 
         ' define georef points
         lCroppedMap.lMap.gref.grefpntCollection.Clear()
@@ -737,20 +739,20 @@ Friend Module FunctionsMap
         End If
 
         ' get resize filter
-        lResampleFilter = ImageFilter.FILTER_BOX
+        lResampleFilter = ImageFilter.Box
         Select Case lResizeFilter
             Case "Box"
-                lResampleFilter = ImageFilter.FILTER_BOX
+                lResampleFilter = ImageFilter.Box
             Case "Bilinear"
-                lResampleFilter = ImageFilter.FILTER_BILINEAR
+                lResampleFilter = ImageFilter.Bilinear
             Case "BSpline"
-                lResampleFilter = ImageFilter.FILTER_BSPLINE
+                lResampleFilter = ImageFilter.BSpline
             Case "BiCubic"
-                lResampleFilter = ImageFilter.FILTER_BICUBIC
+                lResampleFilter = ImageFilter.BiCubic
             Case "CatmullRom"
-                lResampleFilter = ImageFilter.FILTER_CATMULLROM
+                lResampleFilter = ImageFilter.CatmullRom
             Case "Lanczos"
-                lResampleFilter = ImageFilter.FILTER_LANCZOS3
+                lResampleFilter = ImageFilter.Lanczos
         End Select
 
         ' Resize the image
@@ -951,7 +953,7 @@ Friend Module FunctionsMap
         End If
 
         ' get the datum
-        lDatum = FunctionsXml.GetDatumById(Cartography.App.gDatums, lMap.datum.idDatum)
+        lDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, lMap.datum.idDatum)
 
         ' get the rotation of the  to be oriented map
         lRotationDeg = Functions.RadToDeg(Cartography.FunctionsMap.GetMapRotation(lMap2, lDatum))

@@ -1,8 +1,20 @@
-''' <summary>
-''' The attribute window of one photo on the map. frmMap holds it in a field (frmMap.vb) and
-''' nothing opens it yet, so it has no fields of its own.
-''' </summary>
+' The attribute dialog of one photo, which frmMap opens and whose buttons it handles; written
+' from those callers on the pattern of its siblings (frmAttribSelWaypoint, frmAttribToponym).
 Public Class frmAttribPhoto
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Public Sub New()
+        InitializeComponent()
+        WinForm.FunctionsResolution.ResizeFormResolution(Me, 100)
+        WinForm.FunctionsTheme.LoadTheme(Me, App.gPreferences.general.theme)
+    End Sub
+
+    Private Sub frm_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Try
+            Me.picImage.Image = App.ThemeBalloonImage(Me.picImage.Image, App.gPreferences.general.theme)
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
 
 End Class

@@ -22,6 +22,7 @@ Imports Cartography.XsdMap
 Imports Cartography.XsdGpx
 Imports Cartography.XsdGpxStyle
 Imports Cartography.XsdDatums
+Imports datumType = Cartography.XsdDatums.datumType
 Imports Cartography.XsdRoutes
 Imports Cartography.XsdWpts
 Imports Cartography.XsdMaps
@@ -128,7 +129,7 @@ Partial Public Class frmMap
       End If
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub
@@ -206,7 +207,7 @@ Partial Public Class frmMap
       Next
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub
@@ -300,7 +301,7 @@ Partial Public Class frmMap
 
 
     Catch ex As Exception
-      Call New WinForm.ErrorMessage(ex)
+      Call New WinForm.ErrorMessage(ex).ShowMessage()
     End Try
 
   End Sub

@@ -9,6 +9,7 @@ Imports WinForm
 Imports Cartography
 Imports OzfDecodedImage
 Imports FreeImageNET
+Imports Functions = Cartography.Functions
 
 Partial Public Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
@@ -68,7 +69,7 @@ Partial Public Class frmMap
                     ' even when the move was refused. Bounds are recalculated only after the
                     ' coordinates change, so they cover the new position.
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     ' Flags the GPX data as changed.
@@ -95,7 +96,7 @@ Partial Public Class frmMap
                         End If
                     Next
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -117,7 +118,7 @@ Partial Public Class frmMap
                         End If
                     End If
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -144,7 +145,7 @@ Partial Public Class frmMap
                         Next
                     Next
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True
@@ -165,7 +166,7 @@ Partial Public Class frmMap
                         End If
                     End If
                     Dim g As AppPub.gpxFileType = App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF)
-                    FunctionsGpx.SetGpxBounds(g.gpxs)
+                    Cartography.FunctionsGpx.SetGpxBounds(g.gpxs)
                     App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).flModGpx = True
                     FunctionsGpx.UndoRedoMemoAction()
                     moved(2) = True

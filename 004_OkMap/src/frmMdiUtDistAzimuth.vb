@@ -38,7 +38,7 @@ Friend Class frmMdiUtDistAzimuth
             End If
             If IsNothing(mProjectionPreset) Then
                 ' With no preset given, the default projection preset is used.
-                mProjectionPresetFromTo = FunctionsMap.SetProjectionPresetDefault()
+                mProjectionPresetFromTo = Cartography.FunctionsMap.SetProjectionPresetDefault()
             Else
                 mProjectionPresetFromTo = Functions.ObjectCopy(mProjectionPreset)
             End If
@@ -78,8 +78,8 @@ Friend Class frmMdiUtDistAzimuth
 
                 ' The handlers are shared module procedures and are attached in Load, so they do
                 ' not appear in the designer.
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             End With
 
             With Me.cntCoordinateTo
@@ -107,8 +107,8 @@ Friend Class frmMdiUtDistAzimuth
 
                 .DatumStd = App.gStdDatum
 
-                AddHandler .ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             End With
 
 
@@ -249,7 +249,7 @@ Friend Class frmMdiUtDistAzimuth
 
             If IsNothing(App.gTmpProjectionPreset) Then
                 'valori default della Projection
-                App.gTmpProjectionPreset = FunctionsMap.SetProjectionPresetDefault()
+                App.gTmpProjectionPreset = Cartography.FunctionsMap.SetProjectionPresetDefault()
             End If
             ' With no datum yet, the wizard starts from the standard datum.
             If IsNothing(App.gTmpDatum) Then

@@ -1,5 +1,6 @@
 Option Strict Off
 Option Explicit On
+Imports Cartography
 Imports System.Data.SQLite
 Imports WeifenLuo.WinFormsUI.Docking
 Imports System.Math
@@ -17,26 +18,10 @@ Imports Cartography.BitUtility.MgrsUtmUps
 Imports FreeImageAPI
 Imports Microsoft.Web.WebView2.Core
 
-Namespace Cartography
 Partial Public Class frmMap
   Inherits DockContent
 
-#Region " Map "
-
-  Friend mMap As XsdMap.map
-  Private mZoomFact As Double
-  Private mRastMapSizePix As Size
-  Private mDefZoneUTM As String
-  Private mDefNSUTM As Char
-  Private mBmpGrd, mBmpVct, mBmpTop, mBmpPho, mBmpNav, mBmpGpx, mBmpOts As Bitmap
-#End Region
-
-  Friend WithEvents picImage As WinForm.PictureBoxPlus
-  Friend WithEvents cntCoordinate As Coordinate
-  Friend WithEvents lblXYcoord As Label
-  Friend WithEvents cboPoint As ComboBox
-
-  Private Sub cmdPointRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointRight.Click
 
     Try
 
@@ -64,7 +49,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdPointDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointDown.Click
 
     Try
 
@@ -90,7 +75,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdPointLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdPointLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointLeft.Click
 
     Try
 
@@ -255,7 +240,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdAddPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdAddPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddPoint.Click
 
     Try
 
@@ -303,7 +288,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cmdRemovePoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cmdRemovePoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemovePoint.Click
 
     Try
 
@@ -341,7 +326,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cboPoint_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub cboPoint_MouseDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPoint.MouseDown
 
     Try
 
@@ -360,7 +345,7 @@ Partial Public Class frmMap
 
   End Sub
 
-  Private Sub cboPoint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub cboPoint_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPoint.SelectedIndexChanged
 
     Try
 
@@ -536,4 +521,3 @@ Partial Public Class frmMap
 
 
 End Class
-End Namespace

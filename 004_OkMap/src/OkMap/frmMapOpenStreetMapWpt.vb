@@ -22,7 +22,7 @@ Friend Class frmMapOpenStreetMapWpt
     ''' </summary>
     Friend mMap As Cartography.XsdMap.map
     Private mOpenStreetMapFeatures As XsdOpenStreetMapFeatures.openStreetMapFeatures
-    Private mHttpClient As HttpClient.HttpClient
+    Private mHttpClient As HttpClient
     Private mDownload As Boolean = False
     Private mCurrentNode As String = ""
 
@@ -560,7 +560,7 @@ Friend Class frmMapOpenStreetMapWpt
             ' minlat and minlon come before maxlat and maxlon. With key "amenity", value
             ' "pharmacy" and a 2 minute timeout this becomes
             ' [timeout:120];node[amenity=pharmacy](minlat,minlon,maxlat,maxlon);out;
-            lUrl = "http://overpass-api.de/api/interpreter?data=[timeout:{timeout}];node[{filter}]({minlat},{minlon},{maxlat},{maxlon});out;"
+            lUrl = My.Settings.OverpassUrl & "?data=[timeout:{timeout}];node[{filter}]({minlat},{minlon},{maxlat},{maxlon});out;"
             lUrl = lUrl.Replace("{timeout}", (timeoutMin * 60).ToString)
             lUrl = lUrl.Replace("{filter}", key & "=" & value)
             ' Bounds are formatted with the US culture so the decimal separator is always a dot;
@@ -571,7 +571,7 @@ Friend Class frmMapOpenStreetMapWpt
             lUrl = lUrl.Replace("{maxlon}", mMap.metadata.bounds.maxlon.ToString(App.gAppUSCultureInfo))
 
             ' A new client is made for every feature, with the proxy settings in Preferences.
-            mHttpClient = New HttpClient.HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
+            mHttpClient = New HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
                     App.gPreferences.proxy.userName, App.gPreferences.proxy.password, 30000)
             ' The same minute value drives both limits: 2 minutes gives 120 seconds in the query
             ' and 120000 ms here, so the client does not give up before the server does.
@@ -582,7 +582,7 @@ Friend Class frmMapOpenStreetMapWpt
             lFileName = IO.Path.Combine(lPath, "osm.xml")
 
             Try
-                mHttpClient.GetPage(lUrl, lFileName, True)
+                mHttpClient.GetPageFile(lUrl, lFileName, True)
             Catch ex As Exception
                 ' A failed request stops the whole run, not only this feature; NumWpt for this and
                 ' every later feature stays empty.
@@ -635,9 +635,9 @@ Friend Class frmMapOpenStreetMapWpt
             Dim lLink As Cartography.XsdGpx.linkType
 
             For i = 0 To lOsm.nodeCollection.Count - 1
-                mCurrentNode = lOsm.nodeCollection(i).id
-                lLon = Decimal.Parse(lOsm.nodeCollection(i).lon, App.gAppUSCultureInfo)
-                lLat = Decimal.Parse(lOsm.nodeCollection(i).lat, App.gAppUSCultureInfo)
+                mCurrentNode = lOsm.nodeCollection(i).id.ToString
+                lLon = CDec(lOsm.nodeCollection(i).lon)
+                lLat = CDec(lOsm.nodeCollection(i).lat)
 
                 ' Nodes outside the map bounds are dropped; the test is inclusive, so a node
                 ' exactly on an edge is kept.
@@ -770,7 +770,7 @@ Friend Class frmMapOpenStreetMapWpt
             If lNum > 0 Then
                 FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
                 App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
-                App.UndoRedoMemoAction()
+                FunctionsGpx.UndoRedoMemoAction()
                 frmMdi.StatusBarGpx()
                 frmMdi.SetMenuMdi(True)
                 frmMdi.RefreshFileManager()
