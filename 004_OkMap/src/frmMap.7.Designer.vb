@@ -3428,7 +3428,7 @@ Partial Class frmMap
     Private WithEvents cmnObjInfo As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnObjModify As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnObjDelete As System.Windows.Forms.ToolStripMenuItem
-    Private WithEvents picImage As WinForm.PictureBoxPlus
+    Friend WithEvents picImage As WinForm.PictureBoxPlus
     Private WithEvents cmnObjGenerateWpt As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnObjGenerateTrk As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnObjMove As System.Windows.Forms.ToolStripMenuItem

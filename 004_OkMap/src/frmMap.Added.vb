@@ -200,7 +200,7 @@ Partial Public Class frmMap
     ''' Brings a place to the middle of the view; lFromGpxDatum tells that it is in the GPX datum
     ''' rather than the map's. Callers redraw.
     ''' </summary>
-    Private Sub CenterMap(ByVal lGeoCoordRad As GeoCoordRad, ByVal lFromGpxDatum As Boolean)
+    Friend Sub CenterMap(ByVal lGeoCoordRad As GeoCoordRad, ByVal lFromGpxDatum As Boolean)
         If lGeoCoordRad Is Nothing OrElse mMap Is Nothing Then Exit Sub
         Dim lCoord As GeoCoordRad = If(lFromGpxDatum, Cartography.Functions.ConvDatum(lGeoCoordRad, App.gGpxDatum, mMapDatum), lGeoCoordRad)
         If mVisualization = App.eVisType.WebMap Then
