@@ -87,4 +87,34 @@ Public Class UtilitiesTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub GdalInfoRunsThroughTheProgramsBatchFile()
+    ' The OSGeo4W programs as the program is pointed at them (setting OSGeo4WDir, Debian's
+    ' gdal-bin), with the prerequisites text the start reads.
+    App.gDirOSGeo4W = Global.My.Settings.OSGeo4WDir
+    App.gOSGeo4WPrerequisites = File.ReadAllText(Path.Combine(cDataDefs, "OSGeo4WPrerequisites.txt")).Replace("{0}", App.gDirOSGeo4W) & vbCrLf
+    ' the command interpreter: the cmd stand-in built beside the tests (the program finds it beside itself)
+    Environment.SetEnvironmentVariable("ComSpec", Path.Combine(Path.GetDirectoryName(New Uri(GetType(UtilitiesTests).Assembly.CodeBase).LocalPath), "cmd.exe"))
+    ' a 4 x 3 TIFF with a world file: origin (10, 46), 0.25 degree pixels
+    Dim lFile As String = Path.Combine(Path.GetTempPath(), "utilities test 100%.tif")
+    Using lBitmap As New Bitmap(4, 3)
+      lBitmap.Save(lFile, Imaging.ImageFormat.Tiff)
+    End Using
+    File.WriteAllLines(Path.ChangeExtension(lFile, ".tfw"), {"0.25", "0", "0", "-0.25", "10.125", "45.875"})
+    Try
+      Using lFrm As New frmMdiUtGdalInfo
+        Raise(lFrm, "frmMdiUtGdalInfo_Load")
+        lFrm.txtMapFile.Text = lFile
+        lFrm.optJson.Checked = True
+        Raise(lFrm, "cmdShowInfo_Click")
+        Dim lInfo = Newtonsoft.Json.Linq.JObject.Parse(lFrm.txtInfo.Text)
+        Assert.Equal({4, 3}, lInfo("size").ToObject(Of Integer()))
+        Assert.Equal({10.0, 0.25, 0, 46.0, 0, -0.25}, lInfo("geoTransform").ToObject(Of Double()))
+      End Using
+    Finally
+      File.Delete(lFile)
+      File.Delete(Path.ChangeExtension(lFile, ".tfw"))
+    End Try
+  End Sub
+
 End Class

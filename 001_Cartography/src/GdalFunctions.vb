@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Newtonsoft.Json.Linq
 
 ''' <summary>
 ''' GDAL is driven through its command-line programs (gdalinfo, gdaldem, gdalwarp...). GdalInit
@@ -19,5 +20,30 @@ Public Module GdalFunctions
       Environment.SetEnvironmentVariable("GDAL_DATA", dataPath)
     End If
   End Sub
+
+  ''' <summary>
+  ''' The corners of a raster file (upper left, upper right, lower right, lower left), each as
+  ''' (x, y) in the file's coordinates (longitude and latitude in degrees for a geographic DEM), as
+  ''' gdalinfo reports them.
+  ''' </summary>
+  Public Function GDalGetFileBounds(ByVal fileName As String) As ((Double, Double), (Double, Double), (Double, Double), (Double, Double))
+    Dim lJson As String
+    Using lProcess As New Process()
+      lProcess.StartInfo.FileName = "gdalinfo"
+      lProcess.StartInfo.Arguments = "-json """ & fileName & """"
+      lProcess.StartInfo.UseShellExecute = False
+      lProcess.StartInfo.RedirectStandardOutput = True
+      lProcess.StartInfo.RedirectStandardError = True
+      lProcess.StartInfo.CreateNoWindow = True
+      lProcess.Start()
+      lJson = lProcess.StandardOutput.ReadToEnd()
+      Dim lError As String = lProcess.StandardError.ReadToEnd()
+      lProcess.WaitForExit()
+      If lProcess.ExitCode <> 0 Then Throw New Exception(lError)
+    End Using
+    Dim lCorners As JObject = CType(JObject.Parse(lJson)("cornerCoordinates"), JObject)
+    Dim lCorner = Function(name As String) (CDbl(lCorners(name)(0)), CDbl(lCorners(name)(1)))
+    Return (lCorner("upperLeft"), lCorner("upperRight"), lCorner("lowerRight"), lCorner("lowerLeft"))
+  End Function
 
 End Module

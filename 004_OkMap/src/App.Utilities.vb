@@ -1,7 +1,17 @@
-' Small helpers of the App module that the utility and list forms call: the low and high words
-' of a window message parameter (the WebView2 windows' context menus) and a random name suffix
-' (the map servers list's copy command).
+' Small helpers of the App module that the utility and list forms call: the command interpreter
+' that runs the program's batch files, the low and high words of a window message parameter (the
+' WebView2 windows' context menus) and a random name suffix (the map servers list's copy command).
 Partial Module App
+
+  ''' <summary>
+  ''' The command interpreter that runs the batch files the program writes (started as
+  ''' "cmd /c file.bat"): the one COMSPEC names, else the cmd stand-in built beside the program.
+  ''' </summary>
+  Friend Function ComSpec() As String
+    Dim lComSpec As String = Environment.GetEnvironmentVariable("ComSpec")
+    If String.IsNullOrEmpty(lComSpec) Then lComSpec = IO.Path.Combine(Application.StartupPath, "cmd.exe")
+    Return lComSpec
+  End Function
 
   ''' <summary>The low 16 bits of a message parameter (e.g. the x position of a mouse press).</summary>
   Friend Function GetLoWord(ByVal value As Long) As Integer

@@ -397,7 +397,8 @@ Friend Module FunctionsGpx
                         End Using
 
                         Using myProcess As New Process
-                            myProcess.StartInfo.FileName = lDirDataTemp & "gpsBabel.bat"
+                            myProcess.StartInfo.FileName = App.ComSpec()
+                            myProcess.StartInfo.Arguments = "/c """ & lDirDataTemp & "gpsBabel.bat"""
                             myProcess.StartInfo.UseShellExecute = False
                             myProcess.StartInfo.RedirectStandardError = True
                             myProcess.StartInfo.RedirectStandardOutput = True

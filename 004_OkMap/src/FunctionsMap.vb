@@ -844,7 +844,8 @@ Friend Module FunctionsMap
 
         ' Run the batch file
         Using lProcess As New System.Diagnostics.Process()
-            lProcess.StartInfo.FileName = lTempDir & "gdalWarp.bat"
+            lProcess.StartInfo.FileName = App.ComSpec()
+            lProcess.StartInfo.Arguments = "/c """ & lTempDir & "gdalWarp.bat"""
             lProcess.StartInfo.UseShellExecute = False
             lProcess.StartInfo.RedirectStandardError = True
             lProcess.StartInfo.RedirectStandardOutput = True

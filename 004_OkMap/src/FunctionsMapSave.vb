@@ -22,7 +22,7 @@ Friend Module FunctionsMapSave
     If String.IsNullOrEmpty(wktType) OrElse wktType = "wkt1" Then Exit Sub
 
     Using proc As New Process()
-      proc.StartInfo.FileName = Path.Combine(App.gDirOSGeo4W, "bin", "gdalsrsinfo.exe")
+      proc.StartInfo.FileName = Path.Combine(App.gDirOSGeo4W, "bin", "gdalsrsinfo")
       proc.StartInfo.Arguments = "-o " & wktType & " """ & fileName & """"
       proc.StartInfo.UseShellExecute = False
       proc.StartInfo.RedirectStandardOutput = True

@@ -229,7 +229,8 @@ Friend Class frmGpsSend
             'lancia il batch e verifica se ha eseguito
             Using tmpPr As New System.Diagnostics.Process
                 'imposta proprietà esecuzione
-                tmpPr.StartInfo.FileName = tmpDir & "gpsBabel.bat"
+                tmpPr.StartInfo.FileName = App.ComSpec()
+                tmpPr.StartInfo.Arguments = "/c """ & tmpDir & "gpsBabel.bat"""
                 tmpPr.StartInfo.UseShellExecute = False
                 tmpPr.StartInfo.RedirectStandardError = True
                 tmpPr.StartInfo.RedirectStandardOutput = True

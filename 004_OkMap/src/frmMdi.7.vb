@@ -82,7 +82,7 @@ Partial Friend Class frmMdi
 
             '----------------
             'DIR OSGEO4W
-            gDirOSGeo4W = System.IO.Path.Combine(IO.Directory.GetParent(Application.StartupPath).FullName, "OSGeo4W")
+            gDirOSGeo4W = If(My.Settings.OSGeo4WDir <> "", My.Settings.OSGeo4WDir, System.IO.Path.Combine(IO.Directory.GetParent(Application.StartupPath).FullName, "OSGeo4W"))
             Dim xStreamReader = New IO.StreamReader(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\OSGeo4WPrerequisites.txt")
             gOSGeo4WPrerequisites = xStreamReader.ReadToEnd()
             xStreamReader.Close()

@@ -4,6 +4,7 @@ Imports System.Threading
 Imports WeifenLuo.WinFormsUI.Docking
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Friend Class frmMdiUtCreateHillshade
     Private Const cGdalDemHillshade As String = "hillshade"
@@ -225,7 +226,8 @@ Friend Class frmMdiUtCreateHillshade
 
             ' Esecuzione immmagine con Gdal
             Using p As New Process()
-                p.StartInfo.FileName = xDirTmp & "gdalDem.bat"
+                p.StartInfo.FileName = App.ComSpec()
+                p.StartInfo.Arguments = "/c """ & xDirTmp & "gdalDem.bat"""
                 p.StartInfo.UseShellExecute = False
                 p.StartInfo.RedirectStandardError = True
                 p.StartInfo.RedirectStandardOutput = True

@@ -126,7 +126,8 @@ Friend Class frmMdiUtGdalInfo
 
             'EJECUTAMOS el batch 
             Using mProcess As New Process()
-                mProcess.StartInfo.FileName = tempPath & "gdalInfo.bat"
+                mProcess.StartInfo.FileName = App.ComSpec()
+                mProcess.StartInfo.Arguments = "/c """ & tempPath & "gdalInfo.bat"""
                 mProcess.StartInfo.UseShellExecute = False
                 mProcess.StartInfo.RedirectStandardError = True
                 mProcess.StartInfo.RedirectStandardOutput = True

@@ -197,7 +197,8 @@ Friend Class frmMdiUtGdalSrsInfo
 
             Using proc As New System.Diagnostics.Process()
 
-                proc.StartInfo.FileName = strWorkDir & "gdalInfoSrs.bat"
+                proc.StartInfo.FileName = App.ComSpec()
+                proc.StartInfo.Arguments = "/c """ & strWorkDir & "gdalInfoSrs.bat"""
                 proc.StartInfo.UseShellExecute = False
                 proc.StartInfo.RedirectStandardError = True
                 proc.StartInfo.RedirectStandardOutput = True

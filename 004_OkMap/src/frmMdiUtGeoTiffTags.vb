@@ -137,7 +137,8 @@ Friend Class frmMdiUtGeoTiffTags
 
             Using myProcess As New Process()
 
-                myProcess.StartInfo.FileName = sAppData & "listGeo.bat"
+                myProcess.StartInfo.FileName = App.ComSpec()
+                myProcess.StartInfo.Arguments = "/c """ & sAppData & "listGeo.bat"""
                 myProcess.StartInfo.UseShellExecute = False
                 myProcess.StartInfo.RedirectStandardError = True
                 myProcess.StartInfo.RedirectStandardOutput = True
@@ -205,7 +206,9 @@ Friend Class frmMdiUtGeoTiffTags
 
             End If
 
-            Dim sCommand As String = """" & App.gDirOSGeo4W & "\bin\listgeo.exe" & """"
+            ' The program is named without quotes and without ".exe" (which Windows adds), so that Mono
+            ' starts it too (Debian's listgeo under the OSGeo4W folder setting).
+            Dim sCommand As String = App.gDirOSGeo4W & "\bin\listgeo"
             ' No %-escaping is needed here because the arguments go straight to the tool without
             ' cmd.
             Dim sArguments As String = "-tfw " & """" & txtGeoTiffFile.Text & """"
