@@ -9,6 +9,7 @@ Partial Module App
   Friend gFrmMap As frmMap
   Friend gFrmMdiFileManager As frmMdiFileManager
   Friend gFrmNavRemoteDevices As frmNavRemoteDevices
+  Friend gFrmNavSimulator As frmNavSimulator
   Friend gFrmAttribTrackStats As frmAttribTrackStats
   Friend gFrmAttribTrackGraphs As frmAttribTrackGraphs
 

@@ -418,7 +418,7 @@ Partial Public Class frmMap
   ''' <summary>Centres the map on the navigation position.</summary>
   Friend Sub mnuNavCenter()
     Try
-      If gNavigation.active = GPSComm.ActiveType.None OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
+      If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
       CenterMap(Cartography.Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, mMapDatum), True)
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))

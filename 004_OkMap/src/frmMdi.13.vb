@@ -357,7 +357,7 @@ Partial Friend Class frmMdi
             mFileWatcher.FileWatcherStart(lFilenames(index), False, NotifyFilters.FileName Or NotifyFilters.DirectoryName Or NotifyFilters.Size Or NotifyFilters.LastWrite)
           Else
             lIndexFile = indexFile
-            gToponyms.toponymFileCollection(lIndexFile).toponyms = FunctionsTop.MergeFileToponyms(gToponyms.toponymFileCollection(lIndexFile).toponyms, lTop)
+            gToponyms.toponymFileCollection(lIndexFile).toponyms = FunctionsTopFiles.MergeFileToponyms(gToponyms.toponymFileCollection(lIndexFile).toponyms, lTop)
             gToponyms.toponymFileCollection(lIndexFile).flModTop = True
           End If
 
@@ -551,7 +551,7 @@ Partial Friend Class frmMdi
             mFileWatcher.FileWatcherStart(lFilenames(index), False, NotifyFilters.FileName Or NotifyFilters.DirectoryName Or NotifyFilters.Size Or NotifyFilters.LastWrite)
           Else
             lIndexFile = indexFile
-            gPhotos.photoFileCollection(lIndexFile).photos = FunctionsPho.MergeFilePhotos(gPhotos.photoFileCollection(lIndexFile).photos, lPho)
+            gPhotos.photoFileCollection(lIndexFile).photos = FunctionsPhoFiles.MergeFilePhotos(gPhotos.photoFileCollection(lIndexFile).photos, lPho)
             gPhotos.photoFileCollection(lIndexFile).flModPho = True
           End If
 

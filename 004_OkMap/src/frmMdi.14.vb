@@ -139,7 +139,7 @@ Partial Friend Class frmMdi
             If App.gPreferences.routing.mode = XsdPreferences.routingModeType.Track Or App.gPreferences.routing.mode = XsdPreferences.routingModeType.TrackWaypoints Then
 
                 ' The track takes the next free track number in the current file.
-                trk.name = FunctionsGpx.GetNewTrackNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
+                trk.name = Cartography.FunctionsGpx.GetNewTrackNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
                 trk.cmt = autoroutingRes.metadata.query.profile
                 trk.src = autoroutingRes.metadata.attribution
                 ' The activity is stored in the track options, so later statistics use the same
@@ -204,7 +204,7 @@ Partial Friend Class frmMdi
                                 ' Dividing by 3600 turns the per-hour preference into per-second;
                                 ' a scaled value of 4500 per hour gives 1.25 m/s on the flat,
                                 ' before the slope adjustment.
-                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Trek, Convert.ToDouble(App.gPreferences.statistic.flatWalkSpeed) * App.gSpeedScale / 3600.0, slope)
+                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Trekking, Convert.ToDouble(App.gPreferences.statistic.flatWalkSpeed) * App.gSpeedScale / 3600.0, slope)
                             Case "bike"
                                 speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.flatWalkSpeed) * App.gSpeedScale / 3600.0, slope)
                             Case "car"
@@ -251,7 +251,7 @@ Partial Friend Class frmMdi
                             ' geometry and the steps coming from the same route.
                             wpt.lat = CDec(autoroutingCoords([step].way_points(0)).Item1)
                             wpt.lon = CDec(autoroutingCoords([step].way_points(0)).Item2)
-                            wpt.name = FunctionsGpx.GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
+                            wpt.name = Cartography.FunctionsGpx.GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
                             ' A step named "-" is treated as unnamed and gets no description.
                             If Not [step].name.Trim() = "-" Then wpt.desc = [step].name
                             wpt.cmt = [step].instruction
@@ -271,7 +271,7 @@ Partial Friend Class frmMdi
             Dim rte As New XsdGpx.rteType
             If App.gPreferences.routing.mode = XsdPreferences.routingModeType.Route Then
 
-                rte.name = FunctionsGpx.GetNewRouteNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
+                rte.name = Cartography.FunctionsGpx.GetNewRouteNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
                 rte.cmt = autoroutingRes.metadata.query.profile
                 rte.src = autoroutingRes.metadata.attribution
 
@@ -284,7 +284,7 @@ Partial Friend Class frmMdi
                         Dim wpt As New XsdGpx.wptType
                         wpt.lat = CDec(autoroutingCoords([step].way_points(0)).Item1)
                         wpt.lon = CDec(autoroutingCoords([step].way_points(0)).Item2)
-                        wpt.name = FunctionsGpx.GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
+                        wpt.name = Cartography.FunctionsGpx.GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
                         If Not [step].name.Trim() = "-" Then wpt.desc = [step].name
                         wpt.cmt = [step].instruction
                         Dim ele As Int16 = FunctionsEle.GetElevation(New GeoCoordRad(Functions.DegToRad(Convert.ToDouble(wpt.lon)), Functions.DegToRad(Convert.ToDouble(wpt.lat)), 0.0), App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
@@ -301,7 +301,7 @@ Partial Friend Class frmMdi
             End If
 
             ' aggiorna bounds
-            FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
+            Cartography.FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
 
             ' flag
             App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True

@@ -254,7 +254,7 @@ Partial Class frmMdi
             'aggiorno le coordinate limite
             With gGpxs.gpxFileCollection.Item(gGpxs.currentGpx)
                 ' Bounds are recomputed after the add so that they include the new waypoint.
-                FunctionsGpx.SetGpxBounds(.gpxs)
+                Cartography.FunctionsGpx.SetGpxBounds(.gpxs)
             End With
             ' The file is marked as modified only after the point and the bounds are in place.
             gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).flModGpx = True

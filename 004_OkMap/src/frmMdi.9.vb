@@ -60,11 +60,11 @@ Partial Friend Class frmMdi
                     hasTrks = hasTrks Or gGpxs.gpxFileCollection(ig).gpxs.trkCollection.Count > 0
                     ' Despite its name, hasGpxs means a waypoint is selected somewhere. Each
                     ' Get*Num result uses -1 for "nothing selected".
-                    hasGpxs = hasGpxs Or Not FunctionsGpx.GetSelectedWaypointNum(gGpxs.gpxFileCollection(ig).gpxs).iWpt = -1
-                    hasSelRte = hasSelRte Or Not FunctionsGpx.GetSelectedRouteNum(gGpxs.gpxFileCollection(ig).gpxs).iRte = -1
-                    hasSelWptInRte = hasSelWptInRte Or Not FunctionsGpx.GetSelectedRouteNum(gGpxs.gpxFileCollection(ig).gpxs).iWpt = -1
-                    hasSelWptInTrk = hasSelWptInTrk Or Not FunctionsGpx.GetSelectedTrackNum(gGpxs.gpxFileCollection(ig).gpxs).iTrk = -1
-                    hasSelTrkPoint = hasSelTrkPoint Or Not FunctionsGpx.GetSelectedTrackNum(gGpxs.gpxFileCollection(ig).gpxs).iPnt = -1
+                    hasGpxs = hasGpxs Or Not Cartography.FunctionsGpx.GetSelectedWaypointNum(gGpxs.gpxFileCollection(ig).gpxs).iWpt = -1
+                    hasSelRte = hasSelRte Or Not Cartography.FunctionsGpx.GetSelectedRouteNum(gGpxs.gpxFileCollection(ig).gpxs).iRte = -1
+                    hasSelWptInRte = hasSelWptInRte Or Not Cartography.FunctionsGpx.GetSelectedRouteNum(gGpxs.gpxFileCollection(ig).gpxs).iWpt = -1
+                    hasSelWptInTrk = hasSelWptInTrk Or Not Cartography.FunctionsGpx.GetSelectedTrackNum(gGpxs.gpxFileCollection(ig).gpxs).iTrk = -1
+                    hasSelTrkPoint = hasSelTrkPoint Or Not Cartography.FunctionsGpx.GetSelectedTrackNum(gGpxs.gpxFileCollection(ig).gpxs).iPnt = -1
                 Next
             End If
 

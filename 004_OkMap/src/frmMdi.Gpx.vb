@@ -457,7 +457,7 @@ Partial Friend Class frmMdi
       Me.Refresh()
 
       gTmpFilename = OpenFileDialog1.FileName
-      gTmpShpHeader = FunctionsVect.LoadHeaderShp(gTmpFilename)
+      gTmpShpHeader = FunctionsVectFiles.LoadHeaderShp(gTmpFilename)
 
       Dim lForm() As Form = {New frmSelectCoordSystem(), New frmSelectProjectionPreset(), New frmSelectDatum(), New frmSelectVectShapeTop()}
       gTmpProjectionPredef = "Customized"
@@ -485,7 +485,7 @@ Partial Friend Class frmMdi
       Dim lTop As New Cartography.XsdToponyms.toponyms
       Dim lFields As New Cartography.FunctionsVect.FieldAttribTopType With {.nameField = gTmpFieldTopAttrib.nameField, .type1Field = gTmpFieldTopAttrib.type1Field,
         .type2Field = gTmpFieldTopAttrib.type2Field, .type3Field = gTmpFieldTopAttrib.type3Field, .eleField = gTmpFieldTopAttrib.eleField}
-      FunctionsVect.AddShpToToponyms(lTop, gTmpCoordSystem, gGpxDatum, gTmpDatum, gTmpProjectionPreset, lFields, gTmpFilename, Application.UserAppDataPath & "\temp\", "")
+      FunctionsVectFiles.AddShpToToponyms(lTop, gTmpCoordSystem, gGpxDatum, gTmpDatum, gTmpProjectionPreset, lFields, gTmpFilename, Application.UserAppDataPath & "\temp\", "")
       With gToponyms
         .toponymFileCollection.Add()
         Dim i As Integer = .toponymFileCollection.Count - 1

@@ -512,4 +512,99 @@ Partial Friend Class frmMdi
 
 #End Region
 
+#Region " Status bar resets and keys of child windows "
+
+    ''' <summary>Clears the coordinates of the cursor in the status bar.</summary>
+    Friend Sub StatusBarCoordReset()
+        Try
+            Me.stsLblCoordinates.Text = ""
+            Me.stsLblCoordinates2.Text = ""
+            Me.stsLblCoordinates3.Text = ""
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>Clears the elevation of the cursor in the status bar.</summary>
+    Friend Sub StatusBarEleReset()
+        Try
+            Me.stsLblElevation.Text = ""
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>A key pressed in a window that the main window owns goes through the main window's shortcuts.</summary>
+    Friend Function ProcessCmdKeyFromChildForm(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        Return ProcessCmdKey(msg, keyData)
+    End Function
+
+#End Region
+
+#Region " Save project "
+
+    Private Sub mnuSaveProject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveProject.Click
+        MenuSaveProject()
+    End Sub
+
+    ''' <summary>
+    ''' Saves the open maps, web maps, GPX, toponym and photo files as a project: the same lists
+    ''' that LoadProjectDataSub opens again.
+    ''' </summary>
+    Friend Sub MenuSaveProject()
+        Try
+            SaveFileDialog1.Title = mnuSaveProject.Text
+            SaveFileDialog1.FileName = ""
+            SaveFileDialog1.InitialDirectory = App.gInitDirOkp
+            SaveFileDialog1.Filter = "Project (*" & App.cExtOkp & ")|*" & App.cExtOkp
+            SaveFileDialog1.DefaultExt = App.cExtOkp.Substring(1)
+            SaveFileDialog1.AddExtension = True
+            If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+
+            Dim lProject As New XsdProject.project
+            For Each lContent As IDockContent In DockPanel1.Contents
+                If Not TypeOf lContent Is frmMap Then Continue For
+                Dim lFrmMap As frmMap = CType(lContent, frmMap)
+                If lFrmMap.mVisualization = App.eVisType.WebMap Then
+                    Dim lWebMap As New XsdProject.webMapType With {
+                        .centerLon = Convert.ToDecimal(Cartography.Functions.RadToDeg(lFrmMap.mWebMapCenterRad.Longitude)),
+                        .centerLat = Convert.ToDecimal(Cartography.Functions.RadToDeg(lFrmMap.mWebMapCenterRad.Latitude)),
+                        .zoom = lFrmMap.mWebMapZoomNum}
+                    If Not IsNothing(lFrmMap.mWebMapLoadMaps) Then
+                        For Each lLoadMap As App.LoadMapType In lFrmMap.mWebMapLoadMaps
+                            lWebMap.loadMapCollection.Add(New XsdProject.loadMapType With {.type = lLoadMap.Type, .map = lLoadMap.Map, .opacity = Convert.ToDecimal(lLoadMap.Opacity), .zIndex = lLoadMap.ZIndex})
+                        Next
+                    End If
+                    lProject.webMapCollection.Add(lWebMap)
+                ElseIf lFrmMap.mFileNameMap <> "" Then
+                    lProject.mapCollection.Add(New XsdProject.mapType With {.filename = lFrmMap.mFileNameMap})
+                End If
+            Next
+            For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
+                lProject.gpxCollection.Add(New XsdProject.gpxType With {.filename = gGpxs.gpxFileCollection(i).fileNameGpx})
+            Next
+            For i As Integer = 0 To gToponyms.toponymFileCollection.Count - 1
+                lProject.toponymCollection.Add(New XsdProject.toponymType With {.filename = gToponyms.toponymFileCollection(i).fileNameTop})
+            Next
+            For i As Integer = 0 To gPhotos.photoFileCollection.Count - 1
+                lProject.photoCollection.Add(New XsdProject.photoType With {.filename = gPhotos.photoFileCollection(i).fileNamePho})
+            Next
+
+            App.gInitDirOkp = New FileInfo(SaveFileDialog1.FileName).DirectoryName
+            SaveProject(lProject, SaveFileDialog1.FileName)
+            If Not App.gProjects.Contains(SaveFileDialog1.FileName) Then App.gProjects.Add(SaveFileDialog1.FileName)
+            AddRecentFile(App.gRecentFilesPrj, SaveFileDialog1.FileName, "")
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        Finally
+            SetMenuMdi(True)
+            RefreshFileManager()
+        End Try
+    End Sub
+
+#End Region
+
 End Class

@@ -40,7 +40,7 @@ Partial Friend Class frmMdi
       Me.Cursor = Cursors.WaitCursor
       FunctionsFrm.VisualizzaForm(frm, DockPanel1, WeifenLuo.WinFormsUI.Docking.DockState.Float, Me, True)
     Catch ex As Exception
-      FatalError(New ErrorMessage(ex))
+      FatalError(New WinForm.ErrorMessage(ex))
       End
     Finally
       Me.Cursor = Cursors.Default

@@ -685,11 +685,11 @@ Friend Class frmMdiUtTrackAltitudesTimes
                             ' The spinner value times gSpeedScale over 3600 is the flat speed
                             ' passed to ToblerSpeed. With gSpeedScale 1000, a value of 15 gives
                             ' about 4.17.
-                            speedMeterSecond = ToblerSpeed(Activity.CiclingMountainBike, (numFlatBikeSpeed.Value * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Bike, (numFlatBikeSpeed.Value * gSpeedScale) / 3600, slope)
                         ElseIf optCar.Checked Then
-                            speedMeterSecond = ToblerSpeed(Activity.Drive, (numAverageCarSpeed.Value * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Car, (numAverageCarSpeed.Value * gSpeedScale) / 3600, slope)
                         Else
-                            speedMeterSecond = ToblerSpeed(Activity.TrekkingCountrySide, (numFlatWalkSpeed.Value * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Trekking, (numFlatWalkSpeed.Value * gSpeedScale) / 3600, slope)
                         End If
 
                         Dim timeSpan As TimeSpan
@@ -767,11 +767,11 @@ Friend Class frmMdiUtTrackAltitudesTimes
                         Dim speedMeterSecond As Double
 
                         If optBike.Checked Then
-                            speedMeterSecond = ToblerSpeed(Activity.CiclingMountainBike, (gPreferences.statistic.flatBikeSpeed * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Bike, (gPreferences.statistic.flatBikeSpeed * gSpeedScale) / 3600, slope)
                         ElseIf optCar.Checked Then
-                            speedMeterSecond = ToblerSpeed(Activity.Drive, (gPreferences.statistic.averageCarSpeed * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Car, (gPreferences.statistic.averageCarSpeed * gSpeedScale) / 3600, slope)
                         Else
-                            speedMeterSecond = ToblerSpeed(Activity.TrekkingCountrySide, (gPreferences.statistic.flatWalkSpeed * gSpeedScale) / 3600, slope)
+                            speedMeterSecond = ToblerSpeed(Activity.Trekking, (gPreferences.statistic.flatWalkSpeed * gSpeedScale) / 3600, slope)
                         End If
 
                         Dim timeSpan As TimeSpan

@@ -69,8 +69,8 @@ Friend Class frmSelectMapCharacteristics
             MinCoordinate.DatumStd = App.gStdDatum
 
             ' Gestori degli eventi collegati al menu contestuale del control
-            AddHandler MinCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler MinCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler MinCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoordMenu.cntCoordinate_ContextMenuStripOpening
+            AddHandler MinCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoordMenu.cntCoordinate_ContextMenuStripItemClicked
 
             ' The metadata bounds are Decimal degrees, but the control is fed radians. AcceptData
             ' converts back to Decimal degrees.
@@ -103,8 +103,8 @@ Friend Class frmSelectMapCharacteristics
             MaxCoordinate.DatumStd = App.gStdDatum
 
             ' Gestori degli eventi collegati al menu contestuale del control
-            AddHandler MaxCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler MaxCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler MaxCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoordMenu.cntCoordinate_ContextMenuStripOpening
+            AddHandler MaxCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoordMenu.cntCoordinate_ContextMenuStripItemClicked
 
             MaxCoordinate.LongitudeRad = DegToRad(CDbl(App.gTmpMetadata.bounds.maxlon))
             MaxCoordinate.LatitudeRad = DegToRad(CDbl(App.gTmpMetadata.bounds.maxlat))

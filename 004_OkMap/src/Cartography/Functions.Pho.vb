@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports WinForm
 Imports Cartography
 
-Partial Module FunctionsPho
+Module FunctionsPhoFiles
 
     ''' <summary>
     ''' Adds all items of the second collection to the first and returns the first, so the first

@@ -3,7 +3,7 @@ Imports WinForm
 Imports Cartography
 
 
-Partial Module FunctionsTop
+Module FunctionsTopFiles
 
     ''' <summary>
     ''' Appends every item of the second collection to the first and returns the first, so the first
