@@ -76,6 +76,29 @@ Public Class GpsDataTests
   End Sub
 
   <Fact>
+  Public Sub SaveAsAnotherFormatGoesThroughGpsBabel()
+    ' GPSBabel as the program is pointed at it (setting OSGeo4WDir, Debian's gpsbabel), run through
+    ' the command interpreter stand-in built beside the tests
+    Global.App.gDirOSGeo4W = Global.My.Settings.OSGeo4WDir
+    Global.App.gOSGeo4WPrerequisites = ""
+    Environment.SetEnvironmentVariable("ComSpec", Path.Combine(Path.GetDirectoryName(New Uri(GetType(GpsDataTests).Assembly.CodeBase).LocalPath), "cmd.exe"))
+    Dim lIn As String = TempGpx()
+    Dim lOut As String = Path.Combine(Path.GetTempPath(), "gps data test 100%.kml")
+    Try
+      Dim lKml As New XsdGpxSaves.gpxSaveType With {.fileFormat = "Google Earth KML", .fileExtension = "kml", .command = "kml", .waypoints = True, .routes = False, .tracks = True}
+      FunctionsGpx.SaveFileGpx(FunctionsGpx.LoadFileGpx(lIn).gpx, lOut, lKml)
+      Dim lText As String = File.ReadAllText(lOut)
+      Assert.Contains("<kml", lText)
+      Assert.Contains("Home", lText)
+      Assert.Contains("Ride", lText)
+      ' routes are not taken by this format entry
+      Assert.DoesNotContain("Walk", lText)
+    Finally
+      File.Delete(lIn) : File.Delete(lOut)
+    End Try
+  End Sub
+
+  <Fact>
   Public Sub MergeWithReplaceSwapsSameNameAndAppendsNew()
     Dim lGpx1 As New XsdGpx.gpx, lGpx2 As New XsdGpx.gpx
     lGpx1.wptCollection.Add(Wpt("A", 1, 1)) : lGpx1.wptCollection.Add(Wpt("B", 2, 2))

@@ -23,7 +23,7 @@ Partial Friend Module FunctionsGpx
     ''' <summary>
     ''' Writes lGpx to lFilename in the format lGpxSave. A format without a command is GPX and is
     ''' written directly; any other is converted from a GPX copy in the temp folder by GPSBabel,
-    ''' through a generated batch file as LoadFileGpx converts on load, leaving out the kinds of
+    ''' through a generated batch file run by the command interpreter, as LoadFileGpx converts on load, leaving out the kinds of
     ''' objects the format does not take. A failed conversion throws.
     ''' </summary>
     Friend Sub SaveFileGpx(ByVal lGpx As XsdGpx.gpx, ByVal lFilename As String, ByVal lGpxSave As XsdGpxSaves.gpxSaveType)
@@ -58,7 +58,8 @@ Partial Friend Module FunctionsGpx
         End Using
 
         Using myProcess As New Process
-            myProcess.StartInfo.FileName = lFileBat
+            myProcess.StartInfo.FileName = App.ComSpec()
+            myProcess.StartInfo.Arguments = "/c """ & lFileBat & """"
             myProcess.StartInfo.UseShellExecute = False
             myProcess.StartInfo.RedirectStandardError = True
             myProcess.StartInfo.RedirectStandardOutput = True
