@@ -31,6 +31,10 @@ Partial Public Class Dataset1
             Me.columnError.ExtendedProperties.Add("Generator_ColumnVarNameInTable", "columnError")
             Me.columnError.ExtendedProperties.Add("Generator_UserColumnName", "Error")
             MyBase.Columns.Add(Me.columnError)
+            ' The columns the OSM waypoints window (OkMap.frmMapOpenStreetMapWpt) binds, sorts by and fills.
+            MyBase.Columns.Add("Subkey", GetType(String))
+            MyBase.Columns.Add("Type", GetType(String))
+            MyBase.Columns.Add("NumWpt", GetType(Integer))
             Me.Constraints.Add(New Global.System.Data.UniqueConstraint("Constraint1", New Global.System.Data.DataColumn() {Me.columnKey, Me.columnValue}, true))
             Me.columnKey.AllowDBNull = false
             Me.columnValue.AllowDBNull = false

@@ -21,7 +21,7 @@ Friend Class frmMapOpenStreetMapWpt
     ''' Must be set before Download runs; its bounds build the query and filter the returned nodes.
     ''' </summary>
     Friend mMap As Cartography.XsdMap.map
-    Private mOpenStreetMapFeatures As XsdOpenStreetMapFeatures.openStreetMapFeatures
+    Private mOpenStreetMapFeatures As Cartography.XsdOpenStreetMapFeatures.openStreetMapFeatures
     Private mHttpClient As HttpClient
     Private mDownload As Boolean = False
     Private mCurrentNode As String = ""
@@ -427,9 +427,7 @@ Friend Class frmMapOpenStreetMapWpt
 
                     lDataRow("Selected") = False
                     lDataRow("Key") = mOpenStreetMapFeatures.featureCollection(x).key
-                    lDataRow("Subkey") = mOpenStreetMapFeatures.featureCollection(x).subkey
                     lDataRow("Value") = mOpenStreetMapFeatures.featureCollection(x).value
-                    lDataRow("Type") = mOpenStreetMapFeatures.featureCollection(x).type
                     lDataRow("Desc") = mOpenStreetMapFeatures.featureCollection(x).desc
 
                     Dataset11.OpenStreetMapFeatures.Rows.Add(lDataRow)
@@ -720,7 +718,7 @@ Friend Class frmMapOpenStreetMapWpt
                 lWpt = New XsdGpx.wptType()
                 ' The waypoint name is the next free number from GetNewWaypointNum; the map name
                 ' goes into desc, which is the field the duplicate check compares.
-                lWpt.name = FunctionsGpx.GetNewWaypointNum(lGpx).ToString
+                lWpt.name = Cartography.FunctionsGpx.GetNewWaypointNum(lGpx).ToString
                 lWpt.desc = lName
                 lWpt.lon = lLon
                 lWpt.lat = lLat
@@ -768,7 +766,7 @@ Friend Class frmMapOpenStreetMapWpt
             ' Bounds, the modified flag and the main window are updated only when at least one
             ' waypoint was added; an empty result calls none of them.
             If lNum > 0 Then
-                FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
+                Cartography.FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
                 App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
                 FunctionsGpx.UndoRedoMemoAction()
                 frmMdi.StatusBarGpx()
