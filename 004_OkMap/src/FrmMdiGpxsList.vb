@@ -1,6 +1,7 @@
 Imports WeifenLuo.WinFormsUI.Docking
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 Imports System.ComponentModel
 Imports astronomy
 

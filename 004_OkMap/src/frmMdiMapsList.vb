@@ -4,6 +4,7 @@ Imports Cartography
 Imports System.ComponentModel
 
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 ''' <summary>
 ''' This docked list shows one row per indexed map, optionally limited to maps that contain

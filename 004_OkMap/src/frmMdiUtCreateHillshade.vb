@@ -304,8 +304,8 @@ Friend Class frmMdiUtCreateHillshade
             xMap.filename = New FileInfo(xFileImgName).Name
             xMap.size.width = xImageWidth
             xMap.size.height = xImageHeight
-            xMap.datum = FunctionsMap.CopyDatum(xDatumType)
-            xMap.projectionPreset = FunctionsMap.CopyProjectionPreset(xProjectionPresetType)
+            xMap.datum = Cartography.FunctionsMap.CopyDatum(xDatumType)
+            xMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(xProjectionPresetType)
             xMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
             xMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 

@@ -2,6 +2,7 @@ Imports System.ComponentModel
 Imports System.IO
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 Imports Microsoft.Web.WebView2.Core
 
 ''' --------------------------------------------------------------------------------
@@ -1981,8 +1982,8 @@ Public Class frmMdiUtMapsServer
             lMap.size.height = mImageSize.Height
 
             ' Aggiorna proiezione e datum
-            lMap.datum = FunctionsMap.CopyDatum(lDatum)
-            lMap.projectionPreset = FunctionsMap.CopyProjectionPreset(lProjectionPreset)
+            lMap.datum = Cartography.FunctionsMap.CopyDatum(lDatum)
+            lMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(lProjectionPreset)
             lMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
             lMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
