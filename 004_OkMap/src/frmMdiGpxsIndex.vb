@@ -50,17 +50,17 @@ Partial Friend Class frmMdiGpxsIndex
             For i = 0 To App.gPreferences.gpx.gpxDirCollection.Count - 1
                 Select Case i
                     Case 0
-                        txtGpxDir0.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).directory
-                        chkGpxIncludeSubDirectories0.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).includeSubdirectories
+                        txtGpxDir0.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
+                        chkGpxIncludeSubDirectories0.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
                     Case 1
-                        txtGpxDir1.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).directory
-                        chkGpxIncludeSubDirectories1.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).includeSubdirectories
+                        txtGpxDir1.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
+                        chkGpxIncludeSubDirectories1.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
                     Case 2
-                        txtGpxDir2.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).directory
-                        chkGpxIncludeSubDirectories2.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).includeSubdirectories
+                        txtGpxDir2.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
+                        chkGpxIncludeSubDirectories2.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
                     Case 3
-                        txtGpxDir3.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).directory
-                        chkGpxIncludeSubDirectories3.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.gpxDirType).includeSubdirectories
+                        txtGpxDir3.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
+                        chkGpxIncludeSubDirectories3.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
                 End Select
             Next
 
