@@ -88,8 +88,8 @@ Friend Class frmSelectCoord
             cntCoordinate.DatumStd = App.gStdDatum
             ' The handlers live in FunctionsCoord, so the context menu of the coordinate control
             ' behaves the same as in other places that use it.
-            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripOpening
-            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf FunctionsCoord.cntCoordinate_ContextMenuStripItemClicked
+            AddHandler cntCoordinate.ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            AddHandler cntCoordinate.ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
             ' Only if initialized.
             If mLongitudeRad <> Double.MinValue And mLatitudeRad <> Double.MinValue Then
                 ' Longitude.
