@@ -1,0 +1,62 @@
+Imports System.Globalization
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+' The utilities whose forms hold the coordinate box (its context menu is 004's FunctionsCoordMenu):
+' each run through its form's own handlers.
+Public Class UtilitiesFormsTests
+
+  Shared Sub New()
+    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
+    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
+      lDir = Path.GetDirectoryName(lDir)
+    Loop
+    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
+    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
+    Cartography.App.gProjections = FunctionsXml.LoadProjections(Path.Combine(lDefs, "Projections.xml"))
+    Cartography.App.gProjectionPresets = FunctionsXml.LoadProjectionPresets(Path.Combine(lDefs, "ProjectionPresets.xml"))
+    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+    App.gGpxDatum = App.gStdDatum
+    App.gPreferences = New XsdPreferences.preferences
+    App.SetDefaultValuePreferences()
+  End Sub
+
+  Private Shared Sub Raise(ByVal frm As Object, ByVal handler As String)
+    frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+  End Sub
+
+  <Fact>
+  Public Sub IdentifyCrsFindsThePresetOfAUtmPoint()
+    ' 45 N 9 E on the central meridian of UTM zone 32: E 500000, N 4982950.4 (WGS 84)
+    Using lFrm As New frmMdiUtIdentifyCRS
+      Raise(lFrm, "frmMdiUtIdentifyCRS_Load")
+      lFrm.cntCoordinate.LongitudeRad = Cartography.Functions.DegToRad(9)
+      lFrm.cntCoordinate.LatitudeRad = Cartography.Functions.DegToRad(45)
+      lFrm.cntCoordinate.PerformConversions(3)
+      lFrm.txtEast.Text = "500000"
+      lFrm.txtNorth.Text = "4982950.4"
+      Raise(lFrm, "cmdFind_Click")
+      Dim lFound = lFrm.Dataset11.ProjectionPresetsFound.Rows.Cast(Of DataRow)().ToDictionary(Function(r) CInt(r("IdProjectionPreset")), Function(r) CDbl(r("ErrorMax")))
+      Assert.True(lFound.ContainsKey(32632))
+      Assert.True(lFound(32632) <= 0.5)
+      Assert.False(lFound.ContainsKey(32633))
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub AlmanacSunriseAndSunsetMatchThePublishedTimes()
+    ' London, 21 June 2024: sunrise 03:43 UTC, sunset 20:21 UTC (published almanac)
+    Using lFrm As New frmMapAlmanac
+      lFrm.mCoordObserver = New Cartography.FunctionsCoord.GeoCoordRad(Cartography.Functions.DegToRad(-0.1278), Cartography.Functions.DegToRad(51.5074), 0)
+      lFrm.mDateTime = New DateTime(2024, 6, 21, 0, 0, 0, DateTimeKind.Utc).ToLocalTime()
+      Raise(lFrm, "frmMapAlmanac_Load")
+      Dim lLines As String() = lFrm.txtInfo.Text.Split({vbCrLf}, StringSplitOptions.None)
+      Dim lTime = Function(label As String) DateTime.Parse(lLines.First(Function(l) l.StartsWith(label & ": ")).Substring(label.Length + 2), CultureInfo.CurrentCulture).ToUniversalTime()
+      Assert.InRange((lTime(Global.My.Resources.Messages.AlmanacSunrise) - New DateTime(2024, 6, 21, 3, 43, 0)).TotalMinutes, -3, 3)
+      Assert.InRange((lTime(Global.My.Resources.Messages.AlmanacSunset) - New DateTime(2024, 6, 21, 20, 21, 0)).TotalMinutes, -3, 3)
+    End Using
+  End Sub
+
+End Class
