@@ -117,4 +117,25 @@ Public Class UtilitiesTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub MapCapabilitiesAreCopiedFromTheServer()
+    ' MapsServers.xml's WMS server, answered by the map server stand-in on the port it names
+    Dim lWms = FunctionsXml.GetMapServer(FunctionsXml.LoadMapsServers(Path.Combine(cDataDefs, "MapsServers.xml")), "Local WMS")
+    Dim lServer As New TileServer
+    lServer.Start(New Uri(lWms.url).Port)
+    Try
+      Using lFrm As New frmShowMapCapabilities
+        lFrm.mUrl = FunctionsWebMap.GetWmsWmtsCapabilitiesUrl(lWms.type, lWms.url, lWms.group, lWms.version)
+        Raise(lFrm, "frmShowMapCapabilities_Load")
+        Raise(lFrm, "cmnCooCopyToClipboard_Click")
+        ' the capabilities document, indented
+        Dim lText As String = Clipboard.GetText()
+        Assert.StartsWith("<?xml", lText)
+        Assert.Contains(vbNewLine & "        <Name>" & lWms.layer & "</Name>", lText)
+      End Using
+    Finally
+      lServer.Stop()
+    End Try
+  End Sub
+
 End Class
