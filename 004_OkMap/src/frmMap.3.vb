@@ -425,8 +425,8 @@ Partial Public Class frmMap
       End Select
 
       '   Selezione oggetti immagine 
-      If mView.ToolSelected = App.ToolType.NoTool Then
-        ' With no tool selected, Shift or the rectangle-select menu starts a selection rectangle.
+      If mView.ToolSelected = App.ToolType.Selection Then
+        ' With the selection tool, Shift or the rectangle-select menu starts a selection rectangle.
         ' Otherwise any previous rectangle is cleared.
         If mShift Or frmMdi.mnuToolSelectRect.Checked Then
           mSelArea = New Rectangle(e.X, e.Y, 0, 0)

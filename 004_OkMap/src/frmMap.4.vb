@@ -459,7 +459,7 @@ Partial Public Class frmMap
                     End If
                 End If
 
-            ElseIf (mView.ToolSelected = App.ToolType.Pointer) Then
+            ElseIf (mView.ToolSelected = App.ToolType.Selection) Then
 
                 ' While a selection rectangle is being defined, only the rectangle is updated with
                 ' the same XOR frame pair, and tooltips are suppressed.

@@ -44,7 +44,7 @@ Partial Public Class frmMap
             mBackDisableBrush = New SolidBrush(Color.FromArgb(96, Color.Gray))
 
             With gPreferences.view
-                mView.ToolSelected = App.ToolType.Pointer
+                mView.ToolSelected = App.ToolType.Selection
                 mView.DemBoundsChecked = .viewDemBounds
                 mView.DemLabChecked = .viewDemLab
                 mView.GpxBoundsChecked = .viewGpxBounds
@@ -223,6 +223,135 @@ Partial Public Class frmMap
             FatalError(New ErrorMessage(ex))
             End
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ends what a left drag on the map started in MouseDown and MouseMove: the zoom rectangle
+    ''' (Alt), the crop rectangle (Control on the crop page), the selection rectangle, the move of
+    ''' the object under the mouse, or the pan of the map.
+    ''' </summary>
+    Private Sub picImage_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picImage.MouseUp
+        Try
+            If IsNothing(mMap) OrElse e.Button <> MouseButtons.Left Then Exit Sub
+
+            If mAlt AndAlso (mZoomArea.Width <> 0 OrElse mZoomArea.Height <> 0) Then
+                ControlPaint.DrawReversibleFrame(picImage.RectangleToScreen(mZoomArea), Color.Black, FrameStyle.Dashed)
+                Dim lRect As Rectangle = NormalRectangle(mZoomArea)
+                mZoomArea = Nothing
+                If lRect.Width > 2 AndAlso lRect.Height > 2 Then ZoomToArea(lRect)
+                Exit Sub
+            End If
+
+            If pnlMapTiling.Visible AndAlso tabControls.SelectedTab.Name = pagCrop.Name AndAlso mControl AndAlso mFlCropArea Then
+                ControlPaint.DrawReversibleFrame(picImage.RectangleToScreen(mCropAreaRel), Color.FromArgb(0, 255, 255), FrameStyle.Thick)
+                mCropAreaRel = NormalRectangle(mCropAreaRel)
+                CalcCropAreaAbs()
+                numCroImgLeft.Text = mCropAreaAbs.X.ToString
+                numCroImgTop.Text = mCropAreaAbs.Y.ToString
+                numCroImgWidth.Text = mCropAreaAbs.Width.ToString
+                numCroImgHeight.Text = mCropAreaAbs.Height.ToString
+                SetControlsMapTiling(True)
+                DrawLayers(picImage, False, False, False, False, False, True, False)
+                Exit Sub
+            End If
+
+            If mView.ToolSelected = App.ToolType.Selection AndAlso mSelAreaSpecified Then
+                ControlPaint.DrawReversibleFrame(picImage.RectangleToScreen(mSelArea), Color.Black, FrameStyle.Dashed)
+                SelectArea(NormalRectangle(mSelArea))
+                mSelArea = New Rectangle
+                mSelAreaSpecified = False
+                Exit Sub
+            End If
+
+            If mOldMouseMoveObj.X >= 0 AndAlso mOldMouseMoveObj.Y >= 0 Then
+                Dim lDx As Integer = e.X - mOldMouseMoveObj.X
+                Dim lDy As Integer = e.Y - mOldMouseMoveObj.Y
+                mOldMouseMoveObj = New Point(-1, -1)
+                If (lDx <> 0 OrElse lDy <> 0) AndAlso mAnnotationsCurrent IsNot Nothing AndAlso mAnnotationsCurrent.Count > 0 Then
+                    mIndAnnCur = 0
+                    Dim lMoved = MoveSingleObject(lDx, lDy, True)
+                    DrawLayers(picImage, False, lMoved.Item1, lMoved.Item2, False, lMoved.Item3, lMoved.Item4, False)
+                    frmMdi.SetMenuMdi(True)
+                    frmMdi.RefreshFileManager()
+                End If
+                picImage.Cursor = Cursors.Default
+                Exit Sub
+            End If
+
+            If mOldMouseMoveMap.X >= 0 AndAlso mOldMouseMoveMap.Y >= 0 Then
+                Dim lDx As Integer = mOldMouseMoveMap.X - e.X
+                Dim lDy As Integer = mOldMouseMoveMap.Y - e.Y
+                mOldMouseMoveMap = New Point(-1, -1)
+                If mImgMove IsNot Nothing Then mImgMove.Dispose()
+                mImgMove = Nothing
+                picImage.Cursor = Cursors.Default
+                MapMove(lDx, lDy)
+                If mVisualization = App.eVisType.WebMap Then
+                    WebMapCenterZoom(mWebMapClon, mWebMapClat, mWebMapZoom)
+                Else
+                    DrawLayers(picImage, True, True, True, True, True, True, True)
+                End If
+            End If
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>A rectangle dragged in any direction, with a positive width and height.</summary>
+    Private Shared Function NormalRectangle(ByVal r As Rectangle) As Rectangle
+        Return Rectangle.FromLTRB(Math.Min(r.Left, r.Right), Math.Min(r.Top, r.Bottom), Math.Max(r.Left, r.Right), Math.Max(r.Top, r.Bottom))
+    End Function
+
+    ''' <summary>Zooms so that a rectangle of picImage fills the view, centred on it.</summary>
+    Private Sub ZoomToArea(ByVal lRect As Rectangle)
+        Dim lCenter As CartMeters = LPixToDist(New Point(lRect.X + lRect.Width \ 2, lRect.Y + lRect.Height \ 2))
+        Dim lRatio As Double = Math.Min(picImage.Width / lRect.Width, picImage.Height / lRect.Height)
+        Select Case mVisualization
+            Case App.eVisType.WebMap
+                Dim lGeo As GeoCoordRad = lCenter.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)
+                If IsNothing(lGeo) Then Exit Sub
+                mWebMapClon = RadToDeg(lGeo.Longitude)
+                mWebMapClat = RadToDeg(lGeo.Latitude)
+                mWebMapZoom = Math.Min(mWebMapZoom + CInt(Math.Floor(Math.Log(lRatio, 2))), 20)
+                WebMapCenterZoom(mWebMapClon, mWebMapClat, mWebMapZoom)
+                Exit Sub
+            Case App.eVisType.VectorialMap
+                SetScale(Math.Max(mScaleFact / lRatio, cScaleFactorMin))
+            Case Else
+                SetZoom(Math.Min(mZoomFact * lRatio, cZoomFactorMax))
+        End Select
+        Dim lPix As Point = LDistToPix(lCenter)
+        MapMove(lPix.X - picImage.Width \ 2, lPix.Y - picImage.Height \ 2)
+        DrawLayers(picImage, True, True, True, True, True, True, True)
+    End Sub
+
+    ''' <summary>
+    ''' Selects the GPS data, place names, photos and map objects drawn inside a rectangle of
+    ''' picImage, as their Select entry does; the earlier selection is cleared first unless the
+    ''' add-to-selection mode is on.
+    ''' </summary>
+    Private Sub SelectArea(ByVal lRect As Rectangle)
+        If Not frmMdi.mnuToolSelectAdd.Checked Then ObjSelectAll(False)
+        If mAnnotations Is Nothing Then Exit Sub
+        Dim lFound As New List(Of Annotation)
+        For Each a As Annotation In mAnnotations
+            Select Case a.type
+                Case AnnotationType.map, AnnotationType.gpx, AnnotationType.demSrtm, AnnotationType.demOthers, AnnotationType.georef,
+                     AnnotationType.routingstart, AnnotationType.routinginter, AnnotationType.routingend,
+                     AnnotationType.routewaypoint, AnnotationType.trackpoint, AnnotationType.multipointpoint,
+                     AnnotationType.polylinepoint, AnnotationType.polygonpoint
+                    ' Whole objects only: selecting a point of an object toggles the object too.
+                    Continue For
+            End Select
+            If a.area Is Nothing OrElse a.area.PointCount = 0 Then Continue For
+            If lRect.IntersectsWith(Rectangle.Round(a.area.GetBounds())) Then lFound.Add(a)
+        Next
+        mAnnotationsCurrent = lFound
+        For i As Integer = 0 To lFound.Count - 1
+            cmnObjSelectSubItem_Click(New ToolStripMenuItem With {.Tag = i}, EventArgs.Empty)
+        Next
+        DrawLayers(picImage, True, True, True, True, True, True, True)
     End Sub
 
     ''' <summary>

@@ -196,8 +196,16 @@ Namespace FreeImageAPI
       Return FreeImage_AllocateEx(width, height, bpp, color, options, palette, 0, 0, 0)
     End Function
 
+    ''' <summary>
+    ''' The program writes Windows paths; the C library gets them with this system's separator
+    ''' (MONO_IOMAP maps them for managed file access only).
+    ''' </summary>
+    Private Shared Function NativePath(filename As String) As String
+      Return filename.Replace("\"c, Path.DirectorySeparatorChar)
+    End Function
+
     Public Shared Function Load(fif As FREE_IMAGE_FORMAT, filename As String, flags As FREE_IMAGE_LOAD_FLAGS) As FIBITMAP
-      Return FreeImage_Load(fif, filename, flags)
+      Return FreeImage_Load(fif, NativePath(filename), flags)
     End Function
 
     ''' <summary> Loads an image from the stream, from its current position to its end </summary>
@@ -230,7 +238,7 @@ Namespace FreeImageAPI
         Dim lDib As FIBITMAP = dib
         If colorDepth <> 0 AndAlso GetBPP(dib) <> colorDepth Then lDib = ConvertColorDepth(dib, colorDepth)
         If Not lDib.IsNull AndAlso FIFSupportsExportBPP(format, GetBPP(lDib)) Then
-          lSaved = FreeImage_Save(format, lDib, filename, flags)
+          lSaved = FreeImage_Save(format, lDib, NativePath(filename), flags)
         End If
         If lDib.Ptr <> dib.Ptr Then Unload(lDib)
       End If
