@@ -196,16 +196,18 @@ Namespace FreeImageAPI
       Return FreeImage_AllocateEx(width, height, bpp, color, options, palette, 0, 0, 0)
     End Function
 
-    ''' <summary>
-    ''' The program writes Windows paths; the C library gets them with this system's separator
-    ''' (MONO_IOMAP maps them for managed file access only).
-    ''' </summary>
-    Private Shared Function NativePath(filename As String) As String
-      Return filename.Replace("\"c, Path.DirectorySeparatorChar)
-    End Function
-
     Public Shared Function Load(fif As FREE_IMAGE_FORMAT, filename As String, flags As FREE_IMAGE_LOAD_FLAGS) As FIBITMAP
       Return FreeImage_Load(fif, NativePath(filename), flags)
+    End Function
+
+    ''' <summary>
+    ''' The file name as the C library opens it: the program's paths use backslashes, which the
+    ''' Windows wrapper accepts (and Mono's MONO_IOMAP maps for the program's own file access);
+    ''' elsewhere they become the system's separator.
+    ''' </summary>
+    Private Shared Function NativePath(filename As String) As String
+      If Path.DirectorySeparatorChar = "\"c OrElse IsNothing(filename) Then Return filename
+      Return filename.Replace("\"c, Path.DirectorySeparatorChar)
     End Function
 
     ''' <summary> Loads an image from the stream, from its current position to its end </summary>
