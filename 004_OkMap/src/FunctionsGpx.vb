@@ -397,7 +397,8 @@ Friend Module FunctionsGpx
                         End Using
 
                         Using myProcess As New Process
-                            myProcess.StartInfo.FileName = lDirDataTemp & "gpsBabel.bat"
+                            myProcess.StartInfo.FileName = App.ComSpec()
+                            myProcess.StartInfo.Arguments = "/c """ & lDirDataTemp & "gpsBabel.bat"""
                             myProcess.StartInfo.UseShellExecute = False
                             myProcess.StartInfo.RedirectStandardError = True
                             myProcess.StartInfo.RedirectStandardOutput = True
@@ -665,7 +666,7 @@ Friend Module FunctionsGpx
                                 Else
                                     lScale = gPreferences.photo.previewWidth / lImgFree.GetSize().Height
                                 End If
-                                lImgFree.Rescale(lScale * 100, ImgFreeimage.FunctionsFreeimage.ImageFilter.FILTER_BICUBIC)
+                                lImgFree.Rescale(lScale * 100, ImgFreeimage.FunctionsFreeimage.ImageFilter.BiCubic)
                                 Dim img2 As Bitmap = lImgFree.GetBitmap(New Rectangle(0, 0, lImgFree.GetSize().Width, lImgFree.GetSize().Height))
                                 Dim mstream As New MemoryStream()
                                 img2.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
