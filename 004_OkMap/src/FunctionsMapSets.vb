@@ -47,9 +47,9 @@ Public Class FunctionsMapSets
     ''' </summary>
     ''' <returns>True se il salvataggio è riuscito</returns>
     Friend Function SaveMapSettings(settingsFile As String) As Boolean
-        ' Backslashes and colons are stripped so a full map path becomes one file name, e.g.
+        ' Path separators and colons are stripped so a full map path becomes one file name, e.g.
         ' "C:\maps\a.png" gives "Cmapsa.png" plus App.cExtXml.
-        Dim mySettingsFile As String = Application.LocalUserAppDataPath & "\" & settingsFile.Replace("\", "").Replace(":", "") & App.cExtXml
+        Dim mySettingsFile As String = Application.LocalUserAppDataPath & "\" & settingsFile.Replace("\", "").Replace(IO.Path.DirectorySeparatorChar, "").Replace(":", "") & App.cExtXml
         Dim sw As IO.StreamWriter = Nothing
         Dim serializer As New XmlSerializer(GetType(FunctionsMapSets))
 
@@ -70,7 +70,7 @@ Public Class FunctionsMapSets
     ''' </summary>
     ''' <returns>True se è stato trovato un file da caricare</returns>
     Friend Function LoadMapSettings(settingsFile As String) As Boolean
-        Dim mySettingsFile As String = Application.LocalUserAppDataPath & "\" & settingsFile.Replace("\", "").Replace(":", "") & App.cExtXml
+        Dim mySettingsFile As String = Application.LocalUserAppDataPath & "\" & settingsFile.Replace("\", "").Replace(IO.Path.DirectorySeparatorChar, "").Replace(":", "") & App.cExtXml
         Dim serializer As XmlSerializer = Nothing
         Dim fs As IO.FileStream = Nothing
         Dim fai As IO.FileInfo

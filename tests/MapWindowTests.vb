@@ -1,0 +1,124 @@
+Imports System.Drawing
+Imports System.Drawing.Imaging
+Imports System.IO
+Imports System.Reflection
+Imports Cartography
+Imports Cartography.FunctionsCoord
+Imports Xunit
+
+' The map window (frmMap) on a map the test makes: a PNG calibrated in UTM zone 32N at one metre
+' a pixel, saved as an OkMap map and opened as the ribbon opens it (mOperation LoadMap).
+Public Class MapWindowTests
+
+  Private Const cWidth As Integer = 400
+  Private Const cHeight As Integer = 300
+  ' Pixel (0, 0) of the image lies at E 500000 N 5000300.
+  Private Const cEast As Double = 500000
+  Private Const cNorth As Double = 5000300
+
+  Private Shared Sub LoadDefs()
+    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
+    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
+      lDir = Path.GetDirectoryName(lDir)
+    Loop
+    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    ' The data the program's start reads from its defs folder.
+    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
+    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
+    Cartography.App.gProjections = FunctionsXml.LoadProjections(Path.Combine(lDefs, "Projections.xml"))
+    Cartography.App.gProjectionPresets = FunctionsXml.LoadProjectionPresets(Path.Combine(lDefs, "ProjectionPresets.xml"))
+    App.gGpss = FunctionsXml.LoadGpss(Path.Combine(lDefs, "Gpss.xml"))
+    App.gGpxLoads = FunctionsXml.LoadGpxLoads(Path.Combine(lDefs, "GpxLoads.xml"))
+    App.gGpxSaves = FunctionsXml.LoadGpxSaves(Path.Combine(lDefs, "GpxSaves.xml"))
+    App.gMapsServers = FunctionsXml.LoadMapsServers(Path.Combine(lDefs, "MapsServers.xml"))
+    App.gIndexedMaps = FunctionsXml.LoadIndexedMaps(Path.Combine(lDefs, "IndexedMaps.xml"))
+    App.gIndexedGpxs = FunctionsXml.LoadIndexedGpxs(Path.Combine(lDefs, "IndexedGpxs.xml"))
+    App.gRecentFilesPrj = FunctionsXml.LoadRecentFiles(Path.Combine(lDefs, "RecentFilesPrj.xml"))
+    App.gRecentFilesMap = FunctionsXml.LoadRecentFiles(Path.Combine(lDefs, "RecentFilesMap.xml"))
+    App.gRecentFilesGpx = FunctionsXml.LoadRecentFiles(Path.Combine(lDefs, "RecentFilesGpx.xml"))
+    App.gRecentFilesTop = FunctionsXml.LoadRecentFiles(Path.Combine(lDefs, "RecentFilesTop.xml"))
+    App.gRecentFilesPho = FunctionsXml.LoadRecentFiles(Path.Combine(lDefs, "RecentFilesPho.xml"))
+    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+    App.gGpxDatum = App.gStdDatum
+    App.gPreferences = New XsdPreferences.preferences
+    App.SetDefaultValuePreferences()
+    App.gDemManager = New GdalDemManager
+    App.gDirDem = Path.GetTempPath()
+    ' The main window as the start leaves it: its quick access buttons, which the map's menus update.
+    GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Global.My.MyProject.Forms.frmMdi, Nothing)
+  End Sub
+
+  ''' <summary>
+  ''' The map window on the test map, at zoom 0.1 (kept as the map's settings, which the window
+  ''' applies on load: a trial copy zooms no further than 0.2).
+  ''' </summary>
+  Private Shared Function OpenMap() As frmMap
+    LoadDefs()
+    Dim lDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+    Directory.CreateDirectory(lDir)
+    Using lBmp As New Bitmap(cWidth, cHeight)
+      Using g As Graphics = Graphics.FromImage(lBmp)
+        g.Clear(Color.SteelBlue)
+      End Using
+      lBmp.Save(Path.Combine(lDir, "utm.png"), ImageFormat.Png)
+    End Using
+    Dim lMap As New XsdMap.map With {.version = "2.1", .filename = "utm.png"}
+    lMap.size.width = cWidth : lMap.size.height = cHeight
+    lMap.datum = Cartography.FunctionsMap.CopyDatum(App.gStdDatum)
+    lMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 32632))
+    For Each p As Point In {New Point(0, 0), New Point(cWidth, 0), New Point(cWidth, cHeight), New Point(0, cHeight)}
+      Dim g As GeoCoordRad = New CartMeters(cEast + p.X, cNorth - p.Y).ProjectionInverse(App.gStdDatum, lMap.projectionPreset.projection)
+      lMap.gref.grefpntCollection.Add(New XsdMap.grefpntType With {.x = p.X, .y = p.Y, .lon = Functions.RadToDeg(g.Longitude), .lat = Functions.RadToDeg(g.Latitude)})
+    Next
+    Dim lFile As String = Path.Combine(lDir, "utm.okm")
+    FunctionsXml.SaveMap(lMap, lFile)
+    App.gPreferences.general.mapSettingsOnLoad = True
+    Dim lSets As New FunctionsMapSets With {.ZoomFactor = 0.1, .ScrollPosition = New Point(0, 0)}
+    lSets.SaveMapSettings(lFile)
+
+    Dim lForm As New frmMap With {.mOperation = App.OperazioneType.LoadMap, .mFileName = lFile}
+    lForm.Show()
+    Windows.Forms.Application.DoEvents()
+    Return lForm
+  End Function
+
+  Private Shared Function Invoke(ByVal lForm As frmMap, ByVal lName As String, ParamArray lArgs() As Object) As Object
+    Return GetType(frmMap).GetMethod(lName, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lForm, lArgs)
+  End Function
+
+  <Fact>
+  Public Sub PixelToCoordinateAndBackOnALoadedMap()
+    Dim lForm As frmMap = OpenMap()
+    Try
+      Assert.Equal(App.eVisType.RasterMap, lForm.mVisualization)
+      ' At zoom 0.1 a screen pixel is ten image pixels, ten metres.
+      Dim lMeters As CartMeters = CType(Invoke(lForm, "LPixToDist", New Point(20, 10)), CartMeters)
+      Assert.Equal(cEast + 200, lMeters.X, 3)
+      Assert.Equal(cNorth - 100, lMeters.Y, 3)
+      Dim lGeo As GeoCoordRad = lMeters.ProjectionInverse(lForm.mMapDatum, lForm.mMap.projectionPreset.projection)
+      Dim lBack As Point = CType(Invoke(lForm, "LDistToPix", lGeo.ProjectionForward(lForm.mMapDatum, lForm.mMap.projectionPreset.projection)), Point)
+      Assert.Equal(New Point(20, 10), lBack)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub DistanceToolMeasuresBetweenTwoClicks()
+    Dim lForm As frmMap = OpenMap()
+    Try
+      lForm.mnuToolDistance()
+      ' Two clicks 30 and 40 screen pixels apart: 300 and 400 metres of the UTM grid.
+      Invoke(lForm, "picImage_MouseDown", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 0, 0, 0))
+      Invoke(lForm, "picImage_MouseDown", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 40, 30, 0))
+      Dim lTotal As Double = CDbl(GetType(frmMap).GetField("mDistanceTotal", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(lForm))
+      ' 500 m of grid near the central meridian, where the UTM scale is 0.9996: 500.2 m on the ground.
+      Assert.Equal(500 / 0.9996, lTotal, 0)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
+End Class
