@@ -140,7 +140,7 @@ Partial Public Class frmMap
             ' The name is the next waypoint number of the current file, taken before the new point
             ' is added.
             wptTypeCurrent.name = GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
-            Dim Ele As Short = GetElevation(newPoint, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
+            Dim Ele As Short = FunctionsEle.GetElevation(newPoint, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
             ' Short.MinValue means no elevation was found, and ele then stays unset.
             If Ele <> Short.MinValue Then
                 wptTypeCurrent.ele = CDec(Ele)
@@ -178,7 +178,7 @@ Partial Public Class frmMap
     ''' size when the cursor has that much room. Example: cursor (500, 100) and form 200 x 300 give
     ''' location (300, 100).
     ''' </summary>
-    Private Sub frmAttribObjMove_Load(sender As Object, e As EventArgs)
+    Private Sub frmAttribObjMove_Load(sender As Object, e As EventArgs) Handles frmAttribObjMove.Load
         Try
             Select Case frmAttribObjMove.mToolstripItem.Name
                 Case "cmnObjMove", "cmnObjMoveLab"

@@ -4,6 +4,7 @@ Imports Cartography
 Imports System.ComponentModel
 
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 ''' <summary>
 ''' This docked list shows one row per indexed map, optionally limited to maps that contain
@@ -402,7 +403,7 @@ Friend Class frmMdiMapsList
 
                     Dim aggiungiMappa As Boolean = True
 
-                    Dim vDatum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, App.gIndexedMaps.indexedMapCollection(i).datum.idDatum)
+                    Dim vDatum As XsdDatums.datumType = Cartography.FunctionsXml.GetDatumById(gDatums, App.gIndexedMaps.indexedMapCollection(i).datum.idDatum)
 
                     'verifico se dentro il box se richiesto
                     If Not IsNothing(mGeoCoordRad) Then

@@ -4,6 +4,7 @@ Imports System.Threading
 Imports WeifenLuo.WinFormsUI.Docking
 Imports Cartography
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 Friend Class frmMdiUtCreateHillshade
     Private Const cGdalDemHillshade As String = "hillshade"
@@ -225,7 +226,8 @@ Friend Class frmMdiUtCreateHillshade
 
             ' Esecuzione immmagine con Gdal
             Using p As New Process()
-                p.StartInfo.FileName = xDirTmp & "gdalDem.bat"
+                p.StartInfo.FileName = App.ComSpec()
+                p.StartInfo.Arguments = "/c """ & xDirTmp & "gdalDem.bat"""
                 p.StartInfo.UseShellExecute = False
                 p.StartInfo.RedirectStandardError = True
                 p.StartInfo.RedirectStandardOutput = True
@@ -302,10 +304,10 @@ Friend Class frmMdiUtCreateHillshade
             xMap.filename = New FileInfo(xFileImgName).Name
             xMap.size.width = xImageWidth
             xMap.size.height = xImageHeight
-            xMap.datum = FunctionsMap.CopyDatum(xDatumType)
-            xMap.projectionPreset = FunctionsMap.CopyProjectionPreset(xProjectionPresetType)
-            xMap.gridGeo = FunctionsMap.SetGridGeoDefault()
-            xMap.gridMet = FunctionsMap.SetGridMetDefault()
+            xMap.datum = Cartography.FunctionsMap.CopyDatum(xDatumType)
+            xMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(xProjectionPresetType)
+            xMap.gridGeo = Cartography.FunctionsMap.SetGridGeoDefault()
+            xMap.gridMet = Cartography.FunctionsMap.SetGridMetDefault()
 
             ' Get bounds
             Dim xBonds As ((Double, Double), (Double, Double), (Double, Double), (Double, Double)) = GdalFunctions.GDalGetFileBounds(txtDemFile.Text)
@@ -359,8 +361,8 @@ Friend Class frmMdiUtCreateHillshade
             ' If coefficient evaluation fails, the map is not saved, but the PNG already written
             ' stays on disk.
             Try
-                FunctionsMap.EvaluateCoeffFor(xMap)
-                FunctionsMap.EvaluateCoeffInv(xMap)
+                Cartography.FunctionsMap.EvaluateCoeffFor(xMap)
+                Cartography.FunctionsMap.EvaluateCoeffInv(xMap)
 
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
@@ -371,7 +373,7 @@ Friend Class frmMdiUtCreateHillshade
 
             ' If no cover can be computed, the method stops before SaveMap, so no .okm file is
             ' written.
-            If Not FunctionsMap.EvaluateCoverMap(xMap) Then
+            If Not Cartography.FunctionsMap.EvaluateCoverMap(xMap) Then
                 Me.Cursor = Cursors.Default
                 MessageBox.Show(My.Resources.Messages.UnableComputeMapBounds, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
