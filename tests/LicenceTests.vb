@@ -33,4 +33,27 @@ Public Class LicenceTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub RegistrationWithAnyCodeIsRefused()
+    App.gPreferences = New XsdPreferences.preferences
+    App.SetDefaultValuePreferences()
+    Dim lPort As Integer = FreePort()
+    Dim lOld As String = Global.My.MySettings.Default.RegistrationUrl
+    Global.My.MySettings.Default("RegistrationUrl") = "http://127.0.0.1:" & lPort & "/common/registerDesktop.aspx?txn_id=@CODE@&proc_id=@PROC@"
+    Dim lServer As New LicenceServer("")
+    lServer.Start(lPort)
+    Try
+      ' The form first checks the password against the code, then asks the server: a made-up
+      ' pair is refused at the first step, and the server refuses any code that gets past it.
+      Using lFrm As New frmMdiHelpRegister
+        lFrm.txtRegistrationCode.Text = "TXN-5531-0917"
+        lFrm.txtRegistrationPassword.Text = "bWFkZS11cC1wYXNzd29yZA=="
+        Assert.NotEqual("OK", lFrm.CheckData())
+      End Using
+    Finally
+      lServer.Stop()
+      Global.My.MySettings.Default("RegistrationUrl") = lOld
+    End Try
+  End Sub
+
 End Class
