@@ -121,4 +121,19 @@ Public Class MapWindowTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub MapFileInTheMapNamespaceLoadsWhole()
+    ' An .okm as its schema has it: every element in the map namespace.
+    Dim lFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".okm")
+    File.WriteAllText(lFile, "<?xml version=""1.0""?><map version=""2.1"" xmlns=""http://www.belrifen.it/xsd/map/2/1"">" &
+      "<size><width>400</width><height>300</height></size><datum><idDatum>6326</idDatum><name>WGS 84</name></datum>" &
+      "<projectionPreset><idProjectionPreset>32632</idProjectionPreset><name>UTM 32N</name></projectionPreset>" &
+      "<gridGeo><lonIncrement>60</lonIncrement><latIncrement>30</latIncrement></gridGeo></map>")
+    Dim lMap As XsdMap.map = FunctionsXml.LoadMap(lFile, FunctionsMapLoad.BatchModeType.Batch)
+    Assert.Equal(400, lMap.size.width)
+    Assert.Equal(6326, lMap.datum.idDatum)
+    Assert.Equal(32632, lMap.projectionPreset.idProjectionPreset)
+    Assert.Equal(30, lMap.gridGeo.latIncrement)
+  End Sub
+
 End Class

@@ -563,6 +563,36 @@ Partial Public Class frmMap
         ExternalServices("https://www.geocaching.com/play/map?lat=@LAT@&lng=@LON@&zoom=@ZOOM@")
     End Sub
 
+    Private Sub cmnCooExtGoogleEarth_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooExtGoogleEarth.Click
+        ExternalServices("https://earth.google.com/web/@@LAT@,@LON@,0a,10000d,35y,0h,60t,0r")
+    End Sub
+
+    Private Sub cmnCooExtGoogleMaps_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooExtGoogleMaps.Click
+        ExternalServices("https://www.google.com/maps/@@LAT@,@LON@,@ZOOM@z")
+    End Sub
+
+    ' The one service that takes the box around the point (@LATSW@ ... @LONNE@ of ExternalServices).
+    Private Sub cmnCooExtWikiloc_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooExtWikiloc.Click
+        ExternalServices("https://www.wikiloc.com/wikiloc/map.do?sw=@LATSW@%2C@LONSW@&ne=@LATNE@%2C@LONNE@")
+    End Sub
+
+    ''' <summary>Sun and moon at the place under the mouse, as the track graphs open the almanac.</summary>
+    Private Sub cmnCooAlmanac_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooAlmanac.Click
+        Try
+            Dim lGeo As GeoCoordRad = MousePointMap()
+            If IsNothing(lGeo) Then Exit Sub
+            FunctionsFrm.VisualizzaForm(New frmMapAlmanac With {.mCoordObserver = ConvDatum(lGeo, mMapDatum, gGpxDatum), .mDatumMet = gDefDatum, .mProjectionMet = gDefProjection}, frmMdi.DockPanel1, DockState.Float, frmMdi, True)
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>Empties the copied coordinates list, as the coordinate box clears it.</summary>
+    Private Sub cmnCooClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooClear.Click
+        CoordinateClipboard.ClearHistoryCoordinates()
+    End Sub
+
 #End Region
 
 End Class

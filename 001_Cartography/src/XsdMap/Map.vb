@@ -15,7 +15,7 @@ Namespace XsdMap
 ''' different URI are not matched on read, so keep it identical across all these classes.
 ''' </summary>
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="personType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="personType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class personType
     
@@ -23,7 +23,7 @@ Public Class personType
     ''' Strings have no Specified flag. Nothing leaves the name element out, while an empty string
     ''' writes an empty element. A missing element reads back as Nothing.
     ''' </summary>
-    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pname As String
     
@@ -31,11 +31,11 @@ Public Class personType
     ''' The Type argument names the class written for this element. The element is left out only
     ''' while pemail is Nothing.
     ''' </summary>
-    <XmlElement(Type:=GetType(emailType), ElementName:="email", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(Type:=GetType(emailType), ElementName:="email", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pemail As emailType
     
-    <XmlElement(Type:=GetType(linkType), ElementName:="link", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(Type:=GetType(linkType), ElementName:="link", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public plink As linkType
     
@@ -80,7 +80,7 @@ Public Class personType
 End Class
 
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="boundsType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="boundsType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class boundsType
     
@@ -182,11 +182,11 @@ End Class
 ''' gives height 0 with pheightSpecified False.
 ''' </summary>
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="sizeType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="sizeType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class sizeType
     
-    <XmlElement(ElementName:="width", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="width", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pwidth As Integer
     
@@ -194,7 +194,7 @@ Public Class sizeType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pwidthSpecified As Boolean
     
-    <XmlElement(ElementName:="height", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="height", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pheight As Integer
     
@@ -226,7 +226,7 @@ Public Class sizeType
 End Class
 
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="datumType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="datumType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class datumType
     
@@ -234,7 +234,7 @@ Public Class datumType
     ''' idDatum and name are independent. A read can return a name with no id (idDatum 0,
     ''' pidDatumSpecified False) or an id with name Nothing.
     ''' </summary>
-    <XmlElement(ElementName:="idDatum", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="idDatum", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidDatum As Integer
     
@@ -242,7 +242,7 @@ Public Class datumType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidDatumSpecified As Boolean
     
-    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pname As String
     
@@ -269,7 +269,7 @@ Public Class datumType
 End Class
 
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="projectionPresetType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="projectionPresetType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class projectionPresetType
     
@@ -277,7 +277,7 @@ Public Class projectionPresetType
     ''' pidProjectionPreset and the nested projection's pidProjection are separate values. Setting
     ''' one never changes the other.
     ''' </summary>
-    <XmlElement(ElementName:="idProjectionPreset", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="idProjectionPreset", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidProjectionPreset As Integer
     
@@ -285,11 +285,11 @@ Public Class projectionPresetType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidProjectionPresetSpecified As Boolean
     
-    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pname As String
     
-    <XmlElement(Type:=GetType(projectionType), ElementName:="projection", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(Type:=GetType(projectionType), ElementName:="projection", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pprojection As projectionType
     
@@ -332,11 +332,11 @@ Public Class projectionPresetType
 End Class
 
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="projectionType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="projectionType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class projectionType
     
-    <XmlElement(ElementName:="idProjection", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="idProjection", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidProjection As Integer
     
@@ -344,7 +344,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidProjectionSpecified As Boolean
     
-    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="name", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pname As String
     
@@ -353,7 +353,7 @@ Public Class projectionType
     ''' written. An unused one such as secondStdLat is left out rather than written as 0, and reads
     ''' back as 0 with its flag False.
     ''' </summary>
-    <XmlElement(ElementName:="falseEasting", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="falseEasting", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pfalseEasting As Decimal
     
@@ -361,7 +361,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pfalseEastingSpecified As Boolean
     
-    <XmlElement(ElementName:="falseNorthing", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="falseNorthing", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pfalseNorthing As Decimal
     
@@ -374,7 +374,7 @@ Public Class projectionType
     ''' Setting one never sets the other, so a read can return a unit name with pidUnitSpecified
     ''' False.
     ''' </summary>
-    <XmlElement(ElementName:="idUnit", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="idUnit", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidUnit As Integer
     
@@ -382,11 +382,11 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pidUnitSpecified As Boolean
     
-    <XmlElement(ElementName:="unit", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="unit", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public punit As String
     
-    <XmlElement(ElementName:="centerLon", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLon", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLon As Decimal
     
@@ -394,7 +394,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLonSpecified As Boolean
     
-    <XmlElement(ElementName:="centerLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLat As Decimal
     
@@ -402,7 +402,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLatSpecified As Boolean
     
-    <XmlElement(ElementName:="scaleX", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="scaleX", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pscaleX As Decimal
     
@@ -410,7 +410,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pscaleXSpecified As Boolean
     
-    <XmlElement(ElementName:="scaleY", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="scaleY", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pscaleY As Decimal
     
@@ -418,7 +418,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pscaleYSpecified As Boolean
     
-    <XmlElement(ElementName:="centerLineAzimuth", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLineAzimuth", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLineAzimuth As Decimal
     
@@ -426,7 +426,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLineAzimuthSpecified As Boolean
     
-    <XmlElement(ElementName:="centerLineBearing", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLineBearing", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLineBearing As Decimal
     
@@ -434,7 +434,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLineBearingSpecified As Boolean
     
-    <XmlElement(ElementName:="firstStdLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="firstStdLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pfirstStdLat As Decimal
     
@@ -442,7 +442,7 @@ Public Class projectionType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pfirstStdLatSpecified As Boolean
     
-    <XmlElement(ElementName:="secondStdLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="secondStdLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public psecondStdLat As Decimal
     
@@ -609,11 +609,11 @@ End Class
 ''' the centre.
 ''' </summary>
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="webMapType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="webMapType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class webMapType
     
-    <XmlElement(ElementName:="centerLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLat", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLat As Decimal
     
@@ -621,7 +621,7 @@ Public Class webMapType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLatSpecified As Boolean
     
-    <XmlElement(ElementName:="centerLon", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="centerLon", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLon As Decimal
     
@@ -629,7 +629,7 @@ Public Class webMapType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pcenterLonSpecified As Boolean
     
-    <XmlElement(ElementName:="zoom", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="zoom", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pzoom As Integer
     
@@ -640,7 +640,7 @@ Public Class webMapType
     ''' <summary>
     ''' Items keep their collection order on write, and on read they are added in document order.
     ''' </summary>
-    <XmlElement(Type:=GetType(loadMapType), ElementName:="loadMap", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(Type:=GetType(loadMapType), ElementName:="loadMap", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public ploadMapCollection As loadMapTypeCollection
     
@@ -701,19 +701,19 @@ End Class
 ''' False.
 ''' </summary>
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="loadMapType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="loadMapType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class loadMapType
     
-    <XmlElement(ElementName:="type", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="type", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public ptype As String
     
-    <XmlElement(ElementName:="mapWebOrLocal", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="mapWebOrLocal", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="string", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pmapWebOrLocal As String
     
-    <XmlElement(ElementName:="opacity", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="opacity", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="decimal", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public popacity As Decimal
     
@@ -721,7 +721,7 @@ Public Class loadMapType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public popacitySpecified As Boolean
     
-    <XmlElement(ElementName:="zIndex", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="zIndex", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public pzIndex As Integer
     
@@ -777,7 +777,7 @@ Public Class loadMapType
 End Class
 
 <System.SerializableAttribute(),  _
- XmlType(TypeName:="gridGeoType", [Namespace]:="http://maps.example/xsd/map/2/1"),  _
+ XmlType(TypeName:="gridGeoType", [Namespace]:="http://www.belrifen.it/xsd/map/2/1"),  _
  System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
 Public Class gridGeoType
     
@@ -785,7 +785,7 @@ Public Class gridGeoType
     ''' The increments are xs:int whole numbers. A saved value such as 2.5, or one above
     ''' Integer.MaxValue, cannot be read and makes deserialization throw.
     ''' </summary>
-    <XmlElement(ElementName:="lonIncrement", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="lonIncrement", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public plonIncrement As Integer
     
@@ -793,7 +793,7 @@ Public Class gridGeoType
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public plonIncrementSpecified As Boolean
     
-    <XmlElement(ElementName:="latIncrement", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://maps.example/xsd/map/2/1")>  _
+    <XmlElement(ElementName:="latIncrement", IsNullable:=false, Form:=System.Xml.Schema.XmlSchemaForm.Qualified, DataType:="int", [Namespace]:="http://www.belrifen.it/xsd/map/2/1")>  _
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public platIncrement As Integer
     
