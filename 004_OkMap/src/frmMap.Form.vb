@@ -114,10 +114,13 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    ''' <summary>The map window that gets the focus is the one the ribbon commands go to.</summary>
-    Private Sub frmMap_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Enter
+    ''' <summary>
+    ''' The map window that gets the focus, or whose tab is brought up (Mono raises no Enter for a
+    ''' docked window), is the one the ribbon commands go to.
+    ''' </summary>
+    Private Sub frmMap_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Enter, Me.VisibleChanged
         Try
-            If gFrmMap Is Me Then Exit Sub
+            If gFrmMap Is Me OrElse Not Visible Then Exit Sub
             gFrmMap = Me
             frmMdi.SetMenuMdi(True)
             frmMdi.RefreshFileManager()

@@ -29,6 +29,52 @@ Partial Friend Class frmMdi
         End Try
     End Sub
 
+    ' Saving, exporting, printing and copying the map forward to the map window as the screenshot copy above.
+    Private Sub mnuSaveMap_Click(sender As Object, e As EventArgs) Handles mnuSaveMap.Click
+        Try
+            App.gFrmMap.mnuSaveMap()
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End 'on big errors
+        End Try
+    End Sub
+
+    Private Sub mnuSaveMapImage_Click(sender As Object, e As EventArgs) Handles mnuSaveMapImage.Click
+        Try
+            App.gFrmMap.mnuSaveMapImage()
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End 'on big errors
+        End Try
+    End Sub
+
+    Private Sub mnuSaveMapScreenshot_Click(sender As Object, e As EventArgs) Handles mnuSaveMapScreenshot.Click
+        Try
+            App.gFrmMap.mnuSaveMapScreenshot()
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End 'on big errors
+        End Try
+    End Sub
+
+    Private Sub mnuPrint_Click(sender As Object, e As EventArgs) Handles mnuPrint.Click
+        Try
+            App.gFrmMap.mnuPrint()
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End 'on big errors
+        End Try
+    End Sub
+
+    Private Sub mnuCopyToClipboardMapImage_Click(sender As Object, e As EventArgs) Handles mnuCopyToClipboardMapImage.Click
+        Try
+            App.gFrmMap.mnuCopyToClipboardMapImage()
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End 'on big errors
+        End Try
+    End Sub
+
     ''' <summary>
     ''' Zoom in, zoom out, fit and zoom to selection only forward the command. Any step size or
     ''' limit is applied by the map window, not here.
