@@ -37,7 +37,7 @@ Partial Class frmPictureBoxPlusLens
         Me.ShowInTaskbar = False
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Show
         CType(Me.picLens, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ResumeLayout(False)
+        Me.ResumeLayout(True)
 
     End Sub
 
