@@ -10,10 +10,11 @@ Partial Module App
     RasterMap
     VectorialMap
     WebMap
-    Gis
-    Ozf
     CalibrateMap
     CalibrateNewMap
+    ' The names the grid toggles of frmMap.11 give the vector and raster views.
+    Gis = VectorialMap
+    Ozf = RasterMap
   End Enum
 
   ''' <summary>Why a map window was opened.</summary>
