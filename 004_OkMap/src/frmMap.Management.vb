@@ -105,6 +105,7 @@ Partial Public Class frmMap
 
   ''' <summary>Opens the map tools panel (tiling, rotate, crop, resize, warp, merge) on one tool's page.</summary>
   Friend Sub UtMapTiling(ByVal page As TabPage)
+    InitMapTiling()
     pnlCalibrate.Visible = False
     pnlMapTiling.Visible = True
     pnlMapTiling.BringToFront()
