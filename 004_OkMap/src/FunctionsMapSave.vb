@@ -237,10 +237,20 @@ Friend Module FunctionsMapSave
   ''' <summary>Saves the map image as GeoTIFF, with the GeoTIFF tags of the map (Cartography's FunctionsGeotiff).</summary>
   Friend Function SaveMapToGeoTiff(ByVal lMap As XsdMap.map, ByVal lPicImage As PictureBoxPlus, ByVal lFileName As String) As Boolean
     mStop = False
-    Using lImg As ImgFreeimage.ImgFreeimage = lPicImage.GetFreeImage(0, 0, lPicImage.ImageSize.Width, lPicImage.ImageSize.Height)
-      lImg.SetImageMetadata(FunctionsGeotiff.GetGeoTiffTagsFromMap(lMap))
-      If Not lImg.Save(lFileName) Then Throw New Exception(My.Resources.Messages.UnableSaveImage.Replace("{0}", lFileName))
+    ' The GeoTIFF tags the image was loaded with go first: the map's own tags take their place.
+    Dim lDib As FreeImageAPI.FIBITMAP
+    Using lCopy As ImgFreeimage.ImgFreeimage = lPicImage.GetFreeImage(0, 0, lPicImage.ImageSize.Width, lPicImage.ImageSize.Height)
+      lDib = lCopy.GetImage
     End Using
+    Try
+      FreeImageAPI.FreeImage.SetMetadata(FreeImageAPI.FREE_IMAGE_MDMODEL.FIMD_GEOTIFF, lDib, Nothing, Nothing)
+      Using lImg As New ImgFreeimage.ImgFreeimage(lDib)
+        lImg.SetImageMetadata(FunctionsGeotiff.GetGeoTiffTagsFromMap(lMap))
+        If Not lImg.Save(lFileName) Then Throw New Exception(My.Resources.Messages.UnableSaveImage.Replace("{0}", lFileName))
+      End Using
+    Finally
+      FreeImageAPI.FreeImage.Unload(lDib)
+    End Try
     Return True
   End Function
 
