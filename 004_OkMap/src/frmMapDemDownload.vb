@@ -240,8 +240,10 @@ Friend Class frmMapDemDownload
             Dataset11.Dems(mIndFile).CodStatus = "Decompressing"
             Dataset11.Dems(mIndFile).DescStatus = My.Resources.Messages.Decompressing
 
-            ' 7za.exe is looked for in a 7zip folder beside the startup folder, not under it.
+            ' 7za.exe is looked for in a 7zip folder beside the startup folder, not under it;
+            ' without it, the 7za installed on the system (PATH).
             Dim lFileSevenZip As String = Application.StartupPath & "\..\7zip\7za.exe"
+            If Not IO.File.Exists(lFileSevenZip) Then lFileSevenZip = "7za"
             Dim lArguments As String = ""
             ' "x" extracts the archive into the folder given after -o, with no space between the
             ' switch and the path. The quotes allow paths with spaces.
@@ -250,7 +252,8 @@ Friend Class frmMapDemDownload
 
             Using lproc As New Process
                 lproc.StartInfo.FileName = lFileSevenZip
-                lproc.StartInfo.Arguments = lArguments
+                ' 7-Zip gets the paths with this system's separator.
+                lproc.StartInfo.Arguments = lArguments.Replace("\"c, IO.Path.DirectorySeparatorChar)
                 lproc.StartInfo.UseShellExecute = False
                 lproc.StartInfo.RedirectStandardError = True
                 lproc.StartInfo.CreateNoWindow = True

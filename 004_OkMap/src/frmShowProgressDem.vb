@@ -77,6 +77,7 @@ Friend Class frmShowProgressDem
 
             'extract
             Dim zip7 As String = Application.StartupPath & "\..\7zip\7za.exe"
+            If Not File.Exists(zip7) Then zip7 = "7za"
             Dim arg As String
 
             'get files "path + file"
@@ -87,7 +88,8 @@ Friend Class frmShowProgressDem
             arg &= "-o""" & App.gDirDem & """ "
             Using zipProcess As New Process
                 zipProcess.StartInfo.FileName = zip7
-                zipProcess.StartInfo.Arguments = arg
+                ' 7-Zip gets the paths with this system's separator.
+                zipProcess.StartInfo.Arguments = arg.Replace("\"c, Path.DirectorySeparatorChar)
                 zipProcess.StartInfo.UseShellExecute = False
                 zipProcess.StartInfo.RedirectStandardError = True
                 zipProcess.StartInfo.CreateNoWindow = True
