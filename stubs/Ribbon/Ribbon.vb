@@ -35,6 +35,7 @@ Namespace System.Windows.Forms
     Friend mToolTip As ToolTip
     Private mRebuildPending As Boolean = True
     Private mLayoutPending As Boolean
+    Private mOverflow As Boolean
 
     Public Sub New()
       mTabs = New RibbonTabCollection(Me)
@@ -253,7 +254,7 @@ Namespace System.Windows.Forms
         lPage.Dispose()
       Next
       For Each lTab As RibbonTab In mTabs
-        Dim lPage As New TabPage(lTab.Text) With {.BackColor = cBackColor, .Font = Font}
+        Dim lPage As New TabPage(lTab.Text) With {.BackColor = cBackColor, .Font = Font, .AutoScroll = True}
         For Each lPanel As RibbonPanel In lTab.Panels
           lPage.Controls.Add(New RibbonPanelView(Me, lPanel))
         Next
@@ -267,16 +268,21 @@ Namespace System.Windows.Forms
 
     ''' <summary>
     ''' Lays out every page at the items' largest size; where that does not fit, the panels from the
-    ''' last one leftwards take their items' smallest size until the page fits.
+    ''' last one leftwards take their items' smallest size until the page fits. A page that still
+    ''' does not fit scrolls sideways, and the ribbon grows by the height of the scroll bar.
     ''' </summary>
     Private Sub LayoutPages()
       mLayoutPending = False
       Dim lAvailable As Integer = mTabControl.ClientSize.Width - 8
+      mOverflow = False
       For Each lPage As TabPage In mTabControl.TabPages
         Dim lSmallestFrom As Integer = lPage.Controls.Count
-        Do While LayoutPage(lPage, lSmallestFrom) > lAvailable AndAlso lAvailable > 0 AndAlso lSmallestFrom > 0
+        Dim lWidth As Integer = LayoutPage(lPage, lSmallestFrom)
+        Do While lWidth > lAvailable AndAlso lAvailable > 0 AndAlso lSmallestFrom > 0
           lSmallestFrom -= 1
+          lWidth = LayoutPage(lPage, lSmallestFrom)
         Loop
+        If lWidth > lAvailable AndAlso lAvailable > 0 Then mOverflow = True
       Next
       UpdateHeight()
     End Sub
@@ -289,7 +295,7 @@ Namespace System.Windows.Forms
         lView.Visible = lView.Panel.Visible
         If Not lView.Panel.Visible Then Continue For
         lView.DoLayout(i >= smallestFrom)
-        lView.Location = New Point(x, 2)
+        lView.Location = New Point(x + page.AutoScrollPosition.X, 2)
         x += lView.Width + 2
       Next
       Return x
@@ -300,7 +306,7 @@ Namespace System.Windows.Forms
       Dim lTabsHeight As Integer = Math.Max(mTabControl.ItemSize.Height, mTabControl.Font.Height + 6) + 8
       Dim lPage As Rectangle = mTabControl.DisplayRectangle
       If mTabControl.Height > lTabsHeight AndAlso lPage.Height > 0 Then lTabsHeight = mTabControl.Height - lPage.Height
-      Dim lHeight As Integer = mCaptionBarHeight + lTabsHeight + If(mMinimized, 0, cPanelHeight + 6)
+      Dim lHeight As Integer = mCaptionBarHeight + lTabsHeight + If(mMinimized, 0, cPanelHeight + 6 + If(mOverflow, SystemInformation.HorizontalScrollBarHeight, 0))
       If Height <> lHeight Then Height = lHeight
     End Sub
 
@@ -338,14 +344,13 @@ Namespace System.Windows.Forms
     Private Sub SyncToolStripView(ByVal item As RibbonItem, ByVal view As ToolStripItem)
       view.Visible = item.Visible
       view.Enabled = item.Enabled
-      Dim lButton As RibbonButton = TryCast(item, RibbonButton)
       Dim lStripButton As ToolStripButton = TryCast(view, ToolStripButton)
       If lStripButton Is Nothing Then Return
       lStripButton.Checked = item.Checked
-      lStripButton.Text = item.Text
+      ' Shown by its caption, or its tooltip where it has none: its image is a blank placeholder here.
+      lStripButton.Text = If(item.Text <> "", item.Text, item.ToolTip)
       lStripButton.ToolTipText = If(item.ToolTip <> "", item.ToolTip, item.Text)
-      lStripButton.Image = If(lButton Is Nothing, Nothing, If(lButton.SmallImage, lButton.Image))
-      lStripButton.DisplayStyle = If(lStripButton.Image Is Nothing, ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.Image)
+      lStripButton.DisplayStyle = ToolStripItemDisplayStyle.Text
     End Sub
 
     ''' <summary>Shows a change of an item's state on the control standing for it.</summary>
@@ -535,7 +540,7 @@ Namespace System.Windows.Forms
       Configure(item.MaxSizeMode)
     End Sub
 
-    ''' <summary>Large: 32-pixel image above the text. Medium: 16-pixel image before it. Compact: the image alone.</summary>
+    ''' <summary>Large: 32-pixel image above the text. Medium: 16-pixel image before it. Compact: the text alone.</summary>
     Friend Sub Configure(ByVal mode As RibbonElementSizeMode)
       mMode = mode
       Dim lArrow As Integer = If(mItem.HasDropDown, 10, 0)
@@ -564,12 +569,13 @@ Namespace System.Windows.Forms
           Text = mItem.Text
           Size = New Size(16 + lTextWidth + 14 + lArrow, Ribbon.cRowHeight)
         Case Else
-          Image = Scaled(If(mItem.SmallImage, mItem.Image), 16)
+          ' The caption alone: the program's images are blank placeholders here, so an image
+          ' alone would leave the button without anything to read.
+          Image = Nothing
           TextImageRelation = TextImageRelation.Overlay
-          ImageAlign = ContentAlignment.MiddleCenter
           TextAlign = ContentAlignment.MiddleCenter
-          Text = If(Image Is Nothing, mItem.Text, "")
-          Size = New Size(If(Image Is Nothing, lTextWidth + 10, 24) + lArrow, Ribbon.cRowHeight)
+          Text = mItem.Text
+          Size = New Size(lTextWidth + 10 + lArrow, Ribbon.cRowHeight)
       End Select
       Width = Math.Max(Width, mItem.MinimumSize.Width)
       Dim lTip As String = If(mItem.ToolTip <> "", mItem.ToolTip, If(Text = "", mItem.Text, ""))
