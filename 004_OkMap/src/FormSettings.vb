@@ -141,10 +141,11 @@ Module FunctionsFrm
         If frm.Location.Y < 0 Then frm.Location = New Point(frm.Location.X, 0)
         Dim adjSeriesSave As New FormSettings
         If frm.DockState = DockState.Float Then
-            ' Floating forms are stored 18 by 40 pixels larger than their current size, so 400 x
-            ' 300 is saved as 418 x 340. LoadLayout applies the stored size unchanged, and
-            ' VisualizzaForm then uses it as the float window size.
-            adjSeriesSave.FormSize = New Size(frm.Width + 18, frm.Height + 40)
+            ' Floating forms are stored at the size of their float window (the form and the
+            ' window's frame): LoadLayout applies the stored size unchanged, and VisualizzaForm
+            ' then uses it as the float window size. The frame differs from system to system (a
+            ' fixed 18 by 40 made the window grow at each start under Mono).
+            adjSeriesSave.FormSize = frm.Pane.FloatWindow.Size
         Else
             adjSeriesSave.FormSize = New Size(frm.Width, frm.Height)
         End If

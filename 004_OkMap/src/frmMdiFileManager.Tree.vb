@@ -79,10 +79,15 @@ Partial Public Class frmMdiFileManager
         Return mRefreshActive
     End Function
 
-    ''' <summary>The context menu is built for the node clicked last.</summary>
-    Private Sub TreeView1_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeView1.NodeMouseClick
-        mSelectedNode = e.Node
-        TreeView1.SelectedNode = e.Node
+    ''' <summary>
+    ''' The context menu is built for the node pressed last: under Mono the menu opens on the
+    ''' press, before NodeMouseClick, so the node is taken here.
+    ''' </summary>
+    Private Sub TreeView1_MouseDown(sender As Object, e As MouseEventArgs) Handles TreeView1.MouseDown
+        Dim lNode As TreeNode = TreeView1.GetNodeAt(e.Location)
+        If IsNothing(lNode) Then Exit Sub
+        mSelectedNode = lNode
+        TreeView1.SelectedNode = lNode
     End Sub
 
 #End Region
