@@ -564,7 +564,7 @@ Partial Public Class frmMap
 
             ' Set the zoom
             mZoomFact = lZoomFact
-            If mVisualization <> eVisType.RasterMap And mVisualization <> eVisType.CalibrateNewMap And mVisualization <> eVisType.CalibrateMap Then
+            If mVisualization = eVisType.RasterMap Then
                 ' The scale is the map's metres per pixel divided by the zoom. Example: 2 m/pix at
                 ' zoom 0.5 gives 4 m/pix.
                 mScaleFact = Cartography.FunctionsMap.GetMapMtPixel(mMap) / lZoomFact

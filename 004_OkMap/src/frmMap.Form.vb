@@ -295,6 +295,15 @@ Partial Public Class frmMap
                     DrawLayers(picImage, True, True, True, True, True, True, True)
                 End If
             End If
+
+            ' A click of a drawing or measuring tool: MouseDown added the object or the point, and
+            ' the layers they are drawn on (vector, place names, GPS data, distance, area, routing
+            ' and georeference markers) are drawn again.
+            If mView.ToolSelected <> App.ToolType.Selection Then
+                frmMdi.SetMenuMdi(True)
+                frmMdi.RefreshFileManager()
+                DrawLayers(picImage, False, True, True, False, True, True, False)
+            End If
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -458,7 +467,7 @@ Partial Public Class frmMap
                 Exit Sub
             End Try
             Cartography.FunctionsMap.EvaluateCoverMap(mMap)
-            mScaleFact = Cartography.FunctionsMap.GetMapMtPixel(mMap)
+            mScaleFact = Cartography.FunctionsMap.GetMapMtPixel(mMap) / mZoomFact
 
             mVisualization = App.eVisType.RasterMap
             pnlCalibrate.Visible = False
