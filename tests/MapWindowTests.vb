@@ -46,6 +46,8 @@ Public Class MapWindowTests
     App.gDirDem = Path.GetTempPath()
     ' The main window as the start leaves it: its quick access buttons, which the map's menus update.
     GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Global.My.MyProject.Forms.frmMdi, Nothing)
+    ' And the pens and brushes the map layers are drawn with.
+    GetType(frmMdi).GetMethod("DefinePens", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Global.My.MyProject.Forms.frmMdi, Nothing)
   End Sub
 
   ''' <summary>
@@ -134,6 +136,42 @@ Public Class MapWindowTests
     Assert.Equal(6326, lMap.datum.idDatum)
     Assert.Equal(32632, lMap.projectionPreset.idProjectionPreset)
     Assert.Equal(30, lMap.gridGeo.latIncrement)
+  End Sub
+
+  Private Shared Sub Click(ByVal lForm As frmMap, ByVal lButton As String)
+    CType(GetType(frmMap).GetProperty(lButton, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(lForm), Windows.Forms.Button).PerformClick()
+  End Sub
+
+  <Fact>
+  Public Sub NewRasterMapCalibratedWithTwoPoints()
+    LoadDefs()
+    ' Large enough for its window that the fit zoom of a new map stays under the trial limit.
+    Dim lFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".png")
+    Using lBmp As New Bitmap(4000, 3000)
+      lBmp.Save(lFile, ImageFormat.Png)
+    End Using
+    Dim lForm As New frmMap With {.mOperation = App.OperazioneType.NewRasterMap, .mFileName = lFile, .Size = New Size(600, 400)}
+    lForm.Show()
+    Windows.Forms.Application.DoEvents()
+    Try
+      Dim lBox As Coordinate = CType(GetType(frmMap).GetProperty("cntCoordinate", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(lForm), Coordinate)
+      Click(lForm, "cmdPointTopLeft")
+      lBox.LongitudeDeg = 9.0 : lBox.LatitudeDeg = 45.3
+      Click(lForm, "cmdAddPoint")
+      Click(lForm, "cmdPointBottomRight")
+      lBox.LongitudeDeg = 9.4 : lBox.LatitudeDeg = 45.0
+      ' Accept keeps the coordinates still in the box for the second point. The two points
+      ' span 0.4 by 0.3 degrees over 4000 by 3000 pixels: the same scale both ways.
+      Click(lForm, "cmdAccept")
+      Assert.Equal(App.eVisType.RasterMap, lForm.mVisualization)
+      Assert.Equal(9.0, CDbl(lForm.mMap.metadata.bounds.minlon), 6)
+      Assert.Equal(45.0, CDbl(lForm.mMap.metadata.bounds.minlat), 6)
+      Assert.Equal(9.4, CDbl(lForm.mMap.metadata.bounds.maxlon), 6)
+      Assert.Equal(45.3, CDbl(lForm.mMap.metadata.bounds.maxlat), 6)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
   End Sub
 
 End Class

@@ -448,6 +448,9 @@ Partial Public Class frmMap
     ''' </summary>
     Private Sub cmdAccept_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdAccept.Click
         Try
+            ' The coordinates in the box go into the point being edited first, as Add point keeps them.
+            If Not cntCoordinate.ValidateFields(cntCoordinate.TabSelected) Then cntCoordinate.Focus() : Exit Sub
+            CntCoordinateSet()
             Cursor = Cursors.WaitCursor
             Dim lCount As Integer = 0
             For Each lPnt As grefpntType In mMap.gref.grefpntCollection
