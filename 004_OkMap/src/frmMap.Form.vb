@@ -21,6 +21,8 @@ Partial Public Class frmMap
     ''' </summary>
     Private Sub frmMap_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Try
+            ' Mono raises Load again when the window comes back from full screen: the map is open.
+            If Not IsNothing(mMap) Then Exit Sub
             mFormText = Text
             mFileNameMap = ""
             mFileNameImg = ""
