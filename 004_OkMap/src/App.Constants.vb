@@ -262,7 +262,7 @@ Partial Module App
   Friend Const cPrefDefaultCourseIdUnit As Integer = 9102
   Friend Const cPrefDefaultCourseIdUnitDeg As Integer = 9102
   Friend Const cPrefDefaultCourseIdUnitRad As Integer = 9101
-  Friend Const cPrefDefaultCourseUnit As String = "deg"
+  Friend Const cPrefDefaultCourseUnit As String = "°"
   Friend Const cPrefDefaultDemAvDirectoryOthersSubdir As Boolean = True
   Friend Const cPrefDefaultDemAvInterpolation As String = "bilinear"
   Friend ReadOnly Property cPrefDefaultDemAvLineColor As Byte()
@@ -701,7 +701,7 @@ Partial Module App
   Friend Const cPrefDefaultTrackBearingLineWidth As Decimal = 2D
   Friend Const cPrefDefaultTrackClusterPoints As Integer = 10
   Friend Const cPrefDefaultTrackClusterRadius As Decimal = 20D
-  Friend Const cPrefDefaultTrackColoringAccordingTo As String = "<none>"
+  Friend Const cPrefDefaultTrackColoringAccordingTo As String = "none"
   Friend Const cPrefDefaultTrackEndPosBitmap As String = "$ProgramFiles$\data\bitmaps\trackend.png"
   Friend Const cPrefDefaultTrackFreeHandMeters As Double = 10
   Friend ReadOnly Property cPrefDefaultTrackLineColor As Byte()
