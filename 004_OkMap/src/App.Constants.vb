@@ -556,7 +556,7 @@ Partial Module App
   Friend Const cPrefDefaultPhotoOriented As Boolean = True
   Friend Const cPrefDefaultPhotoPosBitmap As String = "$ProgramFiles$\data\bitmaps\photo.png"
   Friend Const cPrefDefaultPhotoPreviewGEWidth As Integer = 400
-  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 200
+  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 60
   Friend Const cPrefDefaultPhotoShowCluster As Boolean = True
   Friend Const cPrefDefaultPhotoShowPreview As Boolean = True
   Friend Const cPrefDefaultRateDecimal As Integer = 0

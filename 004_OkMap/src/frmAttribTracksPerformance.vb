@@ -83,11 +83,11 @@ Public Class frmAttribTracksPerformance
 
             'se scaduta la versione demo visualizzo i dati demo
             If Not CompareKey(App.gUok34faq, App.jfhfnd78()) Then
-                ' When the key check fails, the demo file from the application folder replaces
-                ' whatever files the caller put in mGpxs.
+                ' When the key check fails, the demo file from the application folder stands in for
+                ' the files the caller put in mGpxs (in a list of its own: the caller's list is App.gGpxs).
                 Dim lFileName As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo.gpx")
                 Dim lGpx As gpx = FunctionsXml.LoadGpx(lFileName)
-                mGpxs.gpxFileCollection.Clear()
+                mGpxs = New AppPub.gpxFiles
                 Dim lFile As New AppPub.gpxFileType
                 lFile.fileNameGpx = lFileName
                 lFile.flModGpx = False
