@@ -480,7 +480,6 @@ Partial Class frmListRoutes
         '
         Me.RouteWaypointsBindingSource.DataMember = "Route Waypoints"
         Me.RouteWaypointsBindingSource.DataSource = Me.RoutesBindingSource
-        Me.RouteWaypointsBindingSource.Sort = "IndexWpt"
         '
         'grpBottom
         '

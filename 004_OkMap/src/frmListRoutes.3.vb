@@ -9,6 +9,9 @@ Partial Friend Class frmListRoutes
             FunctionsFrm.LoadLayout(Me, "")
             SplitContainer1.LoadLayout("")
 
+            ' The points follow the current route through the relation; Mono's BindingSource drops a
+            ' relation member it met before the data set was ready, so it is named again here.
+            RouteWaypointsBindingSource.DataMember = "Route Waypoints"
             RoutesBindingSource.Sort = cSortRoutes
             RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
             ' The factory snapshot is taken after the sort is set and before the saved user layout

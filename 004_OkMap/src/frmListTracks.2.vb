@@ -14,6 +14,9 @@ Partial Class frmListTracks
         Try
             Call FunctionsFrm.LoadLayout(Me, "")
             SplitContainer1.LoadLayout("")
+            ' The points follow the current track through the relation; Mono's BindingSource drops a
+            ' relation member it met before the data set was ready, so it is named again here.
+            Me.TrackPointsBindingSource.DataMember = "Track Points"
             Me.TracksBindingSource.Sort = cSortTracks
             Me.TrackPointsBindingSource.Sort = cSortTrackPoints
             ' The designer's column layout is saved as "Factory" before the user's saved layout is

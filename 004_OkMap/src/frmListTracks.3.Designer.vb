@@ -1116,7 +1116,6 @@ Partial Class frmListTracks
         '
         Me.TrackPointsBindingSource.DataMember = "Track Points"
         Me.TrackPointsBindingSource.DataSource = Me.TracksBindingSource
-        Me.TrackPointsBindingSource.Sort = "SegmentNumber, PointNumber"
         '
         'grpBottom
         '
