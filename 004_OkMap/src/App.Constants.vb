@@ -180,7 +180,7 @@ Partial Module App
       Return NewDefaultFont()
     End Get
   End Property
-  Friend Const cPrefDefaultAreaUnit As String = "km"
+  Friend Const cPrefDefaultAreaUnit As String = "km²"
   Friend ReadOnly Property cPrefDefaultCompassBackgroundColor1Failed As Byte()
     Get
       Return New Byte() {255, 128, 128}
@@ -556,7 +556,7 @@ Partial Module App
   Friend Const cPrefDefaultPhotoOriented As Boolean = True
   Friend Const cPrefDefaultPhotoPosBitmap As String = "$ProgramFiles$\data\bitmaps\photo.png"
   Friend Const cPrefDefaultPhotoPreviewGEWidth As Integer = 400
-  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 200
+  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 60
   Friend Const cPrefDefaultPhotoShowCluster As Boolean = True
   Friend Const cPrefDefaultPhotoShowPreview As Boolean = True
   Friend Const cPrefDefaultRateDecimal As Integer = 0
@@ -720,8 +720,8 @@ Partial Module App
   Friend Const cPrefDefaultTrackProxCircleFillOpacity As Decimal = 0.3D
   Friend Const cPrefDefaultTrackProxCircleWidthMeters As Decimal = 50D
   Friend Const cPrefDefaultTrackSimplifyMaxPoints As Integer = 500
-  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 5D
-  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 0
+  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 0.001D
+  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 20
   Friend Const cPrefDefaultTrackSmoothingPoints As Integer = 5
   Friend ReadOnly Property cPrefDefaultTrackTextColor As Byte()
     Get

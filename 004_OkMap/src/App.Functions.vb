@@ -318,7 +318,9 @@ Partial Module App
   ''' <summary>
   ''' Replaces the folder tokens in the preferences' paths: $ProgramFiles$ with the install
   ''' folder (DirParent of the program's folder) and $ApplicationData$ with the user's data
-  ''' folder. Paths without a token are kept.
+  ''' folder. Paths without a token are kept. A path with a token takes this system's separator:
+  ''' images are opened by GDI+, which reads the name as given (MONO_IOMAP maps only managed
+  ''' file access).
   ''' </summary>
   Friend Sub SetDirValuesPreferences()
     With gPreferences
@@ -355,7 +357,8 @@ Partial Module App
 
   Private Function DirValue(ByVal value As String) As String
     If value = "" Then Return value
-    Return value.Replace("$ProgramFiles$", DirParent(My.Application.Info.DirectoryPath)).Replace("$ApplicationData$", DirNoSlash(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData))
+    If Not value.Contains("$") Then Return value
+    Return value.Replace("$ProgramFiles$", DirParent(My.Application.Info.DirectoryPath)).Replace("$ApplicationData$", DirNoSlash(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData)).Replace("\"c, IO.Path.DirectorySeparatorChar)
   End Function
 
 #End Region
