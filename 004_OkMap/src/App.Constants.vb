@@ -458,7 +458,7 @@ Partial Module App
   Friend Const cPrefDefaultGpsSerialTransferDatumIdDatum As Integer = 6326
   Friend Const cPrefDefaultGpsSerialTransferDatumName As String = "WGS 84"
   Friend Const cPrefDefaultGpxActionGpx As Integer = 0
-  Friend Const cPrefDefaultGpxFileFormat As String = "GPX"
+  Friend Const cPrefDefaultGpxFileFormat As String = "GPS eXchange"
   Friend Const cPrefDefaultGpxGpxDirDirectory As String = "$ApplicationData$\data\gpx\"
   Friend Const cPrefDefaultGpxGpxDirIncludeSubdirectories As Boolean = True
   Friend Const cPrefDefaultInitDirGpx As String = "$ApplicationData$\data\gpx\"

@@ -503,6 +503,8 @@ Partial Friend Class frmMdi
             If mRestart = mRestartType.YesWithDeleteSettings Then
                 Directory.Delete(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\", True)
             End If
+            ' Mono's Restart closes the open forms again, this one too: what Closing saves is saved.
+            RemoveHandler Me.Closing, AddressOf frmMdi_Closing
             If mRestart <> mRestartType.No Then Application.Restart()
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
