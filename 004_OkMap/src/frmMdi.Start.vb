@@ -95,8 +95,8 @@ Partial Friend Class frmMdi
 
     ''' <summary>
     ''' Joins the quick access check boxes to the handler that saves the choice, and each quick
-    ''' button to the handler of the ribbon command of the same name. The buttons whose ribbon
-    ''' command has no handler (file manager, saves, preferences) stay without one.
+    ''' button to the handler of the ribbon command of the same name. The save map button, whose
+    ''' ribbon command has no handler here, stays without one.
     ''' </summary>
     Private Sub AddHandlerQuickMenu()
         AddHandler mnuQuickMinimize.CheckBoxCheckChanged, AddressOf mnuQuick_CheckBoxCheckChanged
@@ -104,6 +104,7 @@ Partial Friend Class frmMdi
             AddHandler lQuick.Key.CheckBoxCheckChanged, AddressOf mnuQuick_CheckBoxCheckChanged
         Next
 
+        AddHandler mQuickFileManager.Click, AddressOf mnuFileManager_Click
         AddHandler mQuickNewWebMap.Click, AddressOf mnuNewWebMap_Click
         AddHandler mQuickNewRasterMap.Click, AddressOf mnuNewRasterMap_Click
         AddHandler mQuickNewVectMap.Click, AddressOf mnuNewVectMap_Click
@@ -112,11 +113,16 @@ Partial Friend Class frmMdi
         AddHandler mQuickLoadGpxData.Click, AddressOf mnuLoadGpxData_Click
         AddHandler mQuickLoadToponyms.Click, AddressOf mnuLoadToponyms_Click
         AddHandler mQuickLoadPhotos.Click, AddressOf mnuLoadPhotos_Click
+        AddHandler mQuickSaveProject.Click, AddressOf mnuSaveProject_Click
+        AddHandler mQuickSaveGpx.Click, AddressOf mnuSaveGpx_Click
+        AddHandler mQuickSaveToponyms.Click, AddressOf mnuSaveToponyms_Click
+        AddHandler mQuickSavePhotos.Click, AddressOf mnuSavePhotos_Click
         AddHandler mQuickListWaypoints.Click, AddressOf mnuListWaypoints_Click
         AddHandler mQuickListTracks.Click, AddressOf mnuListTracks_Click
         AddHandler mQuickListRoutes.Click, AddressOf mnuListRoutes_Click
         AddHandler mQuickListToponyms.Click, AddressOf mnuListToponyms_Click
         AddHandler mQuickListPhotos.Click, AddressOf mnuListPhotos_Click
+        AddHandler mQuickUtPreferences.Click, AddressOf mnuUtPreferences_Click
     End Sub
 
     ''' <summary>
