@@ -222,6 +222,8 @@ Partial Public Class Coordinate
             MessageBox.Show(My.Resources.Messages.UTMZoneRequired, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End If
+        ' The callers read LongitudeRad/LatitudeRad next: the radians are brought up to the fields.
+        PerformConversions(SelectedTab)
         Return True
     End Function
 

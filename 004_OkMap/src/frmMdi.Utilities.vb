@@ -35,6 +35,80 @@ Partial Friend Class frmMdi
     ShowUtility(New frmMdiUtGoogleEarth)
   End Sub
 
+  ''' <summary>
+  ''' Nothing in the first commit says what GPSBabel, XSLT and the OSGeo4W console do beyond their
+  ''' names: GPSBabel converts a file of a GpxLoads.xml format into a GpxSaves.xml format through the
+  ''' gpsBabel.bat that FunctionsGpx writes; XSLT applies a stylesheet to an XML file as FunctionsXml
+  ''' does; the console opens the command interpreter with the OSGeo4W prerequisites set.
+  ''' </summary>
+  Private Sub mnuUtGpsBabel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtGpsBabel.Click
+    Try
+      Dim lLoads = gGpxLoads.gpxLoadCollection.Cast(Of XsdGpxLoads.gpxLoadType).Where(Function(l) l.command <> "" AndAlso l.unzipExtension = "").ToList()
+      Dim lSaves = gGpxSaves.gpxSaveCollection.Cast(Of XsdGpxSaves.gpxSaveType).Where(Function(s) s.command <> "" AndAlso s.zipFile = "").ToList()
+      Dim lOpen As New OpenFileDialog With {.Filter = String.Join("|", lLoads.Select(Function(l) l.fileFormat & "|*." & l.fileExtension))}
+      If lOpen.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+      Dim lSave As New SaveFileDialog With {.Filter = String.Join("|", lSaves.Select(Function(s) s.fileFormat & "|*." & s.fileExtension))}
+      If lSave.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+
+      Dim lDirDataTemp As String = Application.UserAppDataPath & "\temp\"
+      IO.Directory.CreateDirectory(lDirDataTemp)
+      IO.File.WriteAllText(lDirDataTemp & "gpsBabel.bat", gOSGeo4WPrerequisites & """" & gDirOSGeo4W & "\bin\gpsbabel.exe"" -p """" " &
+        "-i " & lLoads(lOpen.FilterIndex - 1).command & " -f """ & lOpen.FileName.Replace("%", "%%") & """ " &
+        "-o " & lSaves(lSave.FilterIndex - 1).command & " -F """ & lSave.FileName.Replace("%", "%%") & """" & vbCrLf, System.Text.Encoding.GetEncoding(850))
+      Using lProcess As New Process
+        lProcess.StartInfo = New ProcessStartInfo(ComSpec(), "/c """ & lDirDataTemp & "gpsBabel.bat""") With {.UseShellExecute = False, .RedirectStandardError = True, .CreateNoWindow = True}
+        lProcess.Start()
+        Dim lError As String = lProcess.StandardError.ReadToEnd()
+        lProcess.WaitForExit()
+        If lProcess.ExitCode <> 0 Then
+          MessageBox.Show(If(lError = "", lProcess.ExitCode.ToString, lError), "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Else
+          MessageBox.Show(My.Resources.Messages.TrasfOk, "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End If
+      End Using
+    Catch ex As Exception
+      FatalError(New WinForm.ErrorMessage(ex))
+      End
+    End Try
+  End Sub
+
+  Private Sub mnuUtXslt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtXslt.Click
+    Try
+      Dim lXml As New OpenFileDialog With {.Filter = "XML|*.xml;*.gpx;*.kml|*.*|*.*"}
+      If lXml.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+      Dim lXslt As New OpenFileDialog With {.Filter = "XSLT|*.xslt;*.xsl", .InitialDirectory = Application.UserAppDataPath & "\data\xslt"}
+      If lXslt.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+      Dim lOut As New SaveFileDialog With {.Filter = "*.*|*.*"}
+      If lOut.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+
+      Try
+        Dim lXslTrans As New Xml.Xsl.XslCompiledTransform()
+        lXslTrans.Load(lXslt.FileName)
+        lXslTrans.Transform(lXml.FileName, lOut.FileName)
+      Catch ex As Exception
+        MessageBox.Show(ex.Message, "XSLT", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Exit Sub
+      End Try
+      MessageBox.Show(My.Resources.Messages.TrasfOk, "XSLT", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    Catch ex As Exception
+      FatalError(New WinForm.ErrorMessage(ex))
+      End
+    End Try
+  End Sub
+
+  Private Sub mnuUtOSGeo4WConsole_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtOSGeo4WConsole.Click
+    Try
+      Dim lDirDataTemp As String = Application.UserAppDataPath & "\temp\"
+      IO.Directory.CreateDirectory(lDirDataTemp)
+      IO.File.WriteAllText(lDirDataTemp & "OSGeo4WConsole.bat", gOSGeo4WPrerequisites, System.Text.Encoding.GetEncoding(850))
+      ' /k: the console stays open once the prerequisites are set.
+      Process.Start(New ProcessStartInfo(ComSpec(), "/k """ & lDirDataTemp & "OSGeo4WConsole.bat""") With {.UseShellExecute = False})
+    Catch ex As Exception
+      FatalError(New WinForm.ErrorMessage(ex))
+      End
+    End Try
+  End Sub
+
   Private Sub ShowUtility(ByVal frm As WeifenLuo.WinFormsUI.Docking.DockContent)
     Try
       Me.Cursor = Cursors.WaitCursor

@@ -1,5 +1,6 @@
 ' Stand-in for Windows' command interpreter (cmd.exe), as the program starts it: "cmd /c <batch
-' file>" or "cmd /c <command line>". The batch files the program writes hold "@echo off", "set
+' file>" or "cmd /c <command line>"; "cmd /k ..." runs the same, then stays open as an interactive
+' /bin/sh (on the terminal the program was started from) with the variables the batch set. The batch files the program writes hold "@echo off", "set
 ' NAME=VALUE" lines (the OSGeo4W prerequisites) and command lines such as
 '   "<OSGeo4W>\bin\gdalinfo.exe" -json "<file>" > "<log>"
 ' Each line is read as cmd reads it (%NAME% and %% expanded, double quotes group, > < | & kept) and
@@ -14,10 +15,17 @@ Imports System.Text.RegularExpressions
 Module Cmd
 
   Function Main(ByVal args As String()) As Integer
-    If args.Length < 2 OrElse Not String.Equals(args(0), "/c", StringComparison.OrdinalIgnoreCase) Then
-      Console.Error.WriteLine("usage: cmd /c <batch file | command line>")
+    Dim lKeep As Boolean = args.Length >= 2 AndAlso String.Equals(args(0), "/k", StringComparison.OrdinalIgnoreCase)
+    If args.Length < 2 OrElse Not (lKeep OrElse String.Equals(args(0), "/c", StringComparison.OrdinalIgnoreCase)) Then
+      Console.Error.WriteLine("usage: cmd /c|/k <batch file | command line>")
       Return 1
     End If
+    Dim lCode As Integer = RunArgs(args)
+    If lKeep Then lCode = RunLine("/bin/sh -i", lCode)
+    Return lCode
+  End Function
+
+  Private Function RunArgs(ByVal args As String()) As Integer
     Dim lFile As String = args(1).Replace("\"c, "/"c)
     If args.Length = 2 AndAlso File.Exists(lFile) AndAlso Regex.IsMatch(lFile, "\.(bat|cmd)$", RegexOptions.IgnoreCase) Then
       ' Batch files are written in the console's code page (850), as cmd reads them.
