@@ -21,6 +21,9 @@ Partial Friend Class frmMdi
     Private mTrkLogLastAlt As Double = Double.MinValue
     Private mTrkLogCount As Integer = 0
 
+    ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
+    Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
+
 #End Region
 
 #Region "Menu Nav: sources"
@@ -346,6 +349,8 @@ Partial Friend Class frmMdi
         Try
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
+            CheckProximityWaypoints()
+            If mnuNavSwitchMapsOnNav.Checked Then SwitchMapOnNavigation()
             Dim lTick As Long = Environment.TickCount
             If mOldTickRefresh <> 0 AndAlso lTick - mOldTickRefresh < gPreferences.navigation.timeRefreshForm Then Exit Sub
             mOldTickRefresh = lTick
@@ -430,6 +435,66 @@ Partial Friend Class frmMdi
             End If
         Next
     End Sub
+
+#End Region
+
+#Region "Proximity alarm and map switching"
+
+    ''' <summary>
+    ''' While Proximity waypoint is checked, the sound of the preferences (wptProximityApproach)
+    ''' plays when the position enters the proximity circle of a waypoint of the loaded GPS data:
+    ''' the waypoint's own circle, else the waypoints' circle of the preferences (its width is
+    ''' the diameter, as the map draws it).
+    ''' </summary>
+    Private Sub CheckProximityWaypoints()
+        If Not mnuNavProximityWaypoint.Checked OrElse IsNothing(gGpxs.gpxFileCollection) Then
+            mWptProxInside.Clear()
+            Exit Sub
+        End If
+        Dim lPos As GeoCoordRad = Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, gGpxDatum)
+        Dim lEntered As Boolean = False
+        For I As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
+            For Each lWpt As XsdGpx.wptType In gGpxs.gpxFileCollection(I).gpxs.wptCollection
+                Dim lWidth As Double = gPreferences.waypoint.proxCircle.widthMeters
+                If Not IsNothing(lWpt.extensions) AndAlso Not IsNothing(lWpt.extensions.wptoptions) AndAlso lWpt.extensions.wptoptions.proxCircle.widthMeters > 0 Then
+                    lWidth = lWpt.extensions.wptoptions.proxCircle.widthMeters
+                End If
+                Dim lDistance As Double = Functions.OrthodromicDistance(lPos, New GeoCoordRad(Functions.DegToRad(lWpt.lon), Functions.DegToRad(lWpt.lat), 0), gGpxDatum)
+                If lDistance <= lWidth / 2 Then
+                    If mWptProxInside.Add(lWpt) Then lEntered = True
+                Else
+                    mWptProxInside.Remove(lWpt)
+                End If
+            Next
+        Next
+        If lEntered Then
+            If IsNothing(mSoundWptProx) OrElse mSoundWptProx.SoundLocation <> gPreferences.sounds.wptProximityApproach Then mSoundWptProx = New Media.SoundPlayer(gPreferences.sounds.wptProximityApproach)
+            mSoundWptProx.Play()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' While Switch maps on navigation is checked, a position outside the bounds of the active
+    ''' map brings to the front the first other open map that holds it.
+    ''' </summary>
+    Private Sub SwitchMapOnNavigation()
+        If Not IsNothing(gFrmMap) AndAlso MapHoldsPosition(gFrmMap) Then Exit Sub
+        For Each lContent As IDockContent In DockPanel1.Contents
+            If TypeOf lContent Is frmMap AndAlso Not lContent Is gFrmMap AndAlso MapHoldsPosition(CType(lContent, frmMap)) Then
+                CType(lContent, frmMap).Activate()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Function MapHoldsPosition(ByVal lMap As frmMap) As Boolean
+        If IsNothing(lMap.mMap) OrElse IsNothing(lMap.mMap.metadata) OrElse IsNothing(lMap.mMap.metadata.bounds) Then Return False
+        Dim lPos As GeoCoordRad = Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, lMap.mMapDatum)
+        With lMap.mMap.metadata.bounds
+            Return Functions.RadToDeg(lPos.Longitude) >= .minlon AndAlso Functions.RadToDeg(lPos.Longitude) <= .maxlon AndAlso
+                   Functions.RadToDeg(lPos.Latitude) >= .minlat AndAlso Functions.RadToDeg(lPos.Latitude) <= .maxlat
+        End With
+    End Function
 
 #End Region
 
