@@ -686,7 +686,7 @@ Partial Friend Class frmMdi
             Dim lFile As String = lTmpDir & "receiveGps.gpx"
             If IO.File.Exists(lFile) Then IO.File.Delete(lFile)
             Dim lArgs As String = If(lGps.waypoints, "-w ", "") & If(lGps.routes, "-r ", "") & If(lGps.tracks, "-t ", "") &
-                                  "-i " & lGps.command & " -f " & gPreferences.gpsSerial.serialPort.ToLower & ": -o gpx -F """ & lFile & """"
+                                  "-i " & lGps.command & " -f " & gPreferences.gpsSerial.serialPort.ToLower & ": -o gpx,gpxver=1.1 -F """ & lFile & """"
             If Not RunGpsBabel(lArgs) Then Exit Sub
 
             gGpxs.gpxFileCollection.Add()
@@ -764,7 +764,8 @@ Partial Friend Class frmMdi
             End Using
         End Using
         Using lProcess As New Process
-            lProcess.StartInfo.FileName = lTmpDir & "gpsBabel.bat"
+            lProcess.StartInfo.FileName = ComSpec()
+            lProcess.StartInfo.Arguments = "/c """ & lTmpDir & "gpsBabel.bat"""
             lProcess.StartInfo.UseShellExecute = False
             lProcess.StartInfo.RedirectStandardError = True
             lProcess.StartInfo.RedirectStandardOutput = True
