@@ -129,4 +129,58 @@ Public Class NavigationTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub SimulatedRunIsRecordedAsTheActiveLogTrack()
+    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
+    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
+      lDir = Path.GetDirectoryName(lDir)
+    Loop
+    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
+    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
+    App.gPreferences = New XsdPreferences.preferences
+    App.SetDefaultValuePreferences()
+    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+    App.gGpxDatum = App.gStdDatum
+    App.gNmeDatum = App.gStdDatum
+    App.gDistanceScale = 1000
+    App.gGpss = FunctionsXml.LoadGpss(Path.Combine(lDefs, "Gpss.xml"))
+    App.gGpxs = New AppPub.gpxFiles
+    App.gPreferences.navigation.timeSimNmea = 20
+    Using lMdi As New frmMdi
+      Dim lHandle As IntPtr = lMdi.Handle
+      Dim lMdiType As Type = GetType(frmMdi)
+      Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+      ' The main window as the start leaves it: its quick access buttons, which the menus update.
+      lMdiType.GetMethod("DefineRibbonQuickMenu", lFlags).Invoke(lMdi, Nothing)
+      lMdi.mnuNavRecordGpsTrack.Checked = True
+      ' The simulator window as the user fills it: start point, due north at 360 km/h.
+      App.gFrmNavSimulator = New frmNavSimulator
+      App.gFrmNavSimulator.cntCoordinate.LongitudeRad = Rad(9)
+      App.gFrmNavSimulator.cntCoordinate.LatitudeRad = Rad(45)
+      App.gFrmNavSimulator.txtCourse.Text = "0"
+      App.gFrmNavSimulator.txtSpeed.Text = "360"
+      lMdiType.GetMethod("gFrmNavSimulator_SimStart", lFlags).Invoke(lMdi, {Nothing, EventArgs.Empty})
+      Dim lPoints As Func(Of Integer) = Function() If(App.gGpxs.gpxFileCollection.Count = 0, 0,
+        App.gGpxs.gpxFileCollection(0).gpxs.trkCollection.Cast(Of XsdGpx.trkType).Where(Function(t) t.name = "ACTIVE LOG").Sum(Function(t) t.trksegCollection(0).trkptCollection.Count))
+      Try
+        Assert.True(WaitFor(Function()
+                              Windows.Forms.Application.DoEvents()
+                              Return lPoints() >= 4
+                            End Function, 5000), "no point recorded")
+      Finally
+        lMdiType.GetMethod("gFrmNavSimulator_SimStop", lFlags).Invoke(lMdi, {Nothing, EventArgs.Empty})
+      End Try
+      Dim lTrk As XsdGpx.trkType = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0)
+      Assert.Equal("ACTIVE LOG", lTrk.name)
+      Assert.Equal(1, lTrk.trksegCollection.Count)
+      Dim lPts As XsdGpx.wptType() = lTrk.trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).ToArray
+      Assert.Equal(45.0, CDbl(lPts(0).lat), 3)
+      For i As Integer = 1 To lPts.Length - 1
+        Assert.True(lPts(i).lat > lPts(i - 1).lat, "latitude does not grow")
+        Assert.Equal(9.0, CDbl(lPts(i).lon), 6)
+      Next
+    End Using
+  End Sub
+
 End Class
