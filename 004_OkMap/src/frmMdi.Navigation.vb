@@ -350,6 +350,7 @@ Partial Friend Class frmMdi
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
             CheckProximityWaypoints()
+            CheckAnchorAlarm()
             If mnuNavSwitchMapsOnNav.Checked Then SwitchMapOnNavigation()
             Dim lTick As Long = Environment.TickCount
             If mOldTickRefresh <> 0 AndAlso lTick - mOldTickRefresh < gPreferences.navigation.timeRefreshForm Then Exit Sub
@@ -438,7 +439,7 @@ Partial Friend Class frmMdi
 
 #End Region
 
-#Region "Proximity alarm and map switching"
+#Region "Proximity and anchor alarms, map switching"
 
     ''' <summary>
     ''' While Proximity waypoint is checked, the sound of the preferences (wptProximityApproach)
@@ -471,6 +472,20 @@ Partial Friend Class frmMdi
             If IsNothing(mSoundWptProx) OrElse mSoundWptProx.SoundLocation <> gPreferences.sounds.wptProximityApproach Then mSoundWptProx = New Media.SoundPlayer(gPreferences.sounds.wptProximityApproach)
             mSoundWptProx.Play()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Anchor alarm of the Navigate to window: while its sound is on, the alarm of the preferences
+    ''' (anchorAlarm) plays at each position farther from the anchor than the anchor distance
+    ''' (short distance unit).
+    ''' </summary>
+    Private Sub CheckAnchorAlarm()
+        With gNavigationObj
+            If IsNothing(.navAnchor) OrElse Not .navAnchorSoundOn Then Exit Sub
+            If Functions.OrthodromicDistance(gNavigation.coordinate, .navAnchor, gNmeDatum) <= gPreferences.navigation.anchorDistance * gShortDistanceScale Then Exit Sub
+        End With
+        If IsNothing(mSoundAnchorAlarm) OrElse mSoundAnchorAlarm.SoundLocation <> gPreferences.sounds.anchorAlarm Then mSoundAnchorAlarm = New Media.SoundPlayer(gPreferences.sounds.anchorAlarm)
+        mSoundAnchorAlarm.Play()
     End Sub
 
     ''' <summary>
