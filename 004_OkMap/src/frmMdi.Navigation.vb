@@ -20,6 +20,8 @@ Partial Friend Class frmMdi
     Private mTrkLogLastCoord As GeoCoordRad
     Private mTrkLogLastAlt As Double = Double.MinValue
     Private mTrkLogCount As Integer = 0
+    ' The last position NavigationPositionChanged took.
+    Private mPositionHandled As GeoCoordRad
 
     ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
     Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
@@ -348,6 +350,9 @@ Partial Friend Class frmMdi
     Private Sub NavigationPositionChanged()
         Try
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
+            ' Positions that came faster than the window took them are handled once, at the last.
+            If gNavigation.coordinate Is mPositionHandled Then Exit Sub
+            mPositionHandled = gNavigation.coordinate
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
             CheckProximityWaypoints()
             CheckAnchorAlarm()
