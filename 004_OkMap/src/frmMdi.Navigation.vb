@@ -20,6 +20,11 @@ Partial Friend Class frmMdi
     Private mTrkLogLastCoord As GeoCoordRad
     Private mTrkLogLastAlt As Double = Double.MinValue
     Private mTrkLogCount As Integer = 0
+    ' The last position NavigationPositionChanged took.
+    Private mPositionHandled As GeoCoordRad
+
+    ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
+    Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
 
 #End Region
 
@@ -345,7 +350,13 @@ Partial Friend Class frmMdi
     Private Sub NavigationPositionChanged()
         Try
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
+            ' Positions that came faster than the window took them are handled once, at the last.
+            If gNavigation.coordinate Is mPositionHandled Then Exit Sub
+            mPositionHandled = gNavigation.coordinate
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
+            CheckProximityWaypoints()
+            CheckAnchorAlarm()
+            If mnuNavSwitchMapsOnNav.Checked Then SwitchMapOnNavigation()
             Dim lTick As Long = Environment.TickCount
             If mOldTickRefresh <> 0 AndAlso lTick - mOldTickRefresh < gPreferences.navigation.timeRefreshForm Then Exit Sub
             mOldTickRefresh = lTick
@@ -430,6 +441,80 @@ Partial Friend Class frmMdi
             End If
         Next
     End Sub
+
+#End Region
+
+#Region "Proximity and anchor alarms, map switching"
+
+    ''' <summary>
+    ''' While Proximity waypoint is checked, the sound of the preferences (wptProximityApproach)
+    ''' plays when the position enters the proximity circle of a waypoint of the loaded GPS data:
+    ''' the waypoint's own circle, else the waypoints' circle of the preferences (its width is
+    ''' the diameter, as the map draws it).
+    ''' </summary>
+    Private Sub CheckProximityWaypoints()
+        If Not mnuNavProximityWaypoint.Checked OrElse IsNothing(gGpxs.gpxFileCollection) Then
+            mWptProxInside.Clear()
+            Exit Sub
+        End If
+        Dim lPos As GeoCoordRad = Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, gGpxDatum)
+        Dim lEntered As Boolean = False
+        For I As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
+            For Each lWpt As XsdGpx.wptType In gGpxs.gpxFileCollection(I).gpxs.wptCollection
+                Dim lWidth As Double = gPreferences.waypoint.proxCircle.widthMeters
+                If Not IsNothing(lWpt.extensions) AndAlso Not IsNothing(lWpt.extensions.wptoptions) AndAlso lWpt.extensions.wptoptions.proxCircle.widthMeters > 0 Then
+                    lWidth = lWpt.extensions.wptoptions.proxCircle.widthMeters
+                End If
+                Dim lDistance As Double = Functions.OrthodromicDistance(lPos, New GeoCoordRad(Functions.DegToRad(lWpt.lon), Functions.DegToRad(lWpt.lat), 0), gGpxDatum)
+                If lDistance <= lWidth / 2 Then
+                    If mWptProxInside.Add(lWpt) Then lEntered = True
+                Else
+                    mWptProxInside.Remove(lWpt)
+                End If
+            Next
+        Next
+        If lEntered Then
+            If IsNothing(mSoundWptProx) OrElse mSoundWptProx.SoundLocation <> gPreferences.sounds.wptProximityApproach Then mSoundWptProx = New Media.SoundPlayer(gPreferences.sounds.wptProximityApproach)
+            mSoundWptProx.Play()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Anchor alarm of the Navigate to window: while its sound is on, the alarm of the preferences
+    ''' (anchorAlarm) plays at each position farther from the anchor than the anchor distance
+    ''' (short distance unit).
+    ''' </summary>
+    Private Sub CheckAnchorAlarm()
+        With gNavigationObj
+            If IsNothing(.navAnchor) OrElse Not .navAnchorSoundOn Then Exit Sub
+            If Functions.OrthodromicDistance(gNavigation.coordinate, .navAnchor, gNmeDatum) <= gPreferences.navigation.anchorDistance * gShortDistanceScale Then Exit Sub
+        End With
+        If IsNothing(mSoundAnchorAlarm) OrElse mSoundAnchorAlarm.SoundLocation <> gPreferences.sounds.anchorAlarm Then mSoundAnchorAlarm = New Media.SoundPlayer(gPreferences.sounds.anchorAlarm)
+        mSoundAnchorAlarm.Play()
+    End Sub
+
+    ''' <summary>
+    ''' While Switch maps on navigation is checked, a position outside the bounds of the active
+    ''' map brings to the front the first other open map that holds it.
+    ''' </summary>
+    Private Sub SwitchMapOnNavigation()
+        If Not IsNothing(gFrmMap) AndAlso MapHoldsPosition(gFrmMap) Then Exit Sub
+        For Each lContent As IDockContent In DockPanel1.Contents
+            If TypeOf lContent Is frmMap AndAlso Not lContent Is gFrmMap AndAlso MapHoldsPosition(CType(lContent, frmMap)) Then
+                CType(lContent, frmMap).Activate()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Function MapHoldsPosition(ByVal lMap As frmMap) As Boolean
+        If IsNothing(lMap.mMap) OrElse IsNothing(lMap.mMap.metadata) OrElse IsNothing(lMap.mMap.metadata.bounds) Then Return False
+        Dim lPos As GeoCoordRad = Functions.ConvDatum(gNavigation.coordinate, gNmeDatum, lMap.mMapDatum)
+        With lMap.mMap.metadata.bounds
+            Return Functions.RadToDeg(lPos.Longitude) >= .minlon AndAlso Functions.RadToDeg(lPos.Longitude) <= .maxlon AndAlso
+                   Functions.RadToDeg(lPos.Latitude) >= .minlat AndAlso Functions.RadToDeg(lPos.Latitude) <= .maxlat
+        End With
+    End Function
 
 #End Region
 
@@ -621,7 +706,7 @@ Partial Friend Class frmMdi
             Dim lFile As String = lTmpDir & "receiveGps.gpx"
             If IO.File.Exists(lFile) Then IO.File.Delete(lFile)
             Dim lArgs As String = If(lGps.waypoints, "-w ", "") & If(lGps.routes, "-r ", "") & If(lGps.tracks, "-t ", "") &
-                                  "-i " & lGps.command & " -f " & gPreferences.gpsSerial.serialPort.ToLower & ": -o gpx -F """ & lFile & """"
+                                  "-i " & lGps.command & " -f " & gPreferences.gpsSerial.serialPort.ToLower & ": -o gpx,gpxver=1.1 -F """ & lFile & """"
             If Not RunGpsBabel(lArgs) Then Exit Sub
 
             gGpxs.gpxFileCollection.Add()
@@ -699,7 +784,8 @@ Partial Friend Class frmMdi
             End Using
         End Using
         Using lProcess As New Process
-            lProcess.StartInfo.FileName = lTmpDir & "gpsBabel.bat"
+            lProcess.StartInfo.FileName = ComSpec()
+            lProcess.StartInfo.Arguments = "/c """ & lTmpDir & "gpsBabel.bat"""
             lProcess.StartInfo.UseShellExecute = False
             lProcess.StartInfo.RedirectStandardError = True
             lProcess.StartInfo.RedirectStandardOutput = True
