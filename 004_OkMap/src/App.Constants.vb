@@ -180,7 +180,7 @@ Partial Module App
       Return NewDefaultFont()
     End Get
   End Property
-  Friend Const cPrefDefaultAreaUnit As String = "km"
+  Friend Const cPrefDefaultAreaUnit As String = "km²"
   Friend ReadOnly Property cPrefDefaultCompassBackgroundColor1Failed As Byte()
     Get
       Return New Byte() {255, 128, 128}
@@ -458,7 +458,7 @@ Partial Module App
   Friend Const cPrefDefaultGpsSerialTransferDatumIdDatum As Integer = 6326
   Friend Const cPrefDefaultGpsSerialTransferDatumName As String = "WGS 84"
   Friend Const cPrefDefaultGpxActionGpx As Integer = 0
-  Friend Const cPrefDefaultGpxFileFormat As String = "GPX"
+  Friend Const cPrefDefaultGpxFileFormat As String = "GPS eXchange"
   Friend Const cPrefDefaultGpxGpxDirDirectory As String = "$ApplicationData$\data\gpx\"
   Friend Const cPrefDefaultGpxGpxDirIncludeSubdirectories As Boolean = True
   Friend Const cPrefDefaultInitDirGpx As String = "$ApplicationData$\data\gpx\"
@@ -720,8 +720,8 @@ Partial Module App
   Friend Const cPrefDefaultTrackProxCircleFillOpacity As Decimal = 0.3D
   Friend Const cPrefDefaultTrackProxCircleWidthMeters As Decimal = 50D
   Friend Const cPrefDefaultTrackSimplifyMaxPoints As Integer = 500
-  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 5D
-  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 0
+  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 0.001D
+  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 20
   Friend Const cPrefDefaultTrackSmoothingPoints As Integer = 5
   Friend ReadOnly Property cPrefDefaultTrackTextColor As Byte()
     Get
