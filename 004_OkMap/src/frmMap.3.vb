@@ -1128,7 +1128,6 @@ Partial Public Class frmMap
           End If
 
         End If
-        flDrawTiling = True
         Exit Sub
       End If
 #End Region 'CALCOLO AREA
@@ -1142,9 +1141,6 @@ Partial Public Class frmMap
         ' Routing points are stored in the standard datum, not the GPX datum used by waypoints.
         Dim coordGeoLL As GeoCoordRad = coordGeo.ConvDatum(mMapDatum, App.gStdDatum)
         frmMdi.mCooRouting.Add(coordGeoLL)
-        ' The routing marks are drawn with the other marks, and the routing commands follow the count.
-        flDrawTiling = True
-        frmMdi.SetMenuMdi(True)
         Exit Sub
       End If
 
