@@ -114,10 +114,13 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    ''' <summary>The map window that gets the focus is the one the ribbon commands go to.</summary>
-    Private Sub frmMap_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Enter
+    ''' <summary>
+    ''' The map window that gets the focus, or whose tab is brought up (Mono raises no Enter for a
+    ''' docked window), is the one the ribbon commands go to.
+    ''' </summary>
+    Private Sub frmMap_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Enter, Me.VisibleChanged
         Try
-            If gFrmMap Is Me Then Exit Sub
+            If gFrmMap Is Me OrElse Not Visible Then Exit Sub
             gFrmMap = Me
             frmMdi.SetMenuMdi(True)
             frmMdi.RefreshFileManager()
@@ -292,6 +295,15 @@ Partial Public Class frmMap
                     DrawLayers(picImage, True, True, True, True, True, True, True)
                 End If
             End If
+
+            ' A click of a drawing or measuring tool: MouseDown added the object or the point, and
+            ' the layers they are drawn on (vector, place names, GPS data, distance, area, routing
+            ' and georeference markers) are drawn again.
+            If mView.ToolSelected <> App.ToolType.Selection Then
+                frmMdi.SetMenuMdi(True)
+                frmMdi.RefreshFileManager()
+                DrawLayers(picImage, False, True, True, False, True, True, False)
+            End If
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -455,7 +467,7 @@ Partial Public Class frmMap
                 Exit Sub
             End Try
             Cartography.FunctionsMap.EvaluateCoverMap(mMap)
-            mScaleFact = Cartography.FunctionsMap.GetMapMtPixel(mMap)
+            mScaleFact = Cartography.FunctionsMap.GetMapMtPixel(mMap) / mZoomFact
 
             mVisualization = App.eVisType.RasterMap
             pnlCalibrate.Visible = False
