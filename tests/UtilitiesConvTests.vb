@@ -1,0 +1,66 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+' Coordinate conversion and distance/azimuth, typed into the forms' coordinate boxes as a user
+' types them and run through the forms' own buttons.
+Public Class UtilitiesConvTests
+
+  Shared Sub New()
+    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
+    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
+      lDir = Path.GetDirectoryName(lDir)
+    Loop
+    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
+    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
+    Cartography.App.gProjections = FunctionsXml.LoadProjections(Path.Combine(lDefs, "Projections.xml"))
+    Cartography.App.gProjectionPresets = FunctionsXml.LoadProjectionPresets(Path.Combine(lDefs, "ProjectionPresets.xml"))
+    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+    App.gPreferences = New XsdPreferences.preferences
+    App.SetDefaultValuePreferences()
+  End Sub
+
+  Private Shared Sub Raise(ByVal frm As Object, ByVal handler As String)
+    frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+  End Sub
+
+  Private Shared Function Field(ByVal box As Control, ByVal name As String) As Control
+    Return box.Controls.Find(name, True)(0)
+  End Function
+
+  <Fact>
+  Public Sub CoordConversionGivesTheUtmOfATypedPoint()
+    ' 45 N 9 E, WGS 84: UTM 32 T, E 500000, N 4982950.4 (published)
+    Using lFrm As New frmMdiUtCoordConv
+      Raise(lFrm, "frmMdiUtCoordConv_Load")
+      Field(lFrm.cntCoordinateFrom, "DegtxtLongitudeDeg").Text = "9"
+      Field(lFrm.cntCoordinateFrom, "DegtxtLatitudeDeg").Text = "45"
+      Raise(lFrm, "cmdConvertTo_Click")
+      Assert.Equal(500000, CDbl(Field(lFrm.cntCoordinateTo, "UTMtxtEasting").Text), 0)
+      Assert.Equal(4982950.4, CDbl(Field(lFrm.cntCoordinateTo, "UTMtxtNorthing").Text), 0)
+      Assert.Equal("32", Field(lFrm.cntCoordinateTo, "UTMcboZone").Text)
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub DistanceAndAzimuthBetweenTwoTypedPoints()
+    ' Flinders Peak to Buninyong (Vincenty's example): 54972.271 m, 306 deg 52' 05.37"
+    ' metres and degrees (ConversionUnits.xml 9001 and 9102), as the start sets them from the preferences
+    App.gDistanceScale = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, 9001, "length").scale
+    App.gCourseScale = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, 9102, "angle").scale
+    Using lFrm As New frmMdiUtDistAzimuth
+      Raise(lFrm, "frmMdiUtDistAzimuth_Load")
+      Field(lFrm.cntCoordinateFrom, "DegtxtLongitudeDeg").Text = (144 + 25 / 60 + 29.5244 / 3600).ToString()
+      Field(lFrm.cntCoordinateFrom, "DegtxtLatitudeDeg").Text = (37 + 57 / 60 + 3.7203 / 3600).ToString()
+      Field(lFrm.cntCoordinateFrom, "DegcboLatitudeNS").Text = "S"
+      Field(lFrm.cntCoordinateTo, "DegtxtLongitudeDeg").Text = (143 + 55 / 60 + 35.3839 / 3600).ToString()
+      Field(lFrm.cntCoordinateTo, "DegtxtLatitudeDeg").Text = (37 + 39 / 60 + 10.1561 / 3600).ToString()
+      Field(lFrm.cntCoordinateTo, "DegcboLatitudeNS").Text = "S"
+      Raise(lFrm, "cmdComputeDA_Click")
+      Assert.Equal(54972.271, CDbl(lFrm.txtDistance.Text), 0)
+      Assert.Equal(306 + 52 / 60 + 5.37 / 3600, CDbl(lFrm.txtAzimuth.Text), 3)
+    End Using
+  End Sub
+
+End Class
