@@ -38,13 +38,13 @@ Partial Friend Class frmMdi
   ''' <summary>
   ''' Nothing in the first commit says what GPSBabel, XSLT and the OSGeo4W console do beyond their
   ''' names: GPSBabel converts a file of a GpxLoads.xml format into a GpxSaves.xml format through the
-  ''' gpsBabel.bat that FunctionsGpx writes; XSLT applies a stylesheet to an XML file as FunctionsXml
+  ''' gpsBabel.bat that FunctionsGpx writes (GPX, read by the program itself, is GPSBabel's gpx); XSLT applies a stylesheet to an XML file as FunctionsXml
   ''' does; the console opens the command interpreter with the OSGeo4W prerequisites set.
   ''' </summary>
   Private Sub mnuUtGpsBabel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtGpsBabel.Click
     Try
-      Dim lLoads = gGpxLoads.gpxLoadCollection.Cast(Of XsdGpxLoads.gpxLoadType).Where(Function(l) l.command <> "" AndAlso l.unzipExtension = "").ToList()
-      Dim lSaves = gGpxSaves.gpxSaveCollection.Cast(Of XsdGpxSaves.gpxSaveType).Where(Function(s) s.command <> "" AndAlso s.zipFile = "").ToList()
+      Dim lLoads = gGpxLoads.gpxLoadCollection.Cast(Of XsdGpxLoads.gpxLoadType).Where(Function(l) (l.command <> "" OrElse l.fileExtension = "gpx") AndAlso l.unzipExtension = "").ToList()
+      Dim lSaves = gGpxSaves.gpxSaveCollection.Cast(Of XsdGpxSaves.gpxSaveType).Where(Function(s) (s.command <> "" OrElse s.fileExtension = "gpx") AndAlso s.zipFile = "").ToList()
       Dim lOpen As New OpenFileDialog With {.Filter = String.Join("|", lLoads.Select(Function(l) l.fileFormat & "|*." & l.fileExtension))}
       If lOpen.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
       Dim lSave As New SaveFileDialog With {.Filter = String.Join("|", lSaves.Select(Function(s) s.fileFormat & "|*." & s.fileExtension))}
@@ -53,8 +53,8 @@ Partial Friend Class frmMdi
       Dim lDirDataTemp As String = Application.UserAppDataPath & "\temp\"
       IO.Directory.CreateDirectory(lDirDataTemp)
       IO.File.WriteAllText(lDirDataTemp & "gpsBabel.bat", gOSGeo4WPrerequisites & """" & gDirOSGeo4W & "\bin\gpsbabel.exe"" -p """" " &
-        "-i " & lLoads(lOpen.FilterIndex - 1).command & " -f """ & lOpen.FileName.Replace("%", "%%") & """ " &
-        "-o " & lSaves(lSave.FilterIndex - 1).command & " -F """ & lSave.FileName.Replace("%", "%%") & """" & vbCrLf, System.Text.Encoding.GetEncoding(850))
+        "-i " & If(lLoads(lOpen.FilterIndex - 1).command = "", "gpx", lLoads(lOpen.FilterIndex - 1).command) & " -f """ & lOpen.FileName.Replace("%", "%%") & """ " &
+        "-o " & If(lSaves(lSave.FilterIndex - 1).command = "", "gpx", lSaves(lSave.FilterIndex - 1).command) & " -F """ & lSave.FileName.Replace("%", "%%") & """" & vbCrLf, System.Text.Encoding.GetEncoding(850))
       Using lProcess As New Process
         lProcess.StartInfo = New ProcessStartInfo(ComSpec(), "/c """ & lDirDataTemp & "gpsBabel.bat""") With {.UseShellExecute = False, .RedirectStandardError = True, .CreateNoWindow = True}
         lProcess.Start()
