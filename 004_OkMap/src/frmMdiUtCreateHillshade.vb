@@ -255,8 +255,9 @@ Friend Class frmMdiUtCreateHillshade
             Dim xImageHeight As Integer = 0
             If File.Exists(xFileGeoTempName) Then
                 ' Image.FromFile keeps the TIFF locked until the bitmap is disposed. The Using
-                ' block releases it before the file is overwritten on the next run.
-                Using bm1 As Bitmap = CType(Image.FromFile(xFileGeoTempName), Bitmap)
+                ' block releases it before the file is overwritten on the next run. The path goes
+                ' to the native image loader as it is, so with the system's separators.
+                Using bm1 As Bitmap = CType(Image.FromFile(xFileGeoTempName.Replace("\"c, Path.DirectorySeparatorChar)), Bitmap)
 
                     ' The source is copied into a 32bpp ARGB bitmap because SetPixel throws on
                     ' indexed pixel formats, and the copy also has an alpha channel to set.
