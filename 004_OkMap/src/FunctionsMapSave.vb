@@ -144,7 +144,7 @@ Friend Module FunctionsMapSave
   End Sub
 
   ''' <summary>Runs 7-Zip (the one beside the program, else the system's 7za) in a folder.</summary>
-  Private Sub Run7Zip(ByVal lArguments As String, ByVal lWorkingDirectory As String)
+  Friend Sub Run7Zip(ByVal lArguments As String, ByVal lWorkingDirectory As String)
     Dim lProgram As String = Application.StartupPath & "\..\7zip\7za.exe"
     If Not File.Exists(lProgram) Then lProgram = "7za"
     Using lProcess As New Process

@@ -1,5 +1,5 @@
 ' The ribbon's Utilities items that nothing handled: each opens its utility form floating in the
-' dock panel, as the other utility items do (frmMdi.16.vb).
+' dock panel, as the other utility items do (frmMdi.16.vb); Google Earth's form is an options dialog.
 Partial Friend Class frmMdi
 
   Private Sub mnuUtCoordConversions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtCoordConversions.Click
@@ -31,8 +31,71 @@ Partial Friend Class frmMdi
     ShowUtility(New frmMapAlmanac)
   End Sub
 
+  ''' <summary>
+  ''' Google Earth: the options dialog offers what is loaded (the map only when it is a raster map);
+  ''' the KMZ holds one doc.kml with the map's ground overlays (FunctionsMapSave, with the tiling
+  ''' preferences) and the GPS data and photos (KmlDocument). It is then opened in Google Earth
+  ''' (desktop: the program of .kmz files; web: its page, where the KMZ is imported) or only saved.
+  ''' </summary>
   Private Sub mnuUtGoogleEarth_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtGoogleEarth.Click
-    ShowUtility(New frmMdiUtGoogleEarth)
+    Try
+      Dim lFrm As New frmMdiUtGoogleEarth
+      Dim lGpxs = gGpxs.gpxFileCollection.Cast(Of AppPub.gpxFileType).Select(Function(f) DirectCast(f.gpxs, Cartography.XsdGpx.gpxType)).ToList()
+      lFrm.mMapEnabled = Not IsNothing(gFrmMap) AndAlso gFrmMap.mVisualization = eVisType.RasterMap
+      lFrm.mWptEnabled = lGpxs.Any(Function(g) g.wptCollection.Count > 0)
+      lFrm.mTrkEnabled = lGpxs.Any(Function(g) g.trkCollection.Count > 0)
+      lFrm.mRteEnabled = lGpxs.Any(Function(g) g.rteCollection.Count > 0)
+      lFrm.mPhoEnabled = gPhotos.photoFileCollection.Count > 0
+      lFrm.ShowDialog(Me)
+      If Not lFrm.mOk Then Exit Sub
+
+      Me.Cursor = Cursors.WaitCursor
+      Dim lName As String = FileNoExt(IO.Path.GetFileName(lFrm.mKmzFile))
+      Dim lWorkDir As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+      IO.Directory.CreateDirectory(lWorkDir)
+      Try
+        Dim lKml As KmlDocument
+        If lFrm.mIncludeMap Then
+          ' The map's KML and its folder of tiles (name_files), extended below with the GPS data.
+          Dim lMapKml As String = IO.Path.Combine(lWorkDir, lName & cExtKml)
+          If Not FunctionsMapSave.SaveMapTiledToKmzKml(gFrmMap.mMap, gFrmMap.picImage, lMapKml, "KML", gPreferences.tiling.tilResizeFilter, gPreferences.tiling.tilImageFormat, gPreferences.tiling.tilJpegQuality, lFrm.mKmlExt22, gPreferences.tiling.tilTransparency, gPreferences.tiling.tilDrawOrder, False) Then Exit Sub
+          Dim lXml As New Xml.XmlDocument
+          lXml.Load(lMapKml)
+          IO.File.Delete(lMapKml)
+          lKml = New KmlDocument(lXml, CType(lXml.GetElementsByTagName("Document")(0), Xml.XmlElement))
+        Else
+          lKml = New KmlDocument(lName)
+        End If
+        If lFrm.mIncludeWpt Then lKml.AddWaypoints()
+        If lFrm.mIncludeTrk Then lKml.AddTracks()
+        If lFrm.mIncludeRte Then lKml.AddRoutes()
+        If lFrm.mIncludePho Then lKml.AddPhotos()
+        lKml.Xml.Save(IO.Path.Combine(lWorkDir, "doc.kml"))
+        If IO.File.Exists(lFrm.mKmzFile) Then IO.File.Delete(lFrm.mKmzFile)
+        FunctionsMapSave.Run7Zip("a -tzip """ & IO.Path.GetFullPath(lFrm.mKmzFile) & """ *", lWorkDir)
+      Finally
+        IO.Directory.Delete(lWorkDir, True)
+        Me.Cursor = Cursors.Default
+      End Try
+
+      Dim lOpen As String = Nothing
+      Select Case lFrm.mDestination
+        Case frmMdiUtGoogleEarth.DestinationType.GoogleEarthDesktop
+          lOpen = lFrm.mKmzFile
+        Case frmMdiUtGoogleEarth.DestinationType.GoogleEarthWeb
+          lOpen = "https://earth.google.com/web/"
+      End Select
+      If Not IsNothing(lOpen) Then
+        Try
+          Process.Start(lOpen)
+        Catch ex As Exception
+          MessageBox.Show(My.Resources.Messages.InvalidHref.Replace("{0}", lOpen), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+      End If
+    Catch ex As Exception
+      FatalError(New WinForm.ErrorMessage(ex))
+      End
+    End Try
   End Sub
 
   ''' <summary>
