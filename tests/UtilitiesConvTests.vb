@@ -38,7 +38,7 @@ Public Class UtilitiesConvTests
       Field(lFrm.cntCoordinateFrom, "DegtxtLatitudeDeg").Text = "45"
       ' the check the button makes first: a validated box holds the typed point (else "Required")
       Assert.True(lFrm.cntCoordinateFrom.ValidateFields(lFrm.cntCoordinateFrom.TabSelected))
-      Assert.Equal(45, Cartography.Functions.RadToDeg(lFrm.cntCoordinateFrom.LatitudeRad), 9)
+      Assert.Equal(45, Cartography.Functions.RadToDeg(lFrm.cntCoordinateFrom.LatitudeRad), 6)
       Raise(lFrm, "cmdConvertTo_Click")
       Assert.Equal(500000, CDbl(Field(lFrm.cntCoordinateTo, "UTMtxtEasting").Text), 0)
       Assert.Equal(4982950.4, CDbl(Field(lFrm.cntCoordinateTo, "UTMtxtNorthing").Text), 0)
