@@ -180,7 +180,7 @@ Partial Module App
       Return NewDefaultFont()
     End Get
   End Property
-  Friend Const cPrefDefaultAreaUnit As String = "km"
+  Friend Const cPrefDefaultAreaUnit As String = "km²"
   Friend ReadOnly Property cPrefDefaultCompassBackgroundColor1Failed As Byte()
     Get
       Return New Byte() {255, 128, 128}
@@ -262,7 +262,7 @@ Partial Module App
   Friend Const cPrefDefaultCourseIdUnit As Integer = 9102
   Friend Const cPrefDefaultCourseIdUnitDeg As Integer = 9102
   Friend Const cPrefDefaultCourseIdUnitRad As Integer = 9101
-  Friend Const cPrefDefaultCourseUnit As String = "deg"
+  Friend Const cPrefDefaultCourseUnit As String = "°"
   Friend Const cPrefDefaultDemAvDirectoryOthersSubdir As Boolean = True
   Friend Const cPrefDefaultDemAvInterpolation As String = "bilinear"
   Friend ReadOnly Property cPrefDefaultDemAvLineColor As Byte()
@@ -458,7 +458,7 @@ Partial Module App
   Friend Const cPrefDefaultGpsSerialTransferDatumIdDatum As Integer = 6326
   Friend Const cPrefDefaultGpsSerialTransferDatumName As String = "WGS 84"
   Friend Const cPrefDefaultGpxActionGpx As Integer = 0
-  Friend Const cPrefDefaultGpxFileFormat As String = "GPX"
+  Friend Const cPrefDefaultGpxFileFormat As String = "GPS eXchange"
   Friend Const cPrefDefaultGpxGpxDirDirectory As String = "$ApplicationData$\data\gpx\"
   Friend Const cPrefDefaultGpxGpxDirIncludeSubdirectories As Boolean = True
   Friend Const cPrefDefaultInitDirGpx As String = "$ApplicationData$\data\gpx\"
@@ -556,7 +556,7 @@ Partial Module App
   Friend Const cPrefDefaultPhotoOriented As Boolean = True
   Friend Const cPrefDefaultPhotoPosBitmap As String = "$ProgramFiles$\data\bitmaps\photo.png"
   Friend Const cPrefDefaultPhotoPreviewGEWidth As Integer = 400
-  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 200
+  Friend Const cPrefDefaultPhotoPreviewWidth As Integer = 60
   Friend Const cPrefDefaultPhotoShowCluster As Boolean = True
   Friend Const cPrefDefaultPhotoShowPreview As Boolean = True
   Friend Const cPrefDefaultRateDecimal As Integer = 0
@@ -701,7 +701,7 @@ Partial Module App
   Friend Const cPrefDefaultTrackBearingLineWidth As Decimal = 2D
   Friend Const cPrefDefaultTrackClusterPoints As Integer = 10
   Friend Const cPrefDefaultTrackClusterRadius As Decimal = 20D
-  Friend Const cPrefDefaultTrackColoringAccordingTo As String = "<none>"
+  Friend Const cPrefDefaultTrackColoringAccordingTo As String = "none"
   Friend Const cPrefDefaultTrackEndPosBitmap As String = "$ProgramFiles$\data\bitmaps\trackend.png"
   Friend Const cPrefDefaultTrackFreeHandMeters As Double = 10
   Friend ReadOnly Property cPrefDefaultTrackLineColor As Byte()
@@ -720,8 +720,8 @@ Partial Module App
   Friend Const cPrefDefaultTrackProxCircleFillOpacity As Decimal = 0.3D
   Friend Const cPrefDefaultTrackProxCircleWidthMeters As Decimal = 50D
   Friend Const cPrefDefaultTrackSimplifyMaxPoints As Integer = 500
-  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 5D
-  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 0
+  Friend Const cPrefDefaultTrackSimplifyTolerance As Decimal = 0.001D
+  Friend Const cPrefDefaultTrackSlopeSolidColor As Integer = 20
   Friend Const cPrefDefaultTrackSmoothingPoints As Integer = 5
   Friend ReadOnly Property cPrefDefaultTrackTextColor As Byte()
     Get
