@@ -481,6 +481,21 @@ Partial Friend Class frmMdi
     ''' </summary>
     Private Sub frmMdi_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         Try
+            ' Ask before exit (preferences): GPS data, toponyms or photos not saved ask first.
+            Dim lModified As Boolean = False
+            If Not IsNothing(gGpxs.gpxFileCollection) Then
+                For Each lFile In gGpxs.gpxFileCollection : lModified = lModified Or lFile.flModGpx : Next
+            End If
+            If Not IsNothing(gToponyms.toponymFileCollection) Then
+                For Each lFile In gToponyms.toponymFileCollection : lModified = lModified Or lFile.flModTop : Next
+            End If
+            If Not IsNothing(gPhotos.photoFileCollection) Then
+                For Each lFile In gPhotos.photoFileCollection : lModified = lModified Or lFile.flModPho : Next
+            End If
+            If lModified AndAlso gPreferences.general.askBeforeExit AndAlso MessageBox.Show(My.Resources.Messages.DataModifiedContinue, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then
+                e.Cancel = True
+                Exit Sub
+            End If
             Dim lDefs As String = My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\"
             SaveLayout("")
             SaveDockPanelLayout(DockPanel1, "")
