@@ -87,13 +87,9 @@ Public Class GpxTests
   ' A GPX 1.0 file goes through the shipped data\xslt converter (copied to the user data folder at the start).
   <Fact>
   Public Sub LoadsVersion10ThroughTheShippedConverter()
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "data"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
     Dim lXslt As String = Application.UserAppDataPath & "\data\xslt\convert_gpx10_to_gpx11.xslt"
     Directory.CreateDirectory(Path.GetDirectoryName(lXslt))
-    File.Copy(Path.Combine(lDir, "004_OkMap", "data", "data", "xslt", "convert_gpx10_to_gpx11.xslt"), lXslt, True)
+    File.Copy(Path.Combine(DataFolder("data"), "xslt", "convert_gpx10_to_gpx11.xslt"), lXslt, True)
     Dim fileName As String = Path.GetTempFileName()
     File.WriteAllText(fileName, "<gpx version=""1.0"" creator=""t"" xmlns=""http://www.topografix.com/GPX/1/0""><name>Old</name>" &
       "<wpt lat=""45.5"" lon=""9.25""><name>Home</name><url>http://h/</url><urlname>H</urlname><sym>Flag</sym></wpt>" &

@@ -69,11 +69,7 @@ Public Class ManagementTests
 
   ' The program's unit, datum and projection lists (its data/defs files) and a UTM zone 32 preset.
   Private Shared Function Utm32Map() As XsdMap.map
-    Dim lDir As String = Path.GetDirectoryName(New Uri(GetType(ManagementTests).Assembly.CodeBase).LocalPath)
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    lDir = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Dim lDir As String = DataFolder()
     Cartography.App.gConversionUnits = Load(Of XsdConversionUnits.conversionUnits)(Path.Combine(lDir, "ConversionUnits.xml"))
     Cartography.App.gDatums = Load(Of XsdDatums.datums)(Path.Combine(lDir, "Datums.xml"))
     Cartography.App.gProjections = Load(Of XsdProjections.projections)(Path.Combine(lDir, "Projections.xml"))

@@ -13,15 +13,6 @@ Public Class Map3DTests
     End Using
   End Sub
 
-  ' The program's data folder (004_OkMap/data/defs), found above the test's folder.
-  Private Shared Function ProgramDefs() As String
-    Dim d As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(d, "004_OkMap", "data", "defs"))
-      d = Path.GetDirectoryName(d.TrimEnd(Path.DirectorySeparatorChar))
-    Loop
-    Return Path.Combine(d, "004_OkMap", "data", "defs")
-  End Function
-
   <Fact>
   Public Sub StartTakesTheExportedFilesAndOkMapSettings()
     Dim lTemp As String = Path.Combine(Path.GetTempPath(), "okmap3d_" & Guid.NewGuid().ToString("N"))
@@ -30,7 +21,7 @@ Public Class Map3DTests
     Directory.CreateDirectory(Path.Combine(lUser, "defs"))
     Try
       For Each f As String In {"Datums.xml", "ConversionUnits.xml"}
-        File.Copy(Path.Combine(ProgramDefs(), f), Path.Combine(lUser, "defs", f))
+        File.Copy(Path.Combine(DataFolder(), f), Path.Combine(lUser, "defs", f))
       Next
       Dim lPrefs As New XsdPreferences.preferences
       lPrefs.elevation.idUnit = 9002

@@ -10,22 +10,6 @@ Imports Xunit
 ' (corners and projection of the loaded map), and an OkMap map saved and loaded again.
 Public Class MapFilesTests
 
-  ''' <summary>Datums, projections, presets and units of the program's data folder; default preferences.</summary>
-  Private Shared Sub LoadDefs()
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
-    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
-    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
-    Cartography.App.gProjections = FunctionsXml.LoadProjections(Path.Combine(lDefs, "Projections.xml"))
-    Cartography.App.gProjectionPresets = FunctionsXml.LoadProjectionPresets(Path.Combine(lDefs, "ProjectionPresets.xml"))
-    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
-    App.gPreferences = New XsdPreferences.preferences
-    App.SetDefaultValuePreferences()
-  End Sub
-
   Private Shared Function NewDir() As String
     Dim lDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
     Directory.CreateDirectory(lDir)

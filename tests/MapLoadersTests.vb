@@ -8,21 +8,6 @@ Imports Xunit
 ' Map formats that the map window loads and no other test covers.
 Public Class MapLoadersTests
 
-  Private Shared Sub LoadDefs()
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
-    Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
-    Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
-    Cartography.App.gProjections = FunctionsXml.LoadProjections(Path.Combine(lDefs, "Projections.xml"))
-    Cartography.App.gProjectionPresets = FunctionsXml.LoadProjectionPresets(Path.Combine(lDefs, "ProjectionPresets.xml"))
-    App.gStdDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
-    App.gPreferences = New XsdPreferences.preferences
-    App.SetDefaultValuePreferences()
-  End Sub
-
   ''' <summary>A string of a Visual Basic binary record: its length in two bytes, then its characters.</summary>
   Private Shared Sub WriteVbString(w As BinaryWriter, s As String)
     w.Write(CShort(s.Length))

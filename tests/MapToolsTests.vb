@@ -11,11 +11,7 @@ Public Class MapToolsTests
   ' A 400 x 300 image in UTM zone 32N, 10 m a pixel, its top left corner at (500000, 5000000),
   ' calibrated on its four corners.
   Private Shared Function CalibratedMap(ByRef datum As XsdDatums.datumType) As XsdMap.map
-    Dim lDir As String = Path.GetDirectoryName(New Uri(GetType(MapToolsTests).Assembly.CodeBase).LocalPath)
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    lDir = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Dim lDir As String = DataFolder()
     Cartography.App.gConversionUnits = Load(Of XsdConversionUnits.conversionUnits)(Path.Combine(lDir, "ConversionUnits.xml"))
     Cartography.App.gDatums = Load(Of XsdDatums.datums)(Path.Combine(lDir, "Datums.xml"))
     Cartography.App.gProjections = Load(Of XsdProjections.projections)(Path.Combine(lDir, "Projections.xml"))

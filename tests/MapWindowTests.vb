@@ -17,11 +17,7 @@ Public Class MapWindowTests
   Private Const cNorth As Double = 5000300
 
   Private Shared Sub LoadDefs()
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Dim lDefs As String = DataFolder()
     ' The data the program's start reads from its defs folder.
     Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
     Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))

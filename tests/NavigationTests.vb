@@ -131,11 +131,7 @@ Public Class NavigationTests
 
   <Fact>
   Public Sub SimulatedRunIsRecordedAsTheActiveLogTrack()
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Dim lDefs As String = Path.Combine(lDir, "004_OkMap", "data", "defs")
+    Dim lDefs As String = DataFolder()
     Cartography.App.gConversionUnits = FunctionsXml.LoadConversionUnits(Path.Combine(lDefs, "ConversionUnits.xml"))
     Cartography.App.gDatums = FunctionsXml.LoadDatums(Path.Combine(lDefs, "Datums.xml"))
     App.gPreferences = New XsdPreferences.preferences

@@ -6,15 +6,7 @@ Imports Xunit
 ' through their own handlers.
 Public Class PreferencesTests
 
-  Private Shared ReadOnly mDefs As String = FindDefs()
-
-  Private Shared Function FindDefs() As String
-    Dim lDir As String = AppDomain.CurrentDomain.BaseDirectory
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Return Path.Combine(lDir, "004_OkMap", "data", "defs")
-  End Function
+  Private Shared ReadOnly mDefs As String = DataFolder()
 
   Private Shared Function Invoke(ByVal target As Object, ByVal name As String, ParamArray args As Object()) As Object
     Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, args)

@@ -6,16 +6,8 @@ Imports Xunit
 ' The utilities of part 004 (ribbon Utilities): each run through its form's own handlers.
 Public Class UtilitiesTests
 
-  ''' <summary>The program's data folder (004_OkMap/data/defs), found above the test assembly.</summary>
-  Private Shared ReadOnly cDataDefs As String = DataDefs()
-
-  Private Shared Function DataDefs() As String
-    Dim lDir As String = Path.GetDirectoryName(New Uri(GetType(UtilitiesTests).Assembly.CodeBase).LocalPath)
-    Do Until Directory.Exists(Path.Combine(lDir, "004_OkMap", "data", "defs"))
-      lDir = Path.GetDirectoryName(lDir)
-    Loop
-    Return Path.Combine(lDir, "004_OkMap", "data", "defs")
-  End Function
+  ''' <summary>The program's data folder (004_OkMap/data/defs).</summary>
+  Private Shared ReadOnly cDataDefs As String = DataFolder()
 
   Shared Sub New()
     App.gPreferences = New XsdPreferences.preferences
