@@ -100,35 +100,26 @@ Partial Friend Class frmMdi
 
   ''' <summary>
   ''' Nothing in the first commit says what GPSBabel, XSLT and the OSGeo4W console do beyond their
-  ''' names: GPSBabel converts a file of a GpxLoads.xml format into a GpxSaves.xml format through the
-  ''' gpsBabel.bat that FunctionsGpx writes (GPX, read by the program itself, is GPSBabel's gpx); XSLT applies a stylesheet to an XML file as FunctionsXml
-  ''' does; the console opens the command interpreter with the OSGeo4W prerequisites set.
+  ''' names: GPSBabel converts a file of a GpxLoads.xml format into a GpxSaves.xml format, read and
+  ''' written as the GPX files are (FunctionsGpx.LoadFileGpx and SaveFileGpx run GPSBabel for every
+  ''' format but GPX); XSLT applies a stylesheet to an XML file as FunctionsXml does; the console
+  ''' opens the command interpreter with the OSGeo4W prerequisites set.
   ''' </summary>
   Private Sub mnuUtGpsBabel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtGpsBabel.Click
     Try
-      Dim lLoads = gGpxLoads.gpxLoadCollection.Cast(Of XsdGpxLoads.gpxLoadType).Where(Function(l) (l.command <> "" OrElse l.fileExtension = "gpx") AndAlso l.unzipExtension = "").ToList()
-      Dim lSaves = gGpxSaves.gpxSaveCollection.Cast(Of XsdGpxSaves.gpxSaveType).Where(Function(s) (s.command <> "" OrElse s.fileExtension = "gpx") AndAlso s.zipFile = "").ToList()
+      Dim lLoads = gGpxLoads.gpxLoadCollection.Cast(Of XsdGpxLoads.gpxLoadType).ToList()
+      Dim lSaves = gGpxSaves.gpxSaveCollection.Cast(Of XsdGpxSaves.gpxSaveType).Where(Function(s) s.zipFile = "").ToList()
       Dim lOpen As New OpenFileDialog With {.Filter = String.Join("|", lLoads.Select(Function(l) l.fileFormat & "|*." & l.fileExtension))}
       If lOpen.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
       Dim lSave As New SaveFileDialog With {.Filter = String.Join("|", lSaves.Select(Function(s) s.fileFormat & "|*." & s.fileExtension))}
       If lSave.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
-
-      Dim lDirDataTemp As String = Application.UserAppDataPath & "\temp\"
-      IO.Directory.CreateDirectory(lDirDataTemp)
-      IO.File.WriteAllText(lDirDataTemp & "gpsBabel.bat", gOSGeo4WPrerequisites & """" & gDirOSGeo4W & "\bin\gpsbabel.exe"" -p """" " &
-        "-i " & If(lLoads(lOpen.FilterIndex - 1).command = "", "gpx", lLoads(lOpen.FilterIndex - 1).command) & " -f """ & lOpen.FileName.Replace("%", "%%") & """ " &
-        "-o " & If(lSaves(lSave.FilterIndex - 1).command = "", "gpx", lSaves(lSave.FilterIndex - 1).command) & " -F """ & lSave.FileName.Replace("%", "%%") & """" & vbCrLf, System.Text.Encoding.GetEncoding(850))
-      Using lProcess As New Process
-        lProcess.StartInfo = New ProcessStartInfo(ComSpec(), "/c """ & lDirDataTemp & "gpsBabel.bat""") With {.UseShellExecute = False, .RedirectStandardError = True, .CreateNoWindow = True}
-        lProcess.Start()
-        Dim lError As String = lProcess.StandardError.ReadToEnd()
-        lProcess.WaitForExit()
-        If lProcess.ExitCode <> 0 Then
-          MessageBox.Show(If(lError = "", lProcess.ExitCode.ToString, lError), "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-        Else
-          MessageBox.Show(My.Resources.Messages.TrasfOk, "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        End If
-      End Using
+      Try
+        FunctionsGpx.SaveFileGpx(FunctionsGpx.LoadFileGpx(lOpen.FileName).gpx, lSave.FileName, lSaves(lSave.FilterIndex - 1))
+      Catch ex As Exception
+        MessageBox.Show(ex.Message, "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Exit Sub
+      End Try
+      MessageBox.Show(My.Resources.Messages.TrasfOk, "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Information)
     Catch ex As Exception
       FatalError(New WinForm.ErrorMessage(ex))
       End
