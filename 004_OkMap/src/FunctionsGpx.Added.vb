@@ -42,17 +42,24 @@ Partial Friend Module FunctionsGpx
         If Not lGpxSave.routes Then lNuke &= ",routes"
         If Not lGpxSave.tracks Then lNuke &= ",tracks"
 
+        Dim lError As String = RunGpsBabel("-i gpx -f """ & lDirDataTemp & "Export.gpx"" " & If(lNuke <> "", "-x nuketypes" & lNuke & " ", "") &
+                                           "-o " & lGpxSave.command & " -F """ & lFilename.Replace("%", "%%") & """ ")
+        If Not IsNothing(lError) Then Throw New Exception(My.Resources.Messages.UnableSaveFile.Replace("{0}", lFilename) & vbCrLf & lError)
+    End Sub
+
+    ''' <summary>
+    ''' Runs GPSBabel with lArgs through a batch file in the temp folder (the OSGeo4W prerequisites
+    ''' first, its output to gpsBabel.log), run by the command interpreter as LoadFileGpx runs its
+    ''' own. Nothing when it ends well, else what it wrote on its error stream (or its exit code).
+    ''' </summary>
+    Friend Function RunGpsBabel(ByVal lArgs As String) As String
+        Dim lDirDataTemp As String = Application.UserAppDataPath & "\temp\"
+        If Not Directory.Exists(lDirDataTemp) Then Directory.CreateDirectory(lDirDataTemp)
         Dim lFileBat As String = lDirDataTemp & "gpsBabel.bat"
         Using fs As FileStream = New FileStream(lFileBat, FileMode.Create, FileAccess.Write, FileShare.None)
             Using outputFile As New StreamWriter(fs, Encoding.GetEncoding(850)) 'Codepage: OEM Multilingual Latin 1
                 outputFile.Write(gOSGeo4WPrerequisites)
-                outputFile.Write("""" & gDirOSGeo4W & "\bin\gpsbabel.exe""")
-                outputFile.Write(" -p """" ")
-                outputFile.Write("-i gpx ")
-                outputFile.Write("-f """ & lDirDataTemp & "Export.gpx"" ")
-                If lNuke <> "" Then outputFile.Write("-x nuketypes" & lNuke & " ")
-                outputFile.Write("-o " & lGpxSave.command & " ")
-                outputFile.Write("-F """ & lFilename.Replace("%", "%%") & """ ")
+                outputFile.Write("""" & gDirOSGeo4W & "\bin\gpsbabel.exe"" -p """" " & lArgs)
                 outputFile.Write(" > """ & DirSlash(lDirDataTemp) & "gpsBabel.log""" & vbCrLf)
             End Using
         End Using
@@ -67,9 +74,10 @@ Partial Friend Module FunctionsGpx
             myProcess.Start()
             Dim lErrorS As String = myProcess.StandardError.ReadToEnd()
             myProcess.WaitForExit()
-            If myProcess.ExitCode <> 0 Then Throw New Exception(My.Resources.Messages.UnableSaveFile.Replace("{0}", lFilename) & vbCrLf & lErrorS)
+            If myProcess.ExitCode <> 0 Then Return If(lErrorS = "", myProcess.ExitCode.ToString, lErrorS)
         End Using
-    End Sub
+        Return Nothing
+    End Function
 
     ''' <summary>
     ''' Splits the loaded file of index lIndexFile: every route and every track moves to a new

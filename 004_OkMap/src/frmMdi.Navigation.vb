@@ -768,38 +768,14 @@ Partial Friend Class frmMdi
         Return lGps
     End Function
 
-    ''' <summary>
-    ''' Runs GPSBabel with lArgs through a batch in the temp folder, as frmGpsSend does; a failure
-    ''' is shown and gives False.
-    ''' </summary>
+    ''' <summary>Runs GPSBabel with lArgs (FunctionsGpx.RunGpsBabel); a failure is shown and gives False.</summary>
     Private Function RunGpsBabel(ByVal lArgs As String) As Boolean
         Cursor = Cursors.WaitCursor
-        Dim lTmpDir As String = Application.UserAppDataPath & "\temp\"
-        If Not New IO.DirectoryInfo(lTmpDir).Exists Then IO.Directory.CreateDirectory(lTmpDir)
-        Using lStream As New IO.FileStream(lTmpDir & "gpsBabel.bat", IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
-            Using lWriter As New IO.StreamWriter(lStream, System.Text.Encoding.GetEncoding(850))
-                lWriter.Write(gOSGeo4WPrerequisites)
-                lWriter.Write("""" & gDirOSGeo4W & "\bin\gpsbabel.exe"" -p """" " & lArgs)
-                lWriter.Write(" > """ & DirSlash(lTmpDir) & "gpsBabel.log""" & vbNewLine)
-            End Using
-        End Using
-        Using lProcess As New Process
-            lProcess.StartInfo.FileName = ComSpec()
-            lProcess.StartInfo.Arguments = "/c """ & lTmpDir & "gpsBabel.bat"""
-            lProcess.StartInfo.UseShellExecute = False
-            lProcess.StartInfo.RedirectStandardError = True
-            lProcess.StartInfo.RedirectStandardOutput = True
-            lProcess.StartInfo.CreateNoWindow = True
-            lProcess.Start()
-            Dim lError As String = lProcess.StandardError.ReadToEnd()
-            lProcess.WaitForExit()
-            If lProcess.ExitCode <> 0 Then
-                Cursor = Cursors.Default
-                MessageBox.Show(If(lError = "", lProcess.ExitCode.ToString, lError), "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                Return False
-            End If
-        End Using
-        Return True
+        Dim lError As String = FunctionsGpx.RunGpsBabel(lArgs)
+        If IsNothing(lError) Then Return True
+        Cursor = Cursors.Default
+        MessageBox.Show(lError, "GpsBabel info", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Return False
     End Function
 
 #End Region
