@@ -170,4 +170,47 @@ Public Class MapWindowTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub CoordinateMenuSetsAndResetsTheRoutingPoints()
+    Dim lForm As frmMap = OpenMap()
+    Dim lMouse As FieldInfo = GetType(frmMap).GetField("mCurrentMouse", BindingFlags.Instance Or BindingFlags.NonPublic)
+    Try
+      Global.My.MyProject.Forms.frmMdi.mCooRouting = Nothing
+      lMouse.SetValue(lForm, New Point(20, 10))
+      lForm.cmnCooRoutingToHere.PerformClick()
+      lMouse.SetValue(lForm, New Point(40, 30))
+      lForm.cmnCooRoutingFromHere.PerformClick()
+      ' From here goes first: 400 m east and 300 m south of the point set with To here.
+      Dim lPoints As List(Of GeoCoordRad) = Global.My.MyProject.Forms.frmMdi.mCooRouting
+      Assert.Equal(2, lPoints.Count)
+      Dim lFirst As CartMeters = lPoints(0).ProjectionForward(App.gStdDatum, lForm.mMap.projectionPreset.projection)
+      Assert.Equal(cEast + 400, lFirst.X, 3)
+      Assert.Equal(cNorth - 300, lFirst.Y, 3)
+      Assert.True(lPoints(1).Latitude > lPoints(0).Latitude)
+      lForm.cmnCooRoutingReset.PerformClick()
+      Assert.Null(Global.My.MyProject.Forms.frmMdi.mCooRouting)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub TrackBearingKeyMissingFromTheDescription()
+    ' The bearing line takes Double.MinValue as "no course": a point without one uses its azimuth.
+    Assert.Equal(Double.MinValue, App.ExtractDecimalAfterKey("ele=12", "course="))
+    Assert.Equal(-12.5, App.ExtractDecimalAfterKey("heading(T)=-12.5;", "heading(T)="))
+  End Sub
+
+  <Fact>
+  Public Sub MapImageTypesAreThoseThe3DViewerReads()
+    Dim lForm As frmMap = OpenMap()
+    Try
+      Assert.Contains(Path.GetExtension(lForm.mMap.filename).ToLowerInvariant, App.c3DMapsExt)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
 End Class

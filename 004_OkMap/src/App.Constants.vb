@@ -58,7 +58,8 @@ Partial Module App
   Friend ReadOnly cPhotoExts As String() = {".jpg", ".jpeg", ".tif", ".tiff", ".png"}
 
   ''' <summary>Map files the 3D viewer can take as a texture.</summary>
-  Friend ReadOnly c3DMapsExt As String() = {cExtOkm}
+  ' The image types the 3D viewer reads (WPF's decoders), compared with the map image's extension.
+  Friend ReadOnly c3DMapsExt As String() = {".bmp", ".gif", ".jpg", ".jpeg", ".png", ".tif", ".tiff"}
 
   ''' <summary>The type of a loaded map that comes from a maps server (the others are local files).</summary>
   Friend Const cTypeWebMap As String = "webmap"

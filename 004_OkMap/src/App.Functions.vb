@@ -268,12 +268,12 @@ Partial Module App
 
   ''' <summary>
   ''' The number that follows key in text, read with the US culture: "course=12.5;" with key
-  ''' "course=" gives 12.5. A missing key or number gives 0.
+  ''' "course=" gives 12.5. A missing key or number gives Double.MinValue, which the callers take as missing.
   ''' </summary>
   Friend Function ExtractDecimalAfterKey(ByVal text As String, ByVal key As String) As Double
-    If text = "" OrElse key = "" Then Return 0
+    If text = "" OrElse key = "" Then Return Double.MinValue
     Dim lStart As Integer = text.IndexOf(key, StringComparison.Ordinal)
-    If lStart < 0 Then Return 0
+    If lStart < 0 Then Return Double.MinValue
     lStart += key.Length
     Dim lEnd As Integer = lStart
     While lEnd < text.Length AndAlso (Char.IsDigit(text(lEnd)) OrElse text(lEnd) = "."c OrElse (lEnd = lStart AndAlso (text(lEnd) = "-"c OrElse text(lEnd) = "+"c)))
@@ -281,7 +281,7 @@ Partial Module App
     End While
     Dim lValue As Double
     If Double.TryParse(text.Substring(lStart, lEnd - lStart), NumberStyles.Float, gAppUSCultureInfo, lValue) Then Return lValue
-    Return 0
+    Return Double.MinValue
   End Function
 
   ''' <summary>Replaces every occurrence of oldValue in text, compared as comparison says.</summary>

@@ -495,8 +495,10 @@ Partial Public Class frmMap
                 If lMapSets.LoadMapSettings(lFileInfo.FullName) And gPreferences.general.mapSettingsOnLoad Then
                     SetZoom(lMapSets.ZoomFactor)
                     picImage.ScrollPosition = MapScrollBounds(lMapSets.ScrollPosition, mRastMapSizePix)
+                    BeginInvoke(New MethodInvoker(Sub() DrawLayers(picImage, True, True, True, True, True, True, True)))
                 Else
-                    mnuZoomFit()
+                    ' The docked window has its size once it is shown: the fit waits until then.
+                    BeginInvoke(New MethodInvoker(AddressOf mnuZoomFit))
                 End If
                 '
                 'mappa vettoriale:
@@ -513,8 +515,9 @@ Partial Public Class frmMap
                     ' and mVectMapScrollPix rather than the picture box.
                     SetScale(lMapSets.ZoomFactor)
                     mVectMapScrollPix = MapScrollBounds(lMapSets.ScrollPosition, mVectMapSizePix)
+                    BeginInvoke(New MethodInvoker(Sub() DrawLayers(picImage, True, True, True, True, True, True, True)))
                 Else
-                    mnuZoomFit()
+                    BeginInvoke(New MethodInvoker(AddressOf mnuZoomFit))
                 End If
             End If
             '

@@ -88,6 +88,7 @@ Partial Public Class frmMap
             cmnCooShowCompass.Checked = False
             cmnCooAlmanac.Enabled = False
             cmnCooGeotagPhotos.Enabled = False
+            cmnCooRouting.Enabled = False
             cmnCooExternalServices.Enabled = False
             cmnSelection.Enabled = False
             cmnAllSelect.Enabled = False
@@ -1196,6 +1197,9 @@ Partial Public Class frmMap
                     cmnCooShowCompass.Checked = Not IsNothing(App.gGeoCoordCompass)
                     cmnCooAlmanac.Enabled = True
                     cmnCooGeotagPhotos.Enabled = True
+                    cmnCooRouting.Enabled = True
+                    cmnCooRoutingCalculate.Enabled = Not IsNothing(frmMdi.mCooRouting) AndAlso (frmMdi.mCooRouting.Count > 1)
+                    cmnCooRoutingReset.Enabled = Not IsNothing(frmMdi.mCooRouting) AndAlso (frmMdi.mCooRouting.Count > 0)
                     cmnCooExternalServices.Enabled = True
                 End If
             End If

@@ -71,6 +71,11 @@ Partial Class frmMap
         Me.cmnCooShowCompass = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmnCooAlmanac = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmnCooGeotagPhotos = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnCooRouting = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnCooRoutingFromHere = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnCooRoutingToHere = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnCooRoutingCalculate = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnCooRoutingReset = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmnCooExternalServices = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmnCooExtGoogleEarth = New System.Windows.Forms.ToolStripMenuItem()
         Me.cmnCooExtGoogleMaps = New System.Windows.Forms.ToolStripMenuItem()
@@ -780,7 +785,7 @@ Partial Class frmMap
         '
         'cmnMouseCoordinates
         '
-        Me.cmnMouseCoordinates.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmnCooCopy, Me.cmnCooView, Me.cmnCooClear, Me.cmnCoordinatesSep1, Me.cmnCooSet, Me.cmnCooSaveWaypoint, Me.cmnCooSaveToponym, Me.cmnCooGenWaypoint, Me.cmnCoordinatesSep2, Me.cmnCooMapsFind, Me.cmnCooGpxsFind, Me.cmnCoordinatesSep3, Me.cmnCooDownloadDem, Me.cmnCooShowCompass, Me.cmnCooAlmanac, Me.cmnCooGeotagPhotos, Me.cmnCooExternalServices})
+        Me.cmnMouseCoordinates.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmnCooCopy, Me.cmnCooView, Me.cmnCooClear, Me.cmnCoordinatesSep1, Me.cmnCooSet, Me.cmnCooSaveWaypoint, Me.cmnCooSaveToponym, Me.cmnCooGenWaypoint, Me.cmnCoordinatesSep2, Me.cmnCooMapsFind, Me.cmnCooGpxsFind, Me.cmnCoordinatesSep3, Me.cmnCooDownloadDem, Me.cmnCooShowCompass, Me.cmnCooAlmanac, Me.cmnCooGeotagPhotos, Me.cmnCooRouting, Me.cmnCooExternalServices})
         Me.cmnMouseCoordinates.Image = CType(My.Resources.imgMap.ContextMouseCoord, System.Drawing.Image)
         resources.ApplyResources(Me.cmnMouseCoordinates, "cmnMouseCoordinates")
         Me.cmnMouseCoordinates.Name = "cmnMouseCoordinates"
@@ -877,6 +882,32 @@ Partial Class frmMap
         Me.cmnCooGeotagPhotos.Image = CType(My.Resources.imgMap.ContextGeotagPho, System.Drawing.Image)
         resources.ApplyResources(Me.cmnCooGeotagPhotos, "cmnCooGeotagPhotos")
         Me.cmnCooGeotagPhotos.Name = "cmnCooGeotagPhotos"
+        '
+        'cmnCooRouting
+        '
+        Me.cmnCooRouting.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmnCooRoutingFromHere, Me.cmnCooRoutingToHere, Me.cmnCooRoutingCalculate, Me.cmnCooRoutingReset})
+        resources.ApplyResources(Me.cmnCooRouting, "cmnCooRouting")
+        Me.cmnCooRouting.Name = "cmnCooRouting"
+        '
+        'cmnCooRoutingFromHere
+        '
+        resources.ApplyResources(Me.cmnCooRoutingFromHere, "cmnCooRoutingFromHere")
+        Me.cmnCooRoutingFromHere.Name = "cmnCooRoutingFromHere"
+        '
+        'cmnCooRoutingToHere
+        '
+        resources.ApplyResources(Me.cmnCooRoutingToHere, "cmnCooRoutingToHere")
+        Me.cmnCooRoutingToHere.Name = "cmnCooRoutingToHere"
+        '
+        'cmnCooRoutingCalculate
+        '
+        resources.ApplyResources(Me.cmnCooRoutingCalculate, "cmnCooRoutingCalculate")
+        Me.cmnCooRoutingCalculate.Name = "cmnCooRoutingCalculate"
+        '
+        'cmnCooRoutingReset
+        '
+        resources.ApplyResources(Me.cmnCooRoutingReset, "cmnCooRoutingReset")
+        Me.cmnCooRoutingReset.Name = "cmnCooRoutingReset"
         '
         'cmnCooExternalServices
         '
@@ -3758,6 +3789,11 @@ Partial Class frmMap
     Private WithEvents lblComment As System.Windows.Forms.Label
     Private WithEvents Label1 As System.Windows.Forms.Label
     Private WithEvents cmnCooGeotagPhotos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmnCooRouting As ToolStripMenuItem
+    Friend WithEvents cmnCooRoutingFromHere As ToolStripMenuItem
+    Friend WithEvents cmnCooRoutingToHere As ToolStripMenuItem
+    Friend WithEvents cmnCooRoutingCalculate As ToolStripMenuItem
+    Friend WithEvents cmnCooRoutingReset As ToolStripMenuItem
     Private WithEvents cmnObjOpenFileOrLink As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnCooExternalServices As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents cmnCooExtGoogleEarth As System.Windows.Forms.ToolStripMenuItem

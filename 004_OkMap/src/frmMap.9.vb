@@ -270,7 +270,7 @@ Partial Public Class frmMap
 
             Dim lProcess As New System.Diagnostics.Process
 
-            lProcess.StartInfo.FileName = """" & Application.StartupPath & "\..\OkMap3D\bin\OkMap3D.exe"""
+            lProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "..", "OkMap3D", "bin", "OkMap3D.exe")
             ' Each argument is quoted so paths containing spaces arrive as single arguments: first
             ' the export folder, then the user data folder.
             lProcess.StartInfo.Arguments = """" & App.DirNoSlash(lTempPath3D) & """ """ & App.DirNoSlash(Application.UserAppDataPath) & """"

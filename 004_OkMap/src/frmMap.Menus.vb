@@ -593,6 +593,50 @@ Partial Public Class frmMap
         CoordinateClipboard.ClearHistoryCoordinates()
     End Sub
 
+    ''' <summary>
+    ''' The place under the mouse as the first (from here) or the last (to here) routing point,
+    ''' kept in the standard datum on the main window as the routing tool keeps its points.
+    ''' </summary>
+    Private Sub cmnCooRoutingHere_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooRoutingFromHere.Click, cmnCooRoutingToHere.Click
+        Try
+            Dim lGeo As GeoCoordRad = MousePointMap()
+            If IsNothing(lGeo) Then Exit Sub
+            If IsNothing(frmMdi.mCooRouting) Then frmMdi.mCooRouting = New List(Of GeoCoordRad)
+            frmMdi.mCooRouting.Insert(If(sender Is cmnCooRoutingFromHere, 0, frmMdi.mCooRouting.Count), ConvDatum(lGeo, mMapDatum, gStdDatum))
+            frmMdi.SetMenuMdi(True)
+            frmMdi.DrawMapForms(False, False, False, False, False, True, False, Nothing)
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>The route through the routing points, with the default profile of the ribbon's routing.</summary>
+    Private Sub cmnCooRoutingCalculate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooRoutingCalculate.Click
+        frmMdi.mnuRouting_Click(Nothing, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Clears the routing points, as the ribbon's routing reset does.</summary>
+    Private Sub cmnCooRoutingReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooRoutingReset.Click
+        mnuToolRoutingReset()
+        frmMdi.DrawMapForms(False, False, False, False, False, True, False, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Background, border and text are drawn in that order so the text stays on top.
+    ''' </summary>
+    Private Sub ToolTip1_Draw(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawToolTipEventArgs) Handles ToolTip1.Draw
+        Try
+            e.DrawBackground()
+            e.DrawBorder()
+            e.DrawText(TextFormatFlags.Default)
+        Catch ex As Exception
+            Dim pMess As New ErrorMessage(ex)
+            App.FatalError(pMess)
+            End
+        End Try
+    End Sub
+
 #End Region
 
 End Class

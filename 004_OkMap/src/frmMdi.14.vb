@@ -24,7 +24,7 @@ Partial Friend Class frmMdi
     ''' One handler serves all nine profile buttons; the sender picks the service profile and the
     ''' activity, which in turn picks the speed model.
     ''' </summary>
-    Private Sub mnuRouting_Click(sender As Object, e As EventArgs) Handles mnuRoutingDrivingCar.Click, mnuRoutingDrivingHgv.Click, mnuRoutingCyclingRegular.Click, mnuRoutingCyclingRoad.Click, mnuRoutingCyclingMountain.Click, mnuRoutingCyclingElectric.Click, mnuRoutingFootWalking.Click, mnuRoutingFootHiking.Click, mnuRoutingWheelchair.Click
+    Friend Sub mnuRouting_Click(sender As Object, e As EventArgs) Handles mnuRoutingDrivingCar.Click, mnuRoutingDrivingHgv.Click, mnuRoutingCyclingRegular.Click, mnuRoutingCyclingRoad.Click, mnuRoutingCyclingMountain.Click, mnuRoutingCyclingElectric.Click, mnuRoutingFootWalking.Click, mnuRoutingFootHiking.Click, mnuRoutingWheelchair.Click
 
         Try
 

@@ -161,7 +161,7 @@ Partial Class frmMap
 
                     ' Only a colour with length 3 is applied. Any other value leaves the label
                     ' with its designer colour.
-                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso Len(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) = 3 Then
+                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
                     End If
                     ' Opacity is written as stored, without scaling. Unspecified opacity leaves
@@ -252,7 +252,7 @@ Partial Class frmMap
                         frmAttribRoute.chkLabelVis.CheckState = CheckState.Indeterminate
                     End If
                     ' Only a line colour with length 3 is applied, as with the waypoint colours.
-                    If Not IsNothing(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color) AndAlso Len(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color) = 3 Then
+                    If Not IsNothing(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(lrteType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribRoute.lblShapeColor.BackColor = RgbToColor(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color)
                     End If
                     ' The width is written as text so that it selects the matching list entry. An
@@ -381,7 +381,7 @@ Partial Class frmMap
                         frmAttribWaypoint.lblFont.ForeColor = RgbToColor(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).color)
                     End If
 
-                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso Len(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) = 3 Then
+                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
                     End If
                     If CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
@@ -504,7 +504,7 @@ Partial Class frmMap
                     Else
                         frmAttribTrack.chkBearingVis.CheckState = CheckState.Indeterminate
                     End If
-                    If Not IsNothing(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color) AndAlso Len(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color) = 3 Then
+                    If Not IsNothing(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribTrack.lblShapeColor.BackColor = RgbToColor(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color)
                     End If
                     If CType(ltrkType.extensions.line, XsdGpxStyle.lineType).pwidthSpecified Then
@@ -529,7 +529,7 @@ Partial Class frmMap
 
 
                     ' The proximity circle and band colours each need length 3 to be applied.
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso Len(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) = 3 Then
+                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribTrack.lblProxCircleColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
                     End If
                     If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
@@ -544,7 +544,7 @@ Partial Class frmMap
                     Else
                         frmAttribTrack.numProxCircleWidthMeters.Text = ""
                     End If
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color) AndAlso Len(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color) = 3 Then
+                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribTrack.lblBandColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color)
                     End If
                     If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).popacitySpecified Then
@@ -559,7 +559,7 @@ Partial Class frmMap
                         frmAttribTrack.numBandWidthMeters.Text = ""
                     End If
 
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color) AndAlso Len(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color) = 3 Then
+                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribTrack.lblBearingColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color)
                     End If
                     ' An unspecified bearing width selects the blank list entry.
