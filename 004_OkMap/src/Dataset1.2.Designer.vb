@@ -331,6 +331,7 @@ Partial Public Class Dataset1
         MyBase.Tables.Add(Me.tableRoutesWaypoints)
         Me.tableDatums = New DatumsDataTable()
         MyBase.Tables.Add(Me.tableDatums)
+        MyBase.Tables.Add("DatumsOzi").Columns.Add("Name", GetType(String))
         Me.tableProjectionPresets = New ProjectionPresetsDataTable()
         MyBase.Tables.Add(Me.tableProjectionPresets)
         Me.tableTracks = New TracksDataTable()

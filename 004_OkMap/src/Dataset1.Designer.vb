@@ -250,6 +250,13 @@ Partial Public Class Dataset1
         End Get
     End Property
     
+    ''' <summary>Names of the datums in the OZI format, one column Name (frmSelectDatumOzi's list).</summary>
+    Public ReadOnly Property DatumsOzi() As Global.System.Data.DataTable
+        Get
+            Return MyBase.Tables("DatumsOzi")
+        End Get
+    End Property
+    
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
      Global.System.ComponentModel.Browsable(false),  _

@@ -80,14 +80,14 @@ Partial Class frmMdiUtGeocoding
         '
         'cntCoordinate
         '
-        Me.cntCoordinate.DatumAlt = CType(resources.GetObject("cntCoordinate.DatumAlt"), Cartography.XsdDatums.datumType)
+        Me.cntCoordinate.DatumMet = CType(resources.GetObject("cntCoordinate.DatumAlt"), Cartography.XsdDatums.datumType)
         Me.cntCoordinate.DatumRif = CType(resources.GetObject("cntCoordinate.DatumRif"), Cartography.XsdDatums.datumType)
-        Me.cntCoordinate.DecimalAlt = 1
+        Me.cntCoordinate.DecimalMet = 1
         Me.cntCoordinate.DecimalDeg = 6
         Me.cntCoordinate.DecimalMin = 3
         Me.cntCoordinate.DecimalRad = 15
         Me.cntCoordinate.DecimalSec = 1
-        Me.cntCoordinate.LatitudeAlt = -1.7976931348623157E+308
+        Me.cntCoordinate.MetY = -1.7976931348623157E+308
         Me.cntCoordinate.LatitudeDeg = -1.7976931348623157E+308
         Me.cntCoordinate.LatitudeDMMDeg = -2147483648
         Me.cntCoordinate.LatitudeDMMMin = -1.7976931348623157E+308
@@ -98,7 +98,7 @@ Partial Class frmMdiUtGeocoding
         Me.cntCoordinate.LatitudeRad = -1.7976931348623157E+308
         Me.cntCoordinate.LatitudeUTM = -1.7976931348623157E+308
         resources.ApplyResources(Me.cntCoordinate, "cntCoordinate")
-        Me.cntCoordinate.LongitudeAlt = -1.7976931348623157E+308
+        Me.cntCoordinate.MetX = -1.7976931348623157E+308
         Me.cntCoordinate.LongitudeDeg = -1.7976931348623157E+308
         Me.cntCoordinate.LongitudeDMMDeg = -2147483648
         Me.cntCoordinate.LongitudeDMMMin = -1.7976931348623157E+308
@@ -110,7 +110,7 @@ Partial Class frmMdiUtGeocoding
         Me.cntCoordinate.LongitudeUTM = -1.7976931348623157E+308
         Me.cntCoordinate.Name = "cntCoordinate"
         Me.cntCoordinate.OnlyRead = False
-        Me.cntCoordinate.ProjectionAlt = Nothing
+        Me.cntCoordinate.ProjectionMet = Nothing
         Me.cntCoordinate.Q15DegGeoRef = ""
         Me.cntCoordinate.Q1DegGeoRef = ""
         Me.cntCoordinate.SQ100000USNG = ""

@@ -15,7 +15,7 @@ Friend Class frmMdiUtGeocoding
     ''' control.
     ''' </summary>
     Friend mDatumAlt As XsdDatums.datumType
-    Friend mProjectionAlt As XsdMap.projType
+    Friend mProjectionAlt As XsdMap.projectionType
 
 #Region " Windows Form Designer generated code "
 
@@ -40,15 +40,15 @@ Friend Class frmMdiUtGeocoding
 
             ' datum
             cntCoordinate.DatumRif = gStdDatum
-            cntCoordinate.DatumAlt = mDatumAlt
+            cntCoordinate.DatumMet = mDatumAlt
             'projection
-            cntCoordinate.ProjectionAlt = mProjectionAlt
+            cntCoordinate.ProjectionMet = mProjectionAlt
 
             'set number of decimal digits
             cntCoordinate.DecimalDeg = gPreferences.general.viewDecimalDeg
             cntCoordinate.DecimalMin = gPreferences.general.viewDecimalMin
             cntCoordinate.DecimalSec = gPreferences.general.viewDecimalSec
-            cntCoordinate.DecimalAlt = gPreferences.general.viewDecimalAlt
+            cntCoordinate.DecimalMet = gPreferences.general.viewDecimalMet
             cntCoordinate.DecimalRad = gPreferences.general.viewDecimalRad
 
             'Initialize fields
@@ -143,7 +143,7 @@ Friend Class frmMdiUtGeocoding
 
             Dim objGeocodingOutput As GeocodingOutput
             ' A non-empty ErrorText marks failure. The returned coordinates are not used then.
-            objGeocodingOutput = FunctionsGeo.Geocoding(gPreferences.routing.serviceKey, txtSearch.Text, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
+            objGeocodingOutput = FunctionsGeo.Geocoding(txtSearch.Text, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
 
             If Not String.IsNullOrEmpty(objGeocodingOutput.ErrorText) Then
                 ' The cursor is restored before the message box so the wait cursor is not shown
@@ -162,7 +162,7 @@ Friend Class frmMdiUtGeocoding
             Dim objInverseGeocodingOutput As InverseGeocodingOutput
             ' The found point is geocoded again in reverse, so the label shows the service's
             ' description of that point rather than the typed text.
-            objInverseGeocodingOutput = FunctionsGeo.InverseGeocoding(gPreferences.routing.serviceKey, cntCoordinate.LongitudeDeg, cntCoordinate.LatitudeDeg, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
+            objInverseGeocodingOutput = FunctionsGeo.InverseGeocoding(cntCoordinate.LongitudeDeg, cntCoordinate.LatitudeDeg, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
 
             If Not String.IsNullOrEmpty(objInverseGeocodingOutput.ErrorText) Then
                 Me.Cursor = Cursors.Default
@@ -207,7 +207,7 @@ Friend Class frmMdiUtGeocoding
             End If
 
             Dim objInverseGeocodingOutput As InverseGeocodingOutput
-            objInverseGeocodingOutput = FunctionsGeo.InverseGeocoding(gPreferences.routing.serviceKey, cntCoordinate.LongitudeDeg, cntCoordinate.LatitudeDeg, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
+            objInverseGeocodingOutput = FunctionsGeo.InverseGeocoding(cntCoordinate.LongitudeDeg, cntCoordinate.LatitudeDeg, gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password)
 
             If Not String.IsNullOrEmpty(objInverseGeocodingOutput.ErrorText) Then
                 Me.Cursor = Cursors.Default
@@ -243,8 +243,8 @@ Friend Class frmMdiUtGeocoding
             ' The reference datum passed here is gGpxDatum, not the control's DatumRif. The
             ' coordinates passed alongside are not converted to it first.
             objSelCoord.mDatumRif = gGpxDatum
-            objSelCoord.mDatumAlt = mDatumAlt
-            objSelCoord.mProjectionAlt = mProjectionAlt
+            objSelCoord.mDatumMet = mDatumAlt
+            objSelCoord.mProjectionMet = mProjectionAlt
             objSelCoord.mLongitudeRad = cntCoordinate.LongitudeRad
             objSelCoord.mLatitudeRad = cntCoordinate.LatitudeRad
             objSelCoord.ShowDialog()

@@ -9,6 +9,7 @@ Imports Cartography.Coordinates
 Imports Cartography.Datums
 Imports System.IO
 Imports WinForm
+Imports Functions = Cartography.Functions
 
 #End Region
 
@@ -100,17 +101,17 @@ Friend Class frmMdiUtGoogleMaps
         Dim strLat As String
         Dim strLon As String
         Dim strDir As String
-        Dim client As HttpClient.HttpClient
+        Dim client As HttpClient
 
         Try
 
             Try
 
-                client = New HttpClient.HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
+                client = New HttpClient(App.gPreferences.proxy.host, App.gPreferences.proxy.port, _
                                                    App.gPreferences.proxy.userName, App.gPreferences.proxy.password, 30000)
 
                 ' Teste que l'ordinateur soit connecté à internet
-                lang = client.GetPageHtml("http://maps.google.com")
+                lang = client.GetPageText("http://maps.google.com")
 
             Catch ex As Exception
 

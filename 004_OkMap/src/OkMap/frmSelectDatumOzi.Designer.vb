@@ -28,7 +28,7 @@ Partial Class frmSelectDatumOzi
     Friend WithEvents txtFilter As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents DatumsBindingSource As BindingSource
-    Friend WithEvents Dataset1 As OkMap.Dataset1
+    Friend WithEvents Dataset1 As Dataset1
     Friend WithEvents cmdEnd As Button
     'NOTA: la procedura che segue è richiesta da Progettazione Windows Form
     'Può essere modificata in Progettazione Windows Form.  
@@ -39,7 +39,7 @@ Partial Class frmSelectDatumOzi
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSelectDatumOzi))
         Me.cboDatumOzi = New System.Windows.Forms.ComboBox()
         Me.DatumsBindingSource = New System.Windows.Forms.BindingSource(Me.components)
-        Me.Dataset1 = New OkMap.Dataset1()
+        Me.Dataset1 = New Dataset1()
         Me.grpBottom = New System.Windows.Forms.GroupBox()
         Me.cmdEnd = New System.Windows.Forms.Button()
         Me.cmdPrevious = New System.Windows.Forms.Button()
