@@ -70,6 +70,22 @@ Public Class ImgFreeimageTests
   End Sub
 
   <Fact>
+  Public Sub GeotaggedJpegReadsItsPositionBack()
+    ' The position goes into the JPEG's Exif block: written anew the first time, then replaced.
+    Dim lJpg As String = TempFile(".jpg")
+    Using lImg As New ImgFreeimage.ImgFreeimage(8, 8, 24)
+      Assert.True(lImg.Save(lJpg))
+    End Using
+    FunctionsFreeimage.SetJpegGpsPosition(lJpg, 9.19, 45.4642)
+    FunctionsFreeimage.SetJpegGpsPosition(lJpg, -70.6, -33.5)
+    Using lImg As New ImgFreeimage.ImgFreeimage(lJpg)
+      Dim lMeta As FunctionsFreeimage.SpecificMetadata = lImg.GetSpecificMetadata()
+      Assert.Equal({"W", "S"}, {lMeta.lonRef, lMeta.latRef})
+      Assert.Equal({70.6D, 33.5D}, {lMeta.lon, lMeta.lat})
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub ExtensionsAreThoseTheLibraryReports()
     Dim lLoad() As String = FunctionsFreeimage.GetLoadExtensions()
     For Each lExt As String In {"png", "tif", "jpg", "bmp", "gif"}

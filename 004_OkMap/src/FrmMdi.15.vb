@@ -111,6 +111,29 @@ Partial Friend Class frmMdi
 
         End Try
     End Sub
+    Private Sub mnuUtGeotagPhotos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtGeotagPhotos.Click
+        Try
+            ' The point is chosen as for the list of GPX files by position.
+            Dim frmC As New frmSelectCoord With {.mDatumRif = App.gGpxDatum, .mDatumMet = App.gDefDatum, .mProjectionMet = App.gDefProjection,
+                                                 .mLongitudeRad = Double.MinValue, .mLatitudeRad = Double.MinValue}
+            frmC.ShowDialog()
+            If frmC.mLongitudeRad <> Double.MinValue And frmC.mLatitudeRad <> Double.MinValue Then
+                GeotagPhotos(New FunctionsCoord.GeoCoordRad(frmC.mLongitudeRad, frmC.mLatitudeRad, 0))
+            End If
+        Catch ex As Exception
+            App.FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+    ''' <summary>Writes a point (in gGpxDatum, WGS84) as the GPS position of the JPEG files the user chooses.</summary>
+    Friend Sub GeotagPhotos(ByVal lGeo As FunctionsCoord.GeoCoordRad)
+        Using lDialog As New OpenFileDialog With {.Filter = "JPEG (*.jpg, *.jpeg)|*.jpg;*.jpeg", .Multiselect = True}
+            If lDialog.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            For Each lFile As String In lDialog.FileNames
+                ImgFreeimage.FunctionsFreeimage.SetJpegGpsPosition(lFile, Functions.RadToDeg(lGeo.Longitude), Functions.RadToDeg(lGeo.Latitude))
+            Next
+        End Using
+    End Sub
 #End Region
 #Region " Menu Iscellanee "
     Private Sub mnuListDatum_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuListDatum.Click

@@ -588,6 +588,18 @@ Partial Public Class frmMap
         End Try
     End Sub
 
+    ''' <summary>Writes the place under the mouse as the GPS position of the JPEG files the user chooses.</summary>
+    Private Sub cmnCooGeotagPhotos_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooGeotagPhotos.Click
+        Try
+            Dim lGeo As GeoCoordRad = MousePointMap()
+            If IsNothing(lGeo) Then Exit Sub
+            frmMdi.GeotagPhotos(ConvDatum(lGeo, mMapDatum, gGpxDatum))
+        Catch ex As Exception
+            App.FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
     ''' <summary>Empties the copied coordinates list, as the coordinate box clears it.</summary>
     Private Sub cmnCooClear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooClear.Click
         CoordinateClipboard.ClearHistoryCoordinates()

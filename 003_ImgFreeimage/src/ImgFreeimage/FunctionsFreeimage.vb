@@ -109,6 +109,53 @@ Public Module FunctionsFreeimage
         Return result
     End Function
 
+    ''' <summary> Writes a WGS84 position (decimal degrees, west and south negative) as the GPS tags of a JPEG file, in
+    ''' the file's own Exif block: FreeImage keeps no tag set with SetSingleTagMetadata when it saves a JPEG. The
+    ''' other Exif tags and the picture stay as they are; GPS tags already there are replaced. </summary>
+    Public Sub SetJpegGpsPosition(ByVal filename As String, ByVal lon As Double, ByVal lat As Double)
+        Dim lJpg As Byte() = IO.File.ReadAllBytes(filename)
+        ' A file without an Exif block gets one after its start marker, holding an empty first directory.
+        Dim lTiff As Byte() = {&H49, &H49, 42, 0, 8, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+        Dim lStart As Integer = 2, lEnd As Integer = 2, lPos As Integer = 2
+        Do While lJpg(lPos) = &HFF AndAlso lJpg(lPos + 1) <> &HDA
+            Dim lLen As Integer = lJpg(lPos + 2) * 256 + lJpg(lPos + 3)
+            If lJpg(lPos + 1) = &HE1 AndAlso Text.Encoding.ASCII.GetString(lJpg, lPos + 4, 4) = "Exif" Then
+                lTiff = lJpg.Skip(lPos + 10).Take(lLen - 8).ToArray
+                lStart = lPos : lEnd = lPos + 2 + lLen
+                Exit Do
+            End If
+            lPos += 2 + lLen
+        Loop
+        ' Numbers in the block's byte order: "MM" big endian, "II" little endian.
+        Dim lBig As Boolean = lTiff(0) = &H4D
+        Dim lGet As Func(Of Integer, Integer, Long) = Function(p, n) Enumerable.Range(0, n).Sum(Function(i) CLng(lTiff(p + i)) << (8 * If(lBig, n - 1 - i, i)))
+        Dim lPut As Func(Of Long, Integer, Byte()) = Function(v, n) Enumerable.Range(0, n).Select(Function(i) CByte((v >> (8 * If(lBig, n - 1 - i, i))) And &HFF)).ToArray
+        Dim lEntry As Func(Of Integer, Integer, Integer, Byte(), Byte()) = Function(tag, type, count, value) lPut(tag, 2).Concat(lPut(type, 2)).Concat(lPut(count, 4)).Concat(value).ToArray
+        ' The first directory is written again at the end, with the GPS entry (tag 34853) in its tag order, then the
+        ' GPS directory and its values; the old directory stays unused.
+        Dim lIfd As Integer = CInt(lGet(4, 4)), lCount As Integer = CInt(lGet(lIfd, 2))
+        Dim lKeep As List(Of Integer) = Enumerable.Range(0, lCount).Where(Function(i) lGet(lIfd + 2 + 12 * i, 2) <> &H8825).ToList
+        Dim lBefore As Integer = lKeep.Where(Function(i) lGet(lIfd + 2 + 12 * i, 2) < &H8825).Count
+        Dim lOut As New List(Of Byte)(lTiff)
+        If lOut.Count Mod 2 = 1 Then lOut.Add(0)
+        Dim lNew As Integer = lOut.Count, lGps As Integer = lNew + 2 + 12 * (lKeep.Count + 1) + 4, lVal As Integer = lGps + 2 + 12 * 5 + 4
+        lOut.RemoveRange(4, 4) : lOut.InsertRange(4, lPut(lNew, 4))
+        lOut.AddRange(lPut(lKeep.Count + 1, 2))
+        For k As Integer = 0 To lKeep.Count
+            If k = lBefore Then lOut.AddRange(lEntry(&H8825, 4, 1, lPut(lGps, 4)))
+            If k < lKeep.Count Then lOut.AddRange(lTiff.Skip(lIfd + 2 + 12 * lKeep(k)).Take(12))
+        Next
+        lOut.AddRange(lTiff.Skip(lIfd + 2 + 12 * lCount).Take(4))
+        ' GPS directory: version 2.2, latitude and longitude as hemisphere and degrees (x/10^7, 0/1 minutes, 0/1 seconds).
+        lOut.AddRange(lPut(5, 2).Concat(lEntry(0, 1, 4, {2, 2, 0, 0})).Concat(lEntry(1, 2, 2, {AscW(If(lat < 0, "S", "N")), 0, 0, 0})).Concat(lEntry(2, 5, 3, lPut(lVal, 4))))
+        lOut.AddRange(lEntry(3, 2, 2, {AscW(If(lon < 0, "W", "E")), 0, 0, 0}).Concat(lEntry(4, 5, 3, lPut(lVal + 24, 4))).Concat(lPut(0, 4)))
+        For Each lDeg As Double In {lat, lon}
+            lOut.AddRange(lPut(CLng(Math.Round(Math.Abs(lDeg) * 10000000.0)), 4).Concat(lPut(10000000, 4)).Concat(lPut(0, 4)).Concat(lPut(1, 4)).Concat(lPut(0, 4)).Concat(lPut(1, 4)))
+        Next
+        Dim lSegment As Byte() = New Byte() {&HFF, &HE1, CByte((lOut.Count + 8) >> 8), CByte((lOut.Count + 8) And &HFF)}.Concat(Text.Encoding.ASCII.GetBytes("Exif" & vbNullChar & vbNullChar)).Concat(lOut).ToArray
+        IO.File.WriteAllBytes(filename, lJpg.Take(lStart).Concat(lSegment).Concat(lJpg.Skip(lEnd)).ToArray)
+    End Sub
+
     ''' <summary> A Subset of Metadata model </summary>
     Structure SpecificMetadata
         Dim size As Drawing.Size
