@@ -71,6 +71,16 @@ Public Class CartographyTests
   End Sub
 
   <Fact>
+  Public Sub ThreePointCalibration_OppositePointsSwapAColumn()
+    ' Top-left then bottom-right about the image centre: the second pivot is zero, so a column swap
+    Dim x(,) As Double = {{-500, -400, 1}, {500, 400, 1}, {200, -300, 1}}
+    Dim coeff() As Double = Functions.LinearEqSystem(x, {-2190, 2210, -490})
+    Assert.Equal(2, coeff(0), 0.000001)
+    Assert.Equal(3, coeff(1), 0.000001)
+    Assert.Equal(10, coeff(2), 0.000001)
+  End Sub
+
+  <Fact>
   Public Sub OziMapCalibrationIsRead()
     Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".map")
     IO.File.WriteAllLines(file, {

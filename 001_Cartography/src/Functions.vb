@@ -100,6 +100,7 @@ Public Module Functions
                                 Mat(k, i) = m
                             Next
                             lDeterminant = -lDeterminant
+                            lContinue = True
                         End If
                     Loop Until lContinue
                 End If
