@@ -52,6 +52,21 @@ Public Class ImgFreeimageTests
   End Sub
 
   <Fact>
+  Public Sub SixteenBitsAChannelImageSaves()
+    ' A 2x2 PNG of 16 bits a channel (48 bpp) is saved as JPEG at 24 bits.
+    Dim lPng As String = TempFile(".png")
+    Dim lJpg As String = TempFile(".jpg")
+    File.WriteAllBytes(lPng, Convert.FromBase64String("iVBORw0KGgoAAAANSUhEUgAAAAIAAAACEAIAAACtREYwAAAAE0lEQVR42mMQMgmrmLUHQjIgcwB0VgmpCgp0MAAAAABJRU5ErkJggg=="))
+    Using lImg As New ImgFreeimage.ImgFreeimage(lPng)
+      Assert.Equal(48UI, lImg.GetBpp())
+      Assert.True(lImg.Save(lJpg))
+    End Using
+    Using lImg As New ImgFreeimage.ImgFreeimage(lJpg)
+      Assert.Equal(24UI, lImg.GetBpp())
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub GeoTiffTagIsWrittenAndReadBack()
     Dim lTif As String = TempFile(".tif")
     Dim lScale() As Double = {1.5, 2.5, 0}

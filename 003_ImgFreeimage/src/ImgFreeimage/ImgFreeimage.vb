@@ -128,6 +128,15 @@ Public Class ImgFreeimage
 
         Dim lFif As FREE_IMAGE_FORMAT = FreeImage.GetFIFFromFilename(filename)
 
+        ' 16 bits a channel (48 or 64 bpp) goes to 24 or 32 bits, the depths the loops below handle
+        If FreeImage.GetBPP(mImage) > 32 Then
+            Dim lImage As FIBITMAP = If(FreeImage.GetBPP(mImage) = 64, FreeImage.ConvertTo32Bits(mImage), FreeImage.ConvertTo24Bits(mImage))
+            If lImage.IsNull Then Throw New Exception(My.Resources.Messages.ErrorConvertingImage)
+            FreeImage.CloneMetadata(lImage, mImage)
+            UnloadImage(mImage)
+            mImage = lImage
+        End If
+
         Dim lBitsPerPixel As UInteger = FreeImage.GetBPP(mImage)
         Dim lBitsPerPixelOrig As UInteger = lBitsPerPixel
 
