@@ -1,8 +1,9 @@
 ' Stand-in for Microsoft.Web.WebView2.Core (the browser engine behind the WebView2 control), which
 ' needs Windows and the Edge runtime and does not run under Mono. Only the members that OkMap calls.
-' No page is loaded and no script runs: navigations end at once, no web request is made (so
+' No page is loaded and no script runs (the control posts only the web map pages' "rendercomplete"
+' message): navigations end at once, no web request is made (so
 ' WebResourceRequested/WebResourceResponseReceived never fire), and a capture is the control's
-' blank page in its background colour.
+' blank page in its background colour, at the control's size.
 Imports System.IO
 
 Namespace Microsoft.Web.WebView2.Core
@@ -88,7 +89,7 @@ Namespace Microsoft.Web.WebView2.Core
     Inherits EventArgs
   End Class
 
-  ''' <summary>A message posted by the page's script; no script runs here, so none is sent.</summary>
+  ''' <summary>A message posted by the page's script (here only the control's "rendercomplete").</summary>
   Public Class CoreWebView2WebMessageReceivedEventArgs
     Inherits EventArgs
 
