@@ -381,12 +381,20 @@ Partial Public Class frmMap
 
     ''' <summary>
     ''' Closes the window from within its opening (a map that could not be read, a wizard that
-    ''' was cancelled): nothing is left to save, and the closing runs once the opening is over.
+    ''' was cancelled): nothing is left to save, and the closing runs once the opening is over
+    ''' and no dialog is up (Mono leaves a Close undone while the window is disabled or another
+    ''' window is modal, as when the next map of a project asks a question).
     ''' </summary>
     Private Sub CloseFormDuringLoad()
         mFlModMap = False
         If gFrmMap Is Me Then gFrmMap = Nothing
-        BeginInvoke(New MethodInvoker(AddressOf Close))
+        AddHandler Application.Idle, AddressOf CloseFormWhenIdle
+    End Sub
+
+    Private Sub CloseFormWhenIdle(ByVal sender As Object, ByVal e As EventArgs)
+        If Not Enabled OrElse (Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm.Modal) Then Exit Sub
+        RemoveHandler Application.Idle, AddressOf CloseFormWhenIdle
+        Close()
     End Sub
 
 #End Region
