@@ -118,7 +118,8 @@ Partial Public Class frmMap
 
     ''' <summary>
     ''' The map window that gets the focus, or whose tab is brought up (Mono raises no Enter for a
-    ''' docked window), is the one the ribbon commands go to.
+    ''' docked window), is the one the ribbon commands go to; its map is drawn again, as Mono
+    ''' keeps no picture of a hidden tab.
     ''' </summary>
     Private Sub frmMap_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Enter, Me.VisibleChanged
         Try
@@ -126,6 +127,7 @@ Partial Public Class frmMap
             gFrmMap = Me
             frmMdi.SetMenuMdi(True)
             frmMdi.RefreshFileManager()
+            If Not IsNothing(mMap) Then DrawLayers(picImage, True, True, True, True, True, True, True)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
