@@ -140,7 +140,7 @@ Public Class ImgFreeimage
         Dim lBitsPerPixel As UInteger = FreeImage.GetBPP(mImage)
         Dim lBitsPerPixelOrig As UInteger = lBitsPerPixel
 
-        'controlla sel il formato supporta questo livello di bitsperpixel - se non sale al livello successivo. probabile errore loop
+        'controlla sel il formato supporta questo livello di bitsperpixel - se non sale al livello successivo.
         Do Until FreeImage.FIFSupportsExportBPP(lFif, lBitsPerPixel)
             Select Case lBitsPerPixel
                 Case 1
@@ -156,7 +156,7 @@ Public Class ImgFreeimage
             End Select
             If lBitsPerPixel = 32 Then Exit Do
         Loop
-        'controlla sel il formato supporta questo livello di bitsperpixel - se scende al livello inferiore. probabile errore loop
+        'controlla sel il formato supporta questo livello di bitsperpixel - se scende al livello inferiore.
         Do Until FreeImage.FIFSupportsExportBPP(lFif, lBitsPerPixel)
             Select Case lBitsPerPixel
                 Case 32
