@@ -128,10 +128,19 @@ Public Class ImgFreeimage
 
         Dim lFif As FREE_IMAGE_FORMAT = FreeImage.GetFIFFromFilename(filename)
 
+        ' 16 bits a channel (48 or 64 bpp) goes to 24 or 32 bits, the depths the loops below handle
+        If FreeImage.GetBPP(mImage) > 32 Then
+            Dim lImage As FIBITMAP = If(FreeImage.GetBPP(mImage) = 64, FreeImage.ConvertTo32Bits(mImage), FreeImage.ConvertTo24Bits(mImage))
+            If lImage.IsNull Then Throw New Exception(My.Resources.Messages.ErrorConvertingImage)
+            FreeImage.CloneMetadata(lImage, mImage)
+            UnloadImage(mImage)
+            mImage = lImage
+        End If
+
         Dim lBitsPerPixel As UInteger = FreeImage.GetBPP(mImage)
         Dim lBitsPerPixelOrig As UInteger = lBitsPerPixel
 
-        'controlla sel il formato supporta questo livello di bitsperpixel - se non sale al livello successivo. probabile errore loop
+        'controlla sel il formato supporta questo livello di bitsperpixel - se non sale al livello successivo.
         Do Until FreeImage.FIFSupportsExportBPP(lFif, lBitsPerPixel)
             Select Case lBitsPerPixel
                 Case 1
@@ -147,7 +156,7 @@ Public Class ImgFreeimage
             End Select
             If lBitsPerPixel = 32 Then Exit Do
         Loop
-        'controlla sel il formato supporta questo livello di bitsperpixel - se scende al livello inferiore. probabile errore loop
+        'controlla sel il formato supporta questo livello di bitsperpixel - se scende al livello inferiore.
         Do Until FreeImage.FIFSupportsExportBPP(lFif, lBitsPerPixel)
             Select Case lBitsPerPixel
                 Case 32
