@@ -138,6 +138,8 @@ Partial Public Class frmMap
     ''' </summary>
     Private Sub frmMap_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Try
+            ' Mono's Application.Exit (a restart) closes again a window the main window has disposed.
+            If IsDisposed Then Exit Sub
             If mFlModMap Then
                 Cursor = Cursors.Default
                 If MessageBox.Show(My.Resources.Messages.DataModifiedContinue, Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.Yes Then
@@ -175,9 +177,15 @@ Partial Public Class frmMap
                 If lObj IsNot Nothing Then lObj.Dispose()
             Next
             If gFrmMap Is Me Then gFrmMap = Nothing
-            If Not frmMdi.IsDisposed Then
-                frmMdi.SetMenuMdi(True)
-                frmMdi.RefreshFileManager()
+            ' The open main window: after it is gone (a restart) the default instance would be a new one.
+            Dim lMdi As frmMdi = Application.OpenForms.OfType(Of frmMdi)().FirstOrDefault()
+            If lMdi IsNot Nothing Then
+                lMdi.SetMenuMdi(True)
+                lMdi.RefreshFileManager()
+                ' No map left: the Map status tab shows none.
+                If Not lMdi.DockPanel1.Contents.OfType(Of frmMap)().Any() Then
+                    For Each lItem As ToolStripItem In lMdi.StatusStripMap.Items : lItem.Text = "" : Next
+                End If
             End If
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))

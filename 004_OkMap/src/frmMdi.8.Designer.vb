@@ -496,6 +496,7 @@ Partial Class frmMdi
         Me.StatusStripGeneral.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.StatusStripGeneral.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.stsLblNumWaypoints, Me.stsLblNumRoutes, Me.stsLblNumTracks, Me.stsLblNumToponyms, Me.stsLblNumPhotos, Me.stsLblReceiveOkMapStatus, Me.stsLblSendOkMapStatus, Me.stsLblReceiveWebStatus, Me.stsLblSendWebStatus})
         Me.StatusStripGeneral.Name = "StatusStripGeneral"
+        Me.StatusStripGeneral.ShowItemToolTips = True
         '
         'stsLblNumWaypoints
         '
@@ -593,6 +594,7 @@ Partial Class frmMdi
         Me.StatusStripCursor.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.StatusStripCursor.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.stsLblDimens, Me.stsLblMouseX, Me.stsLblMouseY, Me.stsLblCoordinates, Me.stsLblCoordinates2, Me.stsLblCoordinates3, Me.stsLblElevation})
         Me.StatusStripCursor.Name = "StatusStripCursor"
+        Me.StatusStripCursor.ShowItemToolTips = True
         '
         'stsLblDimens
         '
@@ -672,6 +674,7 @@ Partial Class frmMdi
         Me.StatusStripMap.ImageScalingSize = New System.Drawing.Size(24, 24)
         Me.StatusStripMap.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.stsLblDimens1, Me.stsLblDatum, Me.stsLblProj, Me.stsLblScale, Me.stsLblZoom, Me.stsLblDistance, Me.stsLblArea, Me.stsLblAutoInfo, Me.stsLblObjectsLocked})
         Me.StatusStripMap.Name = "StatusStripMap"
+        Me.StatusStripMap.ShowItemToolTips = True
         '
         'stsLblDimens1
         '

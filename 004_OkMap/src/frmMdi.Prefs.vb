@@ -110,7 +110,13 @@ Partial Friend Class frmMdi
     End Sub
 
     Private Sub mnuUtWindowsLockDocking_CheckBoxCheckChanged(sender As Object, e As EventArgs) Handles mnuUtWindowsLockDocking.CheckBoxCheckChanged
-        DockPanel1.AllowEndUserDocking = Not mnuUtWindowsLockDocking.Checked
+        Try
+            DockPanel1.AllowEndUserDocking = Not mnuUtWindowsLockDocking.Checked
+        Catch ex As InvalidOperationException
+            ' Under Mono the dock panel only allows docking locked: it stays locked.
+            mnuUtWindowsLockDocking.Checked = True
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
     End Sub
 
     Private Sub mnuUtStatusBarShow_CheckBoxCheckChanged(sender As Object, e As EventArgs) Handles mnuUtStatusBarShow.CheckBoxCheckChanged

@@ -47,6 +47,7 @@ Partial Class frmMdiUtPreferences
         Me.cmdWebserverDebugFileRx.Name = "cmdWebserverDebugFileRx"
         resources.ApplyResources(Me.txtWebserverPassword, "txtWebserverPassword")
         Me.txtWebserverPassword.Name = "txtWebserverPassword"
+        Me.txtWebserverPassword.UseSystemPasswordChar = True
         resources.ApplyResources(Me.Label61, "Label61")
         Me.Label61.Name = "Label61"
         resources.ApplyResources(Me.txtWebserverUser, "txtWebserverUser")

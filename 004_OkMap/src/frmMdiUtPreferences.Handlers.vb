@@ -214,6 +214,8 @@ Partial Friend Class frmMdiUtPreferences
     Private Sub PlaySound(ByVal txt As TextBox)
         Try
             Dim player As New Media.SoundPlayer(txt.Text)
+            ' Loaded here, inside the Try: Mono's Play loads it on a worker thread, where a fault ends the program.
+            player.Load()
             player.Play()
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
