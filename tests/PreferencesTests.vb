@@ -121,4 +121,41 @@ Public Class PreferencesTests
     File.Delete(lFile)
   End Sub
 
+  ' Reset with a map open: the restart disposes the main window with the map, then closes the map
+  ' again; that makes no new main window and lets the restart go on.
+  <Fact>
+  Public Sub ResetWithAMapOpenLetsTheRestartGoOn()
+    Start()
+    Dim lForms = Global.My.MyProject.Forms
+    Dim lDefault As frmMdi = lForms.m_frmMdi
+    Dim lGone As New frmMdi
+    lGone.Dispose()
+    lForms.m_frmMdi = lGone
+    Try
+      Dim lMap As New frmMap With {.mFlModMap = True}
+      lMap.Dispose()
+      Dim lArgs As New System.ComponentModel.CancelEventArgs
+      Invoke(lMap, "frmMap_Closing", lMap, lArgs)
+      Assert.False(lArgs.Cancel)
+      Assert.Same(lGone, lForms.m_frmMdi)
+    Finally
+      lForms.m_frmMdi = lDefault
+    End Try
+  End Sub
+
+  ' Unticking Lock window docking under Mono, where the dock panel only allows it locked: it stays
+  ' locked, says so, and the program goes on.
+  <Fact>
+  Public Sub UnlockingDockingStaysLockedUnderMono()
+    Start()
+    Using lFrmMdi As New frmMdi
+      Invoke(lFrmMdi.mnuUtWindowsLockDocking, "PerformUserClick")
+      Using AnswerYes()
+        Invoke(lFrmMdi.mnuUtWindowsLockDocking, "PerformUserClick")
+      End Using
+      Assert.True(lFrmMdi.mnuUtWindowsLockDocking.Checked)
+      Assert.False(lFrmMdi.DockPanel1.AllowEndUserDocking)
+    End Using
+  End Sub
+
 End Class
