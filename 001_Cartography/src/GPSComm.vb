@@ -47,6 +47,7 @@ Public Class GPSComm
     Private mDatum As XsdDatums.datumType
     Private mLastTimeTicks As Long
     Private mFileNmea As String
+    Private mLastDate As Date = Date.MinValue 'Date of the last RMC or ZDA, for the GGA and GLL of the same fix
     Private mPseudoRandomCode() As Integer
     Private mAzimuth() As Integer
     Private mElevation() As Integer
@@ -556,6 +557,7 @@ Public Class GPSComm
                 Month = CInt(words(9).Substring(2, 2))
                 ' For example, "240507" becomes 24 May 2007.
                 Year = CInt("20" & words(9).Substring(4, 2))
+                mLastDate = New Date(Year, Month, Day)
             End If
             ' New Date throws for out-of-range parts such as second 60, and ParseSentence then
             ' drops the rest of the sentence.
@@ -657,9 +659,9 @@ Public Class GPSComm
             End If
             Dim ActualDateTime As Date
             Dim CurrentDateTime As Date
-            ActualDateTime = DateAndTime.Now.ToUniversalTime()
-            ' GGA has no date, so the sentence time is combined with today's UTC date of this
-            ' computer.
+            ' GGA has no date, so the sentence time is combined with the date of the last RMC or
+            ' ZDA, else with today's UTC date of this computer.
+            ActualDateTime = If(mLastDate = Date.MinValue, DateAndTime.Now.ToUniversalTime(), mLastDate)
             CurrentDateTime = New Date(ActualDateTime.Year, ActualDateTime.Month, ActualDateTime.Day, Hour, Minutes, Seconds, Milliseconds)
             RaiseEvent DateTimeChanged(CurrentDateTime)
         End If
@@ -693,8 +695,8 @@ Public Class GPSComm
         Return True
     End Function
     ''' <summary>
-    ''' GLL fields are: 1/2 latitude, 3/4 longitude, 5 time, 6 status. The date comes from this
-    ''' computer's UTC date.
+    ''' GLL fields are: 1/2 latitude, 3/4 longitude, 5 time, 6 status. The date comes from the last
+    ''' RMC or ZDA, else from this computer's UTC date.
     ''' </summary>
     Private Function ParseGLL(sentence As String) As Boolean
         'Compare each of the fields of the received sentence
@@ -718,7 +720,7 @@ Public Class GPSComm
             End If
             Dim ActualDateTime As Date
             Dim CurrentDateTime As Date
-            ActualDateTime = DateAndTime.Now.ToUniversalTime()
+            ActualDateTime = If(mLastDate = Date.MinValue, DateAndTime.Now.ToUniversalTime(), mLastDate)
             CurrentDateTime = New Date(ActualDateTime.Year, ActualDateTime.Month, ActualDateTime.Day, Hour, Minutes, Seconds, Milliseconds)
             RaiseEvent DateTimeChanged(CurrentDateTime)
         End If
@@ -978,6 +980,7 @@ Public Class GPSComm
                 Year = CInt(words(4))
                 Month = CInt(words(3))
                 Day = CInt(words(2))
+                mLastDate = New Date(Year, Month, Day)
             End If
             CurrentDateTime = New Date(Year, Month, Day, Hour, Minutes, Seconds, Milliseconds)
             RaiseEvent DateTimeChanged(CurrentDateTime)

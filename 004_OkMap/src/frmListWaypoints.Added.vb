@@ -449,6 +449,29 @@ Partial Friend Class frmListWaypoints
 
 #Region "Talkers"
 
+    ''' <summary>Sends the current row's waypoint to another instance over TCP (talker host and port), as the map's menu does.</summary>
+    Private Sub cmnObjSendPositionOkMap_Click(sender As Object, e As EventArgs) Handles cmnObjSendPositionOkMap.Click
+        Try
+            mTalker.Send(frmMap.GetWaypointRecord(GetWptFromDataRow(CurrentWaypointRow())).ToLine & vbCrLf, FunctionsServer.GetEncodingTalker(), gPreferences.talker.host, gPreferences.talker.port)
+        Catch ex As Exception
+            FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    ''' <summary>Posts the current row's waypoint to the position web server for each recipient of the preferences.</summary>
+    Private Sub cmnObjSendPositionWeb_Click(sender As Object, e As EventArgs) Handles cmnObjSendPositionWeb.Click
+        Try
+            Dim lData As String = FunctionsServer.GetWebRemoteData(gPreferences.talker.id, frmMap.GetWaypointRecord(GetWptFromDataRow(CurrentWaypointRow())).ToLine)
+            For Each lId As String In gPreferences.webserver.idRecipientTxCollection
+                mTalkerApi.PostData(gPreferences.webserver.host.TrimEnd("/"c) & "/api/OkMap/PostRecipient/" & lId, lData, gPreferences.webserver.user, gPreferences.webserver.password)
+            Next
+        Catch ex As Exception
+            FatalError(New WinForm.ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
     ''' <summary>
     ''' The talkers report from their own thread; only a failure is shown to the user.
     ''' </summary>

@@ -312,13 +312,17 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    ''' <summary>
-    ''' The clicked waypoint as a "W" record of the position sharing (FunctionsServer), in the NMEA
-    ''' datum and with this program's talker id.
-    ''' </summary>
+    ''' <summary>The clicked waypoint as a "W" record of the position sharing.</summary>
     Private Function GetWaypointRecord() As FunctionsServer.RemoteDataType
         Dim a As Annotation = mAnnotationsCurrent(mIndAnnCur)
-        Dim lWpt As XsdGpx.wptType = gGpxs.gpxFileCollection(a.indexF).gpxs.wptCollection(a.index1)
+        Return GetWaypointRecord(gGpxs.gpxFileCollection(a.indexF).gpxs.wptCollection(a.index1))
+    End Function
+
+    ''' <summary>
+    ''' A waypoint (GPS data datum) as a "W" record of the position sharing (FunctionsServer), in
+    ''' the NMEA datum and with this program's talker id; the waypoint list sends it too.
+    ''' </summary>
+    Friend Shared Function GetWaypointRecord(ByVal lWpt As XsdGpx.wptType) As FunctionsServer.RemoteDataType
         Dim lRecord As New FunctionsServer.RemoteDataType With {
             .RecordType = "W",
             .Id = gPreferences.talker.id,

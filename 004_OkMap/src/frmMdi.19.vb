@@ -304,9 +304,8 @@ Partial Friend Class frmMdi
     ''' </summary>
     Private Sub gFrmNavSimulator_SimStart(sender As Object, e As EventArgs)
         Try
+            Dim lNavigation As App.NavigationType = gNavigation
             ResetNavigation(GPSComm.ActiveType.ActiveSim)
-
-            mNewTrackSegment = True     ' Display track from beginning
 
             ' Longitude comes first in the GeoCoordRad arguments and latitude second.
             Dim coord As GeoCoordRad = New GeoCoordRad(gFrmNavSimulator.cntCoordinate.LongitudeRad, gFrmNavSimulator.cntCoordinate.LatitudeRad, 0)
@@ -325,14 +324,14 @@ Partial Friend Class frmMdi
                 ' The default cursor is restored before the message box is shown.
                 Cursor = Cursors.Default
                 MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' The feed is stopped and navigation reset to None before leaving. These are the
-                ' same first two steps that SimStop performs.
-                mGPSComm.StopReceive()
-                ResetNavigation(GPSComm.ActiveType.NoActive)
+                ' A refused start leaves the running source, and its live data, as they were.
+                gNavigation = lNavigation
                 ' Exit Sub still runs the outer Finally, so SetMenuMdi(True) is called whether or
                 ' not the start succeeded.
                 Exit Sub
             End Try
+
+            mNewTrackSegment = True     ' Display track from beginning
 
             ' The simulator controls are switched only after a successful start. While the feed
             ' runs, the start position cannot be edited and Start cannot be pressed again. SimStop

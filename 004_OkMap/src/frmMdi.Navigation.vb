@@ -20,8 +20,10 @@ Partial Friend Class frmMdi
     Private mTrkLogLastCoord As GeoCoordRad
     Private mTrkLogLastAlt As Double = Double.MinValue
     Private mTrkLogCount As Integer = 0
-    ' The last position NavigationPositionChanged took.
+    Private mTrkLogLastPoint As XsdGpx.wptType
+    ' The last position NavigationPositionChanged took, and the time of its fix.
     Private mPositionHandled As GeoCoordRad
+    Private mPositionHandledTime As Date
 
     ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
     Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
@@ -61,7 +63,9 @@ Partial Friend Class frmMdi
                         lFile = lDlg.FileName
                     End Using
                 End If
+                Dim lNavigation As App.NavigationType = gNavigation
                 Try
+                    ResetNavigation(lActive)
                     Select Case lActive
                         Case GPSComm.ActiveType.ActiveGPS
                             mGPSComm.StartReceiveGPS(System.Device.Location.GeoPositionAccuracy.High, 0)
@@ -76,12 +80,12 @@ Partial Friend Class frmMdi
                             mGPSComm.StartReceiveNMEASimulationFile(lFile, gNmeDatum, gPreferences.navigation.timeSimFileNmea, gPreferences.nmea.debugFile)
                     End Select
                 Catch ex As Exception
+                    gNavigation = lNavigation
                     lMenu.Checked = False
                     Cursor = Cursors.Default
                     MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End Try
-                ResetNavigation(lActive)
                 mNewTrackSegment = True
             Else
                 mGPSComm.StopReceive()
@@ -352,7 +356,17 @@ Partial Friend Class frmMdi
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             ' Positions that came faster than the window took them are handled once, at the last.
             If gNavigation.coordinate Is mPositionHandled Then Exit Sub
+            ' The GGA and RMC of one fix carry the same time: the second is no new position, it
+            ' only gives its date to the point recorded from the first (GGA has none).
+            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
+                If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime = mPositionHandledTime Then
+                    mTrkLogLastPoint.time = gNavigation.dateTime
+                    mTrkLogLastTime = gNavigation.dateTime
+                End If
+                Exit Sub
+            End If
             mPositionHandled = gNavigation.coordinate
+            mPositionHandledTime = gNavigation.dateTime
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
             CheckProximityWaypoints()
             CheckAnchorAlarm()
@@ -429,6 +443,7 @@ Partial Friend Class frmMdi
         If gNavigation.altSea <> Double.MinValue Then lPoint.ele = gNavigation.altSea
         mTrkActiveLog.trksegCollection(mTrkActiveLog.trksegCollection.Count - 1).trkptCollection.Add(lPoint)
         mTrkLogLastTime = lNow
+        mTrkLogLastPoint = lPoint
         mTrkLogLastCoord = gNavigation.coordinate
         mTrkLogLastAlt = gNavigation.altSea
         mTrkLogCount = 0
@@ -475,6 +490,8 @@ Partial Friend Class frmMdi
         Next
         If lEntered Then
             If IsNothing(mSoundWptProx) OrElse mSoundWptProx.SoundLocation <> gPreferences.sounds.wptProximityApproach Then mSoundWptProx = New Media.SoundPlayer(gPreferences.sounds.wptProximityApproach)
+            mSoundWptProx.Stop()
+            mSoundWptProx.Load()
             mSoundWptProx.Play()
         End If
     End Sub
@@ -490,6 +507,8 @@ Partial Friend Class frmMdi
             If Functions.OrthodromicDistance(gNavigation.coordinate, .navAnchor, gNmeDatum) <= gPreferences.navigation.anchorDistance * gShortDistanceScale Then Exit Sub
         End With
         If IsNothing(mSoundAnchorAlarm) OrElse mSoundAnchorAlarm.SoundLocation <> gPreferences.sounds.anchorAlarm Then mSoundAnchorAlarm = New Media.SoundPlayer(gPreferences.sounds.anchorAlarm)
+        mSoundAnchorAlarm.Stop()
+        mSoundAnchorAlarm.Load()
         mSoundAnchorAlarm.Play()
     End Sub
 

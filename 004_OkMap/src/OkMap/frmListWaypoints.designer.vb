@@ -78,6 +78,8 @@ Partial Class frmListWaypoints
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.OpenLinkToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ShowPropertiesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnObjSendPositionOkMap = New System.Windows.Forms.ToolStripMenuItem()
+        Me.cmnObjSendPositionWeb = New System.Windows.Forms.ToolStripMenuItem()
         Me.wptImageDataGridViewImageColumn = New System.Windows.Forms.DataGridViewImageColumn()
         Me.wptWidthDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.wptHeightDataGridViewTextBoxColumn = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -107,7 +109,7 @@ Partial Class frmListWaypoints
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.UnselectAllToolStripMenuItem, Me.SelectHighlightedToolStripMenuItem, Me.UnselectHighlightedToolStripMenuItem, Me.ToolStripSeparator0, Me.CopyCoordinatesToolStripMenuItem, Me.FindOnMapsToolStripMenuItem, Me.DistancesToolStripMenuItem, Me.ToolStripSeparator3, Me.OpenLinkToolStripMenuItem, Me.ShowPropertiesToolStripMenuItem, Me.ToolStripSeparator1, Me.SetDemAltitudeToolStripMenuItem, Me.SetDemAltitudeForSelectedToolStripMenuItem, Me.ToolStripSeparator2, Me.DefaultGridLayoutToolStripMenuItem, Me.GridPrintToolStripMenuItem, Me.GridExportToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.UnselectAllToolStripMenuItem, Me.SelectHighlightedToolStripMenuItem, Me.UnselectHighlightedToolStripMenuItem, Me.ToolStripSeparator0, Me.CopyCoordinatesToolStripMenuItem, Me.FindOnMapsToolStripMenuItem, Me.DistancesToolStripMenuItem, Me.ToolStripSeparator3, Me.OpenLinkToolStripMenuItem, Me.ShowPropertiesToolStripMenuItem, Me.cmnObjSendPositionOkMap, Me.cmnObjSendPositionWeb, Me.ToolStripSeparator1, Me.SetDemAltitudeToolStripMenuItem, Me.SetDemAltitudeForSelectedToolStripMenuItem, Me.ToolStripSeparator2, Me.DefaultGridLayoutToolStripMenuItem, Me.GridPrintToolStripMenuItem, Me.GridExportToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         resources.ApplyResources(Me.ContextMenuStrip1, "ContextMenuStrip1")
         '
@@ -546,6 +548,18 @@ Partial Class frmListWaypoints
         Me.ShowPropertiesToolStripMenuItem.Image = My.Resources.imgMap.ContextProperties
         Me.ShowPropertiesToolStripMenuItem.Name = "ShowPropertiesToolStripMenuItem"
         resources.ApplyResources(Me.ShowPropertiesToolStripMenuItem, "ShowPropertiesToolStripMenuItem")
+        '
+        'cmnObjSendPositionOkMap
+        '
+        Me.cmnObjSendPositionOkMap.Image = My.Resources.imgMap.ContextSendToServer
+        Me.cmnObjSendPositionOkMap.Name = "cmnObjSendPositionOkMap"
+        resources.ApplyResources(Me.cmnObjSendPositionOkMap, "cmnObjSendPositionOkMap")
+        '
+        'cmnObjSendPositionWeb
+        '
+        Me.cmnObjSendPositionWeb.Image = My.Resources.imgMap.ContextSendToWeb
+        Me.cmnObjSendPositionWeb.Name = "cmnObjSendPositionWeb"
+        resources.ApplyResources(Me.cmnObjSendPositionWeb, "cmnObjSendPositionWeb")
         '
         'wptImageDataGridViewImageColumn
         '
