@@ -179,4 +179,34 @@ Public Class NavigationTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub ReplayedNmeaFileIsRecordedOnePointAFix()
+    TestData.LoadDefs()
+    App.gGpxDatum = App.gStdDatum
+    App.gNmeDatum = App.gStdDatum
+    App.gGpss = FunctionsXml.LoadGpss(Path.Combine(DataFolder(), "Gpss.xml"))
+    App.gGpxs = New AppPub.gpxFiles
+    ' Three fixes as a receiver sends them: GGA (no date) first, then RMC.
+    Dim lFile As String = Path.GetTempFileName()
+    IO.File.WriteAllLines(lFile, Enumerable.Range(19, 3).SelectMany(Function(s) {
+      "$GPGGA,1235" & s & ".00,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,*00",
+      "$GPRMC,1235" & s & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00"}))
+    Using lMdi As New frmMdi
+      Dim lHandle As IntPtr = lMdi.Handle
+      Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+      GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", lFlags).Invoke(lMdi, Nothing)
+      lMdi.mnuNavRecordGpsTrack.Checked = True
+      ' What the NMEA file item does with the chosen file.
+      GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
+      lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 10)
+      Assert.True(WaitFor(Function()
+                            Windows.Forms.Application.DoEvents()
+                            Return App.gNavigation.active = GPSComm.ActiveType.NoActive
+                          End Function, 5000), "the replay did not end")
+    End Using
+    IO.File.Delete(lFile)
+    Dim lTimes As Date() = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0).trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).Select(Function(p) p.time).ToArray
+    Assert.Equal({#5/24/2007 12:35:19#, #5/24/2007 12:35:20#, #5/24/2007 12:35:21#}, lTimes)
+  End Sub
+
 End Class

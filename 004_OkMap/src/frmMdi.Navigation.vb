@@ -216,6 +216,15 @@ Partial Friend Class frmMdi
 #Region "GPSComm events"
 
     Private Sub mGPSComm_DateTimeChanged(DateTime As Date) Handles mGPSComm.DateTimeChanged
+        ' The RMC after the first GGA (no date) of a fix brings its date: the point recorded from the GGA takes it.
+        Dim lOld As Date = gNavigation.dateTime
+        If DateTime.TimeOfDay = lOld.TimeOfDay AndAlso DateTime <> lOld Then
+            OnWindowThread(Sub()
+                               If IsNothing(mTrkLogLastPoint) OrElse mTrkLogLastTime <> lOld Then Exit Sub
+                               mTrkLogLastPoint.time = DateTime
+                               mTrkLogLastTime = DateTime
+                           End Sub)
+        End If
         gNavigation.dateTime = DateTime
     End Sub
 
@@ -356,15 +365,8 @@ Partial Friend Class frmMdi
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             ' Positions that came faster than the window took them are handled once, at the last.
             If gNavigation.coordinate Is mPositionHandled Then Exit Sub
-            ' The GGA and RMC of one fix carry the same time: the second is no new position, it
-            ' only gives its date to the point recorded from the first (GGA has none).
-            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
-                If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime = mPositionHandledTime Then
-                    mTrkLogLastPoint.time = gNavigation.dateTime
-                    mTrkLogLastTime = gNavigation.dateTime
-                End If
-                Exit Sub
-            End If
+            ' The GGA and RMC of one fix carry the same time: the second is no new position.
+            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then Exit Sub
             mPositionHandled = gNavigation.coordinate
             mPositionHandledTime = gNavigation.dateTime
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
