@@ -209,4 +209,31 @@ Public Class NavigationTests
     Assert.Equal({#5/24/2007 12:35:19#, #5/24/2007 12:35:20#, #5/24/2007 12:35:21#}, lTimes)
   End Sub
 
+  <Fact>
+  Public Sub WaypointListSendsTheRowsWaypointToTheTalkerHost()
+    TestData.LoadDefs()
+    App.gGpxDatum = App.gStdDatum
+    App.gNmeDatum = App.gStdDatum
+    Dim l As New TcpListener(IPAddress.Loopback, 0)
+    l.Start()
+    App.gPreferences.talker.host = "127.0.0.1"
+    App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
+    App.gGpxs = New AppPub.gpxFiles
+    App.gGpxs.gpxFileCollection.Add()
+    App.gGpxs.gpxFileCollection(0).gpxs = New XsdGpx.gpx
+    App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45.5D, .lon = 9.25D})
+    Try
+      Using lFrm As New frmListWaypoints With {.mGpxs = App.gGpxs, .mChoose = False, .mDatumMet = App.gStdDatum}
+        lFrm.CaricaDati()
+        lFrm.cmnObjSendPositionOkMap.PerformClick()
+      End Using
+      Using c As TcpClient = l.AcceptTcpClient(), r As New StreamReader(c.GetStream())
+        Dim lFields As String() = r.ReadLine().Split(";"c)
+        Assert.Equal({"W", "45.5", "9.25", "Hut"}, {lFields(0), lFields(2), lFields(3), lFields(6)})
+      End Using
+    Finally
+      l.Stop()
+    End Try
+  End Sub
+
 End Class
