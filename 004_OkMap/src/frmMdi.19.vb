@@ -321,11 +321,11 @@ Partial Friend Class frmMdi
                 Call mGPSComm.StartReceiveNMEASimulation(coord, CInt(gFrmNavSimulator.txtCourse.Text), CInt(gFrmNavSimulator.txtSpeed.Text) * gDistanceScale / 1000, gNmeDatum, gPreferences.navigation.timeSimNmea,
                                         gPreferences.nmea.debugFile)
             Catch ex As Exception
+                ' A refused start leaves the running source, and its live data, as they were.
+                gNavigation = lNavigation
                 ' The default cursor is restored before the message box is shown.
                 Cursor = Cursors.Default
                 MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' A refused start leaves the running source, and its live data, as they were.
-                gNavigation = lNavigation
                 ' Exit Sub still runs the outer Finally, so SetMenuMdi(True) is called whether or
                 ' not the start succeeded.
                 Exit Sub
