@@ -179,4 +179,61 @@ Public Class NavigationTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub ReplayedNmeaFileIsRecordedOnePointAFix()
+    TestData.LoadDefs()
+    App.gGpxDatum = App.gStdDatum
+    App.gNmeDatum = App.gStdDatum
+    App.gGpss = FunctionsXml.LoadGpss(Path.Combine(DataFolder(), "Gpss.xml"))
+    App.gGpxs = New AppPub.gpxFiles
+    ' Three fixes as a receiver sends them: GGA (no date) first, then RMC.
+    Dim lFile As String = Path.GetTempFileName()
+    IO.File.WriteAllLines(lFile, Enumerable.Range(19, 3).SelectMany(Function(s) {
+      "$GPGGA,1235" & s & ".00,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,*00",
+      "$GPRMC,1235" & s & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00"}))
+    Using lMdi As New frmMdi
+      Dim lHandle As IntPtr = lMdi.Handle
+      Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+      GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", lFlags).Invoke(lMdi, Nothing)
+      lMdi.mnuNavRecordGpsTrack.Checked = True
+      ' What the NMEA file item does with the chosen file.
+      GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
+      lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 10)
+      Assert.True(WaitFor(Function()
+                            Windows.Forms.Application.DoEvents()
+                            Return App.gNavigation.active = GPSComm.ActiveType.NoActive
+                          End Function, 5000), "the replay did not end")
+    End Using
+    IO.File.Delete(lFile)
+    Dim lTimes As Date() = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0).trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).Select(Function(p) p.time).ToArray
+    Assert.Equal({#5/24/2007 12:35:19#, #5/24/2007 12:35:20#, #5/24/2007 12:35:21#}, lTimes)
+  End Sub
+
+  <Fact>
+  Public Sub WaypointListSendsTheRowsWaypointToTheTalkerHost()
+    TestData.LoadDefs()
+    App.gGpxDatum = App.gStdDatum
+    App.gNmeDatum = App.gStdDatum
+    Dim l As New TcpListener(IPAddress.Loopback, 0)
+    l.Start()
+    App.gPreferences.talker.host = "127.0.0.1"
+    App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
+    App.gGpxs = New AppPub.gpxFiles
+    App.gGpxs.gpxFileCollection.Add()
+    App.gGpxs.gpxFileCollection(0).gpxs = New XsdGpx.gpx
+    App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45.5D, .lon = 9.25D})
+    Try
+      Using lFrm As New frmListWaypoints With {.mGpxs = App.gGpxs, .mChoose = False, .mDatumMet = App.gStdDatum}
+        lFrm.CaricaDati()
+        lFrm.cmnObjSendPositionOkMap.PerformClick()
+      End Using
+      Using c As TcpClient = l.AcceptTcpClient(), r As New StreamReader(c.GetStream())
+        Dim lFields As String() = r.ReadLine().Split(";"c)
+        Assert.Equal({"W", "45.5", "9.25", "Hut"}, {lFields(0), lFields(2), lFields(3), lFields(6)})
+      End Using
+    Finally
+      l.Stop()
+    End Try
+  End Sub
+
 End Class

@@ -304,9 +304,8 @@ Partial Friend Class frmMdi
     ''' </summary>
     Private Sub gFrmNavSimulator_SimStart(sender As Object, e As EventArgs)
         Try
+            Dim lNavigation As App.NavigationType = gNavigation
             ResetNavigation(GPSComm.ActiveType.ActiveSim)
-
-            mNewTrackSegment = True     ' Display track from beginning
 
             ' Longitude comes first in the GeoCoordRad arguments and latitude second.
             Dim coord As GeoCoordRad = New GeoCoordRad(gFrmNavSimulator.cntCoordinate.LongitudeRad, gFrmNavSimulator.cntCoordinate.LatitudeRad, 0)
@@ -322,17 +321,17 @@ Partial Friend Class frmMdi
                 Call mGPSComm.StartReceiveNMEASimulation(coord, CInt(gFrmNavSimulator.txtCourse.Text), CInt(gFrmNavSimulator.txtSpeed.Text) * gDistanceScale / 1000, gNmeDatum, gPreferences.navigation.timeSimNmea,
                                         gPreferences.nmea.debugFile)
             Catch ex As Exception
+                ' A refused start leaves the running source, and its live data, as they were.
+                gNavigation = lNavigation
                 ' The default cursor is restored before the message box is shown.
                 Cursor = Cursors.Default
                 MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                ' The feed is stopped and navigation reset to None before leaving. These are the
-                ' same first two steps that SimStop performs.
-                mGPSComm.StopReceive()
-                ResetNavigation(GPSComm.ActiveType.NoActive)
                 ' Exit Sub still runs the outer Finally, so SetMenuMdi(True) is called whether or
                 ' not the start succeeded.
                 Exit Sub
             End Try
+
+            mNewTrackSegment = True     ' Display track from beginning
 
             ' The simulator controls are switched only after a successful start. While the feed
             ' runs, the start position cannot be edited and Start cannot be pressed again. SimStop

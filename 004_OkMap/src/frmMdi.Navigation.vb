@@ -20,8 +20,10 @@ Partial Friend Class frmMdi
     Private mTrkLogLastCoord As GeoCoordRad
     Private mTrkLogLastAlt As Double = Double.MinValue
     Private mTrkLogCount As Integer = 0
-    ' The last position NavigationPositionChanged took.
+    Private mTrkLogLastPoint As XsdGpx.wptType
+    ' The last position NavigationPositionChanged took, and the time of its fix.
     Private mPositionHandled As GeoCoordRad
+    Private mPositionHandledTime As Date
 
     ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
     Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
@@ -61,7 +63,9 @@ Partial Friend Class frmMdi
                         lFile = lDlg.FileName
                     End Using
                 End If
+                Dim lNavigation As App.NavigationType = gNavigation
                 Try
+                    ResetNavigation(lActive)
                     Select Case lActive
                         Case GPSComm.ActiveType.ActiveGPS
                             mGPSComm.StartReceiveGPS(System.Device.Location.GeoPositionAccuracy.High, 0)
@@ -76,12 +80,12 @@ Partial Friend Class frmMdi
                             mGPSComm.StartReceiveNMEASimulationFile(lFile, gNmeDatum, gPreferences.navigation.timeSimFileNmea, gPreferences.nmea.debugFile)
                     End Select
                 Catch ex As Exception
+                    gNavigation = lNavigation
                     lMenu.Checked = False
                     Cursor = Cursors.Default
                     MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End Try
-                ResetNavigation(lActive)
                 mNewTrackSegment = True
             Else
                 mGPSComm.StopReceive()
@@ -212,6 +216,15 @@ Partial Friend Class frmMdi
 #Region "GPSComm events"
 
     Private Sub mGPSComm_DateTimeChanged(DateTime As Date) Handles mGPSComm.DateTimeChanged
+        ' The RMC after the first GGA (no date) of a fix brings its date: the point recorded from the GGA takes it.
+        Dim lOld As Date = gNavigation.dateTime
+        If DateTime.TimeOfDay = lOld.TimeOfDay AndAlso DateTime <> lOld Then
+            OnWindowThread(Sub()
+                               If IsNothing(mTrkLogLastPoint) OrElse mTrkLogLastTime <> lOld Then Exit Sub
+                               mTrkLogLastPoint.time = DateTime
+                               mTrkLogLastTime = DateTime
+                           End Sub)
+        End If
         gNavigation.dateTime = DateTime
     End Sub
 
@@ -352,7 +365,10 @@ Partial Friend Class frmMdi
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             ' Positions that came faster than the window took them are handled once, at the last.
             If gNavigation.coordinate Is mPositionHandled Then Exit Sub
+            ' The GGA and RMC of one fix carry the same time: the second is no new position.
+            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then Exit Sub
             mPositionHandled = gNavigation.coordinate
+            mPositionHandledTime = gNavigation.dateTime
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
             CheckProximityWaypoints()
             CheckAnchorAlarm()
@@ -429,6 +445,7 @@ Partial Friend Class frmMdi
         If gNavigation.altSea <> Double.MinValue Then lPoint.ele = gNavigation.altSea
         mTrkActiveLog.trksegCollection(mTrkActiveLog.trksegCollection.Count - 1).trkptCollection.Add(lPoint)
         mTrkLogLastTime = lNow
+        mTrkLogLastPoint = lPoint
         mTrkLogLastCoord = gNavigation.coordinate
         mTrkLogLastAlt = gNavigation.altSea
         mTrkLogCount = 0
@@ -475,6 +492,8 @@ Partial Friend Class frmMdi
         Next
         If lEntered Then
             If IsNothing(mSoundWptProx) OrElse mSoundWptProx.SoundLocation <> gPreferences.sounds.wptProximityApproach Then mSoundWptProx = New Media.SoundPlayer(gPreferences.sounds.wptProximityApproach)
+            mSoundWptProx.Stop()
+            mSoundWptProx.Load()
             mSoundWptProx.Play()
         End If
     End Sub
@@ -490,6 +509,8 @@ Partial Friend Class frmMdi
             If Functions.OrthodromicDistance(gNavigation.coordinate, .navAnchor, gNmeDatum) <= gPreferences.navigation.anchorDistance * gShortDistanceScale Then Exit Sub
         End With
         If IsNothing(mSoundAnchorAlarm) OrElse mSoundAnchorAlarm.SoundLocation <> gPreferences.sounds.anchorAlarm Then mSoundAnchorAlarm = New Media.SoundPlayer(gPreferences.sounds.anchorAlarm)
+        mSoundAnchorAlarm.Stop()
+        mSoundAnchorAlarm.Load()
         mSoundAnchorAlarm.Play()
     End Sub
 
