@@ -53,8 +53,8 @@ Public Class FunctionsWkt
     Using lStream As New FileStream(Filename, FileMode.Open, IO.FileAccess.Read)
       Using lReader As New StreamReader(New StreamReader(lStream).BaseStream, System.Text.Encoding.Default)
 
-        ' Encoding.Default is the system ANSI code page on .NET Framework. WriteFile uses the
-        ' same, so files round-trip on one machine.
+        ' Encoding.Default is the system ANSI code page on .NET Framework, UTF-8 under Mono.
+        ' WriteFile writes UTF-8 with no byte-order mark; WKT is ASCII, so both read it back.
         lWkt = lReader.ReadToEnd
 
         'Chek for projection definition
@@ -285,7 +285,7 @@ Public Class FunctionsWkt
 
     ' FileMode.Create overwrites an existing file.
     Using lStream As New FileStream(Filename, FileMode.Create, FileAccess.Write)
-      Using lWriter As New StreamWriter(New StreamWriter(lStream).BaseStream, System.Text.Encoding.Default)
+      Using lWriter As New StreamWriter(New StreamWriter(lStream).BaseStream, New System.Text.UTF8Encoding(False))
         lBuffer = ""
 
         ' Geographic or projected coordsystem
