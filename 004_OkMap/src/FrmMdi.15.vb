@@ -11,6 +11,7 @@ Partial Friend Class frmMdi
             Dim frm As New frmMdiGpxsIndex
 
             frm.ShowDialog()
+            frm.Dispose()
 
         Catch ex As Exception
 

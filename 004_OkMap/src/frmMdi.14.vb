@@ -614,6 +614,7 @@ Partial Friend Class frmMdi
         Try
             Dim frm As New frmMdiMapsIndex
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
 
             App.FatalError(New WinForm.ErrorMessage(ex))

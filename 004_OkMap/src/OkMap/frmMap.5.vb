@@ -198,6 +198,7 @@ Partial Class frmMap
                     ' ShowDialog blocks until the dialog closes. The OK, Cancel and Apply handlers
                     ' wired above run while it is open.
                     frmAttribWaypoint.ShowDialog()
+                    frmAttribWaypoint.Dispose()
                     ' This returns keyboard focus to the map picture once the dialog is gone.
                     picImage.Focus()
 
@@ -269,6 +270,7 @@ Partial Class frmMap
                     End If
                     AddOwnedForm(frmAttribRoute)
                     frmAttribRoute.ShowDialog()
+                    frmAttribRoute.Dispose()
                     picImage.Focus()
 
                 ' A route point is edited in the waypoint dialog with the waypoint handlers. Only
@@ -404,6 +406,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribWaypoint)
                     frmAttribWaypoint.ShowDialog()
+                    frmAttribWaypoint.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.track
@@ -587,6 +590,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribTrack)
                     frmAttribTrack.ShowDialog()
+                    frmAttribTrack.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.trackpoint
@@ -650,6 +654,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribTrackPoint)
                     frmAttribTrackPoint.ShowDialog()
+                    frmAttribTrackPoint.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.toponym
@@ -707,6 +712,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribToponym)
                     frmAttribToponym.ShowDialog()
+                    frmAttribToponym.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.icon
@@ -803,6 +809,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribMapIcon)
                     frmAttribMapIcon.ShowDialog()
+                    frmAttribMapIcon.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.comment
@@ -891,6 +898,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribMapComment)
                     frmAttribMapComment.ShowDialog()
+                    frmAttribMapComment.Dispose()
                     picImage.Focus()
 
                 ' The point, multipoint, polyline, polygon and pie cases all share one dialog and
@@ -918,6 +926,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribVectShape)
                     frmAttribVectShape.ShowDialog()
+                    frmAttribVectShape.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.multipoint
@@ -941,6 +950,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribVectShape)
                     frmAttribVectShape.ShowDialog()
+                    frmAttribVectShape.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.polyline
@@ -963,6 +973,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribVectShape)
                     frmAttribVectShape.ShowDialog()
+                    frmAttribVectShape.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.polygon
@@ -985,6 +996,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribVectShape)
                     frmAttribVectShape.ShowDialog()
+                    frmAttribVectShape.Dispose()
                     picImage.Focus()
 
                 Case AnnotationType.pie
@@ -1007,6 +1019,7 @@ Partial Class frmMap
 
                     AddOwnedForm(frmAttribVectShape)
                     frmAttribVectShape.ShowDialog()
+                    frmAttribVectShape.Dispose()
                     picImage.Focus()
 
             End Select
