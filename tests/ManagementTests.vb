@@ -118,4 +118,14 @@ Public Class ManagementTests
     End Try
   End Sub
 
+  <Fact>
+  Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
+    Dim map As XsdMap.map = Utm32Map()
+    Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")
+    ' gdalsrsinfo reads the .prj written first: with a byte-order mark it refused it.
+    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, prj, "wkt2")
+    Assert.StartsWith("PROJCRS", File.ReadAllText(prj))
+    File.Delete(prj)
+  End Sub
+
 End Class

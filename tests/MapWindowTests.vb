@@ -170,4 +170,81 @@ Public Class MapWindowTests
     End Try
   End Sub
 
+  ''' <summary>Runs a job of the map window while a timer answers each modal window it opens.</summary>
+  Private Shared Sub RunAnswering(ByVal lJob As Action, ByVal lAnswer As Action(Of Windows.Forms.Form))
+    Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+    AddHandler lTimer.Tick, Sub()
+                              For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToArray()
+                                If f.Modal Then lAnswer(f) : Exit For
+                              Next
+                            End Sub
+    lTimer.Start()
+    Try
+      lJob()
+    Finally
+      lTimer.Stop()
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub TrackGenerationGetsTheAreaInTheMapProjection()
+    Dim lForm As frmMap = OpenMap()
+    Try
+      lForm.mnuToolArea()
+      For Each p As Point In {New Point(0, 0), New Point(40, 0), New Point(40, 30)}
+        Invoke(lForm, "picImage_MouseDown", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, p.X, p.Y, 0))
+      Next
+      Dim lArea As List(Of CartMeters) = Nothing
+      RunAnswering(AddressOf lForm.mnuGpxTrackGen, Sub(f)
+                                                     lArea = CType(f, frmMapTrackGen).mAreaPoints
+                                                     f.Close()
+                                                   End Sub)
+      ' The third click, (40, 30) on screen at zoom 0.1, is E 500400 N 5000000 of the map's grid.
+      Assert.Equal(cEast + 400, lArea(2).X, 3)
+      Assert.Equal(cNorth - 300, lArea(2).Y, 3)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
+  <Fact>
+  Public Sub ShapefileWithoutPrjAsksItsCoordinateSystem()
+    Dim lForm As frmMap = OpenMap()
+    Dim lDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+    Directory.CreateDirectory(lDir)
+    Try
+      ' A point at 9 E 45 N written in degrees, its .prj removed.
+      Dim lSrc As New XsdMap.map With {.datum = lForm.mMap.datum, .projectionPreset = lForm.mMap.projectionPreset, .vect = New XsdMap.vectType}
+      lSrc.vect.themeCollection.Add(FunctionsVect.SetThemeDefault("Peaks"))
+      lSrc.vect.themeCollection(0).pointsCollection.Add(New XsdMap.pointType With {.x = 9D, .y = 45D})
+      FunctionsVectFiles.SaveMapToShp(lSrc, lDir, "")
+      Dim lShp As String = Directory.GetFiles(lDir, "*.shp")(0)
+      File.Delete(Path.ChangeExtension(lShp, ".prj"))
+      Dim lPages As New List(Of String)
+      Dim lField As Func(Of Object, String, Object) = Function(o, n) GetType(Windows.Forms.FileDialog).GetField(n, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(o)
+      RunAnswering(AddressOf lForm.mnuImportVect,
+        Sub(f)
+          lPages.Add(f.GetType().Name)
+          If TypeOf f Is frmSelectVectShapeMap Then CType(f, frmSelectVectShapeMap).cmdAccept.PerformClick()
+          If TypeOf f Is frmSelectCoordSystem Then CType(f, frmSelectCoordSystem).optGeographic.Checked = True : CType(f, frmSelectCoordSystem).cmdNext.PerformClick()
+          If TypeOf f Is frmSelectDatum Then CType(f, frmSelectDatum).cmdEnd.PerformClick()
+          If lPages.Count > 1 Then Exit Sub
+          ' Mono's file dialog: the file's name typed, then Open.
+          Dim lDlg As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+          CType(lField(lDlg, "fileNameComboBox"), Windows.Forms.ComboBox).Text = lShp
+          CType(lField(lDlg, "openSaveButton"), Windows.Forms.Button).PerformClick()
+        End Sub)
+      Assert.Equal({"DialogForm", "frmSelectVectShapeMap", "frmSelectCoordSystem", "frmSelectDatum"}, lPages)
+      Dim lPt As XsdMap.pointType = lForm.mMap.vect.themeCollection(0).pointsCollection(0)
+      Dim lUtm As CartMeters = New GeoCoordRad(Functions.DegToRad(9), Functions.DegToRad(45), 0).ProjectionForward(lForm.mMapDatum, lForm.mMap.projectionPreset.projection)
+      Assert.Equal(lUtm.X, CDbl(lPt.x), 1)
+      Assert.Equal(lUtm.Y, CDbl(lPt.y), 1)
+    Finally
+      lForm.mFlModMap = False
+      lForm.Close()
+      Directory.Delete(lDir, True)
+    End Try
+  End Sub
+
 End Class

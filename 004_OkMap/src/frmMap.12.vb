@@ -90,43 +90,7 @@ Partial Public Class frmMap
             mMap.gref.grefpntCollection.Add(lGrefpnt)
 
             'imposta info coordinate
-            lblDatum.Text = mMap.datum.name
-            lblProjection.Text = mMap.projectionPreset.projection.name
-
-            With cntCoordinate
-                .TabSelected = gPreferences.general.defBoxCoordTab
-                .DefNorthSouth = gPreferences.general.defNorthSouth
-                .DefEastWest = gPreferences.general.defEastWest
-                .OnlyRead = False
-                .Theme = gPreferences.general.theme
-                .DatumRif = mMapDatum
-                .DatumMet = mMapDatum
-                .ProjectionMet = mMap.projectionPreset.projection
-                .MetricAdvise = My.Resources.Messages.MetricCoordNotAvailable
-                .DecimalDeg = gPreferences.general.viewDecimalDeg
-                .DecimalMin = gPreferences.general.viewDecimalMin
-                .DecimalSec = gPreferences.general.viewDecimalSec
-                .DecimalRad = gPreferences.general.viewDecimalRad
-                .DecimalMet = gPreferences.general.viewDecimalMet
-                .ProxyHost = gPreferences.proxy.host
-                .ProxyPort = gPreferences.proxy.port
-                .ProxyUserName = gPreferences.proxy.userName
-                .ProxyPassword = gPreferences.proxy.password
-                .DatumStd = gStdDatum
-                '
-                AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
-                AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
-                '
-                .ResetAll()
-            End With
-
-            cboPoint.Items.Clear()
-            ' Entries are numbered from 1 to match the reference point list. Here the list has one
-            ' point, so "1" is selected.
-            For l = 1 To mMap.gref.grefpntCollection.Count
-                cboPoint.Items.Add(l.ToString)
-            Next l
-            cboPoint.Text = "1"
+            SetCalibrationControls()
 
             ' A raster map being calibrated has no vector part.
             mMap.vect = Nothing
@@ -159,6 +123,52 @@ Partial Public Class frmMap
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' The calibration panel's datum and projection labels, coordinate box and point list, for the
+    ''' map being calibrated (a new raster map, or a map modified).
+    ''' </summary>
+    Private Sub SetCalibrationControls()
+        lblDatum.Text = mMap.datum.name
+        lblProjection.Text = mMap.projectionPreset.projection.name
+
+        With cntCoordinate
+            .TabSelected = gPreferences.general.defBoxCoordTab
+            .DefNorthSouth = gPreferences.general.defNorthSouth
+            .DefEastWest = gPreferences.general.defEastWest
+            .OnlyRead = False
+            .Theme = gPreferences.general.theme
+            .DatumRif = mMapDatum
+            .DatumMet = mMapDatum
+            .ProjectionMet = mMap.projectionPreset.projection
+            .MetricAdvise = My.Resources.Messages.MetricCoordNotAvailable
+            .DecimalDeg = gPreferences.general.viewDecimalDeg
+            .DecimalMin = gPreferences.general.viewDecimalMin
+            .DecimalSec = gPreferences.general.viewDecimalSec
+            .DecimalRad = gPreferences.general.viewDecimalRad
+            .DecimalMet = gPreferences.general.viewDecimalMet
+            .ProxyHost = gPreferences.proxy.host
+            .ProxyPort = gPreferences.proxy.port
+            .ProxyUserName = gPreferences.proxy.userName
+            .ProxyPassword = gPreferences.proxy.password
+            .DatumStd = gStdDatum
+            '
+            RemoveHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            RemoveHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
+            AddHandler .ContextMenuStripOpening, AddressOf cntCoordinate_ContextMenuStripOpening
+            AddHandler .ContextMenuStripItemClicked, AddressOf cntCoordinate_ContextMenuStripItemClicked
+            '
+            .ResetAll()
+        End With
+
+        cboPoint.Items.Clear()
+        ' Entries are numbered from 1 to match the reference point list. A new map has one
+        ' point, so "1" is selected.
+        For l As Integer = 1 To mMap.gref.grefpntCollection.Count
+            cboPoint.Items.Add(l.ToString)
+        Next l
+        cboPoint.Text = If(cboPoint.Items.Count > 0, "1", "")
+    End Sub
 
     ''' <summary>
     ''' Runs the five-page wizard and then builds a blank vector map from the gTmp globals that the

@@ -38,9 +38,13 @@ Partial Public Class frmMap
     End Try
   End Sub
 
-  ''' <summary>Reopens the calibration panel of a raster map.</summary>
+  ''' <summary>Reopens the calibration panel of a raster map on its points; Cancel gives the old map back.</summary>
   Friend Sub mnuMapModify()
     Try
+      mOldMap = CType(Cartography.Functions.ObjectCopy(mMap), XsdMap.map)
+      mOldDatum = mMapDatum
+      mOldProjection = mOldMap.projectionPreset.projection
+      SetCalibrationControls()
       mVisualization = App.eVisType.CalibrateMap
       pnlMapTiling.Visible = False
       pnlCalibrate.Visible = True
@@ -100,6 +104,7 @@ Partial Public Class frmMap
     App.gTmpFirst = True : App.gTmpLast = True
     App.gTmpCancel = True : App.gTmpEnd = True
     lForm.ShowDialog()
+    lForm.Dispose()
     Return App.gTmpOperation = App.eOperation.Confirm
   End Function
 
@@ -123,6 +128,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmListVectThemes With {.mMap = mMap}
       lFrm.ShowDialog()
+      lFrm.Dispose()
       If lFrm.mFlModMap Then mFlModMap = True
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
@@ -138,6 +144,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmMapUtChangeTheme With {.mMap = mMap}
       lFrm.ShowDialog()
+      lFrm.Dispose()
       mFlModMap = True
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
@@ -187,12 +194,14 @@ Partial Public Class frmMap
         lForm(lIndice).ShowDialog()
         If App.gTmpOperation = App.eOperation.PreviousStep Then
           lIndice -= 1
-        ElseIf App.gTmpOperation = App.eOperation.NextStep Then
+        ElseIf App.gTmpOperation = App.eOperation.NextStep OrElse (lIndice = 0 AndAlso App.gTmpOperation = App.eOperation.Confirm AndAlso Not File.Exists(lPrj)) Then
+          ' Without a .prj the file's coordinate system, datum and projection are asked after its first page.
           lIndice += 1
         Else
           Exit Do
         End If
       Loop
+      For Each lFrm As Form In lForm : lFrm.Dispose() : Next
       If App.gTmpOperation <> App.eOperation.Confirm Then Exit Sub
 
       Cursor = Cursors.WaitCursor
@@ -314,6 +323,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmMapDemDownload With {.mMap = mMap}
       lFrm.ShowDialog()
+      lFrm.Dispose()
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
       End
@@ -351,6 +361,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmMapUtCreateContourLines With {.mFrmMap = Me}
       lFrm.ShowDialog()
+      lFrm.Dispose()
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
       End
@@ -368,6 +379,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmMapUtConvertVectToGpx With {.mMap = mMap}
       lFrm.ShowDialog()
+      lFrm.Dispose()
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
       End
@@ -381,6 +393,7 @@ Partial Public Class frmMap
     Try
       Dim lFrm As New frmMapUtConvertGpxToVect With {.mMap = mMap}
       lFrm.ShowDialog()
+      lFrm.Dispose()
       If lFrm.mFlModMap Then mFlModMap = True
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
@@ -398,11 +411,13 @@ Partial Public Class frmMap
         MessageBox.Show(My.Resources.Messages.PolygonZeroArea, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Exit Sub
       End If
-      Dim lPoints As List(Of CartMeters) = mAreaPoints.Select(Function(p) p.CartMeters).ToList()
+      ' The area points in the map's projection (their CartMeters are metres from the first click).
+      Dim lPoints As List(Of CartMeters) = mAreaPoints.Select(Function(p) p.Point.ProjectionForward(mMapDatum, mMap.projectionPreset.projection)).ToList()
       ' The generators want a closed ring.
       If lPoints(0).X <> lPoints(lPoints.Count - 1).X OrElse lPoints(0).Y <> lPoints(lPoints.Count - 1).Y Then lPoints.Add(lPoints(0))
       Dim lFrm As New frmMapTrackGen With {.mAreaPoints = lPoints, .mDatumMap = mMapDatum, .mProjectionMap = mMap.projectionPreset.projection}
       lFrm.ShowDialog()
+      lFrm.Dispose()
     Catch ex As Exception
       App.FatalError(New ErrorMessage(ex))
       End
