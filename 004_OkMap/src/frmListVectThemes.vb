@@ -34,7 +34,6 @@ Friend Class frmListVectThemes
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             FunctionsFrm.LoadLayout(Me, "")
-            ThemesBindingSource.Sort = cSortThemes
             ' The designer layout is captured as "Factory" before the user's saved layout is
             ' loaded. DefaultGridLayoutToolStripMenuItem restores it later. Swapping these two
             ' lines would store the user's layout as the factory default.
@@ -124,11 +123,21 @@ Friend Class frmListVectThemes
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Enter in the grid ends the edit where it is: Mono's grid, moving down onto its row for new
+    ''' entries, adds that row twice and the empty name ends the program.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData = Keys.Enter AndAlso grdThemes.ContainsFocus Then grdThemes.EndEdit() : Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Try
-            ' Validate commits the cell being edited. If a validator cancels, nothing is saved and
-            ' the window stays open.
-            If Not Me.Validate() Then Exit Sub
+            ' The cell being edited and its row are committed (Mono's Validate commits nothing). If a
+            ' validator cancels, nothing is saved and the window stays open.
+            If Not Me.Validate() OrElse Not grdThemes.EndEdit() Then Exit Sub
+            ThemesBindingSource.EndEdit()
             SalvaDati()
             Me.Close()
         Catch ex As Exception
@@ -152,7 +161,8 @@ Friend Class frmListVectThemes
 
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         Try
-            If Not Me.Validate() Then Exit Sub
+            If Not Me.Validate() OrElse Not grdThemes.EndEdit() Then Exit Sub
+            ThemesBindingSource.EndEdit()
             SalvaDati()
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
@@ -592,7 +602,9 @@ Friend Class frmListVectThemes
             Dataset11.Clear()
             Dataset11.EnforceConstraints = False
             Dataset11.Themes.BeginLoadData()
-            For i As Integer = 0 To CType(mMap.vect.themeCollection, ArrayList).Count - 1
+            ' The themes are loaded in name order; a sorted view would move a renamed row under Mono's
+            ' grid while it changes row (index out of range).
+            For Each i As Integer In Enumerable.Range(0, CType(mMap.vect.themeCollection, ArrayList).Count).OrderBy(Function(k) mMap.vect.themeCollection(k).desc)
                 Dim row As DataRow = Dataset11.Themes.NewRow
                 ' Optional values are copied only when present or Specified. Anything else stays
                 ' DBNull in the row.
