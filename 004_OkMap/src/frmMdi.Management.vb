@@ -45,6 +45,7 @@ Partial Friend Class frmMdi
       App.gTmpCancel = True : App.gTmpEnd = True
       Dim lFrm As New frmSelectWktType
       lFrm.ShowDialog()
+      lFrm.Dispose()
       If App.gTmpOperation <> App.eOperation.Confirm Then Exit Sub
 
       Cursor = Cursors.WaitCursor
