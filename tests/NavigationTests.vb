@@ -198,7 +198,7 @@ Public Class NavigationTests
       lMdi.mnuNavRecordGpsTrack.Checked = True
       ' What the NMEA file item does with the chosen file.
       GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
-      lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 10)
+      lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 250)
       Assert.True(WaitFor(Function()
                             Windows.Forms.Application.DoEvents()
                             Return App.gNavigation.active = GPSComm.ActiveType.NoActive
