@@ -45,6 +45,8 @@ Namespace System.Windows.Forms
       mDropDownMenu = New ContextMenuStrip()
 
       mTabControl = New TabControl With {.Dock = DockStyle.Fill}
+      ' A page shown again has lost its scroll bar under Mono: it is laid out anew.
+      AddHandler mTabControl.SelectedIndexChanged, Sub(sender As Object, e As EventArgs) RequestLayout()
       mHeader = New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden,
                                     .AutoSize = False, .Height = mCaptionBarHeight, .BackColor = cBackColor}
       ' The control added last docks first, so the header goes above the tabs.
