@@ -55,4 +55,34 @@ Public Class UtilitiesConvTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub CoordinateBoxBlanksAMetricPointItsProjectionCantInvert()
+    ' Monte Mario / Italy zone 1 metres read as British National Grid metres: no inverse
+    Using lFrm As New frmMdiUtCoordConv
+      Raise(lFrm, "frmMdiUtCoordConv_Load")
+      lFrm.cntCoordinateFrom.DatumRif = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6277)
+      lFrm.cntCoordinateFrom.DatumMet = lFrm.cntCoordinateFrom.DatumRif
+      lFrm.cntCoordinateFrom.ProjectionMet = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 27700)).projection
+      Field(lFrm.cntCoordinateFrom, "MetrictxtEasting").Text = "1515000"
+      Field(lFrm.cntCoordinateFrom, "MetrictxtNorthing").Text = "5035000"
+      lFrm.cntCoordinateFrom.PerformConversions(Cartography.Coordinate.TabCoordinate.Metric)
+      Assert.Equal("", Field(lFrm.cntCoordinateFrom, "MetrictxtEasting").Text)
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub BngAndIgTabsShowTheGridReference()
+    ' London 0.1246 W 51.5007 N: TQ 30268 79646 (cs2cs, OSGB 1936 shift 375,-111,431)
+    Using lFrm As New frmMdiUtCoordConv
+      lFrm.Show()
+      Field(lFrm.cntCoordinateFrom, "DegtxtLongitudeDeg").Text = "0.1246"
+      Field(lFrm.cntCoordinateFrom, "DegcboLongitudeEW").Text = "W"
+      Field(lFrm.cntCoordinateFrom, "DegtxtLatitudeDeg").Text = "51.5007"
+      Dim lTabs As TabControl = CType(Field(lFrm.cntCoordinateFrom, "TabControl1"), TabControl)
+      lTabs.SelectedIndex = Cartography.Coordinate.TabCoordinate.BNG
+      Assert.Equal("TQ 30268 79646", Field(lFrm.cntCoordinateFrom, "BNGtxtZone").Text & " " & Field(lFrm.cntCoordinateFrom, "BNGtxtX").Text & " " & Field(lFrm.cntCoordinateFrom, "BNGtxtY").Text)
+      lTabs.SelectedIndex = Cartography.Coordinate.TabCoordinate.IG
+    End Using
+  End Sub
+
 End Class

@@ -159,7 +159,10 @@ Partial Public Class Coordinate
                 With New CartMeters(CDbl(MetrictxtEasting.Text), CDbl(MetrictxtNorthing.Text), 0)
                     ' Projected metres are unprojected in mDatumMet, then shifted to mDatumRif.
                     ' The output block below runs the same two steps in reverse order.
-                    Dim GeoRad As GeoCoordRad = ConvDatum(.ProjectionInverse(mDatumMet, mProjectionMet), mDatumMet, mDatumRif)
+                    ' A point the projection can't invert (Nothing) leaves the metric fields blank.
+                    Dim GeoInv As GeoCoordRad = .ProjectionInverse(mDatumMet, mProjectionMet)
+                    If IsNothing(GeoInv) Then BlankMetric() : Return
+                    Dim GeoRad As GeoCoordRad = ConvDatum(GeoInv, mDatumMet, mDatumRif)
                     RadtxtLongitudeRad.Text = GeoRad.Longitude.ToString
                     RadtxtLatitudeRad.Text = GeoRad.Latitude.ToString
                 End With
