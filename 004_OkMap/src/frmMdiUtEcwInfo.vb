@@ -108,7 +108,7 @@ Friend Class frmMdiUtEcwInfo
                 txtEcwFile.Focus()
                 ' An unreadable map is reported and the form stays usable. Unlike the other
                 ' handlers, this does not end the application.
-                Windows.Forms.MessageBox.Show(My.Resources.Messages.CannotOpenEcwMap & " - " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Windows.Forms.MessageBox.Show(My.Resources.Messages.CannotOpenEcwMap.Replace("{0}", txtEcwFile.Text) & " - " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End Try
 

@@ -67,7 +67,7 @@ Friend Class frmMdiUtFileTags
         End Using
       Catch ex As Exception
         txtFile.Focus()
-        MessageBox.Show(My.Resources.Messages.NotSuppFileImage & " - " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        MessageBox.Show(My.Resources.Messages.NotSuppFileImage.Replace("{0}", txtFile.Text) & " - " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Exit Sub
       End Try
 

@@ -64,6 +64,11 @@ Namespace FreeImageAPI
   Public Structure FIURational
     Public Numerator As UInteger
     Public Denominator As UInteger
+
+    ''' <summary> The fraction as FreeImage writes a rational tag: numerator/denominator </summary>
+    Public Overrides Function ToString() As String
+      Return Numerator.ToString() & "/" & Denominator.ToString()
+    End Function
   End Structure
 
   ''' <summary> Signed rational of a metadata tag (FIDT_SRATIONAL) </summary>
@@ -71,6 +76,11 @@ Namespace FreeImageAPI
   Public Structure FIRational
     Public Numerator As Integer
     Public Denominator As Integer
+
+    ''' <summary> The fraction as FreeImage writes a rational tag: numerator/denominator </summary>
+    Public Overrides Function ToString() As String
+      Return Numerator.ToString() & "/" & Denominator.ToString()
+    End Function
   End Structure
 
   Public Enum FREE_IMAGE_FORMAT
