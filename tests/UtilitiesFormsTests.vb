@@ -48,4 +48,19 @@ Public Class UtilitiesFormsTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub AddWebMapWithNoServerToChooseChoosesNothing()
+    ' the picker of Maps server's "Add web map": no server may be saved, only the grid's empty row
+    Using lFrm As New frmListMapsServers
+      lFrm.mMapsServers = FunctionsXml.LoadMapsServers(Path.Combine(DataFolder(), "MapsServers.xml"))
+      For Each lServer In lFrm.mMapsServers.mapsServerCollection
+        lServer.canSaved = False
+      Next
+      lFrm.mOnlyCanSave = True
+      lFrm.Show()
+      Raise(lFrm, "cmdOk_Click")
+      Assert.Equal("", lFrm.mWebMapName)
+    End Using
+  End Sub
+
 End Class

@@ -385,9 +385,9 @@ Partial Friend Class frmListMapsServers
                 Next
             End If
 
-            ' The first row's Name cell is made current only when rows exist, since Rows(0) would
-            ' throw on an empty grid.
-            If Me.grdMapsServers.RowCount > 0 Then
+            ' The first row's Name cell is made current only when a server row exists: Rows(0) would
+            ' throw on an empty grid, and the grid's empty new row is no server.
+            If Me.grdMapsServers.RowCount > 0 AndAlso Not Me.grdMapsServers.Rows(0).IsNewRow Then
                 Me.grdMapsServers.CurrentCell = Me.grdMapsServers.Rows(0).Cells(Me.msvNameDataGridViewTextBoxColumn.Name)
             End If
             Me.grdMapsServers.Focus()
