@@ -6,9 +6,9 @@ Partial Friend Class frmMdi
     ShowUtility(New frmMdiUtCoordConv)
   End Sub
 
-  ''' <summary>No batch form exists: the batch item opens the same coordinate conversion form.</summary>
+  ''' <summary>The coordinate conversion form in batch mode: its Convert to converts a text file of points.</summary>
   Private Sub mnuUtBatchCoordConversions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtBatchCoordConversions.Click
-    ShowUtility(New frmMdiUtCoordConv)
+    ShowUtility(New frmMdiUtCoordConv With {.mBatch = True})
   End Sub
 
   Private Sub mnuUtDistAzimuth_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtDistAzimuth.Click

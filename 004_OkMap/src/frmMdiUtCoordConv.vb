@@ -27,6 +27,9 @@ Friend Class frmMdiUtCoordConv
     Friend mDatumTo As XsdDatums.datumType
     Friend mProjectionPresetTo As XsdMap.projectionPresetType
 
+    ''' <summary>Batch conversions (ribbon): Convert to converts a text file of points instead of the From box.</summary>
+    Friend mBatch As Boolean
+
 #End Region
 
     Public Sub New()
@@ -178,6 +181,13 @@ Friend Class frmMdiUtCoordConv
 
         Try
 
+            If mBatch Then
+                Using lOpen As New OpenFileDialog, lSave As New SaveFileDialog
+                    If lOpen.ShowDialog() = DialogResult.OK AndAlso lSave.ShowDialog() = DialogResult.OK Then ConvertFile(lOpen.FileName, lSave.FileName)
+                End Using
+                Exit Sub
+            End If
+
             'Validate Values
             If Not cntCoordinateFrom.ValidateFields(cntCoordinateFrom.TabSelected) Then
                 cntCoordinateFrom.Focus()
@@ -206,6 +216,35 @@ Friend Class frmMdiUtCoordConv
             End
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Converts a text file of points, one a line, from the From box's system to the To box's: the
+    ''' line's fields (separated by spaces or tabs) fill the fields of the From box's tab in reading
+    ''' order, and the fields of the To box's tab, joined by a tab, make the output line. A line that
+    ''' can't be converted is written empty.
+    ''' </summary>
+    Friend Sub ConvertFile(ByVal inputFile As String, ByVal outputFile As String)
+        Dim lFields = Function(box As Coordinate) CType(box.Controls.Find("TabControl1", True)(0), TabControl).SelectedTab.Controls.Cast(Of Control)().Where(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox).OrderBy(Function(c) c.Top).ThenBy(Function(c) c.Left).ToList()
+        Dim lLines As New List(Of String)
+        For Each lLine As String In IO.File.ReadAllLines(inputFile)
+            Dim lValues() As String = lLine.Split({" "c, ControlChars.Tab}, StringSplitOptions.RemoveEmptyEntries)
+            Dim lFrom = lFields(cntCoordinateFrom)
+            For i As Integer = 0 To lFrom.Count - 1
+                lFrom(i).Text = If(i < lValues.Length, lValues(i), "")
+            Next
+            Try
+                cntCoordinateFrom.PerformConversions(cntCoordinateFrom.TabSelected)
+                Dim newPoint As GeoCoordRad = Cartography.Functions.ConvDatum(New GeoCoordRad(cntCoordinateFrom.LongitudeRad, cntCoordinateFrom.LatitudeRad, 0), mDatumFrom, mDatumTo)
+                cntCoordinateTo.LongitudeRad = newPoint.Longitude
+                cntCoordinateTo.LatitudeRad = newPoint.Latitude
+                cntCoordinateTo.PerformConversions(3)
+                lLines.Add(String.Join(ControlChars.Tab, lFields(cntCoordinateTo).Select(Function(c) c.Text)))
+            Catch ex As Exception
+                lLines.Add("")
+            End Try
+        Next
+        IO.File.WriteAllLines(outputFile, lLines)
     End Sub
 
     Private Sub cmdConvertFrom_Click(sender As Object, e As EventArgs) Handles cmdConvertFrom.Click
