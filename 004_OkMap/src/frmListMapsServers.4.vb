@@ -237,10 +237,9 @@ Partial Friend Class frmListMapsServers
     Private Sub DataGridViewUserAddedRow(sender As Object, e As DataGridViewRowEventArgs)
         Try
             Dim myDataGridView As WinForm.DataGridViewPlus = sender
-            ' Once the user starts typing in the empty last row, the grid appends a new empty row.
-            ' The row just added is therefore second from the end: with 5 rows shown, it is index
-            ' 3.
-            Dim myRow As DataGridViewRow = myDataGridView.Rows(myDataGridView.Rows.Count - 2)
+            ' The row just added is the current one: Mono's grid adds it on entering the empty last
+            ' row and appends no new empty row yet, so it is not always second from the end.
+            Dim myRow As DataGridViewRow = myDataGridView.Rows(myDataGridView.CurrentCellAddress.Y)
 
             If myDataGridView.Name = grdMapsServers.Name Then
                 ' These are the defaults for a new server: zoom 4 to 18, active, and saveable.

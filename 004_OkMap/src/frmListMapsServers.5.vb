@@ -245,6 +245,13 @@ Partial Friend Class frmListMapsServers
             mGrid = CType(sender, DataGridViewPlus)
             If e.KeyCode = Keys.Delete Then
                 If mGrid.Name = grdMapsServers.Name Then
+                    ' Mono's grid deletes the selected rows on Delete without UserDeletingRow: each
+                    ' goes through it here, and a row it refuses is taken out of the selection.
+                    For Each lRow As DataGridViewRow In mGrid.SelectedRows.Cast(Of DataGridViewRow)().ToList()
+                        Dim lArgs As New DataGridViewRowCancelEventArgs(lRow)
+                        DataGridViewUserDeletingRow(mGrid, lArgs)
+                        If lArgs.Cancel Then lRow.Selected = False
+                    Next
                     Dim mColumnName As String
                     mColumnName = mGrid.Columns(mGrid.CurrentCell.ColumnIndex).Name
                     Select Case mColumnName
