@@ -90,7 +90,7 @@ Namespace FreeImageAPI.Metadata
       Get
         Dim lElement As System.Type
         Select Case Type
-          Case FREE_IMAGE_MDTYPE.FIDT_ASCII : Return System.Text.Encoding.ASCII.GetString(mBytes).TrimEnd(ChrW(0))
+          Case FREE_IMAGE_MDTYPE.FIDT_ASCII : Return System.Text.Encoding.ASCII.GetString(mBytes)
           Case FREE_IMAGE_MDTYPE.FIDT_BYTE, FREE_IMAGE_MDTYPE.FIDT_UNDEFINED : lElement = GetType(Byte)
           Case FREE_IMAGE_MDTYPE.FIDT_SBYTE : lElement = GetType(SByte)
           Case FREE_IMAGE_MDTYPE.FIDT_SHORT : lElement = GetType(UShort)
