@@ -99,6 +99,24 @@ Public Class GpsDataTests
   End Sub
 
   <Fact>
+  Public Sub KmzFileLoadsThroughTheSystems7zaAndGpsBabel()
+    Global.App.gDirOSGeo4W = Global.My.Settings.OSGeo4WDir
+    Global.App.gOSGeo4WPrerequisites = ""
+    Environment.SetEnvironmentVariable("ComSpec", Path.Combine(Path.GetDirectoryName(New Uri(GetType(GpsDataTests).Assembly.CodeBase).LocalPath), "cmd.exe"))
+    Dim lIn As String = TempGpx()
+    Dim lKml As String = Path.ChangeExtension(lIn, ".kml"), lKmz As String = Path.ChangeExtension(lIn, ".kmz")
+    Try
+      FunctionsGpx.SaveFileGpx(FunctionsGpx.LoadFileGpx(lIn).gpx, lKml, New XsdGpxSaves.gpxSaveType With {.command = "kml", .waypoints = True, .tracks = True})
+      Process.Start("7za", "a -tzip """ & lKmz & """ """ & lKml & """").WaitForExit()
+      Global.App.gGpxLoads.gpxLoadCollection.Add(New XsdGpxLoads.gpxLoadType With {.fileFormat = "Google Earth KMZ", .fileExtension = "kmz", .command = "kml", .unzipExtension = "kml"})
+      Dim lGpx As XsdGpx.gpx = FunctionsGpx.LoadFileGpx(lKmz).gpx
+      Assert.Equal({"Home", "Hut"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name).Take(2).ToArray)
+    Finally
+      File.Delete(lIn) : File.Delete(lKml) : File.Delete(lKmz)
+    End Try
+  End Sub
+
+  <Fact>
   Public Sub MergeWithReplaceSwapsSameNameAndAppendsNew()
     Dim lGpx1 As New XsdGpx.gpx, lGpx2 As New XsdGpx.gpx
     lGpx1.wptCollection.Add(Wpt("A", 1, 1)) : lGpx1.wptCollection.Add(Wpt("B", 2, 2))

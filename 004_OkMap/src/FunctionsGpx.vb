@@ -328,8 +328,10 @@ Friend Module FunctionsGpx
                                 Kill(lDirDataTemp & "*." & .unzipExtension)
                             End If
 
-                            ' 7za.exe is expected in a 7zip folder beside the application folder.
+                            ' 7za.exe is looked for in a 7zip folder beside the application folder;
+                            ' without it, the 7za installed on the system (PATH).
                             Dim lApp As String = Application.StartupPath & "\..\7zip\7za.exe"
+                            If Not File.Exists(lApp) Then lApp = "7za"
                             Dim lArg As String = ""
                             ' "x" extracts with full paths and -o sets the output folder. No space
                             ' may stand between -o and the folder.
@@ -337,7 +339,7 @@ Friend Module FunctionsGpx
                             lArg &= "-o""" & lDirDataTemp & """ " 'nella directory di lavoro
                             Using myProcess As New Process
                                 myProcess.StartInfo.FileName = lApp
-                                myProcess.StartInfo.Arguments = lArg
+                                myProcess.StartInfo.Arguments = lArg.Replace("\"c, Path.DirectorySeparatorChar)
                                 myProcess.StartInfo.UseShellExecute = False
                                 myProcess.StartInfo.RedirectStandardError = True
                                 myProcess.StartInfo.CreateNoWindow = True
