@@ -105,6 +105,22 @@ Public Class GpsFilesTests
   End Sub
 
   <Fact>
+  Public Sub WaypointListRefusesATextRotationOutOfRange()
+    Dim lGpx As New XsdGpx.gpx
+    lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45, .lon = 9})
+    Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+      lFrm.Show()
+      Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+      lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.wptTextRotationDataGridViewTextBoxColumn.Index)
+      lGrd.BeginEdit(True)
+      lGrd.EditingControl.Text = "500"
+      lGrd.EndEdit()
+      Assert.NotEqual("", lGrd.Rows(0).ErrorText)
+      Assert.Equal("", lGrd.CurrentCell.Value.ToString)
+    End Using
+  End Sub
+
+  <Fact>
   Public Sub TrialPerformanceShowsTheDemoTrackAndKeepsTheUsersFiles()
     Dim lGpx As New XsdGpx.gpx
     lGpx.trkCollection.Add(New XsdGpx.trkType With {.name = "Mine"})

@@ -194,9 +194,9 @@ Partial Friend Class frmListRoutes
 
             grd.Rows(e.RowIndex).ErrorText = String.Empty
 
-            ' Only rows with pending edits are checked, so browsing saved rows never raises range
-            ' errors.
-            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty Then Exit Sub
+            ' Only a cell being edited is checked (Mono does not mark the row dirty), so browsing
+            ' saved rows never raises range errors.
+            If Not CType(grd, DataGridViewPlus).IsCurrentCellInEditMode Then Exit Sub
 
             ' A cell whose entered text equals its stored value is not checked again.
             If Not IsNothing(CType(grd, DataGridView).Rows(e.RowIndex).Cells.Item(e.ColumnIndex).Value) AndAlso e.FormattedValue.ToString = CType(grd, DataGridView).Rows(e.RowIndex).Cells.Item(e.ColumnIndex).Value.ToString Then Exit Sub

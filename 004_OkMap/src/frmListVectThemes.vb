@@ -176,9 +176,10 @@ Friend Class frmListVectThemes
         Try
             With CType(sender, DataGridViewPlus)
                 .Rows(e.RowIndex).ErrorText = String.Empty
-                ' Only a dirty row is checked. An unchanged value passes, and an empty value
-                ' passes too, which lets the user clear an optional field.
-                If Not .IsCurrentRowDirty Then Exit Sub
+                ' Only a cell being edited is checked (Mono does not mark the row dirty). An
+                ' unchanged value passes, and an empty value passes too, which lets the user clear
+                ' an optional field.
+                If Not .IsCurrentCellInEditMode Then Exit Sub
                 If Not IsNothing(.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
                     If e.FormattedValue.ToString = .Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString Then Exit Sub
                 End If

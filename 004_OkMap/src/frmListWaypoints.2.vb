@@ -187,9 +187,9 @@ Partial Friend Class frmListWaypoints
             ' The row error is cleared first, so a corrected value removes the previous message.
             grd.Rows(e.RowIndex).ErrorText = String.Empty
 
-            ' Range checks run only for an edited row, an editable cell and a value that differs
-            ' from the stored one.
-            If Not grd.IsCurrentRowDirty Then Exit Sub
+            ' Range checks run only for a cell being edited (Mono does not mark the row dirty), an
+            ' editable cell and a value that differs from the stored one.
+            If Not grd.IsCurrentCellInEditMode Then Exit Sub
             If grd.Rows(e.RowIndex).Cells(e.ColumnIndex).ReadOnly Then Exit Sub
 
             If Not IsNothing(grd.Rows(e.RowIndex).Cells(e.ColumnIndex).Value) Then
