@@ -120,6 +120,41 @@ Public Class MapWindowTests
   End Sub
 
   <Fact>
+  Public Sub RouteDialogLoadsAndWritesTheLinePattern()
+    Dim lForm As frmMap = OpenMap()
+    Dim lRte As New XsdGpx.rteType With {.name = "Walk"}
+    lRte.extensions.line.pattern = "Dash"
+    App.gGpxs = New AppPub.gpxFiles
+    App.gGpxs.gpxFileCollection.Add()
+    App.gGpxs.gpxFileCollection(0).gpxs = New XsdGpx.gpx
+    App.gGpxs.gpxFileCollection(0).gpxs.rteCollection.Add(lRte)
+    GetType(frmMap).GetField("mAnnotationsCurrent", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(lForm, New List(Of frmMap.Annotation) From {New frmMap.Annotation With {.type = frmMap.AnnotationType.route}})
+    Dim lShown As String = Nothing
+    Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+    AddHandler lTimer.Tick, Sub()
+                              For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                If TypeOf f Is frmAttribRoute Then
+                                  lTimer.Stop()
+                                  lShown = CType(f, frmAttribRoute).cboLinePattern.Text
+                                  CType(f, frmAttribRoute).cboLinePattern.Text = "Dot"
+                                  CType(f, frmAttribRoute).cmdOk.PerformClick()
+                                  Exit For
+                                End If
+                              Next
+                            End Sub
+    Try
+      lTimer.Start()
+      Invoke(lForm, "cmnObjModifySubItem_Click", New Windows.Forms.ToolStripMenuItem With {.Tag = 0}, EventArgs.Empty)
+      Assert.Equal("Dash", lShown)
+      Assert.Equal("Dot", lRte.extensions.line.pattern)
+    Finally
+      lTimer.Stop()
+      lForm.mFlModMap = False
+      lForm.Close()
+    End Try
+  End Sub
+
+  <Fact>
   Public Sub MapFileInTheMapNamespaceLoadsWhole()
     ' An .okm as its schema has it: every element in the map namespace.
     Dim lFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".okm")

@@ -234,6 +234,7 @@ Partial Public Class frmMap
             Else
                 .extensions.line.width = CInt(CShort(frmAttribRoute.cboLineWidth.Text))
             End If
+            .extensions.line.pattern = frmAttribRoute.cboLinePattern.Text
             If Not frmAttribRoute.lblFont.Visible Then
                 .extensions.text = Nothing
             Else
@@ -500,6 +501,7 @@ Partial Public Class frmMap
             Else
                 .extensions.line.width = CInt(CShort(frmAttribTrack.cboLineWidth.Text))
             End If
+            .extensions.line.pattern = frmAttribTrack.cboLinePattern.Text
             If Not frmAttribTrack.lblFont.Visible Then
                 .extensions.text = Nothing
             Else

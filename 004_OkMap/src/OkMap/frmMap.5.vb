@@ -262,6 +262,7 @@ Partial Class frmMap
                     Else
                         frmAttribRoute.cboLineWidth.Text = ""
                     End If
+                    frmAttribRoute.cboLinePattern.Text = If(CType(lrteType.extensions.line, XsdGpxStyle.lineType).pattern, "")
                     If Not IsNothing(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
                         frmAttribRoute.lblFont.Text = "Abc123"
                         frmAttribRoute.lblFont.Font = GpxStyleToFont(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font)
@@ -512,6 +513,7 @@ Partial Class frmMap
                     Else
                         frmAttribTrack.cboLineWidth.Text = ""
                     End If
+                    frmAttribTrack.cboLinePattern.Text = If(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).pattern, "")
                     ' The end point picture follows the same rule as the waypoint picture: load it
                     ' when a path is present and fall back to the placeholder on failure.
                     If Not IsNothing(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).endPosBitmap) AndAlso
