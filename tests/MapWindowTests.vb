@@ -147,6 +147,7 @@ Public Class MapWindowTests
       Invoke(lForm, "cmnObjModifySubItem_Click", New Windows.Forms.ToolStripMenuItem With {.Tag = 0}, EventArgs.Empty)
       Assert.Equal("Dash", lShown)
       Assert.Equal("Dot", lRte.extensions.line.pattern)
+      Assert.Equal(0, lRte.linkCollection.Count) ' no empty link added
     Finally
       lTimer.Stop()
       lForm.mFlModMap = False

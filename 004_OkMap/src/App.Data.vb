@@ -195,13 +195,13 @@ Partial Module App
   End Function
 
   ''' <summary>
-  ''' The links of a "|"-joined text (EncodeGpxLinks). The collection holds at least one link,
-  ''' with an empty href when the text is empty, so callers can read item 0.
+  ''' The links of a "|"-joined text (EncodeGpxLinks); an empty text gives no link (callers read
+  ''' item 0 only of a non-empty text).
   ''' </summary>
   Friend Function DecodeGpxLinks(ByVal links As String) As XsdGpx.linkTypeCollection
     Dim lCollection As New XsdGpx.linkTypeCollection
     For Each lHref As String In If(links, "").Split("|"c)
-      If lHref = "" AndAlso lCollection.Count > 0 Then Continue For
+      If lHref = "" Then Continue For
       Dim lLink As New XsdGpx.linkType
       lLink.href = lHref
       lCollection.Add(lLink)

@@ -13,7 +13,7 @@ Partial Module App
   Friend Function DecodeMapLinks(ByVal links As String) As XsdMap.linkTypeCollection
     Dim lCollection As New XsdMap.linkTypeCollection
     For Each lHref As String In If(links, "").Split("|"c)
-      If lHref = "" AndAlso lCollection.Count > 0 Then Continue For
+      If lHref = "" Then Continue For
       Dim lLink As New XsdMap.linkType
       lLink.href = lHref
       lCollection.Add(lLink)
