@@ -463,13 +463,15 @@ Partial Friend Class frmMdi
       gTmpProjectionPredef = "Customized"
       gTmpDatum = CType(Cartography.Functions.ObjectCopy(gStdDatum), Cartography.XsdDatums.datumType)
       gTmpProjectionPreset = Cartography.FunctionsMap.SetProjectionPresetDefault()
+      gTmpFieldTopAttrib = New FieldTopAttribType
       Dim n As Integer = 0
       Do
         gTmpOperation = eOperation.Cancel
         gTmpFirst = (n = LBound(lForm))
         gTmpLast = (n = UBound(lForm))
         gTmpCancel = True
-        gTmpEnd = True
+        ' No step before the fields step (its Accept) ends this wizard: the fields name the toponyms.
+        gTmpEnd = False
         lForm(n).ShowDialog()
         If gTmpOperation = eOperation.PreviousStep Then
           n -= 1

@@ -132,8 +132,8 @@ Friend Class frmSelectProjectionPreset
                 lblUnit.Text = lPreset.projection.idUnit.ToString & " - " & lPreset.projection.unit
                 lblDeprecated.Visible = lPreset.deprecated
 
-                ' Imposta pulsanti
-                cmdNext.Visible = False
+                ' Imposta pulsanti: a preset ends the wizard where it may end, else goes on
+                cmdNext.Visible = Not gTmpEnd
                 cmdEnd.Visible = gTmpEnd
             End If
         Catch ex As Exception
