@@ -323,7 +323,7 @@ Friend Class frmMdiUtCreatePhotos
             ' mNumPho, which is incremented for every file before the extension filter, so the
             ' counter and progress bar line up.
             mTotPhos = lDirectoryInfo.GetFiles("*.*", lSearchOption).Length()
-            mNumPho = 0
+            mNumPho = 0 : mPhotosIns = 0 : mPhotosErr = 0 : mPhotosUpd = 0 : mPhotosDel = 0
             PhotoDirectoryAdd(txtInputDir.Text, chkIncludeSubDirectories.Checked, chkUpdateOutputFile.Checked)
             If chkUpdateOutputFile.Checked Then
                 If mOutput = OutputType.Photo Then
@@ -530,18 +530,18 @@ Friend Class frmMdiUtCreatePhotos
         If lSpecificMetadata.latRef = "S" Then lLatitude = -lLatitude
 
         'Limiti 1
-        If cntCoordinate1.LongitudeRad <> Double.MinValue And cntCoordinate1.LatitudeRad <> Double.MinValue Then
+        If cntCoordinate1.LongitudeDeg <> Double.MinValue And cntCoordinate1.LatitudeDeg <> Double.MinValue Then
             ' cntCoordinate1 is the top-left corner of the box. A photo must have longitude at or
-            ' above it and latitude at or below it. A corner counts only when both its values
-            ' differ from Double.MinValue, the "not entered" value. An empty corner leaves that
-            ' side of the box open.
+            ' above it and latitude at or below it. A corner counts only when both its degree
+            ' values (the ones compared) differ from Double.MinValue, the "not entered" value; a
+            ' cleared box keeps its radians. An empty corner leaves that side of the box open.
             If lLongitude < cntCoordinate1.LongitudeDeg Or lLatitude > cntCoordinate1.LatitudeDeg Then
                 Return My.Resources.Messages.PhotoOutBounds
             End If
         End If
 
         'Limiti 2
-        If cntCoordinate2.LongitudeRad <> Double.MinValue And cntCoordinate2.LatitudeRad <> Double.MinValue Then
+        If cntCoordinate2.LongitudeDeg <> Double.MinValue And cntCoordinate2.LatitudeDeg <> Double.MinValue Then
             ' cntCoordinate2 is the bottom-right corner. Longitude must not exceed it and latitude
             ' must not fall below it.
             If lLongitude > cntCoordinate2.LongitudeDeg Or lLatitude < cntCoordinate2.LatitudeDeg Then
