@@ -63,4 +63,26 @@ Public Class UtilitiesFormsTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub MapsServersListKeepsAServerTypedInItsNewRow()
+    ' typed as a user: Mono's grid dropped the row being added once an edit in it ended, and failed
+    Using lFrm As New frmListMapsServers
+      lFrm.mMapsServers = FunctionsXml.LoadMapsServers(Path.Combine(DataFolder(), "MapsServers.xml"))
+      lFrm.mChoose = False
+      lFrm.Show()
+      Dim lGrid = lFrm.grdMapsServers
+      lGrid.CurrentCell = lGrid.Rows(lGrid.NewRowIndex).Cells(lFrm.msvNameDataGridViewTextBoxColumn.Index)
+      For Each lCell In {"My server", "http://127.0.0.1:8770/my/{z}/{x}/{y}.png", "World"}
+        lGrid.BeginEdit(True)
+        lGrid.EditingControl.Text = lCell
+        lGrid.EndEdit()
+        lGrid.CurrentCell = lGrid.CurrentRow.Cells(If(lCell = "My server", lFrm.msvUrlDataGridViewTextBoxColumn, lFrm.msvCoveredDataGridViewTextBoxColumn).Index)
+      Next
+      lFrm.ActiveControl = lFrm.cmdOk
+      Dim lRow = lFrm.Dataset11.MapsServers.Rows.Cast(Of DataRow)().Single(Function(r) r.RowState = DataRowState.Added)
+      Assert.Equal({"My server", "http://127.0.0.1:8770/my/{z}/{x}/{y}.png", "World", "True"}, {lRow("Name"), lRow("Url"), lRow("Covered"), lRow("Custom")}.Select(Function(v) v.ToString()))
+      Assert.Equal(lFrm.Dataset11.MapsServers.Rows.Count + 1, lGrid.Rows.Count)
+    End Using
+  End Sub
+
 End Class

@@ -110,6 +110,59 @@ Public Class DataGridViewPlus
         End If
     End Sub
 
+    Private mNewRowEdited As Boolean
+    Private mMoves As Integer
+
+    ''' <summary>
+    ''' Mono's grid keeps the row being added as its last row: once an edit ends there it adds an
+    ''' empty row below, moves to it and raises UserAddedRow again, which would cancel the row typed
+    ''' and add a second. The row typed is kept and stays current instead.
+    ''' </summary>
+    Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
+        mNewRowEdited = DataSource IsNot Nothing AndAlso e.RowIndex = NewRowIndex
+        MyBase.OnCellEndEdit(e)
+    End Sub
+
+    Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
+        If mNewRowEdited Then
+            CurrentCell = Rows(e.Row.Index - 1).Cells(CurrentCell.ColumnIndex)
+            mNewRowEdited = False
+            Return
+        End If
+        ' Leaving an untouched new row, Mono's grid cancels it and re-enters its empty row amid the move.
+        If mMoves > 1 Then Return
+        MyBase.OnUserAddedRow(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid ends a row being added only as its list moves on, and then adds it twice and
+    ''' rebuilds its rows midway: the row is ended here as it or the grid is left, with the list's
+    ''' notices held back.
+    ''' </summary>
+    Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        If Not mNewRowEdited AndAlso rowIndex <> CurrentCellAddress.Y Then EndNewRow()
+        mMoves += 1
+        Try
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Finally
+            mMoves -= 1
+        End Try
+    End Function
+
+    Protected Overrides Sub OnValidating(e As CancelEventArgs)
+        EndNewRow()
+        MyBase.OnValidating(e)
+    End Sub
+
+    Private Sub EndNewRow()
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If lBs Is Nothing OrElse lBs.Position = NewRowIndex OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return
+        lBs.RaiseListChangedEvents = False
+        lBs.EndEdit()
+        lBs.RaiseListChangedEvents = True
+        Invalidate()
+    End Sub
+
 #End Region
 
 #Region "Layout"
