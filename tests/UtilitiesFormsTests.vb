@@ -71,16 +71,17 @@ Public Class UtilitiesFormsTests
       lFrm.mChoose = False
       lFrm.Show()
       Dim lGrid = lFrm.grdMapsServers
-      lGrid.CurrentCell = lGrid.Rows(lGrid.NewRowIndex).Cells(lFrm.msvNameDataGridViewTextBoxColumn.Index)
-      For Each lCell In {"My server", "http://127.0.0.1:8770/my/{z}/{x}/{y}.png", "World"}
+      lGrid.CurrentCell = lGrid.Rows(lGrid.NewRowIndex).Cells(lFrm.msvGroupDataGridViewTextBoxColumn.Index)
+      Dim lUrl = "http://127.0.0.1:8770/my/{z}/{x}/{y}.png"
+      For Each lCell In New Dictionary(Of DataGridViewColumn, String) From {{lFrm.msvGroupDataGridViewTextBoxColumn, "My"}, {lFrm.msvNameDataGridViewTextBoxColumn, "My server"}, {lFrm.msvTypeDataGridViewComboBoxColumn, "XYZ"}, {lFrm.msvUrlDataGridViewTextBoxColumn, lUrl}, {lFrm.msvLongitudeRadDataGridViewTextBoxColumn, "0.2"}, {lFrm.msvLatitudeRadDataGridViewTextBoxColumn, "0.8"}, {lFrm.msvCoveredDataGridViewTextBoxColumn, "World"}}
+        lGrid.CurrentCell = lGrid.CurrentRow.Cells(lCell.Key.Index)
         lGrid.BeginEdit(True)
-        lGrid.EditingControl.Text = lCell
+        lGrid.EditingControl.Text = lCell.Value
         lGrid.EndEdit()
-        lGrid.CurrentCell = lGrid.CurrentRow.Cells(If(lCell = "My server", lFrm.msvUrlDataGridViewTextBoxColumn, lFrm.msvCoveredDataGridViewTextBoxColumn).Index)
       Next
       lFrm.ActiveControl = lFrm.cmdOk
       Dim lRow = lFrm.Dataset11.MapsServers.Rows.Cast(Of DataRow)().Single(Function(r) r.RowState = DataRowState.Added)
-      Assert.Equal({"My server", "http://127.0.0.1:8770/my/{z}/{x}/{y}.png", "World", "True"}, {lRow("Name"), lRow("Url"), lRow("Covered"), lRow("Custom")}.Select(Function(v) v.ToString()))
+      Assert.Equal({"My server", "XYZ", lUrl, "World", "True"}, {lRow("Name"), lRow("Type"), lRow("Url"), lRow("Covered"), lRow("Custom")}.Select(Function(v) v.ToString()))
       Assert.Equal(lFrm.Dataset11.MapsServers.Rows.Count + 1, lGrid.Rows.Count)
     End Using
   End Sub

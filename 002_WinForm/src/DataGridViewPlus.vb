@@ -140,7 +140,7 @@ Public Class DataGridViewPlus
     ''' notices held back.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
-        If Not mNewRowEdited AndAlso rowIndex <> CurrentCellAddress.Y Then EndNewRow()
+        If Not mNewRowEdited AndAlso rowIndex <> CurrentCellAddress.Y AndAlso Not EndNewRow() Then Return False
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -150,18 +150,27 @@ Public Class DataGridViewPlus
     End Function
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
-        EndNewRow()
+        e.Cancel = Not EndNewRow()
         MyBase.OnValidating(e)
     End Sub
 
-    Private Sub EndNewRow()
+    ''' <summary>
+    ''' The cell being edited is ended first, so its value goes into the row; the row's own check
+    ''' (RowValidating, which Mono's grid never raises) may keep it, as .NET's grid does.
+    ''' </summary>
+    Private Function EndNewRow() As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
-        If lBs Is Nothing OrElse lBs.Position = NewRowIndex OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return
+        If Not EndEdit() Then Return False
+        If lBs Is Nothing OrElse lBs.Position = NewRowIndex OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
+        Dim lArgs As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, lBs.Position)
+        OnRowValidating(lArgs)
+        If lArgs.Cancel Then Return False
         lBs.RaiseListChangedEvents = False
         lBs.EndEdit()
         lBs.RaiseListChangedEvents = True
         Invalidate()
-    End Sub
+        Return True
+    End Function
 
 #End Region
 

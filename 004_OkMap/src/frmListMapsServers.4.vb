@@ -21,8 +21,9 @@ Partial Friend Class frmListMapsServers
                 myDataGridView.Rows(e.RowIndex).Cells(I).ErrorText = String.Empty
             Next
             ' A row the user has not changed is not checked again, so rows already in the list can
-            ' be passed through without edits.
-            If Not myDataGridView.IsCurrentRowDirty Then Return
+            ' be passed through without edits. A row being added is checked (Mono's grid has ended
+            ' its cell edits and marks it clean by then).
+            If Not myDataGridView.IsCurrentRowDirty AndAlso Not CType(myDataGridView.BindingContext(myDataGridView.DataSource, myDataGridView.DataMember).Current, DataRowView).IsNew Then Return
             If myDataGridView.Name = grdMapsServers.Name Then
                 ' Validation is skipped while the cell at index 2 of the current row is still
                 ' Nothing. This is the current row, not the row at e.RowIndex.
