@@ -111,6 +111,7 @@ Public Class DataGridViewPlus
     End Sub
 
     Private mNewRowEdited As Boolean
+    Private mNewRowKept As Boolean
     Private mMoves As Integer
 
     ''' <summary>
@@ -127,10 +128,13 @@ Public Class DataGridViewPlus
         If mNewRowEdited Then
             CurrentCell = Rows(e.Row.Index - 1).Cells(CurrentCell.ColumnIndex)
             mNewRowEdited = False
+            mNewRowKept = True
             Return
         End If
-        ' Leaving an untouched new row, Mono's grid cancels it and re-enters its empty row amid the move.
-        If mMoves > 1 Then Return
+        ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
+        ' again amid the move, or adds a row while one is being added.
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew) Then Return
+        mNewRowKept = False
         MyBase.OnUserAddedRow(e)
     End Sub
 
@@ -140,7 +144,7 @@ Public Class DataGridViewPlus
     ''' notices held back.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
-        If Not mNewRowEdited AndAlso rowIndex <> CurrentCellAddress.Y AndAlso Not EndNewRow() Then Return False
+        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCellAddress.Y AndAlso Not EndNewRow() Then Return False
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -161,13 +165,14 @@ Public Class DataGridViewPlus
     Private Function EndNewRow() As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         If Not EndEdit() Then Return False
-        If lBs Is Nothing OrElse lBs.Position = NewRowIndex OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
+        If lBs Is Nothing OrElse Not mNewRowKept OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
         Dim lArgs As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, lBs.Position)
         OnRowValidating(lArgs)
         If lArgs.Cancel Then Return False
         lBs.RaiseListChangedEvents = False
         lBs.EndEdit()
         lBs.RaiseListChangedEvents = True
+        mNewRowKept = False
         Invalidate()
         Return True
     End Function
