@@ -63,4 +63,27 @@ Public Class UtilitiesFormsTests
     End Using
   End Sub
 
+  <Fact>
+  Public Sub MapsServersListKeepsAServerTypedInItsNewRow()
+    ' typed as a user: Mono's grid dropped the row being added once an edit in it ended, and failed
+    Using lFrm As New frmListMapsServers
+      lFrm.mMapsServers = FunctionsXml.LoadMapsServers(Path.Combine(DataFolder(), "MapsServers.xml"))
+      lFrm.mChoose = False
+      lFrm.Show()
+      Dim lGrid = lFrm.grdMapsServers
+      lGrid.CurrentCell = lGrid.Rows(lGrid.NewRowIndex).Cells(lFrm.msvGroupDataGridViewTextBoxColumn.Index)
+      Dim lUrl = "http://127.0.0.1:8770/my/{z}/{x}/{y}.png"
+      For Each lCell In New Dictionary(Of DataGridViewColumn, String) From {{lFrm.msvGroupDataGridViewTextBoxColumn, "My"}, {lFrm.msvNameDataGridViewTextBoxColumn, "My server"}, {lFrm.msvTypeDataGridViewComboBoxColumn, "XYZ"}, {lFrm.msvUrlDataGridViewTextBoxColumn, lUrl}, {lFrm.msvLongitudeRadDataGridViewTextBoxColumn, "0.2"}, {lFrm.msvLatitudeRadDataGridViewTextBoxColumn, "0.8"}, {lFrm.msvCoveredDataGridViewTextBoxColumn, "World"}}
+        lGrid.CurrentCell = lGrid.CurrentRow.Cells(lCell.Key.Index)
+        lGrid.BeginEdit(True)
+        lGrid.EditingControl.Text = lCell.Value
+        lGrid.EndEdit()
+      Next
+      lFrm.ActiveControl = lFrm.cmdOk
+      Dim lRow = lFrm.Dataset11.MapsServers.Rows.Cast(Of DataRow)().Single(Function(r) r.RowState = DataRowState.Added)
+      Assert.Equal({"My server", "XYZ", lUrl, "World", "True"}, {lRow("Name"), lRow("Type"), lRow("Url"), lRow("Covered"), lRow("Custom")}.Select(Function(v) v.ToString()))
+      Assert.Equal(lFrm.Dataset11.MapsServers.Rows.Count + 1, lGrid.Rows.Count)
+    End Using
+  End Sub
+
 End Class

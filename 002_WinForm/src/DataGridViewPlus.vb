@@ -110,6 +110,73 @@ Public Class DataGridViewPlus
         End If
     End Sub
 
+    Private mNewRowEdited As Boolean
+    Private mNewRowKept As Boolean
+    Private mMoves As Integer
+
+    ''' <summary>
+    ''' Mono's grid keeps the row being added as its last row: once an edit ends there it adds an
+    ''' empty row below, moves to it and raises UserAddedRow again, which would cancel the row typed
+    ''' and add a second. The row typed is kept and stays current instead.
+    ''' </summary>
+    Protected Overrides Sub OnCellEndEdit(e As DataGridViewCellEventArgs)
+        mNewRowEdited = DataSource IsNot Nothing AndAlso e.RowIndex = NewRowIndex
+        MyBase.OnCellEndEdit(e)
+    End Sub
+
+    Protected Overrides Sub OnUserAddedRow(e As DataGridViewRowEventArgs)
+        If mNewRowEdited Then
+            CurrentCell = Rows(e.Row.Index - 1).Cells(CurrentCell.ColumnIndex)
+            mNewRowEdited = False
+            mNewRowKept = True
+            Return
+        End If
+        ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
+        ' again amid the move, or adds a row while one is being added.
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew) Then Return
+        mNewRowKept = False
+        MyBase.OnUserAddedRow(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid ends a row being added only as its list moves on, and then adds it twice and
+    ''' rebuilds its rows midway: the row is ended here as it or the grid is left, with the list's
+    ''' notices held back.
+    ''' </summary>
+    Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCellAddress.Y AndAlso Not EndNewRow() Then Return False
+        mMoves += 1
+        Try
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        Finally
+            mMoves -= 1
+        End Try
+    End Function
+
+    Protected Overrides Sub OnValidating(e As CancelEventArgs)
+        e.Cancel = Not EndNewRow()
+        MyBase.OnValidating(e)
+    End Sub
+
+    ''' <summary>
+    ''' The cell being edited is ended first, so its value goes into the row; the row's own check
+    ''' (RowValidating, which Mono's grid never raises) may keep it, as .NET's grid does.
+    ''' </summary>
+    Private Function EndNewRow() As Boolean
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If Not EndEdit() Then Return False
+        If lBs Is Nothing OrElse Not mNewRowKept OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
+        Dim lArgs As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, lBs.Position)
+        OnRowValidating(lArgs)
+        If lArgs.Cancel Then Return False
+        lBs.RaiseListChangedEvents = False
+        lBs.EndEdit()
+        lBs.RaiseListChangedEvents = True
+        mNewRowKept = False
+        Invalidate()
+        Return True
+    End Function
+
 #End Region
 
 #Region "Layout"
