@@ -10,122 +10,122 @@ Imports Xunit
 ' shapefiles and back, contour lines.
 Public Class ManagementTests
 
-  Private Shared Function Rectangle(w As Double, h As Double) As List(Of CartMeters)
-    Return New List(Of CartMeters) From {New CartMeters(0, 0, 0), New CartMeters(w, 0, 0), New CartMeters(w, h, 0), New CartMeters(0, h, 0), New CartMeters(0, 0, 0)}
-  End Function
+    Private Shared Function Rectangle(w As Double, h As Double) As List(Of CartMeters)
+        Return New List(Of CartMeters) From {New CartMeters(0, 0, 0), New CartMeters(w, 0, 0), New CartMeters(w, h, 0), New CartMeters(0, h, 0), New CartMeters(0, 0, 0)}
+    End Function
 
-  <Fact>
-  Public Sub LawnMower_LegsAndSpacingOverRectangle()
-    Dim gen As New LawnMowerGenerator With {.PassSpacing = 10, .Resolution = 1000}
-    gen.Polygon.AddRange(Rectangle(100, 40))
-    Dim pts As List(Of CartMeters) = gen.Generate().Points
-    ' passes at y = 0, 10, 20, 30, 40, each a leg of 100 m, run back and forth
-    Assert.Equal(10, pts.Count)
-    For i As Integer = 0 To 4
-      Assert.Equal(i * 10.0, pts(2 * i).Y, 6)
-      Assert.Equal(i * 10.0, pts(2 * i + 1).Y, 6)
-      Assert.Equal(100.0, Math.Abs(pts(2 * i + 1).X - pts(2 * i).X), 6)
-    Next
-    Assert.Equal(pts(1).X, pts(2).X, 6)
-  End Sub
+    <Fact>
+    Public Sub LawnMower_LegsAndSpacingOverRectangle()
+        Dim gen As New LawnMowerGenerator With {.PassSpacing = 10, .Resolution = 1000}
+        gen.Polygon.AddRange(Rectangle(100, 40))
+        Dim pts As List(Of CartMeters) = gen.Generate().Points
+        ' passes at y = 0, 10, 20, 30, 40, each a leg of 100 m, run back and forth
+        Assert.Equal(10, pts.Count)
+        For i As Integer = 0 To 4
+            Assert.Equal(i * 10.0, pts(2 * i).Y, 6)
+            Assert.Equal(i * 10.0, pts(2 * i + 1).Y, 6)
+            Assert.Equal(100.0, Math.Abs(pts(2 * i + 1).X - pts(2 * i).X), 6)
+        Next
+        Assert.Equal(pts(1).X, pts(2).X, 6)
+    End Sub
 
-  <Fact>
-  Public Sub Cells_GridAndCoverageOverRectangle()
-    Dim gen As New CellsGenerator With {.CellWidth = 20, .CellHeight = 20}
-    gen.Polygon.AddRange(Rectangle(90, 40))
-    Dim cells As List(Of Cell) = gen.Generate().Cells
-    ' 5 columns x 2 rows, the last column half inside the area
-    Assert.Equal(10, cells.Count)
-    Assert.Equal(0, cells(0).Row) : Assert.Equal(0, cells(0).Column)
-    Assert.Equal(100.0, cells(0).CoveragePercent, 3)
-    Assert.Equal(50.0, cells(4).CoveragePercent, 3)
-    gen.MinimumCellCoveragePercent = 60
-    Assert.Equal(8, gen.Generate().Cells.Count)
-  End Sub
+    <Fact>
+    Public Sub Cells_GridAndCoverageOverRectangle()
+        Dim gen As New CellsGenerator With {.CellWidth = 20, .CellHeight = 20}
+        gen.Polygon.AddRange(Rectangle(90, 40))
+        Dim cells As List(Of Cell) = gen.Generate().Cells
+        ' 5 columns x 2 rows, the last column half inside the area
+        Assert.Equal(10, cells.Count)
+        Assert.Equal(0, cells(0).Row) : Assert.Equal(0, cells(0).Column)
+        Assert.Equal(100.0, cells(0).CoveragePercent, 3)
+        Assert.Equal(50.0, cells(4).CoveragePercent, 3)
+        gen.MinimumCellCoveragePercent = 60
+        Assert.Equal(8, gen.Generate().Cells.Count)
+    End Sub
 
-  <Fact>
-  Public Sub Routing_AnswerDecodedIntoRoutePoints()
-    ' The routing stand-in answers on the port of the library's RoutingUrl setting (this machine).
-    Dim server As New RoutingServer
-    server.Start(8766)
-    Try
-      Dim pts As New List(Of FunctionsGeo.AutoroutingCoordinate) From {
-        New FunctionsGeo.AutoroutingCoordinate(9.19, 45.46), New FunctionsGeo.AutoroutingCoordinate(9.2, 45.47), New FunctionsGeo.AutoroutingCoordinate(9.22, 45.465)}
-      Dim result As Object = FunctionsGeo.Autorouting(pts, "foot-walking", "key")
-      Dim route As FunctionsGeo.AutoroutingOutput = Assert.IsType(Of FunctionsGeo.AutoroutingOutput)(result)
-      Assert.Equal("foot-walking", route.metadata.query.profile)
-      Assert.Equal(2, route.routes(0).segments.Count)
-      Dim decoded As List(Of Tuple(Of Double, Double)) = FunctionsGeo.DecodePolyline(route.routes(0).geometry)
-      Assert.Equal(3, decoded.Count)
-      For i As Integer = 0 To 2
-        Assert.Equal(pts(i).Latitude, decoded(i).Item1, 5)
-        Assert.Equal(pts(i).Longitude, decoded(i).Item2, 5)
-      Next
-      Assert.Equal(2, route.routes(0).segments(1).steps(0).way_points(1))
-    Finally
-      server.Stop()
-    End Try
-  End Sub
+    <Fact>
+    Public Sub Routing_AnswerDecodedIntoRoutePoints()
+        ' The routing stand-in answers on the port of the library's RoutingUrl setting (this machine).
+        Dim server As New RoutingServer
+        server.Start(8766)
+        Try
+            Dim pts As New List(Of FunctionsGeo.AutoroutingCoordinate) From {
+                New FunctionsGeo.AutoroutingCoordinate(9.19, 45.46), New FunctionsGeo.AutoroutingCoordinate(9.2, 45.47), New FunctionsGeo.AutoroutingCoordinate(9.22, 45.465)}
+            Dim result As Object = FunctionsGeo.Autorouting(pts, "foot-walking", "key")
+            Dim route As FunctionsGeo.AutoroutingOutput = Assert.IsType(Of FunctionsGeo.AutoroutingOutput)(result)
+            Assert.Equal("foot-walking", route.metadata.query.profile)
+            Assert.Equal(2, route.routes(0).segments.Count)
+            Dim decoded As List(Of Tuple(Of Double, Double)) = FunctionsGeo.DecodePolyline(route.routes(0).geometry)
+            Assert.Equal(3, decoded.Count)
+            For i As Integer = 0 To 2
+                Assert.Equal(pts(i).Latitude, decoded(i).Item1, 5)
+                Assert.Equal(pts(i).Longitude, decoded(i).Item2, 5)
+            Next
+            Assert.Equal(2, route.routes(0).segments(1).steps(0).way_points(1))
+        Finally
+            server.Stop()
+        End Try
+    End Sub
 
-  ' The program's unit, datum and projection lists (its data/defs files) and a UTM zone 32 preset.
-  Private Shared Function Utm32Map() As XsdMap.map
-    Dim lDir As String = DataFolder()
-    Cartography.App.gConversionUnits = Load(Of XsdConversionUnits.conversionUnits)(Path.Combine(lDir, "ConversionUnits.xml"))
-    Cartography.App.gDatums = Load(Of XsdDatums.datums)(Path.Combine(lDir, "Datums.xml"))
-    Cartography.App.gProjections = Load(Of XsdProjections.projections)(Path.Combine(lDir, "Projections.xml"))
-    Dim map As New XsdMap.map
-    map.datum = New XsdMap.datumType With {.idDatum = 6326, .name = "WGS 84"}
-    map.projectionPreset = New XsdMap.projectionPresetType With {.name = "UTM 32N", .projection = New XsdMap.projectionType With {
-      .idProjection = 9807, .name = "Transverse Mercator", .idUnit = 9001, .centerLon = 9, .centerLat = 0, .scaleX = 0.9996D, .scaleY = 0.9996D, .falseEasting = 500000}}
-    map.vect = New XsdMap.vectType
-    Return map
-  End Function
+    ' The program's unit, datum and projection lists (its data/defs files) and a UTM zone 32 preset.
+    Private Shared Function Utm32Map() As XsdMap.map
+        Dim lDir As String = DataFolder()
+        Cartography.App.gConversionUnits = Load(Of XsdConversionUnits.conversionUnits)(Path.Combine(lDir, "ConversionUnits.xml"))
+        Cartography.App.gDatums = Load(Of XsdDatums.datums)(Path.Combine(lDir, "Datums.xml"))
+        Cartography.App.gProjections = Load(Of XsdProjections.projections)(Path.Combine(lDir, "Projections.xml"))
+        Dim map As New XsdMap.map
+        map.datum = New XsdMap.datumType With {.idDatum = 6326, .name = "WGS 84"}
+        map.projectionPreset = New XsdMap.projectionPresetType With {.name = "UTM 32N", .projection = New XsdMap.projectionType With {
+            .idProjection = 9807, .name = "Transverse Mercator", .idUnit = 9001, .centerLon = 9, .centerLat = 0, .scaleX = 0.9996D, .scaleY = 0.9996D, .falseEasting = 500000}}
+        map.vect = New XsdMap.vectType
+        Return map
+    End Function
 
-  Private Shared Function Load(Of T)(ByVal file As String) As T
-    Using lReader As New StreamReader(file)
-      Return CType(New Xml.Serialization.XmlSerializer(GetType(T)).Deserialize(lReader), T)
-    End Using
-  End Function
+    Private Shared Function Load(Of T)(ByVal file As String) As T
+        Using lReader As New StreamReader(file)
+            Return CType(New Xml.Serialization.XmlSerializer(GetType(T)).Deserialize(lReader), T)
+        End Using
+    End Function
 
-  <Fact>
-  Public Sub Shapefile_ThemeExportedAndImportedBack()
-    Dim map As XsdMap.map = Utm32Map()
-    Dim theme As XsdMap.themeType = FunctionsVect.SetThemeDefault("Peaks")
-    theme.pointsCollection.Add(New XsdMap.pointType With {.x = 512345.5D, .y = 5012345.25D, .label = "North"})
-    theme.pointsCollection.Add(New XsdMap.pointType With {.x = 498000D, .y = 4990000D, .label = "South"})
-    map.vect.themeCollection.Add(theme)
-    Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-    Directory.CreateDirectory(dir)
-    Try
-      FunctionsVectFiles.SaveMapToShp(map, dir, "")
-      Dim shp As String = Path.Combine(dir, FunctionsVect.GetThemeFilename("Peaks", 0, FunctionsVect.OkMapShapeType.Point) & ".shp")
-      Assert.True(File.Exists(Path.ChangeExtension(shp, ".prj")))
-      Dim back As XsdMap.map = Utm32Map()
-      Dim field As FunctionsVect.FieldAttribMapType = FunctionsVect.SetShapeFieldMapDefault()
-      field.labelField = "NAME"
-      Dim head As FunctionsVect.ShpHeaderType = FunctionsVectFiles.AddShpToMap(back, FunctionsWkt.CoordSystemType.Projected, Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326),
-        back.projectionPreset, FunctionsVect.SetThemeDefault("Imported"), field, shp, Path.Combine(dir, "temp"))
-      Assert.Equal(FunctionsVect.ShapeType.Point, head.shapeType)
-      Assert.Equal(498000.0, head.xMin, 6)
-      Assert.Equal(5012345.25, head.yMax, 6)
-      Dim pts As XsdMap.pointTypeCollection = back.vect.themeCollection(0).pointsCollection
-      Assert.Equal(2, pts.Count)
-      Assert.Equal("North", pts(0).label)
-      Assert.Equal(512345.5D, pts(0).x)
-      Assert.Equal(4990000D, pts(1).y)
-    Finally
-      Directory.Delete(dir, True)
-    End Try
-  End Sub
+    <Fact>
+    Public Sub Shapefile_ThemeExportedAndImportedBack()
+        Dim map As XsdMap.map = Utm32Map()
+        Dim theme As XsdMap.themeType = FunctionsVect.SetThemeDefault("Peaks")
+        theme.pointsCollection.Add(New XsdMap.pointType With {.x = 512345.5D, .y = 5012345.25D, .label = "North"})
+        theme.pointsCollection.Add(New XsdMap.pointType With {.x = 498000D, .y = 4990000D, .label = "South"})
+        map.vect.themeCollection.Add(theme)
+        Dim dir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Try
+            FunctionsVectFiles.SaveMapToShp(map, dir, "")
+            Dim shp As String = Path.Combine(dir, FunctionsVect.GetThemeFilename("Peaks", 0, FunctionsVect.OkMapShapeType.Point) & ".shp")
+            Assert.True(File.Exists(Path.ChangeExtension(shp, ".prj")))
+            Dim back As XsdMap.map = Utm32Map()
+            Dim field As FunctionsVect.FieldAttribMapType = FunctionsVect.SetShapeFieldMapDefault()
+            field.labelField = "NAME"
+            Dim head As FunctionsVect.ShpHeaderType = FunctionsVectFiles.AddShpToMap(back, FunctionsWkt.CoordSystemType.Projected, Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326),
+                back.projectionPreset, FunctionsVect.SetThemeDefault("Imported"), field, shp, Path.Combine(dir, "temp"))
+            Assert.Equal(FunctionsVect.ShapeType.Point, head.shapeType)
+            Assert.Equal(498000.0, head.xMin, 6)
+            Assert.Equal(5012345.25, head.yMax, 6)
+            Dim pts As XsdMap.pointTypeCollection = back.vect.themeCollection(0).pointsCollection
+            Assert.Equal(2, pts.Count)
+            Assert.Equal("North", pts(0).label)
+            Assert.Equal(512345.5D, pts(0).x)
+            Assert.Equal(4990000D, pts(1).y)
+        Finally
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
 
-  <Fact>
-  Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
-    Dim map As XsdMap.map = Utm32Map()
-    Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")
-    ' gdalsrsinfo reads the .prj written first: with a byte-order mark it refused it.
-    FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, prj, "wkt2")
-    Assert.StartsWith("PROJCRS", File.ReadAllText(prj))
-    File.Delete(prj)
-  End Sub
+    <Fact>
+    Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
+        Dim map As XsdMap.map = Utm32Map()
+        Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")
+        ' gdalsrsinfo reads the .prj written first: with a byte-order mark it refused it.
+        FunctionsMapSave.SaveWKT(FunctionsWkt.CoordSystemType.Projected, map.datum, map.projectionPreset, prj, "wkt2")
+        Assert.StartsWith("PROJCRS", File.ReadAllText(prj))
+        File.Delete(prj)
+    End Sub
 
 End Class

@@ -10,160 +10,160 @@ Imports Xunit
 ' (corners and projection of the loaded map), and an OkMap map saved and loaded again.
 Public Class MapFilesTests
 
-  Private Shared Function NewDir() As String
-    Dim lDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-    Directory.CreateDirectory(lDir)
-    Return lDir
-  End Function
+    Private Shared Function NewDir() As String
+        Dim lDir As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(lDir)
+        Return lDir
+    End Function
 
-  Private Shared Sub MakeImage(file As String, width As Integer, height As Integer, format As ImageFormat)
-    Using lBmp As New Bitmap(width, height)
-      Using g As Graphics = Graphics.FromImage(lBmp)
-        g.Clear(Color.SteelBlue)
-      End Using
-      lBmp.Save(file, format)
-    End Using
-  End Sub
+    Private Shared Sub MakeImage(file As String, width As Integer, height As Integer, format As ImageFormat)
+        Using lBmp As New Bitmap(width, height)
+            Using g As Graphics = Graphics.FromImage(lBmp)
+                g.Clear(Color.SteelBlue)
+            End Using
+            lBmp.Save(file, format)
+        End Using
+    End Sub
 
-  Private Shared Sub AssertBounds(map As XsdMap.map, minlon As Double, minlat As Double, maxlon As Double, maxlat As Double, precision As Integer)
-    Assert.Equal(minlon, CDbl(map.metadata.bounds.minlon), precision)
-    Assert.Equal(minlat, CDbl(map.metadata.bounds.minlat), precision)
-    Assert.Equal(maxlon, CDbl(map.metadata.bounds.maxlon), precision)
-    Assert.Equal(maxlat, CDbl(map.metadata.bounds.maxlat), precision)
-  End Sub
+    Private Shared Sub AssertBounds(map As XsdMap.map, minlon As Double, minlat As Double, maxlon As Double, maxlat As Double, precision As Integer)
+        Assert.Equal(minlon, CDbl(map.metadata.bounds.minlon), precision)
+        Assert.Equal(minlat, CDbl(map.metadata.bounds.minlat), precision)
+        Assert.Equal(maxlon, CDbl(map.metadata.bounds.maxlon), precision)
+        Assert.Equal(maxlat, CDbl(map.metadata.bounds.maxlat), precision)
+    End Sub
 
-  <Fact>
-  Public Sub OkMapMap_LoadedWithItsImage_SavedAndLoadedAgain()
-    LoadDefs()
-    Dim lDir As String = NewDir()
-    MakeImage(Path.Combine(lDir, "utm.png"), 200, 100, ImageFormat.Png)
-    ' UTM zone 32N, one metre a pixel: pixel (0, 0) at E 500000 N 5000100
-    Dim lMap As New XsdMap.map With {.version = "2.1", .filename = "utm.png"}
-    lMap.size.width = 200 : lMap.size.height = 100
-    lMap.datum = Cartography.FunctionsMap.CopyDatum(App.gStdDatum)
-    lMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 32632))
-    Dim lGeo As Func(Of Double, Double, GeoCoordRad) = Function(e, n) New CartMeters(e, n).ProjectionInverse(App.gStdDatum, lMap.projectionPreset.projection)
-    For Each p As Point In {New Point(0, 0), New Point(200, 0), New Point(200, 100), New Point(0, 100)}
-      Dim g As GeoCoordRad = lGeo(500000 + p.X, 5000100 - p.Y)
-      lMap.gref.grefpntCollection.Add(New XsdMap.grefpntType With {.x = p.X, .y = p.Y, .lon = Functions.RadToDeg(g.Longitude), .lat = Functions.RadToDeg(g.Latitude)})
-    Next
-    FunctionsXml.SaveMap(lMap, Path.Combine(lDir, "utm.okm"))
-
-    Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapFromOkMap(Path.Combine(lDir, "utm.okm"), FunctionsMapLoad.BatchModeType.Batch)
-    Assert.Equal(32632, lLoaded.lMap.projectionPreset.idProjectionPreset)
-    Assert.Equal(9807, lLoaded.lMap.projectionPreset.projection.idProjection)
-    Assert.Equal(6326, lLoaded.lMap.datum.idDatum)
-    Assert.Equal(New Size(200, 100), lLoaded.lMapImage.GetSize)
-    ' west edge on the central meridian, north edge at N 5000100, south-east corner at E 500200 N 5000000
-    Dim lNorth As Double = Functions.RadToDeg(lGeo(500000, 5000100).Latitude)
-    Dim lSE As GeoCoordRad = lGeo(500200, 5000000)
-    AssertBounds(lLoaded.lMap, 9, Functions.RadToDeg(lSE.Latitude), Functions.RadToDeg(lSE.Longitude), lNorth, 7)
-
-    Dim lDir2 As String = NewDir()
-    Using lPic As New WinForm.PictureBoxPlus
-      lPic.LoadImage(lLoaded.lMapImage)
-      Assert.True(FunctionsMapSave.SaveMapToOkMap(lLoaded.lMap, lPic, Path.Combine(lDir2, "copy.okm")))
-    End Using
-    Dim lAgain As MapAndImage = FunctionsMapLoad.LoadMapFromOkMap(Path.Combine(lDir2, "copy.okm"), FunctionsMapLoad.BatchModeType.Batch)
-    Assert.Equal(New Size(200, 100), lAgain.lMapImage.GetSize)
-    Assert.Equal(32632, lAgain.lMap.projectionPreset.idProjectionPreset)
-    AssertBounds(lAgain.lMap, 9, Functions.RadToDeg(lSE.Latitude), Functions.RadToDeg(lSE.Longitude), lNorth, 7)
-  End Sub
-
-  <Fact>
-  Public Sub ImageAndWorldFile_GeographicCoordinates()
-    LoadDefs()
-    Dim lDir As String = NewDir()
-    MakeImage(Path.Combine(lDir, "w.png"), 100, 50, ImageFormat.Png)
-    ' 0.01 degrees a pixel, pixel (0, 0) at 9 E 45.5 N
-    File.WriteAllLines(Path.Combine(lDir, "w.pgw"), {"0.01", "0", "0", "-0.01", "9", "45.5"})
-    ' The wizard opens on the coordinate system (geographic, WGS 84 by default): confirm it.
-    Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
-    AddHandler lTimer.Tick, Sub()
-                              For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
-                                If TypeOf f Is frmSelectCoordSystem Then CType(f, frmSelectCoordSystem).cmdEnd.PerformClick() : Exit For
-                              Next
-                            End Sub
-    lTimer.Start()
-    Dim lLoaded As MapAndImage
-    Try
-      lLoaded = FunctionsMapLoad.LoadMapFromWorldFile(Path.Combine(lDir, "w.pgw"))
-    Finally
-      lTimer.Stop()
-    End Try
-    Assert.Equal("w.png", lLoaded.lMap.filename)
-    Assert.Equal(Cartography.FunctionsMap.SetProjectionDefault().idProjection, lLoaded.lMap.projectionPreset.projection.idProjection)
-    AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
-  End Sub
-
-  <Fact>
-  Public Sub KmlGroundOverlay_ImageWrittenBesideAndCalibrated()
-    LoadDefs()
-    Dim lDir As String = NewDir()
-    MakeImage(Path.Combine(lDir, "overlay.png"), 100, 80, ImageFormat.Png)
-    File.WriteAllText(Path.Combine(lDir, "small.kml"),
-      "<?xml version=""1.0"" encoding=""UTF-8""?><kml xmlns=""http://www.opengis.net/kml/2.2""><Document><GroundOverlay>" &
-      "<name>small</name><Icon><href>overlay.png</href></Icon>" &
-      "<LatLonBox><north>45.5</north><south>45</south><east>10</east><west>9</west></LatLonBox></GroundOverlay></Document></kml>")
-    Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapTiledFromKmlKmz(Path.Combine(lDir, "small.kml"), True, True)
-    Assert.True(File.Exists(Path.Combine(lDir, "small.jpg")))
-    Assert.Equal(New Size(100, 80), lLoaded.lMapImage.GetSize)
-    Assert.Equal(3857, lLoaded.lMap.projectionPreset.idProjectionPreset)
-    AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
-  End Sub
-
-  <Fact>
-  Public Sub MBTiles_TilesJoinedAndPlacedByZoomColumnAndRow()
-    LoadDefs()
-    Dim lDir As String = NewDir()
-    Dim lFile As String = Path.Combine(lDir, "two.mbtiles")
-    Dim lPng As Byte()
-    Using lBmp As New Bitmap(256, 256), lMs As New MemoryStream
-      lBmp.Save(lMs, ImageFormat.Png)
-      lPng = lMs.ToArray
-    End Using
-    Using lConn As New SQLiteConnection("Data Source=" & lFile)
-      lConn.Open()
-      Using lCmd As SQLiteCommand = lConn.CreateCommand
-        lCmd.CommandText = "CREATE TABLE metadata (name text, value text); INSERT INTO metadata VALUES ('format', 'png');" &
-                           "CREATE TABLE tiles (zoom_level integer, tile_column integer, tile_row integer, tile_data blob)"
-        lCmd.ExecuteNonQuery()
-        ' zoom 3, columns 4 and 5 (0 to 90 E), TMS row 5 (tile row 2 from the top: 40.98 to 66.51 N)
-        lCmd.CommandText = "INSERT INTO tiles VALUES (3, @col, 5, @data)"
-        lCmd.Parameters.AddWithValue("@data", lPng)
-        lCmd.Parameters.Add(New SQLiteParameter("@col"))
-        For lCol As Integer = 4 To 5
-          lCmd.Parameters("@col").Value = lCol
-          lCmd.ExecuteNonQuery()
+    <Fact>
+    Public Sub OkMapMap_LoadedWithItsImage_SavedAndLoadedAgain()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        MakeImage(Path.Combine(lDir, "utm.png"), 200, 100, ImageFormat.Png)
+        ' UTM zone 32N, one metre a pixel: pixel (0, 0) at E 500000 N 5000100
+        Dim lMap As New XsdMap.map With {.version = "2.1", .filename = "utm.png"}
+        lMap.size.width = 200 : lMap.size.height = 100
+        lMap.datum = Cartography.FunctionsMap.CopyDatum(App.gStdDatum)
+        lMap.projectionPreset = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 32632))
+        Dim lGeo As Func(Of Double, Double, GeoCoordRad) = Function(e, n) New CartMeters(e, n).ProjectionInverse(App.gStdDatum, lMap.projectionPreset.projection)
+        For Each p As Point In {New Point(0, 0), New Point(200, 0), New Point(200, 100), New Point(0, 100)}
+            Dim g As GeoCoordRad = lGeo(500000 + p.X, 5000100 - p.Y)
+            lMap.gref.grefpntCollection.Add(New XsdMap.grefpntType With {.x = p.X, .y = p.Y, .lon = Functions.RadToDeg(g.Longitude), .lat = Functions.RadToDeg(g.Latitude)})
         Next
-      End Using
-    End Using
-    Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapTiledFromRMapMBTiles(lFile, True, True)
-    Assert.Equal(New Size(512, 256), lLoaded.lMapImage.GetSize)
-    Assert.True(File.Exists(Path.Combine(lDir, "two.png")))
-    Assert.Equal(3857, lLoaded.lMap.projectionPreset.idProjectionPreset)
-    AssertBounds(lLoaded.lMap, 0, Functions.RadToDeg(Math.Atan(Math.Sinh(Math.PI / 4))), 90, Functions.RadToDeg(Math.Atan(Math.Sinh(Math.PI / 2))), 5)
-  End Sub
+        FunctionsXml.SaveMap(lMap, Path.Combine(lDir, "utm.okm"))
 
-  <Fact>
-  Public Sub OziMap_LatitudeLongitudePoints()
-    LoadDefs()
-    Dim lDir As String = NewDir()
-    MakeImage(Path.Combine(lDir, "ozi.png"), 100, 50, ImageFormat.Png)
-    Dim lPoint As Func(Of Integer, Integer, Integer, Integer, String) = Function(n, x, y, latMin) $"Point0{n},xy,{x},{y},in, deg,45,{latMin}.0,N,9,0.0,E, grid,   ,           ,           ,"
-    File.WriteAllLines(Path.Combine(lDir, "ozi.map"), {
-      "OziExplorer Map Data File Version 2.2", "Test", "ozi.png", "1 ,Map Code,", "WGS 84,,   0.0000,   0.0000,WGS 84",
-      "Reserved 1", "Reserved 2", "Magnetic Variation,,,E", "Map Projection,Latitude/Longitude,PolyCal,No,AutoCalOnly,No,BSBUseWPX,No",
-      lPoint(1, 0, 0, 30), lPoint(2, 0, 50, 0), "Point03,xy,100,50,in, deg,45,0.0,N,10,0.0,E, grid,   ,           ,           ,",
-      "Projection Setup,,,,,,,,,,", "IWH,Map Image Width/Height,100,50"})
-    Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapFromOzi(Path.Combine(lDir, "ozi.map"))
-    Assert.Equal(1029, lLoaded.lMap.projectionPreset.projection.idProjection)
-    Assert.Equal(6326, lLoaded.lMap.datum.idDatum)
-    AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
-    ' a datum that OziExplorer names but the datum list does not know stops the load
-    File.WriteAllLines(Path.Combine(lDir, "ozi.map"), File.ReadAllLines(Path.Combine(lDir, "ozi.map")).Select(Function(l) If(l.StartsWith("WGS 84,"), "Pulkovo 1942,,0,0,WGS 84", l)))
-    Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() FunctionsMapLoad.LoadMapFromOzi(Path.Combine(lDir, "ozi.map")))
-    Assert.Contains("Pulkovo 1942", ex.Message)
-  End Sub
+        Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapFromOkMap(Path.Combine(lDir, "utm.okm"), FunctionsMapLoad.BatchModeType.Batch)
+        Assert.Equal(32632, lLoaded.lMap.projectionPreset.idProjectionPreset)
+        Assert.Equal(9807, lLoaded.lMap.projectionPreset.projection.idProjection)
+        Assert.Equal(6326, lLoaded.lMap.datum.idDatum)
+        Assert.Equal(New Size(200, 100), lLoaded.lMapImage.GetSize)
+        ' west edge on the central meridian, north edge at N 5000100, south-east corner at E 500200 N 5000000
+        Dim lNorth As Double = Functions.RadToDeg(lGeo(500000, 5000100).Latitude)
+        Dim lSE As GeoCoordRad = lGeo(500200, 5000000)
+        AssertBounds(lLoaded.lMap, 9, Functions.RadToDeg(lSE.Latitude), Functions.RadToDeg(lSE.Longitude), lNorth, 7)
+
+        Dim lDir2 As String = NewDir()
+        Using lPic As New WinForm.PictureBoxPlus
+            lPic.LoadImage(lLoaded.lMapImage)
+            Assert.True(FunctionsMapSave.SaveMapToOkMap(lLoaded.lMap, lPic, Path.Combine(lDir2, "copy.okm")))
+        End Using
+        Dim lAgain As MapAndImage = FunctionsMapLoad.LoadMapFromOkMap(Path.Combine(lDir2, "copy.okm"), FunctionsMapLoad.BatchModeType.Batch)
+        Assert.Equal(New Size(200, 100), lAgain.lMapImage.GetSize)
+        Assert.Equal(32632, lAgain.lMap.projectionPreset.idProjectionPreset)
+        AssertBounds(lAgain.lMap, 9, Functions.RadToDeg(lSE.Latitude), Functions.RadToDeg(lSE.Longitude), lNorth, 7)
+    End Sub
+
+    <Fact>
+    Public Sub ImageAndWorldFile_GeographicCoordinates()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        MakeImage(Path.Combine(lDir, "w.png"), 100, 50, ImageFormat.Png)
+        ' 0.01 degrees a pixel, pixel (0, 0) at 9 E 45.5 N
+        File.WriteAllLines(Path.Combine(lDir, "w.pgw"), {"0.01", "0", "0", "-0.01", "9", "45.5"})
+        ' The wizard opens on the coordinate system (geographic, WGS 84 by default): confirm it.
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                                            For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                                                If TypeOf f Is frmSelectCoordSystem Then CType(f, frmSelectCoordSystem).cmdEnd.PerformClick() : Exit For
+                                                            Next
+                                                        End Sub
+        lTimer.Start()
+        Dim lLoaded As MapAndImage
+        Try
+            lLoaded = FunctionsMapLoad.LoadMapFromWorldFile(Path.Combine(lDir, "w.pgw"))
+        Finally
+            lTimer.Stop()
+        End Try
+        Assert.Equal("w.png", lLoaded.lMap.filename)
+        Assert.Equal(Cartography.FunctionsMap.SetProjectionDefault().idProjection, lLoaded.lMap.projectionPreset.projection.idProjection)
+        AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
+    End Sub
+
+    <Fact>
+    Public Sub KmlGroundOverlay_ImageWrittenBesideAndCalibrated()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        MakeImage(Path.Combine(lDir, "overlay.png"), 100, 80, ImageFormat.Png)
+        File.WriteAllText(Path.Combine(lDir, "small.kml"),
+            "<?xml version=""1.0"" encoding=""UTF-8""?><kml xmlns=""http://www.opengis.net/kml/2.2""><Document><GroundOverlay>" &
+            "<name>small</name><Icon><href>overlay.png</href></Icon>" &
+            "<LatLonBox><north>45.5</north><south>45</south><east>10</east><west>9</west></LatLonBox></GroundOverlay></Document></kml>")
+        Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapTiledFromKmlKmz(Path.Combine(lDir, "small.kml"), True, True)
+        Assert.True(File.Exists(Path.Combine(lDir, "small.jpg")))
+        Assert.Equal(New Size(100, 80), lLoaded.lMapImage.GetSize)
+        Assert.Equal(3857, lLoaded.lMap.projectionPreset.idProjectionPreset)
+        AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
+    End Sub
+
+    <Fact>
+    Public Sub MBTiles_TilesJoinedAndPlacedByZoomColumnAndRow()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        Dim lFile As String = Path.Combine(lDir, "two.mbtiles")
+        Dim lPng As Byte()
+        Using lBmp As New Bitmap(256, 256), lMs As New MemoryStream
+            lBmp.Save(lMs, ImageFormat.Png)
+            lPng = lMs.ToArray
+        End Using
+        Using lConn As New SQLiteConnection("Data Source=" & lFile)
+            lConn.Open()
+            Using lCmd As SQLiteCommand = lConn.CreateCommand
+                lCmd.CommandText = "CREATE TABLE metadata (name text, value text); INSERT INTO metadata VALUES ('format', 'png');" &
+                                                      "CREATE TABLE tiles (zoom_level integer, tile_column integer, tile_row integer, tile_data blob)"
+                lCmd.ExecuteNonQuery()
+                ' zoom 3, columns 4 and 5 (0 to 90 E), TMS row 5 (tile row 2 from the top: 40.98 to 66.51 N)
+                lCmd.CommandText = "INSERT INTO tiles VALUES (3, @col, 5, @data)"
+                lCmd.Parameters.AddWithValue("@data", lPng)
+                lCmd.Parameters.Add(New SQLiteParameter("@col"))
+                For lCol As Integer = 4 To 5
+                    lCmd.Parameters("@col").Value = lCol
+                    lCmd.ExecuteNonQuery()
+                Next
+            End Using
+        End Using
+        Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapTiledFromRMapMBTiles(lFile, True, True)
+        Assert.Equal(New Size(512, 256), lLoaded.lMapImage.GetSize)
+        Assert.True(File.Exists(Path.Combine(lDir, "two.png")))
+        Assert.Equal(3857, lLoaded.lMap.projectionPreset.idProjectionPreset)
+        AssertBounds(lLoaded.lMap, 0, Functions.RadToDeg(Math.Atan(Math.Sinh(Math.PI / 4))), 90, Functions.RadToDeg(Math.Atan(Math.Sinh(Math.PI / 2))), 5)
+    End Sub
+
+    <Fact>
+    Public Sub OziMap_LatitudeLongitudePoints()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        MakeImage(Path.Combine(lDir, "ozi.png"), 100, 50, ImageFormat.Png)
+        Dim lPoint As Func(Of Integer, Integer, Integer, Integer, String) = Function(n, x, y, latMin) $"Point0{n},xy,{x},{y},in, deg,45,{latMin}.0,N,9,0.0,E, grid,   ,           ,           ,"
+        File.WriteAllLines(Path.Combine(lDir, "ozi.map"), {
+            "OziExplorer Map Data File Version 2.2", "Test", "ozi.png", "1 ,Map Code,", "WGS 84,,   0.0000,   0.0000,WGS 84",
+            "Reserved 1", "Reserved 2", "Magnetic Variation,,,E", "Map Projection,Latitude/Longitude,PolyCal,No,AutoCalOnly,No,BSBUseWPX,No",
+            lPoint(1, 0, 0, 30), lPoint(2, 0, 50, 0), "Point03,xy,100,50,in, deg,45,0.0,N,10,0.0,E, grid,   ,           ,           ,",
+            "Projection Setup,,,,,,,,,,", "IWH,Map Image Width/Height,100,50"})
+        Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapFromOzi(Path.Combine(lDir, "ozi.map"))
+        Assert.Equal(1029, lLoaded.lMap.projectionPreset.projection.idProjection)
+        Assert.Equal(6326, lLoaded.lMap.datum.idDatum)
+        AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
+        ' a datum that OziExplorer names but the datum list does not know stops the load
+        File.WriteAllLines(Path.Combine(lDir, "ozi.map"), File.ReadAllLines(Path.Combine(lDir, "ozi.map")).Select(Function(l) If(l.StartsWith("WGS 84,"), "Pulkovo 1942,,0,0,WGS 84", l)))
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() FunctionsMapLoad.LoadMapFromOzi(Path.Combine(lDir, "ozi.map")))
+        Assert.Contains("Pulkovo 1942", ex.Message)
+    End Sub
 
 End Class

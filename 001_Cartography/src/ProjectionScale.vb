@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class ProjectionScale
 
-  Public Property ProjectedScaleX As Double
-  Public Property ProjectedScaleY As Double
+    Public Property ProjectedScaleX As Double
+    Public Property ProjectedScaleY As Double
 
 End Class

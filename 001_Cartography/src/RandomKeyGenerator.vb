@@ -4,22 +4,22 @@
 ''' </summary>
 Public Class RandomKeyGenerator
 
-  Private Shared ReadOnly mRandom As New Random
+    Private Shared ReadOnly mRandom As New Random
 
-  Public Property KeyLetters As String = ""
-  Public Property KeyNumbers As String = ""
-  Public Property KeyChars As Integer
-  Public Property OnlyCapitals As Boolean
+    Public Property KeyLetters As String = ""
+    Public Property KeyNumbers As String = ""
+    Public Property KeyChars As Integer
+    Public Property OnlyCapitals As Boolean
 
-  Public Function Generate() As String
-    Dim chars As String = If(OnlyCapitals, KeyLetters.ToUpper, KeyLetters) & KeyNumbers
-    Dim key As New Text.StringBuilder
-    SyncLock mRandom
-      For i As Integer = 1 To KeyChars
-        key.Append(chars(mRandom.Next(chars.Length)))
-      Next
-    End SyncLock
-    Return key.ToString
-  End Function
+    Public Function Generate() As String
+        Dim chars As String = If(OnlyCapitals, KeyLetters.ToUpper, KeyLetters) & KeyNumbers
+        Dim key As New Text.StringBuilder
+        SyncLock mRandom
+            For i As Integer = 1 To KeyChars
+                key.Append(chars(mRandom.Next(chars.Length)))
+            Next
+        End SyncLock
+        Return key.ToString
+    End Function
 
 End Class

@@ -6,12 +6,12 @@ Partial Module App
 
 #Region " Windows "
 
-  Friend gFrmMap As frmMap
-  Friend gFrmMdiFileManager As frmMdiFileManager
-  Friend gFrmNavRemoteDevices As frmNavRemoteDevices
-  Friend gFrmNavSimulator As frmNavSimulator
-  Friend gFrmAttribTrackStats As frmAttribTrackStats
-  Friend gFrmAttribTrackGraphs As frmAttribTrackGraphs
+    Friend gFrmMap As frmMap
+    Friend gFrmMdiFileManager As frmMdiFileManager
+    Friend gFrmNavRemoteDevices As frmNavRemoteDevices
+    Friend gFrmNavSimulator As frmNavSimulator
+    Friend gFrmAttribTrackStats As frmAttribTrackStats
+    Friend gFrmAttribTrackGraphs As frmAttribTrackGraphs
 
 #End Region
 

@@ -9,10 +9,10 @@ Option Explicit On
 ''' </summary>
 Partial Module FunctionsMapLoad
 
-  Friend Enum BatchModeType
-    Interactive
-    Batch
-    BatchWithSaveOldOkmMaps
-  End Enum
+    Friend Enum BatchModeType
+        Interactive
+        Batch
+        BatchWithSaveOldOkmMaps
+    End Enum
 
 End Module

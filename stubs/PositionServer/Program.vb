@@ -4,13 +4,13 @@
 
 Module Program
 
-  Sub Main(args As String())
-    Dim port As Integer = If(args.Length > 0, CInt(args(0)), 8769)
-    Dim srv As New Server
-    srv.Start("http://127.0.0.1:" & port & "/")
-    Console.WriteLine("Position server on http://127.0.0.1:" & port & "/")
-    If Console.ReadLine() Is Nothing Then Threading.Thread.Sleep(Threading.Timeout.Infinite)
-    srv.Stop()
-  End Sub
+    Sub Main(args As String())
+        Dim port As Integer = If(args.Length > 0, CInt(args(0)), 8769)
+        Dim srv As New Server
+        srv.Start("http://127.0.0.1:" & port & "/")
+        Console.WriteLine("Position server on http://127.0.0.1:" & port & "/")
+        If Console.ReadLine() Is Nothing Then Threading.Thread.Sleep(Threading.Timeout.Infinite)
+        srv.Stop()
+    End Sub
 
 End Module
