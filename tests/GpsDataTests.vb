@@ -3,7 +3,8 @@ Imports Cartography
 Imports Xunit
 
 ' GPS data of the program (part 004): a GPX file loaded and saved as the main window does it,
-' merge, split, the statistics of a track and undo, on files the tests write.
+' merge, split, the statistics of a track, undo, and the track optimizer and altitudes/times windows,
+' on files the tests write.
 Public Class GpsDataTests
 
     Private Const cGpx As String =
@@ -197,6 +198,67 @@ Public Class GpsDataTests
         ' the undo command reads back the snapshot one step before
         Dim lUndo As AppPub.gpxFiles = FunctionsXml.LoadAllGpx(Application.UserAppDataPath & "\undo\gpxAction" & (Global.App.gRedoInd - 1).ToString & Global.App.cExtGpx)
         Assert.Equal({"Before"}, lUndo.gpxFileCollection(0).gpxs.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name).ToArray)
+    End Sub
+
+    Private Shared Sub Raise(ByVal frm As Object, ByVal handler As String)
+        frm.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub OptimizerMergesAndSimplifiesATrackToItsMaxPoints()
+        ' 300 points of a wave in two segments: one segment of at most 100 distinct points
+        Dim lTrk As New XsdGpx.trkType With {.name = "Wave"}
+        For s As Integer = 0 To 1
+            lTrk.trksegCollection.Add(New XsdGpx.trksegType)
+            For i As Integer = s * 150 To s * 150 + 149
+                lTrk.trksegCollection(s).trkptCollection.Add(Wpt("", CDec(45 + i * 0.001), CDec(9 + 0.01 * Math.Sin(i / 20))))
+            Next
+        Next
+        Using lFrm As New frmMdiUtTrackOptimizer With {.mTrkInput = New List(Of XsdGpx.trkType) From {lTrk}}
+            Raise(lFrm, "frmMdiUtTrackOptimizer_Load")
+            lFrm.chkTrackSimplifyMaxPoints.Checked = True
+            lFrm.numTrackSimplifyMaxPoints.Value = 100
+            Raise(lFrm, "cmdOptimize_Click")
+            Dim lOut As XsdGpx.trkType = lFrm.mTrkOutput(0)
+            Assert.Equal("O.Wave", lOut.name)
+            Assert.Equal(1, lOut.trksegCollection.Count)
+            Dim lPts = lOut.trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).Select(Function(p) p.lat).ToList
+            Assert.InRange(lPts.Count, 3, 100)
+            Assert.Equal(lPts.Count, lPts.Distinct.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AltitudesFromTheDemAndTimesFromTheCarSpeed()
+        ' an SRTM tile rising 1 m each 3 seconds of latitude from 100 m at 45 N
+        Dim lDem As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(lDem)
+        Using lOut As New BinaryWriter(File.Create(Path.Combine(lDem, "N45E009.hgt")))
+            For r As Integer = 0 To 1200
+                For c As Integer = 0 To 1200
+                    lOut.Write({CByte((1300 - r) \ 256), CByte((1300 - r) Mod 256)})
+                Next
+            Next
+        End Using
+        Global.App.gDirDem = lDem & Path.DirectorySeparatorChar
+        Global.App.gDemManager = New GdalDemManager
+        Dim lTrk As New XsdGpx.trkType With {.name = "Drive"}
+        lTrk.trksegCollection.Add(New XsdGpx.trksegType)
+        lTrk.trksegCollection(0).trkptCollection.Add(Wpt("", 45.1D, 9.5D))
+        lTrk.trksegCollection(0).trkptCollection.Add(Wpt("", 45.2D, 9.5D))
+        Using lFrm As New frmMdiUtTrackAltitudesTimes With {.mTrkInput = New List(Of XsdGpx.trkType) From {lTrk}}
+            Raise(lFrm, "frmMdiUtTrackAltitudesTimes_Load")
+            lFrm.optCar.Checked = True
+            lFrm.numAverageCarSpeed.Value = 36
+            Raise(lFrm, "Compute_Click")
+            Dim lPts As XsdGpx.wptTypeCollection = lFrm.mTrkOutput(0).trksegCollection(0).trkptCollection
+            Assert.InRange(lPts(0).ele, 219, 221)
+            Assert.InRange(lPts(1).ele, 339, 341)
+            Assert.Equal(Date.Today.AddHours(8).ToUniversalTime(), lPts(0).time)
+            ' 11.1 km of meridian at 10 m/s
+            Assert.InRange((lPts(1).time - lPts(0).time).TotalSeconds, 1110, 1113)
+        End Using
+        Directory.Delete(lDem, True)
     End Sub
 
 End Class

@@ -49,6 +49,7 @@ Friend Class frmMdiUtTrackAltitudesTimes
 
             lblFlatWalkSpeedUM.Text = gSpeedNick
             lblFlatBikeSpeedUM.Text = gSpeedNick
+            lblAverageCarSpeedUM.Text = gSpeedNick
 
             txtTrackNamePrefix.Text = "T."
 

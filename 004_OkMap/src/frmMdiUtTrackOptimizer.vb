@@ -32,6 +32,7 @@ Friend Class frmMdiUtTrackOptimizer
             LoadLayout(Me, "")
             '
             lblClusterRayUM.Text = gShortDistanceNick
+            lblTrackPointsSpacingUM.Text = gShortDistanceNick
             '
             cboTrackSmoothingPoints.BeginUpdate()
             cboAltitudeSmoothingPoints.BeginUpdate()
@@ -736,9 +737,9 @@ Friend Class frmMdiUtTrackOptimizer
             ' the degree units that PerpendicularDistance returns.
             Dim newSeg As trksegType = RamerDouglasPeucker(trkseg, tolerance)
             '
-            If chkTrackSimplifyMaxPoints.Checked Then
-                ' Only with the max-points box checked is the result cut down to targetPoints;
-                ' otherwise the count is whatever the tolerance leaves.
+            If chkTrackSimplifyMaxPoints.Checked AndAlso newSeg.trkptCollection.Count > targetPoints Then
+                ' Only with the max-points box checked is a result above targetPoints cut down to
+                ' it; otherwise the count is whatever the tolerance leaves.
                 Return RedistributePoints(newSeg, targetPoints)
             Else
                 Return newSeg
