@@ -6,8 +6,8 @@ Imports Xunit
 ' Test classes set the Cartography library's shared lists (units, datums, projections) each to their
 ' own needs, so they run one at a time.
 
-' Map management jobs: sweep track and cell grid over an area, routing answer, vector themes to
-' shapefiles and back, contour lines.
+' Map management jobs: sweep track and cell grid over an area, routing answer, geocoding, vector
+' themes to shapefiles and back, contour lines.
 Public Class ManagementTests
 
     Private Shared Function Rectangle(w As Double, h As Double) As List(Of CartMeters)
@@ -64,6 +64,26 @@ Public Class ManagementTests
             Assert.Equal(2, route.routes(0).segments(1).steps(0).way_points(1))
         Finally
             server.Stop()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Geocoding_PlaceFoundAndNamedThroughStandIn()
+        ' The geocoding stand-in answers on the port of the library's GeocodingUrl settings (this machine).
+        Dim osm As String = Path.GetTempFileName()
+        File.WriteAllText(osm, "<osm><node id='1' lat='45.4642' lon='9.19'><tag k='name' v='Milano'/></node><node id='2' lat='45.6983' lon='9.6773'><tag k='name' v='Bergamo'/></node></osm>")
+        Dim server As New NominatimServer(osm)
+        server.Start(8771)
+        Try
+            Dim found As FunctionsGeo.GeocodingOutput = FunctionsGeo.Geocoding("berg")
+            Assert.Null(found.ErrorText)
+            Assert.Equal(9.6773, found.Longitude, 6)
+            Assert.Equal(45.6983, found.Latitude, 6)
+            Assert.NotEmpty(FunctionsGeo.Geocoding("Roma").ErrorText)
+            Assert.Equal("Milano", FunctionsGeo.InverseGeocoding(9.3, 45.5).PlaceText)
+        Finally
+            server.Stop()
+            File.Delete(osm)
         End Try
     End Sub
 

@@ -3,8 +3,8 @@ Imports Newtonsoft.Json.Linq
 
 Public Module FunctionsGeo
 
-    Friend Const cUrlGeocoding As String = "https://nominatim.openstreetmap.org/search.php?format=xml&q=@ADDR@&accept-language=@LANG@,en-US"
-    Friend Const cUrlInverseGeocoding As String = "https://nominatim.openstreetmap.org/reverse.php?format=xml&lat=@LAT@&lon=@LON@&accept-language=@LANG@,en-US"
+    Friend ReadOnly cUrlGeocoding As String = My.Settings.GeocodingUrl
+    Friend ReadOnly cUrlInverseGeocoding As String = My.Settings.InverseGeocodingUrl
     Friend ReadOnly cUrlRoutingTrack As String = My.Settings.RoutingUrl
     Friend Const cNominatimReferer As String = ""
     Friend Const cNominatimUserAgent As String = "Mozilla/5.0 (Windows NT 10.0; WOW64)"

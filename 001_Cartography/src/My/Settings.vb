@@ -1,9 +1,9 @@
 Namespace My
 
     ''' <summary>
-    ''' Settings of the Cartography library: the address of the routing service FunctionsGeo posts to.
-    ''' It names this machine, where a stand-in answers; the program's config file
-    ''' (applicationSettings, Cartography.My.MySettings) can point it elsewhere.
+    ''' Settings of the Cartography library: the addresses of the routing and geocoding services FunctionsGeo
+    ''' calls. They name this machine, where stand-ins answer; the program's config file
+    ''' (applicationSettings, Cartography.My.MySettings) can point them elsewhere.
     ''' </summary>
     Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -21,6 +21,22 @@ Namespace My
         Public ReadOnly Property RoutingUrl() As String
             Get
                 Return CType(Me("RoutingUrl"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8771/search.php?format=xml&q=@ADDR@&accept-language=@LANG@,en-US")>
+        Public ReadOnly Property GeocodingUrl() As String
+            Get
+                Return CType(Me("GeocodingUrl"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8771/reverse.php?format=xml&lat=@LAT@&lon=@LON@&accept-language=@LANG@,en-US")>
+        Public ReadOnly Property InverseGeocodingUrl() As String
+            Get
+                Return CType(Me("InverseGeocodingUrl"), String)
             End Get
         End Property
 
