@@ -135,6 +135,7 @@ Public Class MapWindowTests
                                                             For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
                                                                 If TypeOf f Is frmAttribRoute Then
                                                                     lTimer.Stop()
+                                                                    CType(f, frmAttribRoute).TabControl1.SelectedTab = CType(f, frmAttribRoute).tabLine
                                                                     lShown = CType(f, frmAttribRoute).cboLinePattern.Text
                                                                     CType(f, frmAttribRoute).cboLinePattern.Text = "Dot"
                                                                     CType(f, frmAttribRoute).cmdOk.PerformClick()
@@ -148,6 +149,7 @@ Public Class MapWindowTests
             Assert.Equal("Dash", lShown)
             Assert.Equal("Dot", lRte.extensions.line.pattern)
             Assert.Equal(0, lRte.linkCollection.Count) ' no empty link added
+            Assert.Null(lRte.extensions.line.color) ' no colour of its own: none written
         Finally
             lTimer.Stop()
             lForm.mFlModMap = False
@@ -244,6 +246,68 @@ Public Class MapWindowTests
             lJob()
         Finally
             lTimer.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>Runs the object menu's Modify on the one object of its kind, answering its dialog.</summary>
+    Private Shared Sub ModifyAnswering(ByVal lForm As frmMap, ByVal lType As frmMap.AnnotationType, ByVal lAnswer As Action(Of Windows.Forms.Form))
+        GetType(frmMap).GetField("mAnnotationsCurrent", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(lForm, New List(Of frmMap.Annotation) From {New frmMap.Annotation With {.type = lType}})
+        RunAnswering(Sub() Invoke(lForm, "cmnObjModifySubItem_Click", New Windows.Forms.ToolStripMenuItem With {.Tag = 0}, EventArgs.Empty), lAnswer)
+    End Sub
+
+    <Fact>
+    Public Sub TrackDialogKeepsTheColoursOfTabsNotInFront()
+        Dim lForm As frmMap = OpenMap()
+        Dim lRed As Byte() = {255, 0, 0}
+        Dim lTrk As New XsdGpx.trkType With {.name = "Ride"}
+        lTrk.extensions.line.color = lRed
+        lTrk.extensions.trkoptions.proxCircle.fill.color = lRed
+        lTrk.extensions.trkoptions.band.fill.color = lRed
+        lTrk.extensions.trkoptions.bearing.line.color = lRed
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        App.gGpxs.gpxFileCollection(0).gpxs.trkCollection.Add(lTrk)
+        Try
+            ' A reset of the band colour on its tab, then OK on the proximity tab.
+            ModifyAnswering(lForm, frmMap.AnnotationType.track, Sub(f)
+                                                                    Dim d As frmAttribTrack = CType(f, frmAttribTrack)
+                                                                    d.TabControl1.SelectedTab = d.tabBand
+                                                                    d.cmdResetBandColor.PerformClick()
+                                                                    d.TabControl1.SelectedTab = d.tabProximity
+                                                                    d.cmdOk.PerformClick()
+                                                                End Sub)
+            Assert.Equal(lRed, lTrk.extensions.line.color)
+            Assert.Equal(lRed, lTrk.extensions.trkoptions.proxCircle.fill.color)
+            Assert.Equal(lRed, lTrk.extensions.trkoptions.bearing.line.color)
+            Assert.Null(lTrk.extensions.trkoptions.band.fill.color)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhotoModifyWritesTheFieldsOfThePhoto()
+        Dim lForm As frmMap = OpenMap()
+        Dim lPho As New XsdPhotos.photoType With {.title = "Bridge"}
+        App.gPhotos = New AppPub.photoFiles
+        App.gPhotos.photoFileCollection.Add().photos = New XsdPhotos.photos
+        App.gPhotos.photoFileCollection(0).photos.photoCollection.Add(lPho)
+        Dim lShown As String = Nothing
+        Try
+            ModifyAnswering(lForm, frmMap.AnnotationType.photo, Sub(f)
+                                                                    Dim d As frmAttribSelPhoto = CType(f, frmAttribSelPhoto)
+                                                                    lShown = d.txtTitle.Text
+                                                                    d.txtTitle.Text = "Old bridge"
+                                                                    d.txtComment.Text = "At dawn"
+                                                                    d.cmdOk.PerformClick()
+                                                                End Sub)
+            Assert.Equal("Bridge", lShown)
+            Assert.Equal("Old bridge", lPho.title)
+            Assert.Equal("At dawn", lPho.comment)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
         End Try
     End Sub
 

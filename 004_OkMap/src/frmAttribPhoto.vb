@@ -1,5 +1,5 @@
-' The attribute dialog of one photo, which frmMap opens and whose buttons it handles; written
-' from those callers on the pattern of its siblings (frmAttribSelWaypoint, frmAttribToponym).
+' The attribute dialog of one photo, written on the pattern of its siblings (frmAttribSelWaypoint,
+' frmAttribToponym). A photo's Modify opens frmAttribSelPhoto instead, which has the photo's fields.
 Public Class frmAttribPhoto
 
     Public Sub New()

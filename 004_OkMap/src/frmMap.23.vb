@@ -609,9 +609,8 @@ Partial Public Class frmMap
                             ' it, so it is never enabled with an empty drop-down.
                             cmnObjSelect.Enabled = True
                             ' Tag holds the position i in mAnnotationsCurrent, which is how the
-                            ' shared click handler finds the annotation. That index is meaningful
-                            ' only while mAnnotationsCurrent keeps the same contents and order
-                            ' between opening the menu and clicking an entry.
+                            ' shared click handler finds the annotation. The menu keeps this list
+                            ' until an entry is clicked (ContextMenu_Closed).
                             tsiAnnotationSelect.Tag = i
                             cmnObjSelect.DropDownItems.Add(tsiAnnotationSelect)
                             AddHandler tsiAnnotationSelect.Click, AddressOf cmnObjSelectSubItem_Click
@@ -1247,6 +1246,20 @@ Partial Public Class frmMap
             End
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' The sub-items of the object menus keep positions in mAnnotationsCurrent, which every
+    ''' mouse-down on the map rebuilds, also while a menu is up (under Mono it stays open). So the
+    ''' menu keeps the objects it was built for and gives them back when one of its items is
+    ''' picked: the menu closes before the item's Click runs.
+    ''' </summary>
+    Private Sub ContextMenu_Opened(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenu1.Opened, ContextMenu2.Opened
+        mAnnotationsMenu = mAnnotationsCurrent
+    End Sub
+
+    Private Sub ContextMenu_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs) Handles ContextMenu1.Closed, ContextMenu2.Closed
+        If e.CloseReason = ToolStripDropDownCloseReason.ItemClicked Then mAnnotationsCurrent = mAnnotationsMenu
     End Sub
 
 #End Region

@@ -106,12 +106,12 @@ Partial Public Class frmMap
                         Cursor = Cursors.Default
                         MessageBox.Show(My.Resources.Messages.FontNoUnderlineStrikeout, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    ' A visible lblFont is what marks a font as chosen; the reset handler clears
-                    ' the text and hides it.
+                    ' Showing lblFont as set marks a font as chosen; the reset handler clears the
+                    ' text and hides it.
                     .lblFont.Text = "Abc123"
                     .lblFont.ForeColor = .FontDialog1.Color
                     .lblFont.Font = .FontDialog1.Font
-                    .lblFont.Visible = True
+                    ShowAttribLabels(True, .lblFont)
                 End If
             End With
 
@@ -125,7 +125,7 @@ Partial Public Class frmMap
         Try
 
             frmAttribWaypoint.lblFont.Text = ""
-            frmAttribWaypoint.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribWaypoint.lblFont)
 
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
@@ -160,7 +160,7 @@ Partial Public Class frmMap
                 .ColorDialog1.CustomColors = App.GetCustomColors
                 If .ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                     .lblProxCircleColor.BackColor = .ColorDialog1.Color
-                    .lblProxCircleColor.Visible = True
+                    ShowAttribLabels(True, .lblProxCircleColor)
                 End If
                 ' Custom colours are saved even when the dialog was cancelled, because the user
                 ' may have edited them there.
@@ -174,9 +174,9 @@ Partial Public Class frmMap
 
     Private Sub frmAttribWaypointCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            ' Only visibility marks whether a proximity-circle colour is set; BackColor is kept so
-            ' reselecting starts from it.
-            frmAttribWaypoint.lblProxCircleColor.Visible = False
+            ' Only the label's set state marks whether a proximity-circle colour is set; BackColor
+            ' is kept so reselecting starts from it.
+            ShowAttribLabels(False, frmAttribWaypoint.lblProxCircleColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End

@@ -132,15 +132,15 @@ Partial Public Class frmMap
                         Else
                             .extensions.wptoptions.posBitmap = frmAttribWaypoint.ToolTip1.GetToolTip(frmAttribWaypoint.picPosBitmap)
                         End If
-                        ' A hidden font label means the waypoint has no text style of its own.
-                        If frmAttribWaypoint.lblFont.Visible = False Then
+                        ' A font label not set means the waypoint has no text style of its own.
+                        If Not CBool(frmAttribWaypoint.lblFont.Tag) Then
                             .extensions.text = Nothing
                         Else
                             .extensions.text.font = Cartography.Functions.FontToGpxStyle(frmAttribWaypoint.lblFont.Font)
                             .extensions.text.color = Cartography.Functions.ColorToRgb(frmAttribWaypoint.lblFont.ForeColor)
                         End If
-                        ' A hidden color label means no fill color for the proximity circle.
-                        If frmAttribWaypoint.lblProxCircleColor.Visible = False Then
+                        ' A color label not set means no fill color for the proximity circle.
+                        If Not CBool(frmAttribWaypoint.lblProxCircleColor.Tag) Then
                             .extensions.wptoptions.proxCircle.fill.color = Nothing
                         Else
                             .extensions.wptoptions.proxCircle.fill.color = Cartography.Functions.ColorToRgb(frmAttribWaypoint.lblProxCircleColor.BackColor)
@@ -313,13 +313,13 @@ Partial Public Class frmMap
                         Else
                             .extensions.wptoptions.posBitmap = frmAttribWaypoint.ToolTip1.GetToolTip(frmAttribWaypoint.picPosBitmap)
                         End If
-                        If frmAttribWaypoint.lblFont.Visible = False Then
+                        If Not CBool(frmAttribWaypoint.lblFont.Tag) Then
                             .extensions.text = Nothing
                         Else
                             .extensions.text.font = Cartography.Functions.FontToGpxStyle(frmAttribWaypoint.lblFont.Font)
                             .extensions.text.color = Cartography.Functions.ColorToRgb(frmAttribWaypoint.lblFont.ForeColor)
                         End If
-                        If frmAttribWaypoint.lblProxCircleColor.Visible = False Then
+                        If Not CBool(frmAttribWaypoint.lblProxCircleColor.Tag) Then
                             .extensions.wptoptions.proxCircle.fill.color = Nothing
                         Else
                             .extensions.wptoptions.proxCircle.fill.color = Cartography.Functions.ColorToRgb(frmAttribWaypoint.lblProxCircleColor.BackColor)

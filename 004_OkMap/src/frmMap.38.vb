@@ -66,16 +66,16 @@ Partial Public Class frmMap
                                         CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
                                     End If
                                     'Label style
-                                    If Not frmAttribSelWaypoint.lblFont.Visible Then
+                                    If Not CBool(frmAttribSelWaypoint.lblFont.Tag) Then
                                         wptData.extensions.text = Nothing
                                     Else
                                         CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
                                         CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
                                     End If
-                                    ' A hidden color label means no proximity circle color is set.
+                                    ' A color label not set means no proximity circle color is set.
                                     ' Only the fill color is cleared here; opacity and width are
                                     ' handled below.
-                                    If Not frmAttribSelWaypoint.lblProxCircleColor.Visible Then
+                                    If Not CBool(frmAttribSelWaypoint.lblProxCircleColor.Tag) Then
                                         CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Nothing
                                     Else
                                         CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
@@ -186,13 +186,13 @@ Partial Public Class frmMap
                                             CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
                                         End If
                                         'Label style
-                                        If Not frmAttribSelWaypoint.lblFont.Visible Then
+                                        If Not CBool(frmAttribSelWaypoint.lblFont.Tag) Then
                                             wptData.extensions.text = Nothing
                                         Else
                                             CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
                                             CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
                                         End If
-                                        If Not frmAttribSelWaypoint.lblProxCircleColor.Visible Then
+                                        If Not CBool(frmAttribSelWaypoint.lblProxCircleColor.Tag) Then
                                             CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Nothing
                                         Else
                                             CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
@@ -292,8 +292,8 @@ Partial Public Class frmMap
             frmAttribSelRoute.ColorDialog1.CustomColors = GetCustomColors()
             If frmAttribSelRoute.ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
                 frmAttribSelRoute.lblShapeColor.BackColor = frmAttribSelRoute.ColorDialog1.Color
-                ' A visible color label marks the color as set. Reset hides the label again.
-                frmAttribSelRoute.lblShapeColor.Visible = True
+                ' The label shown as set marks the color as set. Reset hides the label again.
+                ShowAttribLabels(True, frmAttribSelRoute.lblShapeColor)
             End If
             App.SaveCustomColors(frmAttribSelRoute.ColorDialog1.CustomColors)
 
@@ -323,7 +323,7 @@ Partial Public Class frmMap
                 frmAttribSelRoute.lblFont.Text = "Abc123"
                 frmAttribSelRoute.lblFont.ForeColor = frmAttribSelRoute.FontDialog1.Color
                 frmAttribSelRoute.lblFont.Font = frmAttribSelRoute.FontDialog1.Font
-                frmAttribSelRoute.lblFont.Visible = True
+                ShowAttribLabels(True, frmAttribSelRoute.lblFont)
             End If
 
         Catch ex As Exception
@@ -337,9 +337,9 @@ Partial Public Class frmMap
 
         Try
 
-            ' Hiding the label is the "no color" state. The last color stays in BackColor but is
-            ' treated as unset while the label is hidden.
-            frmAttribSelRoute.lblShapeColor.Visible = False
+            ' Hiding the label as not set is the "no color" state. The last color stays in
+            ' BackColor but is treated as unset.
+            ShowAttribLabels(False, frmAttribSelRoute.lblShapeColor)
 
         Catch ex As Exception
             FatalError(New WinForm.ErrorMessage(ex))
@@ -355,7 +355,7 @@ Partial Public Class frmMap
             ' Clearing the text and hiding the label returns the font to the "not set" state that
             ' the Select Font button leaves.
             frmAttribSelRoute.lblFont.Text = ""
-            frmAttribSelRoute.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribSelRoute.lblFont)
 
         Catch ex As Exception
             FatalError(New WinForm.ErrorMessage(ex))

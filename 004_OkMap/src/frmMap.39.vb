@@ -74,7 +74,7 @@ Partial Public Class frmMap
                             End If
 
                             ' shape Color
-                            If Not frmAttribSelRoute.lblShapeColor.Visible Then
+                            If Not CBool(frmAttribSelRoute.lblShapeColor.Tag) Then
                                 ' A hidden colour label stands for "no colour", which is the state
                                 ' the reset buttons leave.
                                 Rte.extensions.line.color = Nothing
@@ -100,7 +100,7 @@ Partial Public Class frmMap
                             End If
 
                             ' font and Color
-                            If Not frmAttribSelRoute.lblFont.Visible Then
+                            If Not CBool(frmAttribSelRoute.lblFont.Tag) Then
                                 ' A hidden font label drops the whole text block, so both font and
                                 ' text colour are cleared together.
                                 Rte.extensions.text = Nothing
@@ -202,7 +202,7 @@ Partial Public Class frmMap
             If frmAttribSelTrack.ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
                 frmAttribSelTrack.lblShapeColor.BackColor = frmAttribSelTrack.ColorDialog1.Color
                 ' Showing the label is what marks this colour as chosen.
-                frmAttribSelTrack.lblShapeColor.Visible = True
+                ShowAttribLabels(True, frmAttribSelTrack.lblShapeColor)
             End If
             ' Custom colours are saved even when the dialog is cancelled, so edits to the custom
             ' palette survive a Cancel.
@@ -222,7 +222,7 @@ Partial Public Class frmMap
         Try
             ' Hiding the label is the only reset. The colour value stays and becomes the starting
             ' colour the next time the dialog opens.
-            frmAttribSelTrack.lblShapeColor.Visible = False
+            ShowAttribLabels(False, frmAttribSelTrack.lblShapeColor)
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
@@ -298,7 +298,7 @@ Partial Public Class frmMap
             frmAttribSelTrack.ColorDialog1.CustomColors = App.GetCustomColors
             If frmAttribSelTrack.ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
                 frmAttribSelTrack.lblProxCircleColor.BackColor = frmAttribSelTrack.ColorDialog1.Color
-                frmAttribSelTrack.lblProxCircleColor.Visible = True
+                ShowAttribLabels(True, frmAttribSelTrack.lblProxCircleColor)
             End If
             App.SaveCustomColors(frmAttribSelTrack.ColorDialog1.CustomColors)
 
@@ -314,7 +314,7 @@ Partial Public Class frmMap
         e As EventArgs)
 
         Try
-            frmAttribSelTrack.lblProxCircleColor.Visible = False
+            ShowAttribLabels(False, frmAttribSelTrack.lblProxCircleColor)
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
@@ -331,7 +331,7 @@ Partial Public Class frmMap
             frmAttribSelTrack.ColorDialog1.CustomColors = App.GetCustomColors
             If frmAttribSelTrack.ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
                 frmAttribSelTrack.lblBandColor.BackColor = frmAttribSelTrack.ColorDialog1.Color
-                frmAttribSelTrack.lblBandColor.Visible = True
+                ShowAttribLabels(True, frmAttribSelTrack.lblBandColor)
             End If
             App.SaveCustomColors(frmAttribSelTrack.ColorDialog1.CustomColors)
 
@@ -347,7 +347,7 @@ Partial Public Class frmMap
         e As EventArgs)
 
         Try
-            frmAttribSelTrack.lblBandColor.Visible = False
+            ShowAttribLabels(False, frmAttribSelTrack.lblBandColor)
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
@@ -364,7 +364,7 @@ Partial Public Class frmMap
             frmAttribSelTrack.ColorDialog1.CustomColors = App.GetCustomColors
             If frmAttribSelTrack.ColorDialog1.ShowDialog() <> DialogResult.Cancel Then
                 frmAttribSelTrack.lblBearingColor.BackColor = frmAttribSelTrack.ColorDialog1.Color
-                frmAttribSelTrack.lblBearingColor.Visible = True
+                ShowAttribLabels(True, frmAttribSelTrack.lblBearingColor)
             End If
             App.SaveCustomColors(frmAttribSelTrack.ColorDialog1.CustomColors)
 
@@ -380,7 +380,7 @@ Partial Public Class frmMap
         e As EventArgs)
 
         Try
-            frmAttribSelTrack.lblBearingColor.Visible = False
+            ShowAttribLabels(False, frmAttribSelTrack.lblBearingColor)
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
@@ -410,7 +410,7 @@ Partial Public Class frmMap
                 frmAttribSelTrack.lblFont.Text = "Abc123"
                 frmAttribSelTrack.lblFont.ForeColor = frmAttribSelTrack.FontDialog1.Color
                 frmAttribSelTrack.lblFont.Font = frmAttribSelTrack.FontDialog1.Font
-                frmAttribSelTrack.lblFont.Visible = True
+                ShowAttribLabels(True, frmAttribSelTrack.lblFont)
             End If
 
         Catch ex As Exception
@@ -423,7 +423,7 @@ Partial Public Class frmMap
         Try
             ' Clearing the text together with hiding the label marks that no font is chosen.
             frmAttribSelTrack.lblFont.Text = ""
-            frmAttribSelTrack.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribSelTrack.lblFont)
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))

@@ -79,9 +79,9 @@ Partial Public Class frmMap
                             TrackO.extensions.trkoptions.bearingvis = frmAttribSelTrack.chkBearingVis.Checked
                         End If
 
-                        ' A hidden color label means no common color was chosen, so the color is
+                        ' A color label not set means no common color was chosen, so the color is
                         ' cleared on every selected track.
-                        If Not frmAttribSelTrack.lblShapeColor.Visible Then
+                        If Not CBool(frmAttribSelTrack.lblShapeColor.Tag) Then
                             TrackO.extensions.line.color = Nothing
                         Else
                             TrackO.extensions.line.color = ColorToRgb(frmAttribSelTrack.lblShapeColor.BackColor)
@@ -111,7 +111,7 @@ Partial Public Class frmMap
                         Else
                             TrackO.extensions.trkoptions.endPosBitmap = frmAttribSelTrack.ToolTip1.GetToolTip(frmAttribSelTrack.picEndPosBitmap)
                         End If
-                        If Not frmAttribSelTrack.lblProxCircleColor.Visible Then
+                        If Not CBool(frmAttribSelTrack.lblProxCircleColor.Tag) Then
                             TrackO.extensions.trkoptions.proxCircle.fill.color = Nothing
                         Else
                             TrackO.extensions.trkoptions.proxCircle.fill.color = ColorToRgb(frmAttribSelTrack.lblProxCircleColor.BackColor)
@@ -133,7 +133,7 @@ Partial Public Class frmMap
                             TrackO.extensions.trkoptions.proxCircle.widthMeters = CDec(frmAttribSelTrack.numProxCircleWidthMeters.Text) * gShortDistanceScale
                         End If
 
-                        If Not frmAttribSelTrack.lblBandColor.Visible Then
+                        If Not CBool(frmAttribSelTrack.lblBandColor.Tag) Then
                             TrackO.extensions.trkoptions.band.fill.color = Nothing
                         Else
                             TrackO.extensions.trkoptions.band.fill.color = ColorToRgb(frmAttribSelTrack.lblBandColor.BackColor)
@@ -153,7 +153,7 @@ Partial Public Class frmMap
                             TrackO.extensions.trkoptions.band.widthMeters = CDec(frmAttribSelTrack.numBandWidthMeters.Text) * gShortDistanceScale
                         End If
 
-                        If Not frmAttribSelTrack.lblBearingColor.Visible Then
+                        If Not CBool(frmAttribSelTrack.lblBearingColor.Tag) Then
                             TrackO.extensions.trkoptions.bearing.line.color = Nothing
                         Else
                             TrackO.extensions.trkoptions.bearing.line.color = ColorToRgb(frmAttribSelTrack.lblBearingColor.BackColor)
@@ -166,9 +166,9 @@ Partial Public Class frmMap
                             TrackO.extensions.trkoptions.bearing.line.width = CInt(CShort(frmAttribSelTrack.cboBearingLineWidth.Text))
                         End If
 
-                        ' A hidden font label drops the whole text element, color included, not
+                        ' A font label not set drops the whole text element, color included, not
                         ' just the font.
-                        If Not frmAttribSelTrack.lblFont.Visible Then
+                        If Not CBool(frmAttribSelTrack.lblFont.Tag) Then
                             TrackO.extensions.text = Nothing
 
                         Else

@@ -248,6 +248,7 @@ Partial Public Class frmMap
     Private Sub ShowAttribSelWaypoint(ByVal lSelModifyObj As App.SelModifyObjType)
         If Not IsNothing(frmAttribSelWaypoint) Then frmAttribSelWaypoint.Close()
         frmAttribSelWaypoint = New frmAttribSelWaypoint
+        ShowAttribLabels(False, frmAttribSelWaypoint.lblFont, frmAttribSelWaypoint.lblProxCircleColor)
         AddHandler frmAttribSelWaypoint.cmdSelectPosBitmap.Click, AddressOf frmAttribSelWaypointCmdSelectPosBitmap
         AddHandler frmAttribSelWaypoint.cmdResetPosBitmap.Click, AddressOf frmAttribSelWaypointCmdResetPosBitmap
         AddHandler frmAttribSelWaypoint.cmdSelectFont.Click, AddressOf frmAttribSelWaypointCmdSelectFont
@@ -286,6 +287,7 @@ Partial Public Class frmMap
         Try
             If Not IsNothing(frmAttribSelRoute) Then frmAttribSelRoute.Close()
             frmAttribSelRoute = New frmAttribSelRoute
+            ShowAttribLabels(False, frmAttribSelRoute.lblShapeColor, frmAttribSelRoute.lblFont)
             AddHandler frmAttribSelRoute.Load, AddressOf frmAttribSelRoute_Load
             AddHandler frmAttribSelRoute.cmdSelectColor.Click, AddressOf frmAttribSelRouteCmdSelectColor
             AddHandler frmAttribSelRoute.cmdSelectFont.Click, AddressOf frmAttribSelRouteCmdSelectFont
@@ -307,6 +309,7 @@ Partial Public Class frmMap
         Try
             If Not IsNothing(frmAttribSelTrack) Then frmAttribSelTrack.Close()
             frmAttribSelTrack = New frmAttribSelTrack
+            ShowAttribLabels(False, frmAttribSelTrack.lblShapeColor, frmAttribSelTrack.lblProxCircleColor, frmAttribSelTrack.lblBandColor, frmAttribSelTrack.lblBearingColor, frmAttribSelTrack.lblFont)
             AddHandler frmAttribSelTrack.Load, AddressOf frmAttribSelTrack_Load
             AddHandler frmAttribSelTrack.cmdSelectColor.Click, AddressOf frmAttribSelTrackCmdSelectColor
             AddHandler frmAttribSelTrack.cmdResetColor.Click, AddressOf frmAttribSelTrackCmdResetColor
@@ -489,7 +492,7 @@ Partial Public Class frmMap
                     .lblFont.Text = "Abc123"
                     .lblFont.ForeColor = .FontDialog1.Color
                     .lblFont.Font = .FontDialog1.Font
-                    .lblFont.Visible = True
+                    ShowAttribLabels(True, .lblFont)
                 End If
             End With
         Catch ex As Exception
@@ -501,7 +504,7 @@ Partial Public Class frmMap
     Private Sub frmAttribSelWaypointCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmAttribSelWaypoint.lblFont.Text = ""
-            frmAttribSelWaypoint.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribSelWaypoint.lblFont)
         Catch ex As Exception
             App.FatalError(New WinForm.ErrorMessage(ex))
             End
@@ -527,7 +530,7 @@ Partial Public Class frmMap
                 .ColorDialog1.CustomColors = App.GetCustomColors
                 If .ColorDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
                     .lblProxCircleColor.BackColor = .ColorDialog1.Color
-                    .lblProxCircleColor.Visible = True
+                    ShowAttribLabels(True, .lblProxCircleColor)
                 End If
                 App.SaveCustomColors(.ColorDialog1.CustomColors)
             End With
@@ -539,7 +542,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribSelWaypointCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribSelWaypoint.lblProxCircleColor.Visible = False
+            ShowAttribLabels(False, frmAttribSelWaypoint.lblProxCircleColor)
         Catch ex As Exception
             App.FatalError(New WinForm.ErrorMessage(ex))
             End

@@ -3,8 +3,8 @@ Imports Cartography.FunctionsCoord
 Imports WinForm
 
 ' The buttons of the single-object attribute dialogs that cmnObjModifySubItem_Click
-' (OkMap/frmMap.5.vb) opens and wires: route, track, track point, place name, map icon, map
-' comment and vector shape. Written from that caller on the pattern of the waypoint dialog
+' (OkMap/frmMap.5.vb) opens and wires: route, track, track point, place name, photo, map icon,
+' map comment and vector shape. Written from that caller on the pattern of the waypoint dialog
 ' (frmMap.36/37) and of the selected-objects dialogs (frmMap.38-41); each Accept writes back
 ' the fields that the caller loads into its dialog.
 Partial Public Class frmMap
@@ -12,18 +12,29 @@ Partial Public Class frmMap
 
 #Region "Shared pickers"
 
-    ''' <summary>Lets the user pick a colour for a colour label; a visible label marks the colour as set.</summary>
+    ''' <summary>
+    ''' Shows colour or font labels as set, or hides them as not set. Their Tag keeps which, as
+    ''' the Accept code reads it: Visible is also False on a tab page that is not in front.
+    ''' </summary>
+    Private Shared Sub ShowAttribLabels(ByVal lSet As Boolean, ParamArray ByVal lbls() As Label)
+        For Each lbl As Label In lbls
+            lbl.Visible = lSet
+            lbl.Tag = lSet
+        Next
+    End Sub
+
+    ''' <summary>Lets the user pick a colour for a colour label, which then shows as set.</summary>
     Private Sub SelectAttribColor(ByVal dialog As ColorDialog, ByVal lbl As Label)
         dialog.Color = lbl.BackColor
         dialog.CustomColors = App.GetCustomColors
         If dialog.ShowDialog() <> DialogResult.Cancel Then
             lbl.BackColor = dialog.Color
-            lbl.Visible = True
+            ShowAttribLabels(True, lbl)
         End If
         App.SaveCustomColors(dialog.CustomColors)
     End Sub
 
-    ''' <summary>Lets the user pick the label font; a visible sample label marks the font as set.</summary>
+    ''' <summary>Lets the user pick the label font; the sample label then shows as set.</summary>
     Private Sub SelectAttribFont(ByVal dialog As FontDialog, ByVal lblFont As Label)
         dialog.ShowColor = True
         dialog.FontMustExist = True
@@ -37,7 +48,7 @@ Partial Public Class frmMap
             lblFont.Text = "Abc123"
             lblFont.ForeColor = dialog.Color
             lblFont.Font = dialog.Font
-            lblFont.Visible = True
+            ShowAttribLabels(True, lblFont)
         End If
     End Sub
 
@@ -143,7 +154,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribRouteCmdResetColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribRoute.lblShapeColor.Visible = False
+            ShowAttribLabels(False, frmAttribRoute.lblShapeColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -162,7 +173,7 @@ Partial Public Class frmMap
     Private Sub frmAttribRouteCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmAttribRoute.lblFont.Text = ""
-            frmAttribRoute.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribRoute.lblFont)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -223,7 +234,7 @@ Partial Public Class frmMap
             Else
                 .extensions.rteoptions.labelvis = frmAttribRoute.chkLabelVis.Checked
             End If
-            If Not frmAttribRoute.lblShapeColor.Visible Then
+            If Not CBool(frmAttribRoute.lblShapeColor.Tag) Then
                 .extensions.line.color = Nothing
             Else
                 .extensions.line.color = ColorToRgb(frmAttribRoute.lblShapeColor.BackColor)
@@ -235,7 +246,7 @@ Partial Public Class frmMap
                 .extensions.line.width = CInt(CShort(frmAttribRoute.cboLineWidth.Text))
             End If
             .extensions.line.pattern = frmAttribRoute.cboLinePattern.Text
-            If Not frmAttribRoute.lblFont.Visible Then
+            If Not CBool(frmAttribRoute.lblFont.Tag) Then
                 .extensions.text = Nothing
             Else
                 .extensions.text.font = FontToGpxStyle(frmAttribRoute.lblFont.Font)
@@ -261,7 +272,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribTrackCmdResetColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribTrack.lblShapeColor.Visible = False
+            ShowAttribLabels(False, frmAttribTrack.lblShapeColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -298,7 +309,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribTrackCmdResetProxCircleColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribTrack.lblProxCircleColor.Visible = False
+            ShowAttribLabels(False, frmAttribTrack.lblProxCircleColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -316,7 +327,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribTrackCmdResetBandColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribTrack.lblBandColor.Visible = False
+            ShowAttribLabels(False, frmAttribTrack.lblBandColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -334,7 +345,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribTrackCmdResetBearingColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribTrack.lblBearingColor.Visible = False
+            ShowAttribLabels(False, frmAttribTrack.lblBearingColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -353,7 +364,7 @@ Partial Public Class frmMap
     Private Sub frmAttribTrackCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmAttribTrack.lblFont.Text = ""
-            frmAttribTrack.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribTrack.lblFont)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -444,7 +455,7 @@ Partial Public Class frmMap
                 Else
                     .endPosBitmap = frmAttribTrack.ToolTip1.GetToolTip(frmAttribTrack.picEndPosBitmap)
                 End If
-                If Not frmAttribTrack.lblProxCircleColor.Visible Then
+                If Not CBool(frmAttribTrack.lblProxCircleColor.Tag) Then
                     .proxCircle.fill.color = Nothing
                 Else
                     .proxCircle.fill.color = ColorToRgb(frmAttribTrack.lblProxCircleColor.BackColor)
@@ -461,7 +472,7 @@ Partial Public Class frmMap
                 Else
                     .proxCircle.widthMeters = CDec(frmAttribTrack.numProxCircleWidthMeters.Text) * gShortDistanceScale
                 End If
-                If Not frmAttribTrack.lblBandColor.Visible Then
+                If Not CBool(frmAttribTrack.lblBandColor.Tag) Then
                     .band.fill.color = Nothing
                 Else
                     .band.fill.color = ColorToRgb(frmAttribTrack.lblBandColor.BackColor)
@@ -478,7 +489,7 @@ Partial Public Class frmMap
                 Else
                     .band.widthMeters = CDec(frmAttribTrack.numBandWidthMeters.Text) * gShortDistanceScale
                 End If
-                If Not frmAttribTrack.lblBearingColor.Visible Then
+                If Not CBool(frmAttribTrack.lblBearingColor.Tag) Then
                     .bearing.line.color = Nothing
                 Else
                     .bearing.line.color = ColorToRgb(frmAttribTrack.lblBearingColor.BackColor)
@@ -490,7 +501,7 @@ Partial Public Class frmMap
                     .bearing.line.width = CInt(CShort(frmAttribTrack.cboBearingLineWidth.Text))
                 End If
             End With
-            If Not frmAttribTrack.lblShapeColor.Visible Then
+            If Not CBool(frmAttribTrack.lblShapeColor.Tag) Then
                 .extensions.line.color = Nothing
             Else
                 .extensions.line.color = ColorToRgb(frmAttribTrack.lblShapeColor.BackColor)
@@ -502,7 +513,7 @@ Partial Public Class frmMap
                 .extensions.line.width = CInt(CShort(frmAttribTrack.cboLineWidth.Text))
             End If
             .extensions.line.pattern = frmAttribTrack.cboLinePattern.Text
-            If Not frmAttribTrack.lblFont.Visible Then
+            If Not CBool(frmAttribTrack.lblFont.Tag) Then
                 .extensions.text = Nothing
             Else
                 .extensions.text.font = FontToGpxStyle(frmAttribTrack.lblFont.Font)
@@ -808,6 +819,65 @@ Partial Public Class frmMap
 
 #End Region
 
+#Region "Photo"
+
+    Private Sub frmAttribPhotoCmdOk(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If AcceptPhoto() Then frmAttribPhoto.Close()
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        Finally
+            DrawLayers(picImage, False, False, False, True, False, False, False)
+            frmMdi.RefreshFileManager()
+        End Try
+    End Sub
+
+    Private Sub frmAttribPhotoCmdCancel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            frmAttribPhoto.Close()
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        End Try
+    End Sub
+
+    Private Sub frmAttribPhotoCmdApply(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            AcceptPhoto()
+        Catch ex As Exception
+            FatalError(New ErrorMessage(ex))
+            End
+        Finally
+            DrawLayers(picImage, False, False, False, True, False, False, False)
+            frmMdi.RefreshFileManager()
+        End Try
+    End Sub
+
+    ''' <summary>Writes the photo dialog back to the one photo, as AcceptSelPhoto does to the selected ones.</summary>
+    Private Function AcceptPhoto() As Boolean
+        Dim indexF As Integer = mAnnotationsCurrent(mIndAnnCur).indexF
+        With App.gPhotos.photoFileCollection(indexF).photos.photoCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+            If frmAttribPhoto.chkVisible.CheckState = CheckState.Indeterminate Then
+                .visible = False
+                .pvisibleSpecified = False
+            Else
+                .visible = frmAttribPhoto.chkVisible.Checked
+            End If
+            .title = TextOrNothing(frmAttribPhoto.txtTitle.Text)
+            .comment = TextOrNothing(frmAttribPhoto.txtComment.Text)
+            .author = TextOrNothing(frmAttribPhoto.txtAuthor.Text)
+            .keywords = TextOrNothing(frmAttribPhoto.txtKeywords.Text)
+            .subject = TextOrNothing(frmAttribPhoto.txtSubject.Text)
+        End With
+        App.gPhotos.photoFileCollection(indexF).flModPho = True
+        UndoRedoMemoAction()
+        frmMdi.StatusBarPho()
+        Return True
+    End Function
+
+#End Region
+
 #Region "Map comment"
 
     Private Sub frmAttribMapCommentCmdSelectFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -822,7 +892,7 @@ Partial Public Class frmMap
     Private Sub frmAttribMapCommentCmdResetFont(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             frmAttribMapComment.lblFont.Text = ""
-            frmAttribMapComment.lblFont.Visible = False
+            ShowAttribLabels(False, frmAttribMapComment.lblFont)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -840,7 +910,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribMapCommentCmdResetBackColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribMapComment.lblBackColor.Visible = False
+            ShowAttribLabels(False, frmAttribMapComment.lblBackColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -858,7 +928,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribMapCommentCmdResetBorderColor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            frmAttribMapComment.lblBorderColor.Visible = False
+            ShowAttribLabels(False, frmAttribMapComment.lblBorderColor)
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
@@ -918,14 +988,14 @@ Partial Public Class frmMap
             Else
                 .visible = frmAttribMapComment.chkVisible.Checked
             End If
-            If Not frmAttribMapComment.lblFont.Visible Then
+            If Not CBool(frmAttribMapComment.lblFont.Tag) Then
                 .text.font = Nothing
                 .text.color = Nothing
             Else
                 .text.font = FontToGpxStyle(frmAttribMapComment.lblFont.Font)
                 .text.color = ColorToRgb(frmAttribMapComment.lblFont.ForeColor)
             End If
-            If Not frmAttribMapComment.lblBackColor.Visible Then
+            If Not CBool(frmAttribMapComment.lblBackColor.Tag) Then
                 .fill.color = Nothing
             Else
                 .fill.color = ColorToRgb(frmAttribMapComment.lblBackColor.BackColor)
@@ -936,7 +1006,7 @@ Partial Public Class frmMap
             Else
                 .line.opacity = CDec(frmAttribMapComment.txtOpacity.Text) / 255
             End If
-            If Not frmAttribMapComment.lblBorderColor.Visible Then
+            If Not CBool(frmAttribMapComment.lblBorderColor.Tag) Then
                 .line.color = Nothing
             Else
                 .line.color = ColorToRgb(frmAttribMapComment.lblBorderColor.BackColor)

@@ -291,6 +291,8 @@ Partial Public Class frmMap
 
     Private mAnnotations As List(Of Annotation)
     Private mAnnotationsCurrent As List(Of Annotation)
+    ''' <summary>The objects the open context menu was built for (ContextMenu_Opened).</summary>
+    Private mAnnotationsMenu As List(Of Annotation)
     ''' <summary>
     ''' This Integer defaults to 0. That is a valid index only when the list it indexes holds at
     ''' least one item.
@@ -323,7 +325,8 @@ Partial Public Class frmMap
     Friend WithEvents frmAttribTrack As frmAttribTrack
     Friend WithEvents frmAttribTrackPoint As frmAttribTrackPoint
     Friend WithEvents frmAttribToponym As frmAttribToponym
-    Friend WithEvents frmAttribPhoto As frmAttribPhoto
+    ' A photo's Modify opens the selected-photos dialog: it has the photo's fields.
+    Friend WithEvents frmAttribPhoto As frmAttribSelPhoto
     ''' <summary>
     ''' Cursor implements IDisposable. A cursor created from a file or resource keeps its handle
     ''' until it is disposed.

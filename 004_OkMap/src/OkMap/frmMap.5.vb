@@ -36,6 +36,7 @@ Partial Class frmMap
                     ' A new form is created on every pick, so the AddHandler calls below never
                     ' stack on an existing instance.
                     frmAttribWaypoint = New frmAttribWaypoint
+                    ShowAttribLabels(False, frmAttribWaypoint.lblFont, frmAttribWaypoint.lblProxCircleColor)
 
                     AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, AddressOf frmAttribWaypointCntCoordinateWptLeave
 
@@ -152,17 +153,19 @@ Partial Class frmMap
                     End If
 
                     ' A font is shown only when it exists and has a positive size. Otherwise the
-                    ' sample label keeps its designer font and colour.
+                    ' sample label stays hidden, as not set.
                     If Not IsNothing(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
                         frmAttribWaypoint.lblFont.Text = "Abc123"
+                        ShowAttribLabels(True, frmAttribWaypoint.lblFont)
                         frmAttribWaypoint.lblFont.Font = GpxStyleToFont(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font)
                         frmAttribWaypoint.lblFont.ForeColor = RgbToColor(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).color)
                     End If
 
                     ' Only a colour with length 3 is applied. Any other value leaves the label
-                    ' with its designer colour.
+                    ' hidden, as not set.
                     If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                        ShowAttribLabels(True, frmAttribWaypoint.lblProxCircleColor)
                     End If
                     ' Opacity is written as stored, without scaling. Unspecified opacity leaves
                     ' the box empty.
@@ -208,6 +211,7 @@ Partial Class frmMap
                     If Not IsNothing(frmAttribRoute) Then frmAttribRoute.Close()
 
                     frmAttribRoute = New frmAttribRoute
+                    ShowAttribLabels(False, frmAttribRoute.lblShapeColor, frmAttribRoute.lblFont)
 
                     AddHandler frmAttribRoute.cmdSelectColor.Click, AddressOf frmAttribRouteCmdSelectColor
                     AddHandler frmAttribRoute.cmdSelectFont.Click, AddressOf frmAttribRouteCmdSelectFont
@@ -255,6 +259,7 @@ Partial Class frmMap
                     ' Only a line colour with length 3 is applied, as with the waypoint colours.
                     If Not IsNothing(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(lrteType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribRoute.lblShapeColor.BackColor = RgbToColor(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color)
+                        ShowAttribLabels(True, frmAttribRoute.lblShapeColor)
                     End If
                     ' The width is written as text so that it selects the matching list entry. An
                     ' unspecified width selects the blank entry.
@@ -266,6 +271,7 @@ Partial Class frmMap
                     frmAttribRoute.cboLinePattern.Text = If(CType(lrteType.extensions.line, XsdGpxStyle.lineType).pattern, "")
                     If Not IsNothing(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
                         frmAttribRoute.lblFont.Text = "Abc123"
+                        ShowAttribLabels(True, frmAttribRoute.lblFont)
                         frmAttribRoute.lblFont.Font = GpxStyleToFont(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font)
                         frmAttribRoute.lblFont.ForeColor = RgbToColor(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).color)
                     End If
@@ -281,6 +287,7 @@ Partial Class frmMap
                     If Not IsNothing(frmAttribWaypoint) Then frmAttribWaypoint.Close()
 
                     frmAttribWaypoint = New frmAttribWaypoint
+                    ShowAttribLabels(False, frmAttribWaypoint.lblFont, frmAttribWaypoint.lblProxCircleColor)
 
                     AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, AddressOf frmAttribWaypointCntCoordinateWptLeave
 
@@ -380,12 +387,14 @@ Partial Class frmMap
 
                     If Not IsNothing(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
                         frmAttribWaypoint.lblFont.Text = "Abc123"
+                        ShowAttribLabels(True, frmAttribWaypoint.lblFont)
                         frmAttribWaypoint.lblFont.Font = GpxStyleToFont(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font)
                         frmAttribWaypoint.lblFont.ForeColor = RgbToColor(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).color)
                     End If
 
                     If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                        ShowAttribLabels(True, frmAttribWaypoint.lblProxCircleColor)
                     End If
                     If CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
                         frmAttribWaypoint.numProxCircleFillOpacity.Text = CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
@@ -415,6 +424,7 @@ Partial Class frmMap
                     If Not IsNothing(frmAttribTrack) Then frmAttribTrack.Close()
 
                     frmAttribTrack = New frmAttribTrack
+                    ShowAttribLabels(False, frmAttribTrack.lblShapeColor, frmAttribTrack.lblProxCircleColor, frmAttribTrack.lblBandColor, frmAttribTrack.lblBearingColor, frmAttribTrack.lblFont)
 
                     AddHandler frmAttribTrack.cmdSelectColor.Click, AddressOf frmAttribTrackCmdSelectColor
                     AddHandler frmAttribTrack.cmdResetColor.Click, AddressOf frmAttribTrackCmdResetColor
@@ -510,6 +520,7 @@ Partial Class frmMap
                     End If
                     If Not IsNothing(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribTrack.lblShapeColor.BackColor = RgbToColor(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color)
+                        ShowAttribLabels(True, frmAttribTrack.lblShapeColor)
                     End If
                     If CType(ltrkType.extensions.line, XsdGpxStyle.lineType).pwidthSpecified Then
                         frmAttribTrack.cboLineWidth.Text = CType(ltrkType.extensions.line, XsdGpxStyle.lineType).width
@@ -536,6 +547,7 @@ Partial Class frmMap
                     ' The proximity circle and band colours each need length 3 to be applied.
                     If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribTrack.lblProxCircleColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                        ShowAttribLabels(True, frmAttribTrack.lblProxCircleColor)
                     End If
                     If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
                         frmAttribTrack.numProxCircleFillOpacity.Text = CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
@@ -551,6 +563,7 @@ Partial Class frmMap
                     End If
                     If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color.Length = 3 Then
                         frmAttribTrack.lblBandColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color)
+                        ShowAttribLabels(True, frmAttribTrack.lblBandColor)
                     End If
                     If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).popacitySpecified Then
                         frmAttribTrack.numBandFillOpacity.Text = CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).opacity
@@ -566,6 +579,7 @@ Partial Class frmMap
 
                     If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color.Length = 3 Then
                         frmAttribTrack.lblBearingColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color)
+                        ShowAttribLabels(True, frmAttribTrack.lblBearingColor)
                     End If
                     ' An unspecified bearing width selects the blank list entry.
                     If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).pwidthSpecified Then
@@ -576,6 +590,7 @@ Partial Class frmMap
 
                     If Not IsNothing(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
                         frmAttribTrack.lblFont.Text = "Abc123"
+                        ShowAttribLabels(True, frmAttribTrack.lblFont)
                         frmAttribTrack.lblFont.Font = GpxStyleToFont(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font)
                         frmAttribTrack.lblFont.ForeColor = RgbToColor(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).color)
                     End If
@@ -717,6 +732,38 @@ Partial Class frmMap
                     frmAttribToponym.Dispose()
                     picImage.Focus()
 
+                ' A photo is edited in the selected-photos dialog, which has its fields.
+                Case AnnotationType.photo
+
+                    If Not IsNothing(frmAttribPhoto) Then frmAttribPhoto.Close()
+
+                    frmAttribPhoto = New frmAttribSelPhoto
+
+                    AddHandler frmAttribPhoto.cmdOk.Click, AddressOf frmAttribPhotoCmdOk
+                    AddHandler frmAttribPhoto.cmdCancel.Click, AddressOf frmAttribPhotoCmdCancel
+                    AddHandler frmAttribPhoto.cmdApply.Click, AddressOf frmAttribPhotoCmdApply
+
+                    Dim lphoType As XsdPhotos.photoType
+                    ' indexF selects the photo file and index1 the photo in it.
+                    lphoType = gPhotos.photoFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).photos.photoCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+
+                    frmAttribPhoto.Label1.Text = My.Resources.Messages.DescPho & ": " & mAnnotationsCurrent(mIndAnnCur).name
+                    If lphoType.pvisibleSpecified Then
+                        frmAttribPhoto.chkVisible.CheckState = IIf(lphoType.visible, CheckState.Checked, CheckState.Unchecked)
+                    Else
+                        frmAttribPhoto.chkVisible.CheckState = CheckState.Indeterminate
+                    End If
+                    frmAttribPhoto.txtTitle.Text = lphoType.title
+                    frmAttribPhoto.txtComment.Text = lphoType.comment
+                    frmAttribPhoto.txtAuthor.Text = lphoType.author
+                    frmAttribPhoto.txtKeywords.Text = lphoType.keywords
+                    frmAttribPhoto.txtSubject.Text = lphoType.subject
+
+                    AddOwnedForm(frmAttribPhoto)
+                    frmAttribPhoto.ShowDialog()
+                    frmAttribPhoto.Dispose()
+                    picImage.Focus()
+
                 Case AnnotationType.icon
 
                     ' Same single-instance rule as the other dialogs.
@@ -820,6 +867,7 @@ Partial Class frmMap
                     If Not IsNothing(frmAttribMapComment) Then frmAttribMapComment.Close()
 
                     frmAttribMapComment = New frmAttribMapComment
+                    ShowAttribLabels(False, frmAttribMapComment.lblFont, frmAttribMapComment.lblBackColor, frmAttribMapComment.lblBorderColor)
 
 
                     AddHandler frmAttribMapComment.cmdSelectFont.Click, AddressOf frmAttribMapCommentCmdSelectFont
@@ -861,6 +909,7 @@ Partial Class frmMap
                     ' The font sample is applied only for a font with a positive size.
                     If Not IsNothing(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).text.font) AndAlso mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).text.font.size > 0 Then
                         frmAttribMapComment.lblFont.Text = "Abc123"
+                        ShowAttribLabels(True, frmAttribMapComment.lblFont)
                         frmAttribMapComment.lblFont.Font = GpxStyleToFont(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).text.font)
                         frmAttribMapComment.lblFont.ForeColor = RgbToColor(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).text.color)
                     End If
@@ -868,6 +917,7 @@ Partial Class frmMap
                     ' for a length of 3.
                     If Not IsNothing(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).fill.color) Then
                         frmAttribMapComment.lblBackColor.BackColor = RgbToColor(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).fill.color)
+                        ShowAttribLabels(True, frmAttribMapComment.lblBackColor)
                     End If
                     If mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).line.popacitySpecified Then
                         ' The stored opacity is scaled by 255 into a whole number. Converting to
@@ -880,6 +930,7 @@ Partial Class frmMap
                     End If
                     If Not IsNothing(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).line.color) Then
                         frmAttribMapComment.lblBorderColor.BackColor = RgbToColor(mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).line.color)
+                        ShowAttribLabels(True, frmAttribMapComment.lblBorderColor)
                     End If
                     ' An unspecified width selects the blank list entry.
                     If mMap.vect.commentCollection(mAnnotationsCurrent(mIndAnnCur).index1).line.pwidthSpecified Then
