@@ -1255,7 +1255,8 @@ Partial Public Class frmMap
     ''' picked: the menu closes before the item's Click runs.
     ''' </summary>
     Private Sub ContextMenu_Opened(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenu1.Opened, ContextMenu2.Opened
-        mAnnotationsMenu = mAnnotationsCurrent
+        ' a copy: a new object drawn on the map clears mAnnotationsCurrent in place
+        mAnnotationsMenu = If(mAnnotationsCurrent Is Nothing, Nothing, New List(Of Annotation)(mAnnotationsCurrent))
     End Sub
 
     Private Sub ContextMenu_Closed(ByVal sender As Object, ByVal e As ToolStripDropDownClosedEventArgs) Handles ContextMenu1.Closed, ContextMenu2.Closed
