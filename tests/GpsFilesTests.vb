@@ -120,6 +120,65 @@ Public Class GpsFilesTests
         End Using
     End Sub
 
+    ''' <summary>A GPX file of routes (or of tracks, one segment each) with n points named after them.</summary>
+    Private Shared Function Routes(ByVal tracks As Boolean, ParamArray counts() As Integer) As XsdGpx.gpx
+        Dim lGpx As New XsdGpx.gpx
+        For r As Integer = 0 To counts.Length - 1
+            Dim lPoints As New XsdGpx.wptTypeCollection
+            For i As Integer = 1 To counts(r)
+                lPoints.Add(New XsdGpx.wptType With {.name = ChrW(65 + r) & i, .lat = 45 + i / 100D, .lon = 9})
+            Next
+            If tracks Then
+                lGpx.trkCollection.Add(New XsdGpx.trkType With {.name = "T" & r})
+                lGpx.trkCollection(r).trksegCollection.Add(New XsdGpx.trksegType With {.trkptCollection = lPoints})
+            Else
+                lGpx.rteCollection.Add(New XsdGpx.rteType With {.name = "R" & r, .rteptCollection = lPoints})
+            End If
+        Next
+        Return lGpx
+    End Function
+
+    Private Shared Function Cells(ByVal grid As DataGridView, ParamArray columns() As DataGridViewColumn) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(" ", columns.Select(Function(c) r.Cells(c.Index).Value))).ToArray
+    End Function
+
+    <Fact>
+    Public Sub RoutesListChoosesARouteMovesItsPointsEditsAColourAndAddsARoute()
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(Routes(False, 4, 3)), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes, lPts = lFrm.grdRouteWaypoints
+            ' the last of 4 points current, then a route of 3: Mono's grid kept the old row (list position)
+            lPts.CurrentCell = lPts.Rows(3).Cells(0)
+            lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            ' Move Up takes the neighbour's place and no other (the points were not sorted by IndexWpt)
+            lPts.CurrentCell = lPts.Rows(1).Cells(0)
+            RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
+            Assert.Equal({"1 B2", "2 B1", "3 B3"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            ' a colour typed in its cell (Mono's grid gave the cell a text box: invalid cast)
+            lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteColorDataGridViewTextBoxColumn.Index)
+            lRte.BeginEdit(True)
+            lRte.EditingControl.Text = "-16711936"
+            lRte.EndEdit()
+            ' a route added below the last: the added row takes the keys, not the last route
+            lRte.CurrentCell = lRte.Rows(2).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            lRte.BeginEdit(True)
+            lRte.EditingControl.Text = "R2"
+            lRte.EndEdit()
+            lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            Assert.Equal({"R0 0 ", "R1 1 -16711936", "R2 2 "}, Cells(lRte, lFrm.rteNameDataGridViewTextBoxColumn, lFrm.rteIndexRteDataGridViewTextBoxColumn, lFrm.rteColorDataGridViewTextBoxColumn))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TracksListChoosesAShorterTrackWithAPointFarDownCurrent()
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 16, 6)), .mChoose = False}
+            lFrm.Show()
+            lFrm.grdTrackPoints.CurrentCell = lFrm.grdTrackPoints.Rows(12).Cells(0)
+            lFrm.grdTracks.CurrentCell = lFrm.grdTracks.Rows(1).Cells(lFrm.trkNameDataGridViewTextBoxColumn.Index)
+            Assert.Equal({"B1", "B2", "B3", "B4", "B5", "B6"}, Cells(lFrm.grdTrackPoints, lFrm.trkpntNameDataGridViewTextBoxColumn))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TrialPerformanceShowsTheDemoTrackAndKeepsTheUsersFiles()
         Dim lGpx As New XsdGpx.gpx

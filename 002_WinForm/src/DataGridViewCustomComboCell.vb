@@ -19,10 +19,12 @@ Public Class DataGridViewCustomComboCell
     Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
         MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
 
-        ' The grid builds the editing control from EditType, so the cast matches. The reference is
-        ' kept because DetachEditingControl reads the text after the base class has released the
-        ' control.
-        ctlDataGridViewCustomComboEditingControl = CType(DataGridView.EditingControl, DataGridViewCustomComboEditingControl)
+        ' The grid builds the editing control from EditType, but Mono's text box cell (the base
+        ' called above) puts its own text box in its place, which then edits the cell's text. The
+        ' reference is kept because DetachEditingControl reads the text after the base class has
+        ' released the control.
+        ctlDataGridViewCustomComboEditingControl = TryCast(DataGridView.EditingControl, DataGridViewCustomComboEditingControl)
+        If ctlDataGridViewCustomComboEditingControl Is Nothing Then Return
 
         ' DBNull becomes empty text.
         If IsDBNull(Me.Value) Then

@@ -13,9 +13,9 @@ Partial Friend Class frmListRoutes
             ' relation member it met before the data set was ready, so it is named again here.
             RouteWaypointsBindingSource.DataMember = "Route Waypoints"
             RoutesBindingSource.Sort = cSortRoutes
-            RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
-            ' The factory snapshot is taken after the sort is set and before the saved user layout
-            ' is applied, so it keeps the designer columns.
+            AddHandler RouteWaypointsBindingSource.CurrencyManager.MetaDataChanged, AddressOf SortRouteWaypoints
+            ' The factory snapshot is taken before the saved user layout is applied, so it keeps the
+            ' designer columns.
             grdRoutes.SaveLayout("Factory")
             grdRouteWaypoints.SaveLayout("Factory")
             grdRoutes.LoadLayout("")
@@ -80,6 +80,22 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono's BindingSource makes a new, unsorted points list each time another route becomes
+    ''' current, and has the grid rebuild its rows while the list's position is still the old point
+    ''' row, past the end of a shorter list. The new list is sorted here unnoticed (the grid reads it
+    ''' next), and a position past its end is first brought within it. The list of no route can't
+    ''' be sorted.
+    ''' </summary>
+    Private Sub SortRouteWaypoints(sender As Object, e As EventArgs)
+        If RouteWaypointsBindingSource.SupportsSorting Then
+            RouteWaypointsBindingSource.RaiseListChangedEvents = False
+            RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
+            RouteWaypointsBindingSource.RaiseListChangedEvents = True
+        End If
+        If RouteWaypointsBindingSource.Position >= RouteWaypointsBindingSource.Count Then RouteWaypointsBindingSource.CurrencyManager.Refresh()
+    End Sub
+
     Private Sub CaricaColumns()
         Try
             For Each column As DataGridViewColumn In CType(grdRoutes, DataGridView).Columns
@@ -102,7 +118,7 @@ Partial Friend Class frmListRoutes
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Try
             ' The default waypoint order is restored before the layouts are stored.
-            RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
+            SortRouteWaypoints(Nothing, Nothing)
 
             FunctionsFrm.SaveLayout(Me, "")
             SplitContainer1.SaveLayout("")
@@ -369,9 +385,9 @@ Partial Friend Class frmListRoutes
     Private Sub DataGridViewUserAddedRow(sender As Object, e As System.Windows.Forms.DataGridViewRowEventArgs)
         Try
             Dim grd As DataGridViewPlus = CType(sender, WinForm.DataGridViewPlus)
-            ' The grid keeps its empty new-row placeholder last, so the row the user just added
-            ' sits second from the end. This index holds only while AllowUserToAddRows is on.
-            Dim curRow As DataGridViewRow = grd.Rows(CType(grd, DataGridView).Rows.Count - 2)
+            ' Mono's grid hands the row the user just added as e.Row (the row second from the end
+            ' is the last route or point before it).
+            Dim curRow As DataGridViewRow = e.Row
 
             Select Case CType(grd, Control).Name
                 Case grdRoutes.Name
@@ -386,12 +402,12 @@ Partial Friend Class frmListRoutes
 
                 Case grdRouteWaypoints.Name
                     Dim newId As Integer = 1
-                    If CType(grd, DataGridView).RowCount > 2 Then
-                        ' With the placeholder and the added row at the end, a RowCount above 2
-                        ' means a previous waypoint exists. The new number is that row's IndexWpt
-                        ' plus one; for example, RowCount 4 with the row above holding 2 gives 3.
-                        ' With no earlier row the number starts at 1.
-                        newId = CInt(CType(grd, DataGridView).Rows(CType(grd, DataGridView).RowCount - 3).Cells.Item(rtewptIndexWptDataGridViewTextBoxColumn.Name).Value) + 1
+                    If curRow.Index > 0 Then
+                        ' A row above the added one is the route's last waypoint (the points are
+                        ' sorted by IndexWpt). The new number is that row's IndexWpt plus one; for
+                        ' example, the row above holding 2 gives 3. With no earlier row the number
+                        ' starts at 1.
+                        newId = CInt(CType(grd, DataGridView).Rows(curRow.Index - 1).Cells.Item(rtewptIndexWptDataGridViewTextBoxColumn.Name).Value) + 1
                     End If
 
                     ' A new waypoint takes its parent's keys from the current route row. A null

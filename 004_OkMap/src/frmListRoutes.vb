@@ -137,7 +137,7 @@ Partial Friend Class frmListRoutes
     ''' Each grid has its own sort string, so routes and route waypoints keep separate sort orders.
     ''' </summary>
     Private cSortRoutes As String
-    Private cSortRouteWaypoints As String
+    Private cSortRouteWaypoints As String = "IndexWpt"
     ' il gpxFiles passato o riferimento al gpx dei waypoints 
     Friend mGpxs As AppPub.gpxFiles
     ''' <summary>

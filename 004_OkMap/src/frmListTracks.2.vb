@@ -18,7 +18,7 @@ Partial Class frmListTracks
             ' relation member it met before the data set was ready, so it is named again here.
             Me.TrackPointsBindingSource.DataMember = "Track Points"
             Me.TracksBindingSource.Sort = cSortTracks
-            Me.TrackPointsBindingSource.Sort = cSortTrackPoints
+            AddHandler Me.TrackPointsBindingSource.CurrencyManager.MetaDataChanged, AddressOf SortTrackPoints
             ' The designer's column layout is saved as "Factory" before the user's saved layout is
             ' loaded over it, so the first layout stays available. Moving these calls after
             ' LoadLayout would store the user's layout under that name.
@@ -90,6 +90,21 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
+    ''' <summary>
+    ''' Mono's BindingSource makes a new, unsorted points list each time another track becomes
+    ''' current, and has the grid rebuild its rows while the list's position is still the old point
+    ''' row, past the end of a shorter list. The new list is sorted here unnoticed (the grid reads it
+    ''' next), and a position past its end is first brought within it. The list of no track can't
+    ''' be sorted.
+    ''' </summary>
+    Private Sub SortTrackPoints(ByVal sender As Object, ByVal e As EventArgs)
+        If TrackPointsBindingSource.SupportsSorting Then
+            TrackPointsBindingSource.RaiseListChangedEvents = False
+            TrackPointsBindingSource.Sort = cSortTrackPoints
+            TrackPointsBindingSource.RaiseListChangedEvents = True
+        End If
+        If TrackPointsBindingSource.Position >= TrackPointsBindingSource.Count Then TrackPointsBindingSource.CurrencyManager.Refresh()
+    End Sub
     Private Sub CaricaColumns()
         Try
             For Each col As DataGridViewColumn In grdTracks.Columns
@@ -110,7 +125,7 @@ Partial Class frmListTracks
     Private Sub Form_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
         Try
             ' The points sort is set back to its default before the layouts are saved.
-            TrackPointsBindingSource.Sort = cSortTrackPoints
+            Call SortTrackPoints(Nothing, Nothing)
             Call FunctionsFrm.SaveLayout(Me, "")
             SplitContainer1.SaveLayout("")
             grdTracks.SaveLayout("")
@@ -404,9 +419,9 @@ Partial Class frmListTracks
     Private Sub DataGridViewUserAddedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
         Try
             Dim dgv As DataGridViewPlus = sender
-            ' The row the user just started is second to last, because the last row is always the
-            ' grid's empty new-row placeholder.
-            Dim r As DataGridViewRow = dgv.Rows(dgv.Rows.Count - 2)
+            ' Mono's grid hands the row the user just started as e.Row (the row second to last is
+            ' the last track or point before it).
+            Dim r As DataGridViewRow = e.Row
             Select Case dgv.Name
                 Case grdTracks.Name
                     Dim IndexTrk = 0
@@ -421,12 +436,12 @@ Partial Class frmListTracks
                 Case grdTrackPoints.Name
                     Dim segmentNumber = 1
                     Dim pointNumber = 1
-                    ' With more than two rows there is an earlier real point at RowCount - 3. The
-                    ' new point joins that point's segment and takes the next number. For example,
-                    ' after segment 2, point 7, the new point becomes segment 2, point 8.
-                    If dgv.RowCount > 2 Then
-                        segmentNumber = dgv.Rows(dgv.RowCount - 3).Cells(trkpntSegmentNumberDataGridViewTextBoxColumn.Name).Value
-                        pointNumber = CInt(dgv.Rows(dgv.RowCount - 3).Cells(trkpntPointNumberDataGridViewTextBoxColumn.Name).Value) + 1
+                    ' A row above the new one is the track's last point. The new point joins that
+                    ' point's segment and takes the next number. For example, after segment 2,
+                    ' point 7, the new point becomes segment 2, point 8.
+                    If r.Index > 0 Then
+                        segmentNumber = dgv.Rows(r.Index - 1).Cells(trkpntSegmentNumberDataGridViewTextBoxColumn.Name).Value
+                        pointNumber = CInt(dgv.Rows(r.Index - 1).Cells(trkpntPointNumberDataGridViewTextBoxColumn.Name).Value) + 1
                     End If
                     ' IIf always evaluates both branches, so grdTracks.CurrentRow must not be
                     ' Nothing here. When the current track has no IndexFil, mGpxs.currentGpx is

@@ -69,10 +69,10 @@ Partial Friend Class frmListTracks
     Friend WithEvents cboColumn2 As System.Windows.Forms.ComboBox
 
     ''' <summary>
-    ''' Both strings are Nothing until assigned, so any code that reads them first has to cope with
-    ''' Nothing rather than an empty string.
+    ''' Tracks in the file's order, points in their segments' order (the row above a point is the
+    ''' one before it, which a new point and a new segment read).
     ''' </summary>
-    Private cSortTracks, cSortTrackPoints As String
+    Private cSortTracks As String = "IndexTrk", cSortTrackPoints As String = "SegmentNumber, PointNumber"
 
     ''' <summary>
     ''' Friend makes these fields readable and writable from anywhere in the assembly, so their
