@@ -85,4 +85,23 @@ Public Class UtilitiesConvTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BngTabOfABoxOnOsgb36ShowsTheGridReference()
+        ' London on "OSGB 1936 / British National Grid": TQ 30268 79646 (cs2cs), and back to the metres
+        Using lFrm As New frmMdiUtCoordConv
+            Raise(lFrm, "frmMdiUtCoordConv_Load")
+            Dim lBox As Cartography.Coordinate = lFrm.cntCoordinateFrom
+            lBox.DatumRif = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6277)
+            lBox.DatumMet = lBox.DatumRif
+            lBox.ProjectionMet = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 27700)).projection
+            Field(lBox, "MetrictxtEasting").Text = "530268.4"
+            Field(lBox, "MetrictxtNorthing").Text = "179646.6"
+            lBox.PerformConversions(Cartography.Coordinate.TabCoordinate.Metric)
+            Assert.Equal("TQ 30268 79646", Field(lBox, "BNGtxtZone").Text & " " & Field(lBox, "BNGtxtX").Text & " " & Field(lBox, "BNGtxtY").Text)
+            lBox.PerformConversions(Cartography.Coordinate.TabCoordinate.BNG)
+            Assert.Equal(530268, CDbl(Field(lBox, "MetrictxtEasting").Text), 0)
+            Assert.Equal(179646, CDbl(Field(lBox, "MetrictxtNorthing").Text), 0)
+        End Using
+    End Sub
+
 End Class

@@ -104,8 +104,7 @@ Partial Public Class Coordinate
                 If GeoReftxtQ15Deg.Text = "" And GeoReftxtQ1Deg.Text = "" And GeoReftxtLongitude.Text = "" And GeoReftxtLatitude.Text = "" Then Return
                 If GeoReftxtLongitude.Text = "" Then GeoReftxtLongitude.Text = "0"
                 If GeoReftxtLatitude.Text = "" Then GeoReftxtLatitude.Text = "0"
-                ' GeoRef, BNG and IG conversions take no datum argument, so changing mDatumRif
-                ' does not affect them.
+                ' GeoRef takes no datum argument, so changing mDatumRif does not affect it.
                 With New GeoCoordGeoRef(GeoReftxtQ15Deg.Text, GeoReftxtQ1Deg.Text, CShort(GeoReftxtLongitude.Text), CShort(GeoReftxtLatitude.Text), 0)
                     Dim GeoRad As GeoCoordRad = .ToGeoCoordRad
                     RadtxtLongitudeRad.Text = GeoRad.Longitude.ToString
@@ -137,7 +136,7 @@ Partial Public Class Coordinate
                 If BNGtxtX.Text = "" Then BNGtxtX.Text = "0"
                 If BNGtxtY.Text = "" Then BNGtxtY.Text = "0"
                 With New GeoCoordBNG(BNGtxtZone.Text, CInt(BNGtxtX.Text), CInt(BNGtxtY.Text), 0)
-                    Dim GeoRad As GeoCoordRad = .ToGeoCoordRad
+                    Dim GeoRad As GeoCoordRad = ConvDatum(.ToGeoCoordRad, mDatumStd, mDatumRif)
                     RadtxtLongitudeRad.Text = GeoRad.Longitude.ToString
                     RadtxtLatitudeRad.Text = GeoRad.Latitude.ToString
                 End With
@@ -147,7 +146,7 @@ Partial Public Class Coordinate
                 If IGtxtX.Text = "" Then IGtxtX.Text = "0"
                 If IGtxtY.Text = "" Then IGtxtY.Text = "0"
                 With New GeoCoordIG(IGtxtZone.Text, CInt(IGtxtX.Text), CInt(IGtxtY.Text), 0)
-                    Dim GeoRad As GeoCoordRad = .ToGeoCoordRad
+                    Dim GeoRad As GeoCoordRad = ConvDatum(.ToGeoCoordRad, mDatumStd, mDatumRif)
                     RadtxtLongitudeRad.Text = GeoRad.Longitude.ToString
                     RadtxtLatitudeRad.Text = GeoRad.Latitude.ToString
                 End With
@@ -366,7 +365,7 @@ Partial Public Class Coordinate
 
         If SelectedTab <> 10 Then
             Try
-                With New GeoCoordRad(CDbl(RadtxtLongitudeRad.Text), CDbl(RadtxtLatitudeRad.Text), 0)
+                With ConvDatum(New GeoCoordRad(CDbl(RadtxtLongitudeRad.Text), CDbl(RadtxtLatitudeRad.Text), 0), mDatumRif, mDatumStd)
                     Dim GeoBNG As GeoCoordBNG = .ToGeoCoordBNG
                     If IsNothing(GeoBNG) Then
                         BNGtxtZone.Text = ""
@@ -385,7 +384,7 @@ Partial Public Class Coordinate
 
         If SelectedTab <> 11 Then
             Try
-                With New GeoCoordRad(CDbl(RadtxtLongitudeRad.Text), CDbl(RadtxtLatitudeRad.Text), 0)
+                With ConvDatum(New GeoCoordRad(CDbl(RadtxtLongitudeRad.Text), CDbl(RadtxtLatitudeRad.Text), 0), mDatumRif, mDatumStd)
                     Dim GeoIG As GeoCoordIG = .ToGeoCoordIG
                     If IsNothing(GeoIG) Then
                         IGtxtZone.Text = ""
