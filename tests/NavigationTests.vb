@@ -186,11 +186,13 @@ Public Class NavigationTests
         App.gNmeDatum = App.gStdDatum
         App.gGpss = FunctionsXml.LoadGpss(Path.Combine(DataFolder(), "Gpss.xml"))
         App.gGpxs = New AppPub.gpxFiles
-        ' Three fixes as a receiver sends them: GGA (no date) first, then RMC.
+        ' Three fixes as receivers send them: GGA (no date) first, then RMC; the second RMC first.
         Dim lFile As String = Path.GetTempFileName()
-        IO.File.WriteAllLines(lFile, Enumerable.Range(19, 3).SelectMany(Function(s) {
-            "$GPGGA,1235" & s & ".00,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,*00",
-            "$GPRMC,1235" & s & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00"}))
+        IO.File.WriteAllLines(lFile, Enumerable.Range(19, 3).SelectMany(Function(s)
+                                                                            Dim lFix As String() = {"$GPGGA,1235" & s & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & s & "0.0,M,46.9,M,,*00",
+                                                                                "$GPRMC,1235" & s & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00"}
+                                                                            Return If(s = 20, lFix.Reverse(), lFix)
+                                                                        End Function))
         Using lMdi As New frmMdi
             Dim lHandle As IntPtr = lMdi.Handle
             Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
@@ -205,8 +207,10 @@ Public Class NavigationTests
                                                     End Function, 5000), "the replay did not end")
         End Using
         IO.File.Delete(lFile)
-        Dim lTimes As Date() = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0).trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).Select(Function(p) p.time).ToArray
-        Assert.Equal({#5/24/2007 12:35:19#, #5/24/2007 12:35:20#, #5/24/2007 12:35:21#}, lTimes)
+        Dim lPts As XsdGpx.wptType() = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0).trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).ToArray
+        Assert.Equal({#5/24/2007 12:35:19#, #5/24/2007 12:35:20#, #5/24/2007 12:35:21#}, lPts.Select(Function(p) p.time))
+        ' Each point has the altitude of its own fix.
+        Assert.Equal({190D, 200D, 210D}, lPts.Select(Function(p) p.ele))
     End Sub
 
     <Fact>

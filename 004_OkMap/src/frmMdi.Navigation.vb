@@ -325,11 +325,15 @@ Partial Friend Class frmMdi
     End Sub
 
     Private Sub mGPSComm_FixObtained() Handles mGPSComm.FixObtained
+        If gNavigation.gpsStatus = App.GPSStatusType.FixObtained Then Exit Sub
         gNavigation.gpsStatus = App.GPSStatusType.FixObtained
+        OnWindowThread(AddressOf RefreshNavigationData)
     End Sub
 
     Private Sub mGPSComm_NoFix() Handles mGPSComm.NoFix
+        If gNavigation.gpsStatus = App.GPSStatusType.noFix Then Exit Sub
         gNavigation.gpsStatus = App.GPSStatusType.noFix
+        OnWindowThread(AddressOf RefreshNavigationData)
     End Sub
 
     Private Sub mGPSComm_Disabled() Handles mGPSComm.Disabled
@@ -365,8 +369,12 @@ Partial Friend Class frmMdi
             If gNavigation.active = GPSComm.ActiveType.NoActive OrElse IsNothing(gNavigation.coordinate) Then Exit Sub
             ' Positions that came faster than the window took them are handled once, at the last.
             If gNavigation.coordinate Is mPositionHandled Then Exit Sub
-            ' The GGA and RMC of one fix carry the same time: the second is no new position.
-            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then Exit Sub
+            ' The GGA and RMC of one fix carry the same time: the second is no new position, but the
+            ' point recorded from the first takes its altitude (a GGA after the RMC brings it).
+            If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
+                If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime.TimeOfDay = mPositionHandledTime.TimeOfDay AndAlso gNavigation.altSea <> Double.MinValue Then mTrkLogLastPoint.ele = gNavigation.altSea : mTrkLogLastAlt = gNavigation.altSea
+                Exit Sub
+            End If
             mPositionHandled = gNavigation.coordinate
             mPositionHandledTime = gNavigation.dateTime
             If mnuNavRecordGpsTrack.Checked Then RecordTrackPoint()
