@@ -310,7 +310,7 @@ Namespace My.Resources
         End Property
 
         '''<summary>
-        '''  Looks up a localized string similar to Altitude minimum maximum: {0}.
+        '''  Looks up a localized string similar to Altitude minimum maximum: {0}, {1}.
         '''</summary>
         Friend Shared ReadOnly Property AltitudeMinMax() As String
             Get
