@@ -366,6 +366,9 @@ Partial Friend Class frmListMapsServers
         'frmListMapsServers
         '
         resources.ApplyResources(Me, "$this")
+        Me.CancelButton = Me.cmdCancel
+        ' Cancel asks first when the list has changes: its click closes the dialog, not its DialogResult.
+        Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.None
         Me.Controls.Add(Me.grdMapsServers)
         Me.Controls.Add(Me.grpBottom)
         Me.Controls.Add(Me.cboColumn2)
