@@ -83,6 +83,7 @@ Partial Class frmMap
                     frmAttribWaypoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribWaypoint.CntCoordinateWpt.DatumRif = gGpxDatum
+                    frmAttribWaypoint.CntCoordinateWpt.DatumStd = gStdDatum
                     frmAttribWaypoint.CntCoordinateWpt.DatumMet = mMapDatum
                     frmAttribWaypoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribWaypoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
@@ -330,6 +331,7 @@ Partial Class frmMap
                     frmAttribWaypoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribWaypoint.CntCoordinateWpt.DatumRif = gGpxDatum
+                    frmAttribWaypoint.CntCoordinateWpt.DatumStd = gStdDatum
                     frmAttribWaypoint.CntCoordinateWpt.DatumMet = mMapDatum
                     frmAttribWaypoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribWaypoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
@@ -643,6 +645,7 @@ Partial Class frmMap
                     frmAttribTrackPoint.CntCoordinateWpt.TabSelected = 0
                     'Internal variables
                     frmAttribTrackPoint.CntCoordinateWpt.DatumRif = gGpxDatum
+                    frmAttribTrackPoint.CntCoordinateWpt.DatumStd = gStdDatum
                     frmAttribTrackPoint.CntCoordinateWpt.DatumMet = mMapDatum
                     frmAttribTrackPoint.CntCoordinateWpt.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribTrackPoint.CntCoordinateWpt.DecimalDeg = gPreferences.general.viewDecimalDeg
@@ -702,6 +705,7 @@ Partial Class frmMap
                     frmAttribToponym.CntCoordinateTop.TabSelected = 0
                     'Internal variables
                     frmAttribToponym.CntCoordinateTop.DatumRif = gGpxDatum
+                    frmAttribToponym.CntCoordinateTop.DatumStd = gStdDatum
                     frmAttribToponym.CntCoordinateTop.DatumMet = mMapDatum
                     frmAttribToponym.CntCoordinateTop.ProjectionMet = mMap.projectionPreset.projection
                     frmAttribToponym.CntCoordinateTop.DecimalDeg = gPreferences.general.viewDecimalDeg
