@@ -121,6 +121,55 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub WaypointListRenamedOutOfOrderKeepsItsOwnImage()
+        ' the list is sorted by name: Mono's grid moved the row amid the edit and wrote the name twice
+        Dim lGpx As New XsdGpx.gpx
+        For i As Integer = 1 To 3
+            Dim lWpt As New XsdGpx.wptType With {.name = "SW" & i, .lat = 45, .lon = 9}
+            Using lBmp As New Bitmap(i, i), lMs As New MemoryStream
+                lBmp.Save(lMs, Imaging.ImageFormat.Png)
+                lWpt.extensions.wptoptions.image = Convert.ToBase64String(lMs.ToArray)
+            End Using
+            lGpx.wptCollection.Add(lWpt)
+        Next
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            lGrd.CurrentCell = lGrd.Rows(1).Cells(lFrm.wptNameDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "AAA"
+            GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lGrd, {Keys.Tab})
+            Assert.Equal({"SW1", "AAA", "SW3"}, lFrm.Dataset11.Waypoints.Rows.Cast(Of DataRow)().Select(Function(r) r("Name").ToString))
+            Assert.Equal("AAA", lGrd.Rows(0).Cells(lFrm.wptNameDataGridViewTextBoxColumn.Index).Value)
+            Assert.Equal(2, CType(lGrd.Rows(0).Cells(lFrm.wptImageDataGridViewImageColumn.Index).FormattedValue, Bitmap).Width)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WaypointListKeepsAWaypointTypedInItsNewRowWithTheFilesKeys()
+        ' Return on the last row enters the new row: left untouched it is dropped, typed it is kept
+        Dim lGpx As New XsdGpx.gpx
+        lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45, .lon = 9})
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            Dim lName As Integer = lFrm.wptNameDataGridViewTextBoxColumn.Index
+            For Each lTyped As Boolean In {False, True}
+                lGrd.CurrentCell = lGrd.Rows(0).Cells(lName)
+                GetType(DataGridView).GetMethod("ProcessEnterKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lGrd, {Keys.Enter})
+                For Each lCell In If(lTyped, {lFrm.wptNameDataGridViewTextBoxColumn, lFrm.wptLongitudeRadDataGridViewTextBoxColumn, lFrm.wptLatitudeRadDataGridViewTextBoxColumn}, {})
+                    lGrd.CurrentCell = lGrd.CurrentRow.Cells(lCell.Index)
+                    lGrd.BeginEdit(True)
+                    lGrd.EditingControl.Text = If(lCell.Index = lName, "Spring", "0.5")
+                    lGrd.EndEdit()
+                Next
+            Next
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lName)
+            Assert.Equal({"Hut -1 0", "Spring -1 1"}, lFrm.Dataset11.Waypoints.Rows.Cast(Of DataRow)().Select(Function(r) r("Name") & " " & r("IndexFil") & " " & r("IndexWpt")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrialPerformanceShowsTheDemoTrackAndKeepsTheUsersFiles()
         Dim lGpx As New XsdGpx.gpx
         lGpx.trkCollection.Add(New XsdGpx.trkType With {.name = "Mine"})

@@ -119,6 +119,25 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_MapWithoutThemesTakesANewTheme()
+        ' a raster map has no themes: the list's empty new row ended the program as it opened
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            lFrm.ActiveControl = lFrm.cmdApply
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "Roads"
+            lGrd.EndEdit()
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"Roads True"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc & " " & t.shapevis))
+    End Sub
+
+    <Fact>
     Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
         Dim map As XsdMap.map = Utm32Map()
         Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")

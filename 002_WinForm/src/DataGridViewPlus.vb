@@ -133,7 +133,7 @@ Public Class DataGridViewPlus
         End If
         ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
         ' again amid the move, or adds a row while one is being added.
-        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew) Then Return
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew) Then Return
         mNewRowKept = False
         MyBase.OnUserAddedRow(e)
     End Sub
@@ -144,7 +144,7 @@ Public Class DataGridViewPlus
     ''' notices held back.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
-        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso rowIndex <> CurrentCellAddress.Y AndAlso Not EndNewRow() Then Return False
+        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y, EndNewRow(), EndEditHeld()) Then Return False
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -152,6 +152,17 @@ Public Class DataGridViewPlus
             mMoves -= 1
         End Try
     End Function
+
+    ' Mono's grid ends the edit as a click in it begins and as it is left: it is ended here first.
+    Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+        EndEditHeld()
+        MyBase.OnMouseDown(e)
+    End Sub
+
+    Protected Overrides Sub OnLeave(e As EventArgs)
+        EndEditHeld(DataGridViewDataErrorContexts.LeaveControl)
+        MyBase.OnLeave(e)
+    End Sub
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
@@ -164,8 +175,18 @@ Public Class DataGridViewPlus
     ''' </summary>
     Private Function EndNewRow() As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
-        If Not EndEdit() Then Return False
-        If lBs Is Nothing OrElse Not mNewRowKept OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
+        If Not EndEditHeld() Then Return False
+        If lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
+        If Not mNewRowKept Then
+            ' Mono's grid forgets an untouched new row as it enters it (swapping its empty row for the
+            ' bound one cancels its own new-row edit) and would commit it later: it is cancelled (the
+            ' grid's own cancel fails once no row is left, so the list is then cancelled and shown again).
+            If CurrentCellAddress.Y <> NewRowIndex Then Return True
+            mMoves += 1
+            If lBs.Count > 1 Then CancelEdit() Else lBs.CancelEdit() : lBs.ResetBindings(False)
+            mMoves -= 1
+            Return True
+        End If
         Dim lArgs As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, lBs.Position)
         OnRowValidating(lArgs)
         If lArgs.Cancel Then Return False
@@ -175,6 +196,23 @@ Public Class DataGridViewPlus
         mNewRowKept = False
         Invalidate()
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Mono's grid writes a cell into its bound row at once: a sorted list moves the row and the
+    ''' grid rebuilds its rows amid the edit's end, then writes the value again into the row now in
+    ''' its place. The list's notices are held back meanwhile; the grid shows the new order.
+    ''' </summary>
+    Private Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If lBs Is Nothing OrElse Not IsCurrentCellInEditMode Then Return EndEdit(context)
+        lBs.RaiseListChangedEvents = False
+        Try
+            Return EndEdit(context)
+        Finally
+            lBs.RaiseListChangedEvents = True
+            Invalidate()
+        End Try
     End Function
 
 #End Region

@@ -340,9 +340,10 @@ Friend Class frmListVectThemes
     Private Sub DataGridViewUserAddedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
         Try
             Dim grd As DataGridViewPlus = CType(sender, DataGridViewPlus)
-            ' The last grid row is the placeholder for new entries, so the row the user just
-            ' started is the second to last. New themes start with shapes and labels visible.
-            Dim currentRow As DataGridViewRow = grd.Rows(grd.Rows.Count - 2)
+            ' The row just added is the current one: Mono's grid adds it on entering the empty last
+            ' row and appends no new empty row yet, so it is not always second from the end. New
+            ' themes start with shapes and labels visible.
+            Dim currentRow As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
             If grd.Name = grdThemes.Name Then
                 currentRow.Cells(thmShapeVisDataGridViewCheckBoxColumn.Name).Value = True
                 currentRow.Cells(thmLabelVisDataGridViewCheckBoxColumn.Name).Value = True

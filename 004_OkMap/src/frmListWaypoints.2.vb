@@ -299,7 +299,9 @@ Partial Friend Class frmListWaypoints
                 grd.Rows(e.RowIndex).Cells(i).ErrorText = String.Empty
             Next
 
-            If Not grd.IsCurrentRowDirty Then Exit Sub
+            ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
+            ' clean by then).
+            If Not grd.IsCurrentRowDirty AndAlso Not CType(grd.BindingContext(grd.DataSource, grd.DataMember).Current, DataRowView).IsNew Then Exit Sub
             If IsNothing(grd.CurrentRow.Cells(0).Value) Then Exit Sub
 
             If grd.Name = grdWaypoints.Name Then
@@ -340,10 +342,9 @@ Partial Friend Class frmListWaypoints
         Try
             Dim grd As DataGridViewPlus = sender
 
-            ' With AllowUserToAddRows on, the last row is always the new-row placeholder. When
-            ' this event fires a fresh placeholder has been added, so the row the user is typing
-            ' in is the one before it.
-            Dim oRow As DataGridViewRow = grd.Rows(grd.Rows.Count - 2)
+            ' The row just added is the current one: Mono's grid adds it on entering the empty last
+            ' row and appends no new empty row yet, so it is not always second from the end.
+            Dim oRow As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
 
             If grd.Name = grdWaypoints.Name Then
                 Dim nIndexWpt As Integer

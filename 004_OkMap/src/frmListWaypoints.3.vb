@@ -74,18 +74,14 @@ Partial Friend Class frmListWaypoints
                             e.Value = Nothing
                             '--- not new
                         Else
-                            '--- find binding context
-                            Dim dvTable As DataView = Dataset11.Waypoints.DefaultView
+                            '--- the line's own record (the grid shows the sorted binding source)
+                            Dim dvLine As DataRowView = TryCast(dgv.Rows(e.RowIndex).DataBoundItem, DataRowView)
                             '--- check if data available
-                            If e.RowIndex >= dvTable.Count Then
+                            If dvLine Is Nothing Then
                                 e.Value = Nothing
                             Else
-                                '--- get view of the line
-                                Dim dvLine As DataRowView = dvTable.Item(e.RowIndex)
                                 '--- test if valid 
-                                If dvLine Is Nothing Then
-                                    e.Value = Nothing
-                                ElseIf dvLine.Row.RowState = DataRowState.Deleted Then
+                                If dvLine.Row.RowState = DataRowState.Deleted Then
                                     e.Value = Nothing
                                 Else
                                     '--- test if data available

@@ -257,9 +257,9 @@ Partial Class frmMdiUtPreferences
 
         Try
             Dim grd As DataGridViewPlus = CType(sender, DataGridViewPlus)
-            ' The last grid row is the placeholder for new entries, so the row just added is the
-            ' one before it. For example, with 4 rows the added row is index 2.
-            Dim row As DataGridViewRow = grd.Rows(grd.Rows.Count - 2)
+            ' The row just added is the current one: Mono's grid adds it on entering the empty last
+            ' row and appends no new empty row yet, so it is not always second from the end.
+            Dim row As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
 
             If CType(sender, Control).Name = grdWmaApiKeys.Name Then
 
