@@ -340,10 +340,10 @@ Friend Class frmListVectThemes
     Private Sub DataGridViewUserAddedRow(ByVal sender As Object, ByVal e As DataGridViewRowEventArgs)
         Try
             Dim grd As DataGridViewPlus = CType(sender, DataGridViewPlus)
-            ' The row just added is the current one: Mono's grid adds it on entering the empty last
-            ' row and appends no new empty row yet, so it is not always second from the end. New
+            ' Mono's grid hands the row just added as e.Row: it adds it on entering the empty last row
+            ' and appends no new empty row yet, so it is not always second from the end. New
             ' themes start with shapes and labels visible.
-            Dim currentRow As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
+            Dim currentRow As DataGridViewRow = e.Row
             If grd.Name = grdThemes.Name Then
                 currentRow.Cells(thmShapeVisDataGridViewCheckBoxColumn.Name).Value = True
                 currentRow.Cells(thmLabelVisDataGridViewCheckBoxColumn.Name).Value = True

@@ -342,9 +342,9 @@ Partial Friend Class frmListWaypoints
         Try
             Dim grd As DataGridViewPlus = sender
 
-            ' The row just added is the current one: Mono's grid adds it on entering the empty last
-            ' row and appends no new empty row yet, so it is not always second from the end.
-            Dim oRow As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
+            ' Mono's grid hands the row just added as e.Row: it adds it on entering the empty last row
+            ' and appends no new empty row yet, so it is not always second from the end.
+            Dim oRow As DataGridViewRow = e.Row
 
             If grd.Name = grdWaypoints.Name Then
                 Dim nIndexWpt As Integer

@@ -257,9 +257,9 @@ Partial Class frmMdiUtPreferences
 
         Try
             Dim grd As DataGridViewPlus = CType(sender, DataGridViewPlus)
-            ' The row just added is the current one: Mono's grid adds it on entering the empty last
-            ' row and appends no new empty row yet, so it is not always second from the end.
-            Dim row As DataGridViewRow = grd.Rows(grd.CurrentCellAddress.Y)
+            ' Mono's grid hands the row just added as e.Row: it adds it on entering the empty last row
+            ' and appends no new empty row yet, so it is not always second from the end.
+            Dim row As DataGridViewRow = e.Row
 
             If CType(sender, Control).Name = grdWmaApiKeys.Name Then
 
