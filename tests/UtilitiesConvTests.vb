@@ -104,4 +104,20 @@ Public Class UtilitiesConvTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SelectionStepsShowTheCurrentRowOfAFilteredList()
+        ' Sel projection: a filter typed in the preset and datum steps leaves a name chosen, not a blank one
+        Using lFrm As New frmSelectProjectionPreset
+            lFrm.Show()
+            lFrm.txtFilter.Text = "Kingdom"
+            Assert.Equal(Global.My.Resources.Messages.ComboUserData, lFrm.cboProjectionPreset.Text)
+        End Using
+        App.gTmpDatum = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6326)
+        Using lFrm As New frmSelectDatum
+            lFrm.Show()
+            lFrm.txtFilter.Text = "OSGB"
+            Assert.Equal("OSGB 1936", lFrm.cboDatum.Text)
+        End Using
+    End Sub
+
 End Class

@@ -84,6 +84,11 @@ Friend Class frmSelectDatum
                 ' The convert lets LIKE match numeric columns such as IdDatum as text.
                 DatumsBindingSource.Filter = "convert([" & strColumn & "], 'System.String') like '*" & EscapeFilterValue(txtFilter.Text) & "*'"
             End If
+            ' Mono leaves the combo blank when the filter rebuilds its list (.NET shows the current
+            ' row, or none), with Next and End left enabled for an empty name; the current row is
+            ' shown again and the details and buttons follow it.
+            cboDatum.Text = If(IsNothing(DatumsBindingSource.Current), "", CType(DatumsBindingSource.Current, Data.DataRowView)("Name").ToString)
+            cboDatum_SelectedValueChanged(cboDatum, EventArgs.Empty)
 
         Catch Exception As Exception
 

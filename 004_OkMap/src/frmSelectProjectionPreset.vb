@@ -94,6 +94,9 @@ Friend Class frmSelectProjectionPreset
                 ' 'System.String') like '*Ital*' or Name = '<own-settings text>'.
                 ProjectionPresetsBindingSource.Filter = "convert([" & field & "], 'System.String') like '*" & txtFilter.Text.Replace("'", "''") & "*' or Name = '" & My.Resources.Messages.ComboUserData & "'"
             End If
+            ' Mono leaves the combo blank when the filter rebuilds its list (.NET shows the current
+            ' row), and Next or End then looked up an empty name; the current row is shown again.
+            cboProjectionPreset.Text = CType(ProjectionPresetsBindingSource.Current, DataRowView).Item("Name").ToString
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
             End
