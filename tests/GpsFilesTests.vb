@@ -154,6 +154,16 @@ Public Class GpsFilesTests
             lPts.CurrentCell = lPts.Rows(1).Cells(0)
             RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
             Assert.Equal({"1 B2", "2 B1", "3 B3"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            ' a point added by Tab from the new row's first cell to its name (Mono's grid rebuilt the rows amid the move)
+            lPts.CurrentCell = lPts.Rows(lPts.NewRowIndex).Cells(0)
+            For i As Integer = 1 To lFrm.rtewptWaypointNameDataGridViewTextBoxColumn.Index
+                GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lPts, {Keys.Tab})
+            Next
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "B4"
+            lPts.EndEdit()
+            lPts.CurrentCell = lPts.Rows(0).Cells(0)
+            Assert.Equal({"1 B2", "2 B1", "3 B3", "4 B4"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
             ' a colour typed in its cell (Mono's grid gave the cell a text box: invalid cast)
             lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteColorDataGridViewTextBoxColumn.Index)
             lRte.BeginEdit(True)

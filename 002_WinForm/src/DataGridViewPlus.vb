@@ -141,10 +141,11 @@ Public Class DataGridViewPlus
     ''' <summary>
     ''' Mono's grid ends a row being added only as its list moves on, and then adds it twice and
     ''' rebuilds its rows midway: the row is ended here as it or the grid is left, with the list's
-    ''' notices held back.
+    ''' notices held back. Moving within an untouched new row below others (Tab), Mono's grid cancels
+    ''' it and then enters a cell of the rows rebuilt meanwhile (a child list's): it is cancelled first.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
-        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y, EndNewRow(), EndEditHeld()) Then Return False
+        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y OrElse (rowIndex = NewRowIndex AndAlso rowIndex > 0 AndAlso Not IsCurrentCellInEditMode), EndNewRow(), EndEditHeld()) Then Return False
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
