@@ -162,6 +162,11 @@ Public Class GpsFilesTests
             lPts.BeginEdit(True)
             lPts.EditingControl.Text = "B4"
             lPts.EndEdit()
+            ' with no coordinates it is kept back (the check skipped the row Mono's grid marks clean)
+            lPts.CurrentCell = lPts.Rows(0).Cells(0)
+            Assert.NotEqual("", lPts.Rows(3).ErrorText)
+            lPts.Rows(3).Cells(lFrm.rtewptLongitudeRadDataGridViewTextBoxColumn.Index).Value = 0.16
+            lPts.Rows(3).Cells(lFrm.rtewptLatitudeRadDataGridViewTextBoxColumn.Index).Value = 0.79
             lPts.CurrentCell = lPts.Rows(0).Cells(0)
             Assert.Equal({"1 B2", "2 B1", "3 B3", "4 B4"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
             ' a colour typed in its cell (Mono's grid gave the cell a text box: invalid cast)

@@ -338,7 +338,9 @@ Partial Friend Class frmListRoutes
                 grd.Rows(e.RowIndex).Cells(i).ErrorText = String.Empty
             Next
 
-            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty Then Exit Sub
+            ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
+            ' clean by then).
+            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty AndAlso Not CType(grd.BindingContext(grd.DataSource, grd.DataMember).Current, DataRowView).IsNew Then Exit Sub
 
             ' A row whose first cell is empty is left unchecked.
             If IsNothing(CType(grd, DataGridViewPlus).CurrentRow.Cells.Item(0).Value) Then Exit Sub

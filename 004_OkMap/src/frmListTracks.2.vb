@@ -370,7 +370,9 @@ Partial Class frmListTracks
             For i = 0 To dgv.Rows(e.RowIndex).Cells.Count - 1
                 dgv.Rows(e.RowIndex).Cells(i).ErrorText = String.Empty
             Next
-            If dgv.IsCurrentRowDirty Then
+            ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
+            ' clean by then).
+            If dgv.IsCurrentRowDirty OrElse CType(dgv.BindingContext(dgv.DataSource, dgv.DataMember).Current, DataRowView).IsNew Then
                 ' An empty first cell marks a row that holds nothing yet, so the row checks are
                 ' skipped for it.
                 If Not IsNothing(dgv.CurrentRow.Cells(0).Value) Then  ' Comment first cell IsNewRow
