@@ -115,7 +115,7 @@ Partial Friend Class frmListRoutes
                                 ' cell empty instead of showing a number.
                                 Dim iEle As Short = FunctionsEle.GetElevation(New FunctionsCoord.GeoCoordRad(frm.mLongitudeRad, frm.mLatitudeRad, 0.0), App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
                                 If iEle = Short.MinValue Then
-                                    CType(dgv, DataGridView).Item(rtewptElevationDataGridViewTextBoxColumn.Name, e.RowIndex).Value = ""
+                                    CType(dgv, DataGridView).Item(rtewptElevationDataGridViewTextBoxColumn.Name, e.RowIndex).Value = DBNull.Value
                                 Else
                                     ' The raw value is divided by the elevation scale and rounded
                                     ' to the preferred decimals, e.g. 1234 with a scale of 10 and
