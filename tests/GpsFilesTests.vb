@@ -195,6 +195,23 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub TracksListOfAFileWithNoTracksKeepsATrackTypedInItsNewRow()
+        ' the load made the empty list's new row current before the handlers giving its keys were attached
+        Dim lGpx As New XsdGpx.gpx
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdTracks
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.trkNameDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "T9"
+            lGrd.EndEdit()
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"T9"}, lGpx.trkCollection.Cast(Of XsdGpx.trkType).Select(Function(t) t.name).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub WaypointListRenamedOutOfOrderKeepsItsOwnImage()
         ' the list is sorted by name: Mono's grid moved the row amid the edit and wrote the name twice
         Dim lGpx As New XsdGpx.gpx

@@ -42,6 +42,9 @@ Partial Friend Class frmListRoutes
 
             AddHandlersDataGridView(grdRoutes)
             AddHandlersDataGridView(grdRouteWaypoints)
+            ' Mono's grid started adding the new row of an empty list as the load made it current,
+            ' before the handlers were attached: the row takes its keys now.
+            If RoutesBindingSource.Count = 1 AndAlso CType(RoutesBindingSource.Current, DataRowView).IsNew Then DataGridViewUserAddedRow(grdRoutes, New DataGridViewRowEventArgs(grdRoutes.Rows(0)))
 
             CaricaColumns()
 

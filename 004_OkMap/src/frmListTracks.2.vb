@@ -56,6 +56,9 @@ Partial Class frmListTracks
 
             Call AddHandlersDataGridView(grdTracks)
             Call AddHandlersDataGridView(grdTrackPoints)
+            ' Mono's grid started adding the new row of an empty list as the load made it current,
+            ' before the handlers were attached: the row takes its keys now.
+            If TracksBindingSource.Count = 1 AndAlso CType(TracksBindingSource.Current, DataRowView).IsNew Then DataGridViewUserAddedRow(grdTracks, New DataGridViewRowEventArgs(grdTracks.Rows(0)))
 
             ' The column pickers are filled after the data load and the layout restore. Only
             ' columns that end up visible are offered.

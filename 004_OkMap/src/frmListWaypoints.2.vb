@@ -48,6 +48,9 @@ Partial Friend Class frmListWaypoints
             CaricaDati()
 
             AddHandlersDataGridView(grdWaypoints)
+            ' Mono's grid started adding the new row of an empty list as the load made it current,
+            ' before the handlers were attached: the row takes its keys now.
+            If WaypointsBindingSource.Count = 1 AndAlso CType(WaypointsBindingSource.Current, DataRowView).IsNew Then DataGridViewUserAddedRow(grdWaypoints, New DataGridViewRowEventArgs(grdWaypoints.Rows(0)))
 
             ' This runs after the layout is loaded, so the column visibility from that layout
             ' decides which headers go into the combos.
