@@ -354,12 +354,12 @@ Partial Friend Class frmListRoutes
                 Case grdRouteWaypoints.Name
                     ' A waypoint needs both longitude and latitude. The check stops at the first
                     ' missing one, so only one message shows.
-                    If String.IsNullOrEmpty(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                         CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub
                     End If
-                    If String.IsNullOrEmpty(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                         CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub

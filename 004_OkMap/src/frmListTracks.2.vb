@@ -382,15 +382,15 @@ Partial Class frmListTracks
                     Select Case dgv.Name
                         Case grdTracks.Name
                         Case grdTrackPoints.Name
-                            ' A DBNull cell gives an empty string from ToString. Because of this,
+                            ' A DBNull or empty cell gives an empty string from ToString. Because of this,
                             ' a point row with no longitude or latitude is held back with
                             ' FieldCoordRequired.
-                            If String.IsNullOrEmpty(dgv.Rows(e.RowIndex).Cells(trkpntLongitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                            If String.IsNullOrEmpty(Convert.ToString(dgv.Rows(e.RowIndex).Cells(trkpntLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                                 dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            If String.IsNullOrEmpty(dgv.Rows(e.RowIndex).Cells(trkpntLatitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                            If String.IsNullOrEmpty(Convert.ToString(dgv.Rows(e.RowIndex).Cells(trkpntLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                                 dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                                 e.Cancel = True
                                 Exit Sub
