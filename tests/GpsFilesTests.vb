@@ -154,6 +154,12 @@ Public Class GpsFilesTests
             lPts.CurrentCell = lPts.Rows(1).Cells(0)
             RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
             Assert.Equal({"1 B2", "2 B1", "3 B3"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            ' under a header sort the move is refused (Mono's grid left the binding's Sort string as it was)
+            lPts.Sort(lFrm.rtewptWaypointNameDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
+            lPts.CurrentCell = lPts.Rows(1).Cells(0)
+            RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
+            Assert.Equal({"3 B3", "1 B2", "2 B1"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            lFrm.RouteWaypointsBindingSource.Sort = "IndexWpt"
             ' a point added by Tab from the new row's first cell to its name (Mono's grid rebuilt the rows amid the move)
             lPts.CurrentCell = lPts.Rows(lPts.NewRowIndex).Cells(0)
             For i As Integer = 1 To lFrm.rtewptWaypointNameDataGridViewTextBoxColumn.Index

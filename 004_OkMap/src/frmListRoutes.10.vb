@@ -132,8 +132,9 @@ Partial Class frmListRoutes
         Try
             ' Under any other sort the swapped rows would land at unpredictable positions. The
             ' user is offered the default sort and the move is skipped either way, so it can be
-            ' repeated afterwards.
-            If RouteWaypointsBindingSource.Sort <> cSortRouteWaypoints Then
+            ' repeated afterwards. The sort in force is read from the list: Mono's grid sorts it
+            ' on a header click and leaves the binding's Sort string as it was.
+            If RouteWaypointsBindingSource.SortProperty?.Name <> cSortRouteWaypoints OrElse RouteWaypointsBindingSource.SortDirection <> System.ComponentModel.ListSortDirection.Ascending Then
                 If MessageBox.Show(My.Resources.Messages.ResetToDefaultSort, Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                     RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
                 End If
@@ -179,7 +180,7 @@ Partial Class frmListRoutes
 
     Private Sub MoveUpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MoveUpToolStripMenuItem.Click
         Try
-            If RouteWaypointsBindingSource.Sort <> cSortRouteWaypoints Then
+            If RouteWaypointsBindingSource.SortProperty?.Name <> cSortRouteWaypoints OrElse RouteWaypointsBindingSource.SortDirection <> System.ComponentModel.ListSortDirection.Ascending Then
                 If MessageBox.Show(My.Resources.Messages.ResetToDefaultSort, Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                     RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
                 End If
