@@ -145,7 +145,7 @@ Public Class DataGridViewPlus
     ''' it and then enters a cell of the rows rebuilt meanwhile (a child list's): it is cancelled first.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
-        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y OrElse (rowIndex = NewRowIndex AndAlso rowIndex > 0 AndAlso Not IsCurrentCellInEditMode), EndNewRow(), EndEditHeld()) Then Return False
+        If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y OrElse (rowIndex = NewRowIndex AndAlso rowIndex > 0 AndAlso columnIndex <> CurrentCellAddress.X AndAlso Not IsCurrentCellInEditMode), EndNewRow(), EndEditHeld()) Then Return False
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
