@@ -187,6 +187,10 @@ Public Class GpsFilesTests
             lRte.EndEdit()
             lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
             Assert.Equal({"R0 0 ", "R1 1 -16711936", "R2 2 "}, Cells(lRte, lFrm.rteNameDataGridViewTextBoxColumn, lFrm.rteIndexRteDataGridViewTextBoxColumn, lFrm.rteColorDataGridViewTextBoxColumn))
+            ' a filter leaving no route, cleared: the list moved on before the grid had its rows again and a route was added
+            lFrm.txtFilter2.Text = "q"
+            lFrm.txtFilter2.Text = ""
+            Assert.Equal(3, lFrm.RoutesBindingSource.Count)
         End Using
     End Sub
 

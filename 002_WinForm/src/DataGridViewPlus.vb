@@ -132,8 +132,9 @@ Public Class DataGridViewPlus
             Return
         End If
         ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
-        ' again amid the move, or adds a row while one is being added.
-        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew) Then Return
+        ' again amid the move, or adds a row while one is being added, or enters its empty row when the
+        ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows.
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count > NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
         mNewRowKept = False
         MyBase.OnUserAddedRow(e)
     End Sub
