@@ -154,6 +154,27 @@ Public Class GpsFilesTests
             lPts.CurrentCell = lPts.Rows(1).Cells(0)
             RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
             Assert.Equal({"1 B2", "2 B1", "3 B3"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            ' under a header sort the move is refused (Mono's grid left the binding's Sort string as it was)
+            lPts.Sort(lFrm.rtewptWaypointNameDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
+            lPts.CurrentCell = lPts.Rows(1).Cells(0)
+            RaiseAnswering(lFrm, "MoveUpToolStripMenuItem_Click")
+            Assert.Equal({"3 B3", "1 B2", "2 B1"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            lFrm.RouteWaypointsBindingSource.Sort = "IndexWpt"
+            ' a point added by Tab from the new row's first cell to its name (Mono's grid rebuilt the rows amid the move)
+            lPts.CurrentCell = lPts.Rows(lPts.NewRowIndex).Cells(0)
+            For i As Integer = 1 To lFrm.rtewptWaypointNameDataGridViewTextBoxColumn.Index
+                GetType(DataGridView).GetMethod("ProcessTabKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lPts, {Keys.Tab})
+            Next
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "B4"
+            lPts.EndEdit()
+            ' with no coordinates it is kept back (the check skipped the row Mono's grid marks clean)
+            lPts.CurrentCell = lPts.Rows(0).Cells(0)
+            Assert.NotEqual("", lPts.Rows(3).ErrorText)
+            lPts.Rows(3).Cells(lFrm.rtewptLongitudeRadDataGridViewTextBoxColumn.Index).Value = 0.16
+            lPts.Rows(3).Cells(lFrm.rtewptLatitudeRadDataGridViewTextBoxColumn.Index).Value = 0.79
+            lPts.CurrentCell = lPts.Rows(0).Cells(0)
+            Assert.Equal({"1 B2", "2 B1", "3 B3", "4 B4"}, Cells(lPts, lFrm.rtewptIndexWptDataGridViewTextBoxColumn, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
             ' a colour typed in its cell (Mono's grid gave the cell a text box: invalid cast)
             lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteColorDataGridViewTextBoxColumn.Index)
             lRte.BeginEdit(True)
@@ -166,6 +187,10 @@ Public Class GpsFilesTests
             lRte.EndEdit()
             lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
             Assert.Equal({"R0 0 ", "R1 1 -16711936", "R2 2 "}, Cells(lRte, lFrm.rteNameDataGridViewTextBoxColumn, lFrm.rteIndexRteDataGridViewTextBoxColumn, lFrm.rteColorDataGridViewTextBoxColumn))
+            ' a filter leaving no route, cleared: the list moved on before the grid had its rows again and a route was added
+            lFrm.txtFilter2.Text = "q"
+            lFrm.txtFilter2.Text = ""
+            Assert.Equal(3, lFrm.RoutesBindingSource.Count)
         End Using
     End Sub
 
@@ -177,6 +202,23 @@ Public Class GpsFilesTests
             lFrm.grdTracks.CurrentCell = lFrm.grdTracks.Rows(1).Cells(lFrm.trkNameDataGridViewTextBoxColumn.Index)
             Assert.Equal({"B1", "B2", "B3", "B4", "B5", "B6"}, Cells(lFrm.grdTrackPoints, lFrm.trkpntNameDataGridViewTextBoxColumn))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub TracksListOfAFileWithNoTracksKeepsATrackTypedInItsNewRow()
+        ' the load made the empty list's new row current before the handlers giving its keys were attached
+        Dim lGpx As New XsdGpx.gpx
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdTracks
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.trkNameDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "T9"
+            lGrd.EndEdit()
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"T9"}, lGpx.trkCollection.Cast(Of XsdGpx.trkType).Select(Function(t) t.name).ToArray)
     End Sub
 
     <Fact>

@@ -42,6 +42,9 @@ Partial Friend Class frmListRoutes
 
             AddHandlersDataGridView(grdRoutes)
             AddHandlersDataGridView(grdRouteWaypoints)
+            ' Mono's grid started adding the new row of an empty list as the load made it current,
+            ' before the handlers were attached: the row takes its keys now.
+            If RoutesBindingSource.Count = 1 AndAlso CType(RoutesBindingSource.Current, DataRowView).IsNew Then DataGridViewUserAddedRow(grdRoutes, New DataGridViewRowEventArgs(grdRoutes.Rows(0)))
 
             CaricaColumns()
 
@@ -338,7 +341,9 @@ Partial Friend Class frmListRoutes
                 grd.Rows(e.RowIndex).Cells(i).ErrorText = String.Empty
             Next
 
-            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty Then Exit Sub
+            ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
+            ' clean by then).
+            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty AndAlso Not CType(grd.BindingContext(grd.DataSource, grd.DataMember).Current, DataRowView).IsNew Then Exit Sub
 
             ' A row whose first cell is empty is left unchecked.
             If IsNothing(CType(grd, DataGridViewPlus).CurrentRow.Cells.Item(0).Value) Then Exit Sub
@@ -349,12 +354,12 @@ Partial Friend Class frmListRoutes
                 Case grdRouteWaypoints.Name
                     ' A waypoint needs both longitude and latitude. The check stops at the first
                     ' missing one, so only one message shows.
-                    If String.IsNullOrEmpty(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                         CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub
                     End If
-                    If String.IsNullOrEmpty(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                         CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub

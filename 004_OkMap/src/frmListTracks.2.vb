@@ -56,6 +56,9 @@ Partial Class frmListTracks
 
             Call AddHandlersDataGridView(grdTracks)
             Call AddHandlersDataGridView(grdTrackPoints)
+            ' Mono's grid started adding the new row of an empty list as the load made it current,
+            ' before the handlers were attached: the row takes its keys now.
+            If TracksBindingSource.Count = 1 AndAlso CType(TracksBindingSource.Current, DataRowView).IsNew Then DataGridViewUserAddedRow(grdTracks, New DataGridViewRowEventArgs(grdTracks.Rows(0)))
 
             ' The column pickers are filled after the data load and the layout restore. Only
             ' columns that end up visible are offered.
@@ -370,22 +373,24 @@ Partial Class frmListTracks
             For i = 0 To dgv.Rows(e.RowIndex).Cells.Count - 1
                 dgv.Rows(e.RowIndex).Cells(i).ErrorText = String.Empty
             Next
-            If dgv.IsCurrentRowDirty Then
+            ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
+            ' clean by then).
+            If dgv.IsCurrentRowDirty OrElse CType(dgv.BindingContext(dgv.DataSource, dgv.DataMember).Current, DataRowView).IsNew Then
                 ' An empty first cell marks a row that holds nothing yet, so the row checks are
                 ' skipped for it.
                 If Not IsNothing(dgv.CurrentRow.Cells(0).Value) Then  ' Comment first cell IsNewRow
                     Select Case dgv.Name
                         Case grdTracks.Name
                         Case grdTrackPoints.Name
-                            ' A DBNull cell gives an empty string from ToString. Because of this,
+                            ' A DBNull or empty cell gives an empty string from ToString. Because of this,
                             ' a point row with no longitude or latitude is held back with
                             ' FieldCoordRequired.
-                            If String.IsNullOrEmpty(dgv.Rows(e.RowIndex).Cells(trkpntLongitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                            If String.IsNullOrEmpty(Convert.ToString(dgv.Rows(e.RowIndex).Cells(trkpntLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                                 dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                                 e.Cancel = True
                                 Exit Sub
                             End If
-                            If String.IsNullOrEmpty(dgv.Rows(e.RowIndex).Cells(trkpntLatitudeRadDataGridViewTextBoxColumn.Name).Value.ToString) Then
+                            If String.IsNullOrEmpty(Convert.ToString(dgv.Rows(e.RowIndex).Cells(trkpntLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
                                 dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                                 e.Cancel = True
                                 Exit Sub
