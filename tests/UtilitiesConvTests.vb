@@ -107,6 +107,7 @@ Public Class UtilitiesConvTests
     <Fact>
     Public Sub SelectionStepsShowTheCurrentRowOfAFilteredList()
         ' Sel projection: a filter typed in the preset and datum steps leaves a name chosen, not a blank one
+        App.gTmpProjectionPreset = Nothing
         Using lFrm As New frmSelectProjectionPreset
             lFrm.Show()
             lFrm.txtFilter.Text = "Kingdom"
