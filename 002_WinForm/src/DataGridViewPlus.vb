@@ -217,6 +217,22 @@ Public Class DataGridViewPlus
         End Try
     End Function
 
+    ''' <summary>
+    ''' Mono's BindingSource makes a new, unsorted child list each time another parent row becomes
+    ''' current, and has the grid rebuild its rows while the list's position is still the old child
+    ''' row, past the end of a shorter list. Called on the child CurrencyManager's MetaDataChanged, it
+    ''' sorts the new list unnoticed (the grid reads it next) and brings a position past its end
+    ''' within it. The list of no parent row can't be sorted.
+    ''' </summary>
+    Public Shared Sub SortChildList(ByVal bs As BindingSource, ByVal sort As String)
+        If bs.SupportsSorting Then
+            bs.RaiseListChangedEvents = False
+            bs.Sort = sort
+            bs.RaiseListChangedEvents = True
+        End If
+        If bs.Position >= bs.Count Then bs.CurrencyManager.Refresh()
+    End Sub
+
 #End Region
 
 #Region "Layout"

@@ -83,20 +83,9 @@ Partial Friend Class frmListRoutes
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Mono's BindingSource makes a new, unsorted points list each time another route becomes
-    ''' current, and has the grid rebuild its rows while the list's position is still the old point
-    ''' row, past the end of a shorter list. The new list is sorted here unnoticed (the grid reads it
-    ''' next), and a position past its end is first brought within it. The list of no route can't
-    ''' be sorted.
-    ''' </summary>
+    ''' <summary>The points list kept in its order as another route becomes current (DataGridViewPlus.SortChildList).</summary>
     Private Sub SortRouteWaypoints(sender As Object, e As EventArgs)
-        If RouteWaypointsBindingSource.SupportsSorting Then
-            RouteWaypointsBindingSource.RaiseListChangedEvents = False
-            RouteWaypointsBindingSource.Sort = cSortRouteWaypoints
-            RouteWaypointsBindingSource.RaiseListChangedEvents = True
-        End If
-        If RouteWaypointsBindingSource.Position >= RouteWaypointsBindingSource.Count Then RouteWaypointsBindingSource.CurrencyManager.Refresh()
+        DataGridViewPlus.SortChildList(RouteWaypointsBindingSource, cSortRouteWaypoints)
     End Sub
 
     Private Sub CaricaColumns()

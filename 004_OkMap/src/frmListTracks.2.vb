@@ -93,20 +93,9 @@ Partial Class frmListTracks
             End
         End Try
     End Sub
-    ''' <summary>
-    ''' Mono's BindingSource makes a new, unsorted points list each time another track becomes
-    ''' current, and has the grid rebuild its rows while the list's position is still the old point
-    ''' row, past the end of a shorter list. The new list is sorted here unnoticed (the grid reads it
-    ''' next), and a position past its end is first brought within it. The list of no track can't
-    ''' be sorted.
-    ''' </summary>
+    ''' <summary>The points list kept in its order as another track becomes current (DataGridViewPlus.SortChildList).</summary>
     Private Sub SortTrackPoints(ByVal sender As Object, ByVal e As EventArgs)
-        If TrackPointsBindingSource.SupportsSorting Then
-            TrackPointsBindingSource.RaiseListChangedEvents = False
-            TrackPointsBindingSource.Sort = cSortTrackPoints
-            TrackPointsBindingSource.RaiseListChangedEvents = True
-        End If
-        If TrackPointsBindingSource.Position >= TrackPointsBindingSource.Count Then TrackPointsBindingSource.CurrencyManager.Refresh()
+        DataGridViewPlus.SortChildList(TrackPointsBindingSource, cSortTrackPoints)
     End Sub
     Private Sub CaricaColumns()
         Try
