@@ -105,6 +105,29 @@ Public Class UtilitiesConvTests
     End Sub
 
     <Fact>
+    Public Sub BngTabOfAWholeMetreComesBackAsTypedThroughTheTabs()
+        ' OSGB 1936 / British National Grid box: Metric 325000 673500 is NT 25000 73500, also after the
+        ' radians tab (8 decimals) and back on the metres (they came a hair under the metre: NT 24999)
+        Using lFrm As New frmMdiUtCoordConv
+            lFrm.Show()
+            Dim lBox As Cartography.Coordinate = lFrm.cntCoordinateFrom
+            lBox.DatumRif = Cartography.FunctionsXml.GetDatumById(Cartography.App.gDatums, 6277)
+            lBox.DatumMet = lBox.DatumRif
+            lBox.ProjectionMet = Cartography.FunctionsMap.CopyProjectionPreset(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 27700)).projection
+            Dim lTabs As TabControl = CType(Field(lBox, "TabControl1"), TabControl)
+            lTabs.SelectedIndex = Cartography.Coordinate.TabCoordinate.Metric
+            Field(lBox, "MetrictxtEasting").Text = "325000"
+            Field(lBox, "MetrictxtNorthing").Text = "673500"
+            For Each lTab As Integer In {Cartography.Coordinate.TabCoordinate.BNG, Cartography.Coordinate.TabCoordinate.Rad, Cartography.Coordinate.TabCoordinate.BNG}
+                lTabs.SelectedIndex = lTab
+            Next
+            Assert.Equal("NT 25000 73500", Field(lBox, "BNGtxtZone").Text & " " & Field(lBox, "BNGtxtX").Text & " " & Field(lBox, "BNGtxtY").Text)
+            lTabs.SelectedIndex = Cartography.Coordinate.TabCoordinate.Metric
+            Assert.Equal("325000 673500", Field(lBox, "MetrictxtEasting").Text & " " & Field(lBox, "MetrictxtNorthing").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SelectionStepsShowTheCurrentRowOfAFilteredList()
         ' Sel projection: a filter typed in the preset and datum steps leaves a name chosen, not a blank one
         App.gTmpProjectionPreset = Nothing
