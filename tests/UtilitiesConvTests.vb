@@ -128,6 +128,26 @@ Public Class UtilitiesConvTests
     End Sub
 
     <Fact>
+    Public Sub OlcShortCodeWithoutPlaceIsRefusedWithAMessage()
+        ' 889J+XQ is completed near a place: without one, a message and False (the Convert button's Catch ended the program)
+        Using lFrm As New frmMdiUtCoordConv
+            Raise(lFrm, "frmMdiUtCoordConv_Load")
+            Field(lFrm.cntCoordinateFrom, "OLCtxtCode").Text = "889J+XQ"
+            Dim lShown As Boolean = False
+            Dim lTimer As New Timer With {.Interval = 200}
+            AddHandler lTimer.Tick, Sub()
+                                        For Each lForm As Form In Application.OpenForms
+                                            If lForm.GetType().Name = "MessageBoxForm" Then lShown = True : lForm.Close() : Exit For
+                                        Next
+                                    End Sub
+            lTimer.Start()
+            Assert.False(lFrm.cntCoordinateFrom.ValidateFields(Cartography.Coordinate.TabCoordinate.OLC))
+            lTimer.Stop()
+            Assert.True(lShown)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SelectionStepsShowTheCurrentRowOfAFilteredList()
         ' Sel projection: a filter typed in the preset and datum steps leaves a name chosen, not a blank one
         App.gTmpProjectionPreset = Nothing

@@ -172,7 +172,7 @@ Partial Public Class Coordinate
 
     ''' <summary>
     ''' Checks the fields of the tab: each filled number must be numeric and within its range, and UTM
-    ''' needs a zone. The first wrong field gets a message and the focus, and False is returned.
+    ''' needs a zone, an OLC a code and a place found. The first wrong field gets a message and the focus, and False is returned.
     ''' </summary>
     Public Function ValidateFields(ByVal SelectedTab As Integer) As Boolean
         Dim fields As New List(Of Tuple(Of TextBox, Double, Double))
@@ -223,7 +223,13 @@ Partial Public Class Coordinate
             Return False
         End If
         ' The callers read LongitudeRad/LatitudeRad next: the radians are brought up to the fields.
-        PerformConversions(SelectedTab)
+        ' The OLC's refusals (missing or invalid code, missing or unknown place) come as exceptions.
+        Try
+            PerformConversions(SelectedTab)
+        Catch ex As Exception When SelectedTab = TabCoordinate.OLC
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
         Return True
     End Function
 
