@@ -153,7 +153,7 @@ Public Module FunctionsCoord
         Public Function ToGeoCoordBNG() As GeoCoordBNG
             Dim datum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, Coordinate.cIdDatumBNG)
             Dim cart As CartMeters = ConvDatum(FunctionsXml.GetDatumById(gDatums, cIdDatumWGS84), datum).ProjectionForward(datum, BNGProjection())
-            ' Radians and datum shifts bring a whole metre back a hair under it: the metres are truncated as the metric tab shows them, to the decimetre
+            ' Radians and datum shifts bring a whole metre back a hair under it: the metres are taken to the decimetre, as the metric tab shows them, before they are truncated
             If Not IsNothing(cart) Then cart = New CartMeters(Round(cart.X, 1), Round(cart.Y, 1))
             If IsNothing(cart) OrElse cart.X < 0 OrElse cart.X >= 700000 OrElse cart.Y < 0 OrElse cart.Y >= 1300000 Then Return Nothing
             Dim e100k As Integer = CInt(Floor(cart.X / 100000))
@@ -182,7 +182,7 @@ Public Module FunctionsCoord
         Public Function ToGeoCoordIG() As GeoCoordIG
             Dim datum As XsdDatums.datumType = FunctionsXml.GetDatumById(gDatums, Coordinate.cIdDatumIG)
             Dim cart As CartMeters = ConvDatum(FunctionsXml.GetDatumById(gDatums, cIdDatumWGS84), datum).ProjectionForward(datum, IGProjection())
-            ' Radians and datum shifts bring a whole metre back a hair under it: the metres are truncated as the metric tab shows them, to the decimetre
+            ' Radians and datum shifts bring a whole metre back a hair under it: the metres are taken to the decimetre, as the metric tab shows them, before they are truncated
             If Not IsNothing(cart) Then cart = New CartMeters(Round(cart.X, 1), Round(cart.Y, 1))
             If IsNothing(cart) OrElse cart.X < 0 OrElse cart.X >= 500000 OrElse cart.Y < 0 OrElse cart.Y >= 500000 Then Return Nothing
             Dim e100k As Integer = CInt(Floor(cart.X / 100000))
