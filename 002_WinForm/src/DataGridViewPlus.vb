@@ -193,8 +193,15 @@ Public Class DataGridViewPlus
         OnRowValidating(lArgs)
         If lArgs.Cancel Then Return False
         lBs.RaiseListChangedEvents = False
-        lBs.EndEdit()
-        lBs.RaiseListChangedEvents = True
+        Try
+            lBs.EndEdit()
+        Catch ex As Exception
+            ' .NET's grid reports a failed commit through DataError (with no box here, as Mono's grid its own) and keeps the row.
+            OnDataError(False, New DataGridViewDataErrorEventArgs(ex, CurrentCellAddress.X, CurrentCellAddress.Y, DataGridViewDataErrorContexts.Commit))
+            Return False
+        Finally
+            lBs.RaiseListChangedEvents = True
+        End Try
         mNewRowKept = False
         Invalidate()
         Return True
