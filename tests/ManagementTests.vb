@@ -158,6 +158,31 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_ThemeWithoutNameIsKeptBackAndDroppedByEscape()
+        ' its commit (Desc is required) threw and ended the program; Escape left the row being added
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            lFrm.ActiveControl = lFrm.cmdApply
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            For Each lCell In {lFrm.thmDescDataGridViewTextBoxColumn, lFrm.thmOrderKeyDataGridViewTextBoxColumn}
+                lGrd.CurrentCell = lGrd.Rows(lGrd.NewRowIndex).Cells(lCell.Index)
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = If(lCell Is lFrm.thmDescDataGridViewTextBoxColumn, "T1", "7")
+                lGrd.EndEdit()
+            Next
+            lFrm.ActiveControl = lFrm.cmdOk
+            Assert.Same(lGrd, lFrm.ActiveControl)
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(Keys.Escape)})
+            Assert.Equal(1, lFrm.ThemesBindingSource.Count)
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"T1"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc))
+    End Sub
+
+    <Fact>
     Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
         Dim map As XsdMap.map = Utm32Map()
         Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")

@@ -166,6 +166,17 @@ Public Class DataGridViewPlus
         MyBase.OnLeave(e)
     End Sub
 
+    ' Mono's grid cancels on Escape only a cell being edited; .NET's grid then drops a row being added.
+    Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If e.KeyData <> Keys.Escape OrElse IsCurrentCellInEditMode OrElse lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return MyBase.ProcessDataGridViewKey(e)
+        mMoves += 1
+        lBs.CancelEdit()
+        mMoves -= 1
+        mNewRowKept = False
+        Return True
+    End Function
+
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
         MyBase.OnValidating(e)
