@@ -183,6 +183,29 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_RenamedUnderASortWithReturn()
+        ' Return ended the edit unheld: Mono's grid rebuilt its rows amid it ("no associated DataGridView")
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        For Each lName As String In {"Alpha", "Beta", "Gamma"}
+            lMap.vect.themeCollection.Add(FunctionsVect.SetThemeDefault(lName))
+        Next
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            lGrd.Sort(lFrm.thmDescDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
+            lGrd.CurrentCell = lGrd.Rows(1).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "Zed"
+            Assert.True(lGrd.ContainsFocus)
+            GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})
+            lFrm.ActiveControl = lFrm.cmdApply
+            lFrm.cmdApply.PerformClick()
+        End Using
+        Assert.Equal({"Alpha", "Zed", "Gamma"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc))
+    End Sub
+
+    <Fact>
     Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
         Dim map As XsdMap.map = Utm32Map()
         Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")

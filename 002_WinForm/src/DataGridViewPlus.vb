@@ -223,7 +223,7 @@ Public Class DataGridViewPlus
     ''' grid rebuilds its rows amid the edit's end, then writes the value again into the row now in
     ''' its place. The list's notices are held back meanwhile; the grid shows the new order.
     ''' </summary>
-    Private Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
+    Public Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         If lBs Is Nothing OrElse Not IsCurrentCellInEditMode Then Return EndEdit(context)
         lBs.RaiseListChangedEvents = False

@@ -128,7 +128,7 @@ Friend Class frmListVectThemes
     ''' entries, adds that row twice and the empty name ends the program.
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
-        If keyData = Keys.Enter AndAlso grdThemes.ContainsFocus Then grdThemes.EndEdit() : Return True
+        If keyData = Keys.Enter AndAlso grdThemes.ContainsFocus Then grdThemes.EndEditHeld() : Return True
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
@@ -136,7 +136,7 @@ Friend Class frmListVectThemes
         Try
             ' The cell being edited and its row are committed (Mono's Validate commits nothing). If a
             ' validator cancels, nothing is saved and the window stays open.
-            If Not Me.Validate() OrElse Not grdThemes.EndEdit() Then Exit Sub
+            If Not Me.Validate() OrElse Not grdThemes.EndEditHeld() Then Exit Sub
             ThemesBindingSource.EndEdit()
             SalvaDati()
             Me.Close()
@@ -161,7 +161,7 @@ Friend Class frmListVectThemes
 
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         Try
-            If Not Me.Validate() OrElse Not grdThemes.EndEdit() Then Exit Sub
+            If Not Me.Validate() OrElse Not grdThemes.EndEditHeld() Then Exit Sub
             ThemesBindingSource.EndEdit()
             SalvaDati()
         Catch ex As Exception
