@@ -82,6 +82,7 @@ Partial Friend Class frmListRoutes
                                 ' the cell is in edit mode.
                                 CType(dgv, DataGridView).RefreshEdit()
                             End If
+                            frm.Dispose()
 
                         Case rtewptCoordinatesDataGridViewCustomComboColumn.Name
                             Dim frm As New frmSelectCoord
@@ -124,6 +125,7 @@ Partial Friend Class frmListRoutes
                                 End If
                                 CType(dgv, DataGridView).RefreshEdit()
                             End If
+                            frm.Dispose()
 
                         Case rtewptPosBitmapDataGridViewImageColumn.Name
                             ' An empty Title makes the dialog show its default caption.
