@@ -166,6 +166,17 @@ Public Class DataGridViewPlus
         MyBase.OnLeave(e)
     End Sub
 
+    ' Mono's grid cancels on Escape only a cell being edited; .NET's grid then drops a row being added.
+    Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If e.KeyData <> Keys.Escape OrElse IsCurrentCellInEditMode OrElse lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return MyBase.ProcessDataGridViewKey(e)
+        mMoves += 1
+        lBs.CancelEdit()
+        mMoves -= 1
+        mNewRowKept = False
+        Return True
+    End Function
+
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
         MyBase.OnValidating(e)
@@ -193,8 +204,15 @@ Public Class DataGridViewPlus
         OnRowValidating(lArgs)
         If lArgs.Cancel Then Return False
         lBs.RaiseListChangedEvents = False
-        lBs.EndEdit()
-        lBs.RaiseListChangedEvents = True
+        Try
+            lBs.EndEdit()
+        Catch ex As Exception
+            ' .NET's grid reports a failed commit through DataError (with no box here, as Mono's grid its own) and keeps the row.
+            OnDataError(False, New DataGridViewDataErrorEventArgs(ex, CurrentCellAddress.X, CurrentCellAddress.Y, DataGridViewDataErrorContexts.Commit))
+            Return False
+        Finally
+            lBs.RaiseListChangedEvents = True
+        End Try
         mNewRowKept = False
         Invalidate()
         Return True
@@ -205,7 +223,7 @@ Public Class DataGridViewPlus
     ''' grid rebuilds its rows amid the edit's end, then writes the value again into the row now in
     ''' its place. The list's notices are held back meanwhile; the grid shows the new order.
     ''' </summary>
-    Private Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
+    Public Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         If lBs Is Nothing OrElse Not IsCurrentCellInEditMode Then Return EndEdit(context)
         lBs.RaiseListChangedEvents = False
