@@ -214,6 +214,50 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude()
+        TestData.LoadDefs()
+        App.gNmeDatum = App.gStdDatum
+        App.gPreferences.navigation.timeRefreshForm = 0
+        App.gGpss = FunctionsXml.LoadGpss(Path.Combine(DataFolder(), "Gpss.xml"))
+        Dim l As New TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        App.gPreferences.talker.host = "127.0.0.1"
+        App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
+        ' Fixes as a receiver sends them with RMC before GGA.
+        Dim lFile As String = Path.GetTempFileName()
+        IO.File.WriteAllLines(lFile, {178, 264, 460, 570}.SelectMany(Function(a, i) {
+            "$GPRMC,12351" & i & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00",
+            "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ".0,M,46.9,M,,*00"}))
+        Dim lSent As New List(Of String)
+        Try
+            Using lMdi As New frmMdi
+                Dim lHandle As IntPtr = lMdi.Handle
+                Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", lFlags).Invoke(lMdi, Nothing)
+                lMdi.mnuNavSendPositionOkMap.Checked = True
+                GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
+                lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 100)
+                For i As Integer = 1 To 4
+                    Assert.True(WaitFor(Function()
+                                            Windows.Forms.Application.DoEvents()
+                                            Return l.Pending()
+                                        End Function, 5000), "position not sent")
+                    Using c As TcpClient = l.AcceptTcpClient(), r As New StreamReader(c.GetStream())
+                        Dim lFields As String() = r.ReadLine().Split(";"c)
+                        lSent.Add(lFields(4).Substring(11, 8) & " " & lFields(5))
+                    End Using
+                Next
+                lMdi.mGPSComm.StopReceive()
+            End Using
+        Finally
+            l.Stop()
+            IO.File.Delete(lFile)
+        End Try
+        ' Sent from the thread pool, in any order.
+        Assert.Equal({"12:35:10 178", "12:35:11 264", "12:35:12 460", "12:35:13 570"}, lSent.OrderBy(Function(s) s))
+    End Sub
+
+    <Fact>
     Public Sub WaypointListSendsTheRowsWaypointToTheTalkerHost()
         TestData.LoadDefs()
         App.gGpxDatum = App.gStdDatum

@@ -24,6 +24,12 @@ Partial Friend Class frmMdi
     ' The last position NavigationPositionChanged took, and the time of its fix.
     Private mPositionHandled As GeoCoordRad
     Private mPositionHandledTime As Date
+    ' The fix time of the last altitude. A position whose fix's first sentence brought no altitude
+    ' (RMC before GGA) is kept, to be sent with the altitude its next sentence brings, while the
+    ' source sends one after the position.
+    Private mAltitudeTime As Date
+    Private mPositionToSend As FunctionsServer.RemoteDataType
+    Private mAltitudeAfterPosition As Boolean = True
 
     ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
     Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
@@ -241,6 +247,7 @@ Partial Friend Class frmMdi
 
     Private Sub mGPSComm_AltitudeReceived(AltSea As Double, AltEllipsoid As Double, VerticalAccuracy As Double) Handles mGPSComm.AltitudeReceived
         gNavigation.altSea = AltSea
+        mAltitudeTime = gNavigation.dateTime
         gNavigation.altEllipsoid = AltEllipsoid
         gNavigation.verticalAccuracy = VerticalAccuracy
     End Sub
@@ -373,7 +380,18 @@ Partial Friend Class frmMdi
             ' point recorded from the first takes its altitude (a GGA after the RMC brings it).
             If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
                 If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime.TimeOfDay = mPositionHandledTime.TimeOfDay AndAlso gNavigation.altSea <> Double.MinValue Then mTrkLogLastPoint.ele = gNavigation.altSea : mTrkLogLastAlt = gNavigation.altSea
+                If Not IsNothing(mPositionToSend) AndAlso mAltitudeTime = gNavigation.dateTime Then
+                    mPositionToSend.AltSea = gNavigation.altSea
+                    SendPosition(mPositionToSend)
+                    mPositionToSend = Nothing
+                End If
                 Exit Sub
+            End If
+            ' A position kept whose altitude did not come: the source sends none after the position.
+            If Not IsNothing(mPositionToSend) Then
+                SendPosition(mPositionToSend)
+                mPositionToSend = Nothing
+                mAltitudeAfterPosition = False
             End If
             mPositionHandled = gNavigation.coordinate
             mPositionHandledTime = gNavigation.dateTime
@@ -384,7 +402,7 @@ Partial Friend Class frmMdi
             Dim lTick As Long = Environment.TickCount
             If mOldTickRefresh <> 0 AndAlso lTick - mOldTickRefresh < gPreferences.navigation.timeRefreshForm Then Exit Sub
             mOldTickRefresh = lTick
-            SendPosition()
+            If mAltitudeTime <> gNavigation.dateTime AndAlso mAltitudeAfterPosition Then mPositionToSend = PositionRecord() Else SendPosition(PositionRecord())
             RefreshNavigationData()
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
@@ -550,12 +568,10 @@ Partial Friend Class frmMdi
 #Region "Position sent to other instances"
 
     ''' <summary>
-    ''' Sends the position as a "T" record (FunctionsServer.RemoteDataType) to the OkMap of the
-    ''' talker preferences (TCP) and to each web recipient, as the two Send position boxes say.
-    ''' The first position after a start opens a new segment at the receiver.
+    ''' The position as a "T" record (FunctionsServer.RemoteDataType). The first position after a
+    ''' start opens a new segment at the receiver.
     ''' </summary>
-    Private Sub SendPosition()
-        If Not (mnuNavSendPositionOkMap.Checked Or mnuNavSendPositionWeb.Checked) Then Exit Sub
+    Private Function PositionRecord() As FunctionsServer.RemoteDataType
         Dim lRec As New FunctionsServer.RemoteDataType
         lRec.GeoCoordRad = gNavigation.coordinate
         lRec.Time = If(gNavigation.dateTime <> Date.MinValue, gNavigation.dateTime, Date.UtcNow)
@@ -565,7 +581,15 @@ Partial Friend Class frmMdi
         lRec.HeadingT = gNavigation.headingT
         lRec.HeadingM = gNavigation.headingM
         lRec.NewSegment = IsNothing(gNavigation.coordinatePrev)
+        Return lRec
+    End Function
 
+    ''' <summary>
+    ''' Sends the position record to the OkMap of the talker preferences (TCP) and to each web
+    ''' recipient, as the two Send position boxes say.
+    ''' </summary>
+    Private Sub SendPosition(ByVal lRec As FunctionsServer.RemoteDataType)
+        If Not (mnuNavSendPositionOkMap.Checked Or mnuNavSendPositionWeb.Checked) Then Exit Sub
         If mnuNavSendPositionOkMap.Checked Then
             With gPreferences.talker
                 lRec.Id = .id

@@ -287,6 +287,9 @@ Partial Friend Class frmMdi
     Private Sub ResetNavigation(ByVal lActive As GPSComm.ActiveType)
         gNavigation = New App.NavigationType
         gNavigation.active = lActive
+        mAltitudeTime = Date.MinValue
+        mPositionToSend = Nothing
+        mAltitudeAfterPosition = True
     End Sub
 
 #End Region
