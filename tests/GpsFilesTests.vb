@@ -194,6 +194,27 @@ Public Class GpsFilesTests
         End Using
     End Sub
 
+    ''' <summary>A key as the grid gets it from the keyboard (Return, Delete...).</summary>
+    Private Shared Sub Key(ByVal grid As DataGridView, ByVal keyData As Keys)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(keyData)})
+    End Sub
+
+    <Fact>
+    Public Sub RoutesListAddsARouteForEachNameTypedAndReturn()
+        ' after Return the typed route stayed current and the next name typed renamed it
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(Routes(False, 1)), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes
+            lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"R1", "R2"}
+                lRte.BeginEdit(True)
+                lRte.EditingControl.Text = lName
+                Key(lRte, Keys.Enter)
+            Next
+            Assert.Equal({"R0", "R1", "R2"}, lFrm.Dataset11.Routes.Rows.Cast(Of DataRow)().Select(Function(r) r("Name").ToString))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TracksListChoosesAShorterTrackWithAPointFarDownCurrent()
         Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 16, 6)), .mChoose = False}

@@ -139,6 +139,15 @@ Public Class DataGridViewPlus
         MyBase.OnUserAddedRow(e)
     End Sub
 
+    ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
+    ' current above): it then moves on to the empty row below, as on .NET.
+    Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
+        Dim lDone As Boolean = MyBase.ProcessDataGridViewKey(e)
+        If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
+        Return lDone
+    End Function
+
     ''' <summary>
     ''' Mono's grid ends a row being added only as its list moves on, and then adds it twice and
     ''' rebuilds its rows midway: the row is ended here as it or the grid is left, with the list's
