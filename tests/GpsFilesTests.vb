@@ -216,6 +216,33 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub RoutesListOfAFileWithNoRoutesGivesTheFirstPointsTheirKeys()
+        ' the points grid bound its columns to the list of no route, which has no fields: the keys went nowhere
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(New XsdGpx.gpx), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes, lPts = lFrm.grdRouteWaypoints
+            lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"R1", "R2"}
+                lRte.BeginEdit(True)
+                lRte.EditingControl.Text = lName
+                Key(lRte, Keys.Enter)
+            Next
+            ' the routes grid left on its untouched new row stayed there, the points taking no route's keys;
+            ' the point's name went to the first column of the empty points list
+            lFrm.ActiveControl = lPts
+            lPts.CurrentCell = lPts.Rows(0).Cells(lFrm.rtewptWaypointNameDataGridViewTextBoxColumn.Index)
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "P1"
+            lPts.EndEdit()
+            lPts.Rows(0).Cells(lFrm.rtewptLongitudeRadDataGridViewTextBoxColumn.Index).Value = 0.16
+            lPts.Rows(0).Cells(lFrm.rtewptLatitudeRadDataGridViewTextBoxColumn.Index).Value = 0.79
+            lFrm.ActiveControl = lRte
+            lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            Assert.Equal({"-1 1 1 P1"}, lFrm.Dataset11.RoutesWaypoints.Rows.Cast(Of DataRow)().Select(Function(r) r("IndexFil") & " " & r("IndexRte") & " " & r("IndexWpt") & " " & r("WaypointName")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TracksListChoosesAShorterTrackWithAPointFarDownCurrent()
         Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 16, 6)), .mChoose = False}
             lFrm.Show()

@@ -136,7 +136,11 @@ Public Class DataGridViewPlus
         ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows.
         If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count > NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
         mNewRowKept = False
+        Dim lColumn As Integer = CurrentCellAddress.X
         MyBase.OnUserAddedRow(e)
+        ' The first row of an empty list: Mono's grid, left with no row as it swaps its empty row for
+        ' the bound one, enters the new row in its first column; it goes back to the column entered.
+        If CurrentCellAddress.X <> lColumn AndAlso CurrentCellAddress.Y = NewRowIndex Then CurrentCell = Rows(NewRowIndex).Cells(lColumn)
     End Sub
 
     ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
@@ -177,6 +181,9 @@ Public Class DataGridViewPlus
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
+        ' An untouched new row cancelled as the grid is left: Mono's grid stays on its empty row, its
+        ' list on the row before; the grid's current row follows the list (a child list's parent).
+        If Not e.Cancel AndAlso CurrentRow IsNot Nothing AndAlso CurrentRow.IsNewRow AndAlso DataSource IsNot Nothing AndAlso BindingContext(DataSource, DataMember).Position >= 0 Then CurrentCell = Rows(BindingContext(DataSource, DataMember).Position).Cells(CurrentCellAddress.X)
         MyBase.OnValidating(e)
     End Sub
 

@@ -139,12 +139,14 @@ Partial Friend Class frmListRoutes
             Dataset11.AcceptChanges()
 
             grdRoutes.DataSource = RoutesBindingSource
-            grdRouteWaypoints.DataSource = RouteWaypointsBindingSource
 
             'Imposto come cella corrente il nome rotta della prima rotta
             If grdRoutes.RowCount > 0 Then
                 grdRoutes.CurrentCell = grdRoutes.Rows(0).Cells(rteNameDataGridViewTextBoxColumn.Name)
             End If
+            ' The points grid finds its columns' fields in the list it is bound to: with no route
+            ' the list has none until a route is current (here the new row of an empty list).
+            grdRouteWaypoints.DataSource = RouteWaypointsBindingSource
 
             grdRoutes.Focus()
 

@@ -156,12 +156,14 @@ Partial Friend Class frmListTracks
             Dataset11.AcceptChanges()
 
             grdTracks.DataSource = TracksBindingSource
-            grdTrackPoints.DataSource = TrackPointsBindingSource
 
             ' With no tracks there is no first row to select.
             If grdTracks.RowCount > 0 Then
                 grdTracks.CurrentCell = grdTracks.Rows(0).Cells(trkNameDataGridViewTextBoxColumn.Name)
             End If
+            ' The points grid finds its columns' fields in the list it is bound to: with no track
+            ' the list has none until a track is current (here the new row of an empty list).
+            grdTrackPoints.DataSource = TrackPointsBindingSource
             grdTracks.Focus()
 
         Catch ex As Exception
