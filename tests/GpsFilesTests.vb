@@ -253,6 +253,25 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub TracksListDropsATypedPointByDelete()
+        ' a track point gets no coordinates here, so it can only be dropped: Mono's grid entered its empty
+        ' row amid the removal and added a row there, whose keys were read from the point removed
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 2)), .mChoose = False}
+            lFrm.Show()
+            Dim lPts As WinForm.DataGridViewPlus = lFrm.grdTrackPoints
+            lPts.CurrentCell = lPts.Rows(2).Cells(lFrm.trkpntNameDataGridViewTextBoxColumn.Index)
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "A3"
+            lPts.EndEdit()
+            lPts.Rows(2).Selected = True
+            Key(lPts, Keys.Delete)
+            Assert.Equal({"1 A1", "2 A2"}, Cells(lPts, lFrm.trkpntPointNumberDataGridViewTextBoxColumn, lFrm.trkpntNameDataGridViewTextBoxColumn))
+            ' the empty row entered again once the point is gone: its keys follow the track's last point
+            Assert.Equal(3, CType(lFrm.TrackPointsBindingSource.Current, DataRowView)("PointNumber"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TracksListOfAFileWithNoTracksKeepsATrackTypedInItsNewRow()
         ' the load made the empty list's new row current before the handlers giving its keys were attached
         Dim lGpx As New XsdGpx.gpx

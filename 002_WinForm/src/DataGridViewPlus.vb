@@ -133,8 +133,9 @@ Public Class DataGridViewPlus
         End If
         ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
         ' again amid the move, or adds a row while one is being added, or enters its empty row when the
-        ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows.
-        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count > NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
+        ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows, or as a
+        ' row removed from the list (Delete of the last rows) is still shown.
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count <> NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
         mNewRowKept = False
         Dim lColumn As Integer = CurrentCellAddress.X
         MyBase.OnUserAddedRow(e)
@@ -144,11 +145,18 @@ Public Class DataGridViewPlus
     End Sub
 
     ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
-    ' current above): it then moves on to the empty row below, as on .NET.
+    ' current above): it then moves on to the empty row below, as on .NET. Delete of the last rows
+    ' leaves Mono's grid on its empty row, entered amid the removal (no row added, see OnUserAddedRow):
+    ' it is entered again now.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         Dim lDone As Boolean = MyBase.ProcessDataGridViewKey(e)
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
+        If e.KeyData = Keys.Delete AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
+            Dim lCell As DataGridViewCell = CurrentCell
+            CurrentCell = Nothing
+            CurrentCell = lCell
+        End If
         Return lDone
     End Function
 
