@@ -194,6 +194,54 @@ Public Class GpsFilesTests
         End Using
     End Sub
 
+    ''' <summary>A key as the grid gets it from the keyboard (Return, Delete...).</summary>
+    Private Shared Sub Key(ByVal grid As DataGridView, ByVal keyData As Keys)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New KeyEventArgs(keyData)})
+    End Sub
+
+    <Fact>
+    Public Sub RoutesListAddsARouteForEachNameTypedAndReturn()
+        ' after Return the typed route stayed current and the next name typed renamed it
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(Routes(False, 1)), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes
+            lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"R1", "R2"}
+                lRte.BeginEdit(True)
+                lRte.EditingControl.Text = lName
+                Key(lRte, Keys.Enter)
+            Next
+            Assert.Equal({"R0", "R1", "R2"}, lFrm.Dataset11.Routes.Rows.Cast(Of DataRow)().Select(Function(r) r("Name").ToString))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoutesListOfAFileWithNoRoutesGivesTheFirstPointsTheirKeys()
+        ' the points grid bound its columns to the list of no route, which has no fields: the keys went nowhere
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(New XsdGpx.gpx), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes, lPts = lFrm.grdRouteWaypoints
+            lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"R1", "R2"}
+                lRte.BeginEdit(True)
+                lRte.EditingControl.Text = lName
+                Key(lRte, Keys.Enter)
+            Next
+            ' the routes grid left on its untouched new row stayed there, the points taking no route's keys;
+            ' the point's name went to the first column of the empty points list
+            lFrm.ActiveControl = lPts
+            lPts.CurrentCell = lPts.Rows(0).Cells(lFrm.rtewptWaypointNameDataGridViewTextBoxColumn.Index)
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "P1"
+            lPts.EndEdit()
+            lPts.Rows(0).Cells(lFrm.rtewptLongitudeRadDataGridViewTextBoxColumn.Index).Value = 0.16
+            lPts.Rows(0).Cells(lFrm.rtewptLatitudeRadDataGridViewTextBoxColumn.Index).Value = 0.79
+            lFrm.ActiveControl = lRte
+            lRte.CurrentCell = lRte.Rows(0).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            Assert.Equal({"-1 1 1 P1"}, lFrm.Dataset11.RoutesWaypoints.Rows.Cast(Of DataRow)().Select(Function(r) r("IndexFil") & " " & r("IndexRte") & " " & r("IndexWpt") & " " & r("WaypointName")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TracksListChoosesAShorterTrackWithAPointFarDownCurrent()
         Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 16, 6)), .mChoose = False}
@@ -201,6 +249,25 @@ Public Class GpsFilesTests
             lFrm.grdTrackPoints.CurrentCell = lFrm.grdTrackPoints.Rows(12).Cells(0)
             lFrm.grdTracks.CurrentCell = lFrm.grdTracks.Rows(1).Cells(lFrm.trkNameDataGridViewTextBoxColumn.Index)
             Assert.Equal({"B1", "B2", "B3", "B4", "B5", "B6"}, Cells(lFrm.grdTrackPoints, lFrm.trkpntNameDataGridViewTextBoxColumn))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TracksListDropsATypedPointByDelete()
+        ' a track point gets no coordinates here, so it can only be dropped: Mono's grid entered its empty
+        ' row amid the removal and added a row there, whose keys were read from the point removed
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 2)), .mChoose = False}
+            lFrm.Show()
+            Dim lPts As WinForm.DataGridViewPlus = lFrm.grdTrackPoints
+            lPts.CurrentCell = lPts.Rows(2).Cells(lFrm.trkpntNameDataGridViewTextBoxColumn.Index)
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "A3"
+            lPts.EndEdit()
+            lPts.Rows(2).Selected = True
+            Key(lPts, Keys.Delete)
+            Assert.Equal({"1 A1", "2 A2"}, Cells(lPts, lFrm.trkpntPointNumberDataGridViewTextBoxColumn, lFrm.trkpntNameDataGridViewTextBoxColumn))
+            ' the empty row entered again once the point is gone: its keys follow the track's last point
+            Assert.Equal(3, CType(lFrm.TrackPointsBindingSource.Current, DataRowView)("PointNumber"))
         End Using
     End Sub
 

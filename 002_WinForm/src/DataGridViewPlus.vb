@@ -133,11 +133,32 @@ Public Class DataGridViewPlus
         End If
         ' Moving off or within an untouched new row, Mono's grid cancels it and enters its empty row
         ' again amid the move, or adds a row while one is being added, or enters its empty row when the
-        ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows.
-        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count > NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
+        ' list, filled again (a filter removed), moves on before the grid has rebuilt its rows, or as a
+        ' row removed from the list (Delete of the last rows) is still shown.
+        If mMoves > 1 OrElse (DataSource IsNot Nothing AndAlso (BindingContext(DataSource, DataMember).Count <> NewRowIndex OrElse BindingContext(DataSource, DataMember).Position >= 0 AndAlso TypeOf BindingContext(DataSource, DataMember).Current Is DataRowView AndAlso CType(BindingContext(DataSource, DataMember).Current, DataRowView).IsNew)) Then Return
         mNewRowKept = False
+        Dim lColumn As Integer = CurrentCellAddress.X
         MyBase.OnUserAddedRow(e)
+        ' The first row of an empty list: Mono's grid, left with no row as it swaps its empty row for
+        ' the bound one, enters the new row in its first column; it goes back to the column entered.
+        If CurrentCellAddress.X <> lColumn AndAlso CurrentCellAddress.Y = NewRowIndex Then CurrentCell = Rows(NewRowIndex).Cells(lColumn)
     End Sub
+
+    ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
+    ' current above): it then moves on to the empty row below, as on .NET. Delete of the last rows
+    ' leaves Mono's grid on its empty row, entered amid the removal (no row added, see OnUserAddedRow):
+    ' it is entered again now.
+    Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
+        Dim lDone As Boolean = MyBase.ProcessDataGridViewKey(e)
+        If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
+        If e.KeyData = Keys.Delete AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
+            Dim lCell As DataGridViewCell = CurrentCell
+            CurrentCell = Nothing
+            CurrentCell = lCell
+        End If
+        Return lDone
+    End Function
 
     ''' <summary>
     ''' Mono's grid ends a row being added only as its list moves on, and then adds it twice and
@@ -179,6 +200,9 @@ Public Class DataGridViewPlus
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
+        ' An untouched new row cancelled as the grid is left: Mono's grid stays on its empty row, its
+        ' list on the row before; the grid's current row follows the list (a child list's parent).
+        If Not e.Cancel AndAlso CurrentRow IsNot Nothing AndAlso CurrentRow.IsNewRow AndAlso DataSource IsNot Nothing AndAlso BindingContext(DataSource, DataMember).Position >= 0 Then CurrentCell = Rows(BindingContext(DataSource, DataMember).Position).Cells(CurrentCellAddress.X)
         MyBase.OnValidating(e)
     End Sub
 
