@@ -147,8 +147,17 @@ Public Class DataGridViewPlus
     ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
     ' current above): it then moves on to the empty row below, as on .NET. Delete of the last rows
     ' leaves Mono's grid on its empty row, entered amid the removal (no row added, see OnUserAddedRow):
-    ' it is entered again now.
+    ' it is entered again now. Mono's grid cancels on Escape only a cell being edited; .NET's grid
+    ' then drops a row being added.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
+        If e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew Then
+            mMoves += 1
+            lBs.CancelEdit()
+            mMoves -= 1
+            mNewRowKept = False
+            Return True
+        End If
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         Dim lDone As Boolean = MyBase.ProcessDataGridViewKey(e)
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
@@ -186,17 +195,6 @@ Public Class DataGridViewPlus
         EndEditHeld(DataGridViewDataErrorContexts.LeaveControl)
         MyBase.OnLeave(e)
     End Sub
-
-    ' Mono's grid cancels on Escape only a cell being edited; .NET's grid then drops a row being added.
-    Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
-        Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
-        If e.KeyData <> Keys.Escape OrElse IsCurrentCellInEditMode OrElse lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return MyBase.ProcessDataGridViewKey(e)
-        mMoves += 1
-        lBs.CancelEdit()
-        mMoves -= 1
-        mNewRowKept = False
-        Return True
-    End Function
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         e.Cancel = Not EndNewRow()
