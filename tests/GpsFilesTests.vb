@@ -253,9 +253,10 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
-    Public Sub TracksListDropsATypedPointByDelete()
+    Public Sub TracksListDropsATypedPointByDeleteOrEscape()
         ' a track point gets no coordinates here, so it can only be dropped: Mono's grid entered its empty
         ' row amid the removal and added a row there, whose keys were read from the point removed
+        ' (Delete), or was left on a row past its last (Escape: the next Tab ended the program)
         Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 2)), .mChoose = False}
             lFrm.Show()
             Dim lPts As WinForm.DataGridViewPlus = lFrm.grdTrackPoints
@@ -267,6 +268,13 @@ Public Class GpsFilesTests
             Key(lPts, Keys.Delete)
             Assert.Equal({"1 A1", "2 A2"}, Cells(lPts, lFrm.trkpntPointNumberDataGridViewTextBoxColumn, lFrm.trkpntNameDataGridViewTextBoxColumn))
             ' the empty row entered again once the point is gone: its keys follow the track's last point
+            Assert.Equal(3, CType(lFrm.TrackPointsBindingSource.Current, DataRowView)("PointNumber"))
+            lPts.BeginEdit(True)
+            lPts.EditingControl.Text = "A3"
+            lPts.EndEdit()
+            Key(lPts, Keys.Escape)
+            Key(lPts, Keys.Shift Or Keys.Tab)
+            Assert.Equal({"1 A1", "2 A2"}, Cells(lPts, lFrm.trkpntPointNumberDataGridViewTextBoxColumn, lFrm.trkpntNameDataGridViewTextBoxColumn))
             Assert.Equal(3, CType(lFrm.TrackPointsBindingSource.Current, DataRowView)("PointNumber"))
         End Using
     End Sub

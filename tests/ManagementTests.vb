@@ -175,7 +175,7 @@ Public Class ManagementTests
             lFrm.ActiveControl = lFrm.cmdOk
             Assert.Same(lGrd, lFrm.ActiveControl)
             GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(Keys.Escape)})
-            Assert.Equal(1, lFrm.ThemesBindingSource.Count)
+            Assert.Equal(1, lFrm.Dataset11.Themes.Rows.Count)
             lFrm.ActiveControl = lFrm.cmdOk
             lFrm.cmdOk.PerformClick()
         End Using

@@ -145,23 +145,23 @@ Public Class DataGridViewPlus
     End Sub
 
     ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
-    ' current above): it then moves on to the empty row below, as on .NET. Delete of the last rows
-    ' leaves Mono's grid on its empty row, entered amid the removal (no row added, see OnUserAddedRow):
-    ' it is entered again now. Mono's grid cancels on Escape only a cell being edited; .NET's grid
-    ' then drops a row being added.
+    ' current above): it then moves on to the empty row below, as on .NET. Mono's grid cancels on
+    ' Escape only a cell being edited; .NET's grid then drops a row being added. Delete of the last
+    ' rows, or the row being added dropped, leaves Mono's grid on its empty row, entered amid the
+    ' removal (no row added, see OnUserAddedRow): it is entered again now.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
-        If e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew Then
+        Dim lDropped As Boolean = e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew
+        If lDropped Then
             mMoves += 1
             lBs.CancelEdit()
             mMoves -= 1
             mNewRowKept = False
-            Return True
         End If
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
-        Dim lDone As Boolean = MyBase.ProcessDataGridViewKey(e)
+        Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
-        If e.KeyData = Keys.Delete AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
+        If (lDropped OrElse e.KeyData = Keys.Delete) AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
             Dim lCell As DataGridViewCell = CurrentCell
             CurrentCell = Nothing
             CurrentCell = lCell
