@@ -206,6 +206,29 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_AddsAThemeForEachNameTypedAndReturn()
+        ' the form took Return in the row being typed, which stayed current: the next name renamed it
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"T1", "T2"}
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = lName
+                ' the form's keys first; a key it leaves goes to the grid
+                If Not CBool(GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})) Then
+                    GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(Keys.Enter)})
+                End If
+            Next
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"T1", "T2"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc))
+    End Sub
+
+    <Fact>
     Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
         Dim map As XsdMap.map = Utm32Map()
         Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")

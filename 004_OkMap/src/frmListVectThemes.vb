@@ -125,10 +125,11 @@ Friend Class frmListVectThemes
 
     ''' <summary>
     ''' Enter in the grid ends the edit where it is: Mono's grid, moving down onto its row for new
-    ''' entries, adds that row twice and the empty name ends the program.
+    ''' entries, adds that row twice and the empty name ends the program. In the row being typed the
+    ''' grid takes it and moves on to the empty row below (else the next name typed renamed the theme).
     ''' </summary>
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
-        If keyData = Keys.Enter AndAlso grdThemes.ContainsFocus Then grdThemes.EndEditHeld() : Return True
+        If keyData = Keys.Enter AndAlso grdThemes.ContainsFocus AndAlso grdThemes.CurrentCellAddress.Y <> grdThemes.NewRowIndex Then grdThemes.EndEditHeld() : Return True
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
