@@ -206,7 +206,7 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
-    Public Sub ThemesList_AddsAThemeForEachNameTypedAndReturn()
+    Public Sub ThemesList_AddsAThemeForEachNameTypedAndReturnThenSorts()
         ' the form took Return in the row being typed, which stayed current: the next name renamed it
         TestData.LoadDefs()
         Dim lMap As New XsdMap.map
@@ -222,6 +222,10 @@ Public Class ManagementTests
                     GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(Keys.Enter)})
                 End If
             Next
+            ' sorted while on the empty row below: its row being added stayed in the list, sorted with
+            ' the others, and the next row clicked committed it empty (the program ended)
+            lGrd.Sort(lFrm.thmDescDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
             lFrm.ActiveControl = lFrm.cmdOk
             lFrm.cmdOk.PerformClick()
         End Using

@@ -185,6 +185,12 @@ Public Class DataGridViewPlus
         End Try
     End Function
 
+    ' Mono's grid sorts its list with the row being added still in it, sorted among the others, and
+    ' the next row entered commits it (empty, it ends the program): it is ended here first.
+    Public Overrides Sub Sort(dataGridViewColumn As DataGridViewColumn, direction As ListSortDirection)
+        If EndNewRow() Then MyBase.Sort(dataGridViewColumn, direction)
+    End Sub
+
     ' Mono's grid ends the edit as a click in it begins and as it is left: it is ended here first.
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
         EndEditHeld()
