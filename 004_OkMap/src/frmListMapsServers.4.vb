@@ -365,7 +365,7 @@ Partial Friend Class frmListMapsServers
                 If myDataGridView.Columns(e.ColumnIndex).Name = msvTypeDataGridViewComboBoxColumn.Name Then
                     ' The type is read from the current row, which during end-edit is the row
                     ' being edited.
-                    Dim ty As String = grdMapsServers.CurrentRow.Cells(msvTypeDataGridViewComboBoxColumn.Name).Value.ToString
+                    Dim ty As String = Convert.ToString(grdMapsServers.CurrentRow.Cells(msvTypeDataGridViewComboBoxColumn.Name).Value)
                     Select Case ty
                         Case "XYZ", "PMTilesRaster", "PMTilesVector"
                             myDataGridView.Rows(e.RowIndex).Cells(msvVersionDataGridViewTextBoxColumn.Name).Value = ""
