@@ -213,8 +213,10 @@ Public Class NavigationTests
         Assert.Equal({190D, 200D, 210D}, lPts.Select(Function(p) p.ele))
     End Sub
 
-    <Fact>
-    Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude()
+    <Theory>
+    <InlineData("178 264 460 570", "178 264 460 570")>
+    <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753")>
+    Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude(lAlts As String, lExpected As String)
         TestData.LoadDefs()
         App.gNmeDatum = App.gStdDatum
         App.gPreferences.navigation.timeRefreshForm = 0
@@ -223,11 +225,12 @@ Public Class NavigationTests
         l.Start()
         App.gPreferences.talker.host = "127.0.0.1"
         App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
-        ' Fixes as a receiver sends them with RMC before GGA.
+        ' Fixes as a receiver sends them with RMC before GGA; a GGA may have an empty altitude.
         Dim lFile As String = Path.GetTempFileName()
-        IO.File.WriteAllLines(lFile, {178, 264, 460, 570}.SelectMany(Function(a, i) {
+        IO.File.WriteAllLines(lFile, lAlts.Split(" "c).SelectMany(Function(a, i) {
             "$GPRMC,12351" & i & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00",
-            "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ".0,M,46.9,M,,*00"}))
+            "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ",M,46.9,M,,*00"}))
+        Dim lWant As String() = lExpected.Split(" "c).Select(Function(a, i) "12:35:1" & i & " " & a).ToArray()
         Dim lSent As New List(Of String)
         Try
             Using lMdi As New frmMdi
@@ -237,7 +240,7 @@ Public Class NavigationTests
                 lMdi.mnuNavSendPositionOkMap.Checked = True
                 GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
                 lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 100)
-                For i As Integer = 1 To 4
+                For Each w As String In lWant
                     Assert.True(WaitFor(Function()
                                             Windows.Forms.Application.DoEvents()
                                             Return l.Pending()
@@ -254,7 +257,7 @@ Public Class NavigationTests
             IO.File.Delete(lFile)
         End Try
         ' Sent from the thread pool, in any order.
-        Assert.Equal({"12:35:10 178", "12:35:11 264", "12:35:12 460", "12:35:13 570"}, lSent.OrderBy(Function(s) s))
+        Assert.Equal(lWant, lSent.OrderBy(Function(s) s))
     End Sub
 
     <Fact>

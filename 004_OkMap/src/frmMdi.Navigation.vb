@@ -25,8 +25,8 @@ Partial Friend Class frmMdi
     Private mPositionHandled As GeoCoordRad
     Private mPositionHandledTime As Date
     ' The fix time of the last altitude. A position whose fix's first sentence brought no altitude
-    ' (RMC before GGA) is kept, to be sent with the altitude its next sentence brings, while the
-    ' source sends one after the position.
+    ' (RMC before GGA) is kept, to be sent at its next sentence with the altitude that brings (if
+    ' none, the previous one), while the source sends one after the position.
     Private mAltitudeTime As Date
     Private mPositionToSend As FunctionsServer.RemoteDataType
     Private mAltitudeAfterPosition As Boolean = True
@@ -380,14 +380,14 @@ Partial Friend Class frmMdi
             ' point recorded from the first takes its altitude (a GGA after the RMC brings it).
             If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
                 If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime.TimeOfDay = mPositionHandledTime.TimeOfDay AndAlso gNavigation.altSea <> Double.MinValue Then mTrkLogLastPoint.ele = gNavigation.altSea : mTrkLogLastAlt = gNavigation.altSea
-                If Not IsNothing(mPositionToSend) AndAlso mAltitudeTime = gNavigation.dateTime Then
+                If Not IsNothing(mPositionToSend) Then
                     mPositionToSend.AltSea = gNavigation.altSea
                     SendPosition(mPositionToSend)
                     mPositionToSend = Nothing
                 End If
                 Exit Sub
             End If
-            ' A position kept whose altitude did not come: the source sends none after the position.
+            ' A position kept whose fix sent no second sentence: the source sends none after the position.
             If Not IsNothing(mPositionToSend) Then
                 SendPosition(mPositionToSend)
                 mPositionToSend = Nothing
