@@ -322,6 +322,27 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub ToponymListRenamedOutOfOrderByReturn()
+        ' Return moved Mono's grid into the rows rebuilt for the sort (the program ended); on the last row it wrote the name twice
+        Dim lTops As New AppPub.toponymFiles
+        lTops.toponymFileCollection.Add().toponyms = New XsdToponyms.toponyms
+        For Each lName As String In {"1", "2"}
+            lTops.toponymFileCollection(0).toponyms.toponymCollection.Add(New XsdToponyms.toponymType With {.name = lName, .lat = 45, .lon = 9})
+        Next
+        Using lFrm As New frmListToponyms With {.mToponyms = lTops, .mChoose = False, .mDatumMet = App.gStdDatum}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdToponyms
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.topNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"Alpha Peak", "0"}
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = lName
+                Key(lGrd, Keys.Enter)
+            Next
+            Assert.Equal({"0", "2"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WaypointListKeepsAWaypointTypedInItsNewRowWithTheFilesKeys()
         ' Return on the last row enters the new row: left untouched it is dropped, typed it is kept
         Dim lGpx As New XsdGpx.gpx

@@ -206,6 +206,31 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_RenamedThenSortedKeepsTheRename()
+        ' the header sort ran with the renamed row's edit open in its list: it was placed, then saved, by its old name
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        For Each lName As String In {"Alpha", "Beta", "Gamma"}
+            lMap.vect.themeCollection.Add(FunctionsVect.SetThemeDefault(lName))
+        Next
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            For Each lName As String In {"Delta", "Omega"}
+                lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = lName
+                GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})
+                lGrd.Sort(lFrm.thmDescDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
+            Next
+            Assert.Equal("Delta", lGrd.Rows(1).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index).Value)
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"Delta", "Beta", "Omega"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc))
+    End Sub
+
+    <Fact>
     Public Sub ThemesList_AddsAThemeForEachNameTypedAndReturnThenSorts()
         ' the form took Return in the row being typed, which stayed current: the next name renamed it
         TestData.LoadDefs()

@@ -148,7 +148,8 @@ Public Class DataGridViewPlus
     ' current above): it then moves on to the empty row below, as on .NET. Mono's grid cancels on
     ' Escape only a cell being edited; .NET's grid then drops a row being added. Delete of the last
     ' rows, or the row being added dropped, leaves Mono's grid on its empty row, entered amid the
-    ' removal (no row added, see OnUserAddedRow): it is entered again now.
+    ' removal (no row added, see OnUserAddedRow): it is entered again now. Return in another row
+    ' ends its edit held first: on the last row of a list with no new row Mono's grid ends it unheld.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         Dim lDropped As Boolean = e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew
@@ -159,6 +160,7 @@ Public Class DataGridViewPlus
             mNewRowKept = False
         End If
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
+        If e.KeyData = Keys.Enter AndAlso Not lTyped AndAlso Not EndEditHeld() Then Return True
         Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
         If (lDropped OrElse e.KeyData = Keys.Delete) AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
@@ -212,13 +214,17 @@ Public Class DataGridViewPlus
 
     ''' <summary>
     ''' The cell being edited is ended first, so its value goes into the row; the row's own check
-    ''' (RowValidating, which Mono's grid never raises) may keep it, as .NET's grid does.
+    ''' (RowValidating, which Mono's grid never raises) may keep a new row, as .NET's grid does.
+    ''' A row edited is committed here too: Mono's grid commits it only as its list moves on, when a
+    ''' sorted list moves the row and the grid rebuilds its rows amid entering the next one, or it
+    ''' sorts with the row still in edit, placed by its old values (and the edit is lost).
     ''' </summary>
     Private Function EndNewRow() As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         If Not EndEditHeld() Then Return False
-        If lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView OrElse Not CType(lBs.Current, DataRowView).IsNew Then Return True
-        If Not mNewRowKept Then
+        If lBs Is Nothing OrElse Not TypeOf lBs.Current Is DataRowView Then Return True
+        Dim lEdited As Boolean = Not CType(lBs.Current, DataRowView).IsNew
+        If Not lEdited AndAlso Not mNewRowKept Then
             ' Mono's grid forgets an untouched new row as it enters it (swapping its empty row for the
             ' bound one cancels its own new-row edit) and would commit it later: it is cancelled (the
             ' grid's own cancel fails once no row is left, so the list is then cancelled and shown again).
@@ -229,7 +235,7 @@ Public Class DataGridViewPlus
             Return True
         End If
         Dim lArgs As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, lBs.Position)
-        OnRowValidating(lArgs)
+        If Not lEdited Then OnRowValidating(lArgs)
         If lArgs.Cancel Then Return False
         lBs.RaiseListChangedEvents = False
         Try

@@ -605,8 +605,7 @@ Friend Class frmListVectThemes
             Dataset11.Clear()
             Dataset11.EnforceConstraints = False
             Dataset11.Themes.BeginLoadData()
-            ' The themes are loaded in name order; a sorted view would move a renamed row under Mono's
-            ' grid while it changes row (index out of range).
+            ' The themes are loaded in name order.
             For Each i As Integer In Enumerable.Range(0, CType(mMap.vect.themeCollection, ArrayList).Count).OrderBy(Function(k) mMap.vect.themeCollection(k).desc)
                 Dim row As DataRow = Dataset11.Themes.NewRow
                 ' Optional values are copied only when present or Specified. Anything else stays
