@@ -172,9 +172,9 @@ Partial Public Class Coordinate
 
     ''' <summary>
     ''' Checks the fields of the tab: each filled number must be numeric and within its range, and UTM
-    ''' needs a zone, an OLC a code and a place found. The first wrong field gets a message and the focus, and False is returned.
+    ''' needs a zone, an OLC a code and a place found. The first wrong field gets a message and (unless FocusField is False) the focus, and False is returned.
     ''' </summary>
-    Public Function ValidateFields(ByVal SelectedTab As Integer) As Boolean
+    Public Function ValidateFields(ByVal SelectedTab As Integer, Optional ByVal FocusField As Boolean = True) As Boolean
         Dim fields As New List(Of Tuple(Of TextBox, Double, Double))
         Select Case SelectedTab
             Case TabCoordinate.Deg
@@ -214,7 +214,7 @@ Partial Public Class Coordinate
             End If
             If Not IsNothing(message) Then
                 MessageBox.Show(message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
-                field.Item1.Focus()
+                If FocusField Then field.Item1.Focus()
                 Return False
             End If
         Next

@@ -183,8 +183,16 @@ Partial Public Class frmMap
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Posted by the coordinate box's Leave: Mono raises Leave amid its focus change, before the control pressed takes
+    ''' the mouse, and the check's message box and focus given back from there began the change again (the box's Leave
+    ''' again, without end) and left the mouse taken. The focus stays where the user put it (Cancel can be reached);
+    ''' there is nothing to check unless it is on another control of the dialog (not once the dialog is gone, while a
+    ''' message box is up, or with the focus back in the box by Ok's own check).
+    ''' </summary>
     Private Sub frmAttribWaypointCntCoordinateWptLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
+            If Not frmAttribWaypoint.ContainsFocus OrElse frmAttribWaypoint.cntCoordinateWpt.ContainsFocus Then Return
             Dim Wpt As Cartography.XsdGpx.wptType
 
             ' Waypoints need one index into the file's waypoints; route points need a route index
@@ -196,7 +204,7 @@ Partial Public Class frmMap
                     Wpt = App.gGpxs.gpxFileCollection.Item(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection.Item(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection.Item(mAnnotationsCurrent(mIndAnnCur).index2)
             End Select
 
-            If frmAttribWaypoint.cntCoordinateWpt.ValidateFields(frmAttribWaypoint.cntCoordinateWpt.TabSelected) = False Then Return
+            If frmAttribWaypoint.cntCoordinateWpt.ValidateFields(frmAttribWaypoint.cntCoordinateWpt.TabSelected, False) = False Then Return
             ' Double.MinValue means the coordinate could not be read, so no elevation lookup is
             ' attempted.
             If frmAttribWaypoint.cntCoordinateWpt.LongitudeRad = Double.MinValue Or frmAttribWaypoint.cntCoordinateWpt.LatitudeRad = Double.MinValue Then Return

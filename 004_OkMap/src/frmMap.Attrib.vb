@@ -82,9 +82,11 @@ Partial Public Class frmMap
     ''' <summary>
     ''' When the coordinate box leaves with a position other than the stored one, the DEM
     ''' elevation of the new position goes into the elevation box (empty where there is none).
+    ''' Run by the track point's and place name's handlers, posted by Leave as the waypoint's is (see
+    ''' frmAttribWaypointCntCoordinateWptLeave).
     ''' </summary>
     Private Sub AttribCoordinateLeave(ByVal cnt As Coordinate, ByVal txtEle As TextBox, ByVal lon As Decimal, ByVal lat As Decimal)
-        If cnt.ValidateFields(cnt.TabSelected) = False Then Return
+        If cnt.ValidateFields(cnt.TabSelected, False) = False Then Return
         If cnt.LongitudeRad = Double.MinValue Or cnt.LatitudeRad = Double.MinValue Then Return
         If lon <> CDec(cnt.LongitudeDeg) Or lat <> CDec(cnt.LatitudeDeg) Then
             Dim Ele As Short = FunctionsEle.GetElevation(New GeoCoordRad(cnt.LongitudeRad, cnt.LatitudeRad, 0), App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
@@ -530,6 +532,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribTrackPointCntCoordinateWptLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
+            If Not frmAttribTrackPoint.ContainsFocus OrElse frmAttribTrackPoint.cntCoordinateWpt.ContainsFocus Then Return
             With mAnnotationsCurrent(mIndAnnCur)
                 Dim Pnt As XsdGpx.wptType = App.gGpxs.gpxFileCollection(.indexF).gpxs.trkCollection(.index1).trksegCollection(.index2).trkptCollection(.index3)
                 AttribCoordinateLeave(frmAttribTrackPoint.cntCoordinateWpt, frmAttribTrackPoint.txtEle, Pnt.lon, Pnt.lat)
@@ -621,6 +624,7 @@ Partial Public Class frmMap
 
     Private Sub frmAttribToponymCntCoordinateTopLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
+            If Not frmAttribToponym.ContainsFocus OrElse frmAttribToponym.cntCoordinateTop.ContainsFocus Then Return
             With mAnnotationsCurrent(mIndAnnCur)
                 Dim Top As XsdToponyms.toponymType = App.gToponyms.toponymFileCollection(.indexF).toponyms.toponymCollection(.index1)
                 AttribCoordinateLeave(frmAttribToponym.cntCoordinateTop, frmAttribToponym.txtEle, Top.lon, Top.lat)

@@ -38,7 +38,7 @@ Partial Class frmMap
                     frmAttribWaypoint = New frmAttribWaypoint
                     ShowAttribLabels(False, frmAttribWaypoint.lblFont, frmAttribWaypoint.lblProxCircleColor)
 
-                    AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, AddressOf frmAttribWaypointCntCoordinateWptLeave
+                    AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, Sub(lSender, lArgs) BeginInvoke(New EventHandler(AddressOf frmAttribWaypointCntCoordinateWptLeave), lSender, lArgs)
 
                     AddHandler frmAttribWaypoint.cmdSelectPosBitmap.Click, AddressOf frmAttribWaypointCmdSelectPosBitmap
                     AddHandler frmAttribWaypoint.cmdResetPosBitmap.Click, AddressOf frmAttribWaypointCmdResetPosBitmap
@@ -290,7 +290,7 @@ Partial Class frmMap
                     frmAttribWaypoint = New frmAttribWaypoint
                     ShowAttribLabels(False, frmAttribWaypoint.lblFont, frmAttribWaypoint.lblProxCircleColor)
 
-                    AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, AddressOf frmAttribWaypointCntCoordinateWptLeave
+                    AddHandler frmAttribWaypoint.CntCoordinateWpt.Leave, Sub(lSender, lArgs) BeginInvoke(New EventHandler(AddressOf frmAttribWaypointCntCoordinateWptLeave), lSender, lArgs)
 
                     AddHandler frmAttribWaypoint.cmdSelectPosBitmap.Click, AddressOf frmAttribWaypointCmdSelectPosBitmap
                     AddHandler frmAttribWaypoint.cmdResetPosBitmap.Click, AddressOf frmAttribWaypointCmdResetPosBitmap
@@ -619,7 +619,7 @@ Partial Class frmMap
 
                     frmAttribTrackPoint = New frmAttribTrackPoint
 
-                    AddHandler frmAttribTrackPoint.CntCoordinateWpt.Leave, AddressOf frmAttribTrackPointCntCoordinateWptLeave
+                    AddHandler frmAttribTrackPoint.CntCoordinateWpt.Leave, Sub(lSender, lArgs) BeginInvoke(New EventHandler(AddressOf frmAttribTrackPointCntCoordinateWptLeave), lSender, lArgs)
 
                     AddHandler frmAttribTrackPoint.cmdSym.Click, AddressOf frmAttribTrackPointCmdSym
 
@@ -683,7 +683,7 @@ Partial Class frmMap
 
                     frmAttribToponym = New frmAttribToponym
 
-                    AddHandler frmAttribToponym.CntCoordinateTop.Leave, AddressOf frmAttribToponymCntCoordinateTopLeave
+                    AddHandler frmAttribToponym.CntCoordinateTop.Leave, Sub(lSender, lArgs) BeginInvoke(New EventHandler(AddressOf frmAttribToponymCntCoordinateTopLeave), lSender, lArgs)
 
 
                     AddHandler frmAttribToponym.cmdOk.Click, AddressOf frmAttribToponymCmdOk
