@@ -214,9 +214,10 @@ Public Class NavigationTests
     End Sub
 
     <Theory>
-    <InlineData("178 264 460 570", "178 264 460 570")>
-    <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753")>
-    Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude(lAlts As String, lExpected As String)
+    <InlineData("178 264 460 570", "178 264 460 570", False)>
+    <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", False)>
+    <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", True)>
+    Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude(lAlts As String, lExpected As String, lGll As Boolean)
         TestData.LoadDefs()
         App.gNmeDatum = App.gStdDatum
         App.gPreferences.navigation.timeRefreshForm = 0
@@ -225,10 +226,11 @@ Public Class NavigationTests
         l.Start()
         App.gPreferences.talker.host = "127.0.0.1"
         App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
-        ' Fixes as a receiver sends them with RMC before GGA; a GGA may have an empty altitude.
+        ' Fixes as a receiver sends them with RMC before GGA (a GLL between or not); a GGA may have an empty altitude.
         Dim lFile As String = Path.GetTempFileName()
         IO.File.WriteAllLines(lFile, lAlts.Split(" "c).SelectMany(Function(a, i) {
             "$GPRMC,12351" & i & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00",
+            If(lGll, "$GPGLL,4807.0380,N,01131.0000,E,12351" & i & ".00,A,A*00", ""),
             "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ",M,46.9,M,,*00"}))
         Dim lWant As String() = lExpected.Split(" "c).Select(Function(a, i) "12:35:1" & i & " " & a).ToArray()
         Dim lSent As New List(Of String)

@@ -672,6 +672,9 @@ Public Class GPSComm
             AltSea = Double.Parse(words(9), mNmeaCultureInfo)
             AltEl = Double.Parse(words(11), mNmeaCultureInfo)
             RaiseEvent AltitudeReceived(AltSea, AltEl, Double.MinValue)
+        Else
+            ' A fix without altitude (2D) is told too, with Double.MinValue for none.
+            RaiseEvent AltitudeReceived(Double.MinValue, Double.MinValue, Double.MinValue)
         End If
         'Latitude / longitude data
         If words(2) <> "" And words(3) <> "" And words(4) <> "" And words(5) <> "" Then

@@ -24,9 +24,9 @@ Partial Friend Class frmMdi
     ' The last position NavigationPositionChanged took, and the time of its fix.
     Private mPositionHandled As GeoCoordRad
     Private mPositionHandledTime As Date
-    ' The fix time of the last altitude. A position whose fix's first sentence brought no altitude
-    ' (RMC before GGA) is kept, to be sent at its next sentence with the altitude that brings (if
-    ' none, the previous one), while the source sends one after the position.
+    ' The fix time of the last altitude (a GGA without one counts). A position whose fix's first
+    ' sentence brought no altitude (RMC before GGA) is kept, to be sent with the altitude a later
+    ' sentence brings (if none, the previous one), while the source sends one after the position.
     Private mAltitudeTime As Date
     Private mPositionToSend As FunctionsServer.RemoteDataType
     Private mAltitudeAfterPosition As Boolean = True
@@ -246,9 +246,8 @@ Partial Friend Class frmMdi
     End Sub
 
     Private Sub mGPSComm_AltitudeReceived(AltSea As Double, AltEllipsoid As Double, VerticalAccuracy As Double) Handles mGPSComm.AltitudeReceived
-        gNavigation.altSea = AltSea
+        If AltSea <> Double.MinValue Then gNavigation.altSea = AltSea : gNavigation.altEllipsoid = AltEllipsoid
         mAltitudeTime = gNavigation.dateTime
-        gNavigation.altEllipsoid = AltEllipsoid
         gNavigation.verticalAccuracy = VerticalAccuracy
     End Sub
 
@@ -380,14 +379,14 @@ Partial Friend Class frmMdi
             ' point recorded from the first takes its altitude (a GGA after the RMC brings it).
             If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
                 If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime.TimeOfDay = mPositionHandledTime.TimeOfDay AndAlso gNavigation.altSea <> Double.MinValue Then mTrkLogLastPoint.ele = gNavigation.altSea : mTrkLogLastAlt = gNavigation.altSea
-                If Not IsNothing(mPositionToSend) Then
+                If Not IsNothing(mPositionToSend) AndAlso mAltitudeTime = gNavigation.dateTime Then
                     mPositionToSend.AltSea = gNavigation.altSea
                     SendPosition(mPositionToSend)
                     mPositionToSend = Nothing
                 End If
                 Exit Sub
             End If
-            ' A position kept whose fix sent no second sentence: the source sends none after the position.
+            ' A position kept whose altitude did not come: the source sends none after the position.
             If Not IsNothing(mPositionToSend) Then
                 SendPosition(mPositionToSend)
                 mPositionToSend = Nothing
