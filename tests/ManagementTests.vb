@@ -258,6 +258,23 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub ThemesList_EscapeOnTheEmptyRowKeepsTheThemesTyped()
+        ' the untouched empty row's list row was cancelled: Mono's grid dropped its own last row, the last theme typed
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        Using lFrm As New frmListVectThemes With {.mMap = lMap}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
+            For Each lKey As Object In {"T1", Keys.Enter, "T2", Keys.Enter, Keys.Escape}
+                If TypeOf lKey Is String Then lGrd.BeginEdit(True) : lGrd.EditingControl.Text = CStr(lKey) : Continue For
+                GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(CType(lKey, Keys))})
+            Next
+            Assert.Equal({"T1", "T2", ""}, lGrd.Rows.Cast(Of DataGridViewRow).Select(Function(r) Convert.ToString(r.Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index).Value)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MapWkt_OtherTypesMadeByGdalFromThePrj()
         Dim map As XsdMap.map = Utm32Map()
         Dim prj As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".prj")

@@ -146,13 +146,14 @@ Public Class DataGridViewPlus
 
     ' Return in the row being typed, the grid's last, only ends Mono's edit there (the row is kept
     ' current above): it then moves on to the empty row below, as on .NET. Mono's grid cancels on
-    ' Escape only a cell being edited; .NET's grid then drops a row being added. Delete of the last
+    ' Escape only a cell being edited; .NET's grid then drops a row being added, but not the untouched
+    ' empty row (Mono's grid, whose list row that is, would drop its row above). Delete of the last
     ' rows, or the row being added dropped, leaves Mono's grid on its empty row, entered amid the
     ' removal (no row added, see OnUserAddedRow): it is entered again now. Return in another row
     ' ends its edit held first: on the last row of a list with no new row Mono's grid ends it unheld.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
-        Dim lDropped As Boolean = e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew
+        Dim lDropped As Boolean = e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso CurrentCellAddress.Y <> NewRowIndex AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew
         If lDropped Then
             mMoves += 1
             lBs.CancelEdit()
