@@ -343,6 +343,28 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub ToponymListRenamedOutOfOrderByTab()
+        ' the row went to its sorted place at once, the current cell stayed on its screen row (on another toponym)
+        Dim lTops As New AppPub.toponymFiles
+        lTops.toponymFileCollection.Add().toponyms = New XsdToponyms.toponyms
+        For Each lName As String In {"1", "2", "3"}
+            lTops.toponymFileCollection(0).toponyms.toponymCollection.Add(New XsdToponyms.toponymType With {.name = lName, .lat = 45, .lon = 9})
+        Next
+        Using lFrm As New frmListToponyms With {.mToponyms = lTops, .mChoose = False, .mDatumMet = App.gStdDatum}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdToponyms
+            lGrd.CurrentCell = lGrd.Rows(1).Cells(lFrm.topNameDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "Zz"
+            Key(lGrd, Keys.Tab)
+            Assert.Equal({"1", "3", "Zz"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
+            Assert.Equal(New Point(lFrm.topSelectedDataGridViewCheckBoxColumn.Index, 2), lGrd.CurrentCellAddress)
+            Assert.True(lGrd.CurrentCell.Selected)
+            Assert.Equal(2, lFrm.ToponymsBindingSource.Position)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WaypointListKeepsAWaypointTypedInItsNewRowWithTheFilesKeys()
         ' Return on the last row enters the new row: left untouched it is dropped, typed it is kept
         Dim lGpx As New XsdGpx.gpx

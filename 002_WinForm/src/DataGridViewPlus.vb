@@ -163,6 +163,8 @@ Public Class DataGridViewPlus
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         If e.KeyData = Keys.Enter AndAlso Not lTyped AndAlso Not EndEditHeld() Then Return True
         Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
+        ' Tab that followed a row placed anew (see SetCurrentCellAddressCore): Mono's grid selected and showed the row's old place.
+        If e.KeyCode = Keys.Tab AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.Selected Then CurrentCell = CurrentCell
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
         If (lDropped OrElse e.KeyData = Keys.Delete) AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
             Dim lCell As DataGridViewCell = CurrentCell
@@ -177,9 +179,14 @@ Public Class DataGridViewPlus
     ''' rebuilds its rows midway: the row is ended here as it or the grid is left, with the list's
     ''' notices held back. Moving within an untouched new row below others (Tab), Mono's grid cancels
     ''' it and then enters a cell of the rows rebuilt meanwhile (a child list's): it is cancelled first.
+    ''' Mono's grid begins no edit of the bound row, so a cell ended within it (Tab) places the row of
+    ''' a sorted list at once: the current cell follows it there.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(columnIndex As Integer, rowIndex As Integer, setAnchorCellAddress As Boolean, validateCurrentCell As Boolean, throughMouseClick As Boolean) As Boolean
+        Dim lCm As CurrencyManager = If(DataSource IsNot Nothing AndAlso IsCurrentCellInEditMode AndAlso rowIndex = CurrentCellAddress.Y, TryCast(BindingContext(DataSource, DataMember), CurrencyManager), Nothing)
+        Dim lItem As Object = If(lCm IsNot Nothing AndAlso rowIndex < lCm.Count, lCm.List(rowIndex), Nothing)
         If Not mNewRowEdited AndAlso rowIndex >= 0 AndAlso Not If(rowIndex <> CurrentCellAddress.Y OrElse (rowIndex = NewRowIndex AndAlso rowIndex > 0 AndAlso columnIndex <> CurrentCellAddress.X AndAlso Not IsCurrentCellInEditMode), EndNewRow(), EndEditHeld()) Then Return False
+        If lItem IsNot Nothing AndAlso lCm.List.IndexOf(lItem) >= 0 Then rowIndex = lCm.List.IndexOf(lItem)
         mMoves += 1
         Try
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
