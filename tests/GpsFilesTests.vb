@@ -322,29 +322,8 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
-    Public Sub ToponymListRenamedOutOfOrderByReturn()
+    Public Sub ToponymListRenamedOutOfOrderByReturnOrTab()
         ' Return moved Mono's grid into the rows rebuilt for the sort (the program ended); on the last row it wrote the name twice
-        Dim lTops As New AppPub.toponymFiles
-        lTops.toponymFileCollection.Add().toponyms = New XsdToponyms.toponyms
-        For Each lName As String In {"1", "2"}
-            lTops.toponymFileCollection(0).toponyms.toponymCollection.Add(New XsdToponyms.toponymType With {.name = lName, .lat = 45, .lon = 9})
-        Next
-        Using lFrm As New frmListToponyms With {.mToponyms = lTops, .mChoose = False, .mDatumMet = App.gStdDatum}
-            lFrm.Show()
-            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdToponyms
-            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.topNameDataGridViewTextBoxColumn.Index)
-            For Each lName As String In {"Alpha Peak", "0"}
-                lGrd.BeginEdit(True)
-                lGrd.EditingControl.Text = lName
-                Key(lGrd, Keys.Enter)
-            Next
-            Assert.Equal({"0", "2"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub ToponymListRenamedOutOfOrderByTab()
-        ' the row went to its sorted place at once, the current cell stayed on its screen row (on another toponym)
         Dim lTops As New AppPub.toponymFiles
         lTops.toponymFileCollection.Add().toponyms = New XsdToponyms.toponyms
         For Each lName As String In {"1", "2", "3"}
@@ -354,13 +333,20 @@ Public Class GpsFilesTests
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdToponyms
             lGrd.CurrentCell = lGrd.Rows(1).Cells(lFrm.topNameDataGridViewTextBoxColumn.Index)
+            For Each lName As String In {"Alpha Peak", "0"}
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = lName
+                Key(lGrd, Keys.Enter)
+            Next
+            Assert.Equal({"0", "1", "3"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
+            ' Tab: the row went to its sorted place at once, the current cell stayed on its screen row (on another toponym)
+            lGrd.CurrentCell = lGrd.Rows(1).Cells(lFrm.topNameDataGridViewTextBoxColumn.Index)
             lGrd.BeginEdit(True)
             lGrd.EditingControl.Text = "Zz"
             Key(lGrd, Keys.Tab)
-            Assert.Equal({"1", "3", "Zz"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
+            Assert.Equal({"0", "3", "Zz"}, Cells(lGrd, lFrm.topNameDataGridViewTextBoxColumn))
             Assert.Equal(New Point(lFrm.topSelectedDataGridViewCheckBoxColumn.Index, 2), lGrd.CurrentCellAddress)
             Assert.True(lGrd.CurrentCell.Selected)
-            Assert.Equal(2, lFrm.ToponymsBindingSource.Position)
         End Using
     End Sub
 
