@@ -182,14 +182,26 @@ Public Class ManagementTests
         Assert.Equal({"T1"}, lMap.vect.themeCollection.Cast(Of XsdMap.themeType).Select(Function(t) t.desc))
     End Sub
 
+    Private Shared Function ThemesMap(ParamArray names() As String) As XsdMap.map
+        TestData.LoadDefs()
+        Dim lMap As New XsdMap.map
+        For Each lName As String In names
+            lMap.vect.themeCollection.Add(FunctionsVect.SetThemeDefault(lName))
+        Next
+        Return lMap
+    End Function
+
+    ' Return in the themes list: the form's keys first; a key it leaves goes to the grid.
+    Private Shared Sub ThemesReturn(ByVal frm As frmListVectThemes)
+        If Not CBool(GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {New Message, Keys.Enter})) Then
+            GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm.grdThemes, {New KeyEventArgs(Keys.Enter)})
+        End If
+    End Sub
+
     <Fact>
     Public Sub ThemesList_RenamedUnderASortWithReturn()
         ' Return ended the edit unheld: Mono's grid rebuilt its rows amid it ("no associated DataGridView")
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
-        For Each lName As String In {"Alpha", "Beta", "Gamma"}
-            lMap.vect.themeCollection.Add(FunctionsVect.SetThemeDefault(lName))
-        Next
+        Dim lMap As XsdMap.map = ThemesMap("Alpha", "Beta", "Gamma")
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
@@ -198,7 +210,7 @@ Public Class ManagementTests
             lGrd.BeginEdit(True)
             lGrd.EditingControl.Text = "Zed"
             Assert.True(lGrd.ContainsFocus)
-            GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})
+            ThemesReturn(lFrm)
             lFrm.ActiveControl = lFrm.cmdApply
             lFrm.cmdApply.PerformClick()
         End Using
@@ -208,11 +220,7 @@ Public Class ManagementTests
     <Fact>
     Public Sub ThemesList_RenamedThenSortedKeepsTheRename()
         ' the header sort ran with the renamed row's edit open in its list: it was placed, then saved, by its old name
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
-        For Each lName As String In {"Alpha", "Beta", "Gamma"}
-            lMap.vect.themeCollection.Add(FunctionsVect.SetThemeDefault(lName))
-        Next
+        Dim lMap As XsdMap.map = ThemesMap("Alpha", "Beta", "Gamma")
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
@@ -220,7 +228,7 @@ Public Class ManagementTests
                 lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index)
                 lGrd.BeginEdit(True)
                 lGrd.EditingControl.Text = lName
-                GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})
+                ThemesReturn(lFrm)
                 lGrd.Sort(lFrm.thmDescDataGridViewTextBoxColumn, ComponentModel.ListSortDirection.Descending)
             Next
             Assert.Equal("Delta", lGrd.Rows(1).Cells(lFrm.thmDescDataGridViewTextBoxColumn.Index).Value)
@@ -242,10 +250,7 @@ Public Class ManagementTests
             For Each lName As String In {"T1", "T2"}
                 lGrd.BeginEdit(True)
                 lGrd.EditingControl.Text = lName
-                ' the form's keys first; a key it leaves goes to the grid
-                If Not CBool(GetType(frmListVectThemes).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {New Message, Keys.Enter})) Then
-                    GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lGrd, {New KeyEventArgs(Keys.Enter)})
-                End If
+                ThemesReturn(lFrm)
             Next
             ' sorted while on the empty row below: its row being added stayed in the list, sorted with
             ' the others, and the next row clicked committed it empty (the program ended)
