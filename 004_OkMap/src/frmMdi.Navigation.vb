@@ -376,13 +376,14 @@ Partial Friend Class frmMdi
             ' Positions that came faster than the window took them are handled once, at the last.
             If gNavigation.coordinate Is mPositionHandled Then Exit Sub
             ' The GGA and RMC of one fix carry the same time: the second is no new position, but the
-            ' point recorded from the first takes its altitude (a GGA after the RMC brings it).
+            ' point recorded from the first takes its altitude (a GGA after the RMC brings it), shown then.
             If gNavigation.dateTime <> Date.MinValue AndAlso gNavigation.dateTime.TimeOfDay = mPositionHandledTime.TimeOfDay Then
                 If Not IsNothing(mTrkLogLastPoint) AndAlso mTrkLogLastTime.TimeOfDay = mPositionHandledTime.TimeOfDay AndAlso gNavigation.altSea <> Double.MinValue Then mTrkLogLastPoint.ele = gNavigation.altSea : mTrkLogLastAlt = gNavigation.altSea
                 If Not IsNothing(mPositionToSend) AndAlso mAltitudeTime = gNavigation.dateTime Then
                     mPositionToSend.AltSea = gNavigation.altSea
                     SendPosition(mPositionToSend)
                     mPositionToSend = Nothing
+                    RefreshNavigationData()
                 End If
                 Exit Sub
             End If
