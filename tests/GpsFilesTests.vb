@@ -375,6 +375,31 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub WaypointListKeepsAWaypointTypedInItsNewRowWhenAnotherIsDeleted()
+        ' Mono's grid moved its list off the typed row amid the removal and nothing committed it; committed
+        ' first, it sorts before the row selected, which must still be the one deleted
+        Dim lGpx As New XsdGpx.gpx
+        For Each lName As String In {"B", "C", "D"}
+            lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = lName, .lat = 45, .lon = 9})
+        Next
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            For Each lCell In {lFrm.wptNameDataGridViewTextBoxColumn, lFrm.wptLongitudeRadDataGridViewTextBoxColumn, lFrm.wptLatitudeRadDataGridViewTextBoxColumn}
+                lGrd.CurrentCell = lGrd.Rows(3).Cells(lCell.Index)
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = If(lCell Is lFrm.wptNameDataGridViewTextBoxColumn, "A", "0.5")
+                lGrd.EndEdit()
+            Next
+            lGrd.Rows(1).Selected = True
+            Key(lGrd, Keys.Delete)
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"B", "D", "A"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub TrialPerformanceShowsTheDemoTrackAndKeepsTheUsersFiles()
         Dim lGpx As New XsdGpx.gpx
         lGpx.trkCollection.Add(New XsdGpx.trkType With {.name = "Mine"})

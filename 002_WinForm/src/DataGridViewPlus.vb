@@ -160,6 +160,15 @@ Public Class DataGridViewPlus
             mMoves -= 1
             mNewRowKept = False
         End If
+        ' Delete of other rows while a row typed is still current (kept, see OnUserAddedRow): Mono's grid
+        ' moves its list off that row amid the removal and nothing commits it later. It is committed
+        ' first; the selection follows the rows its list (sorted) placed anew meanwhile.
+        If e.KeyData = Keys.Delete AndAlso mNewRowKept AndAlso lBs IsNot Nothing AndAlso SelectedRows.Count > 0 AndAlso Not SelectedRows.Contains(CurrentRow) Then
+            Dim lItems As Object() = SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.DataBoundItem).ToArray
+            If Not EndNewRow() Then Return True
+            ClearSelection()
+            For Each lItem As Object In lItems : Rows(lBs.IndexOf(lItem)).Selected = True : Next
+        End If
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         If e.KeyData = Keys.Enter AndAlso Not lTyped AndAlso Not EndEditHeld() Then Return True
         Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
