@@ -385,6 +385,10 @@ Public Class GpsFilesTests
         Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            ' Delete of the untouched empty row, entered and selected: the grid lost its current cell and ended the program
+            lGrd.CurrentCell = lGrd.Rows(3).Cells(lFrm.wptNameDataGridViewTextBoxColumn.Index)
+            lGrd.Rows(3).Selected = True
+            Key(lGrd, Keys.Delete)
             For Each lCell In {lFrm.wptNameDataGridViewTextBoxColumn, lFrm.wptLongitudeRadDataGridViewTextBoxColumn, lFrm.wptLatitudeRadDataGridViewTextBoxColumn}
                 lGrd.CurrentCell = lGrd.Rows(3).Cells(lCell.Index)
                 lGrd.BeginEdit(True)

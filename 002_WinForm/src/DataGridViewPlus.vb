@@ -149,7 +149,8 @@ Public Class DataGridViewPlus
     ' Escape only a cell being edited; .NET's grid then drops a row being added, but not the untouched
     ' empty row (Mono's grid, whose list row that is, would drop its row above). Delete of the last
     ' rows, or the row being added dropped, leaves Mono's grid on its empty row, entered amid the
-    ' removal (no row added, see OnUserAddedRow): it is entered again now. Return in another row
+    ' removal (no row added, see OnUserAddedRow): it is entered again now, by its place (leaving an
+    ' untouched new row, as on Delete of it, Mono's grid makes its rows anew). Return in another row
     ' ends its edit held first: on the last row of a list with no new row Mono's grid ends it unheld.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
@@ -176,9 +177,9 @@ Public Class DataGridViewPlus
         If e.KeyCode = Keys.Tab AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.Selected Then CurrentCell = CurrentCell
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
         If (lDropped OrElse e.KeyData = Keys.Delete) AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex Then
-            Dim lCell As DataGridViewCell = CurrentCell
+            Dim lColumn As Integer = CurrentCellAddress.X
             CurrentCell = Nothing
-            CurrentCell = lCell
+            CurrentCell = Rows(NewRowIndex).Cells(lColumn)
         End If
         Return lDone
     End Function
