@@ -216,6 +216,20 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub RoutesListDeletesARouteAboveTheCurrentOne()
+        ' Mono's grid marked the first row current, its list and points another route (the one after it)
+        Using lFrm As New frmListRoutes With {.mGpxs = OneFile(Routes(False, 1, 2, 3, 4)), .mChoose = False}
+            lFrm.Show()
+            Dim lRte = lFrm.grdRoutes
+            lRte.CurrentCell = lRte.Rows(3).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            lRte.Rows(0).Selected = True
+            Key(lRte, Keys.Delete)
+            Assert.Equal({"D1", "D2", "D3", "D4"}, Cells(lFrm.grdRouteWaypoints, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
+            Assert.Equal("R3", lRte.CurrentRow.Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index).Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RoutesListOfAFileWithNoRoutesGivesTheFirstPointsTheirKeys()
         ' the points grid bound its columns to the list of no route, which has no fields: the keys went nowhere
         Using lFrm As New frmListRoutes With {.mGpxs = OneFile(New XsdGpx.gpx), .mChoose = False}
