@@ -141,8 +141,7 @@ Public Class ManagementTests
     <Fact>
     Public Sub ThemesList_MapWithoutThemesTakesANewTheme()
         ' a raster map has no themes: the list's empty new row ended the program as it opened
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
+        Dim lMap As XsdMap.map = ThemesMap()
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             lFrm.ActiveControl = lFrm.cmdApply
@@ -160,8 +159,7 @@ Public Class ManagementTests
     <Fact>
     Public Sub ThemesList_ThemeWithoutNameIsKeptBackAndDroppedByEscape()
         ' its commit (Desc is required) threw and ended the program; Escape left the row being added
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
+        Dim lMap As XsdMap.map = ThemesMap()
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             lFrm.ActiveControl = lFrm.cmdApply
@@ -241,8 +239,7 @@ Public Class ManagementTests
     <Fact>
     Public Sub ThemesList_AddsAThemeForEachNameTypedAndReturnThenSorts()
         ' the form took Return in the row being typed, which stayed current: the next name renamed it
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
+        Dim lMap As XsdMap.map = ThemesMap()
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
@@ -265,8 +262,7 @@ Public Class ManagementTests
     <Fact>
     Public Sub ThemesList_EscapeOnTheEmptyRowKeepsTheThemesTyped()
         ' the untouched empty row's list row was cancelled: Mono's grid dropped its own last row, the last theme typed
-        TestData.LoadDefs()
-        Dim lMap As New XsdMap.map
+        Dim lMap As XsdMap.map = ThemesMap()
         Using lFrm As New frmListVectThemes With {.mMap = lMap}
             lFrm.Show()
             Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdThemes
