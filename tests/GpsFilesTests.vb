@@ -226,6 +226,11 @@ Public Class GpsFilesTests
             Key(lRte, Keys.Delete)
             Assert.Equal({"D1", "D2", "D3", "D4"}, Cells(lFrm.grdRouteWaypoints, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
             Assert.Equal("R3", lRte.CurrentRow.Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index).Value)
+            ' a route not the last: the list, which the points follow, stayed on the row after it
+            lRte.CurrentCell = lRte.Rows(1).Cells(lFrm.rteNameDataGridViewTextBoxColumn.Index)
+            lRte.Rows(0).Selected = True
+            Key(lRte, Keys.Delete)
+            Assert.Equal({"C1", "C2", "C3"}, Cells(lFrm.grdRouteWaypoints, lFrm.rtewptWaypointNameDataGridViewTextBoxColumn))
         End Using
     End Sub
 

@@ -163,7 +163,8 @@ Public Class DataGridViewPlus
         End If
         ' Delete of rows above the current one: Mono's list moves to the row removed, the grid to the row
         ' after it, whose cell stays current at the old place. The current row (a row typed, committed
-        ' below) stays current, as on .NET.
+        ' below) stays current, as on .NET, and its list (which a child list follows) goes back to it:
+        ' Mono's grid, whose current cell is still the row's own, moves the list to it no more.
         Dim lCurrent As Object = If(e.KeyData = Keys.Delete AndAlso lBs IsNot Nothing AndAlso CurrentRow IsNot Nothing AndAlso Not CurrentRow.Selected AndAlso Not CurrentRow.IsNewRow, CurrentRow.DataBoundItem, Nothing)
         ' Delete of other rows while a row typed is still current (kept, see OnUserAddedRow): Mono's grid
         ' moves its list off that row amid the removal and nothing commits it later. It is committed
@@ -177,7 +178,7 @@ Public Class DataGridViewPlus
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         If e.KeyData = Keys.Enter AndAlso Not lTyped AndAlso Not EndEditHeld() Then Return True
         Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
-        If lCurrent IsNot Nothing AndAlso lBs.IndexOf(lCurrent) >= 0 Then CurrentCell = Rows(lBs.IndexOf(lCurrent)).Cells(CurrentCellAddress.X)
+        If lCurrent IsNot Nothing AndAlso lBs.IndexOf(lCurrent) >= 0 Then CurrentCell = Rows(lBs.IndexOf(lCurrent)).Cells(CurrentCellAddress.X) : lBs.Position = lBs.IndexOf(lCurrent)
         ' Tab that followed a row placed anew (see SetCurrentCellAddressCore): Mono's grid selected and showed the row's old place.
         If e.KeyCode = Keys.Tab AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.Selected Then CurrentCell = CurrentCell
         If lTyped AndAlso mNewRowKept Then CurrentCell = Rows(NewRowIndex).Cells(CurrentCellAddress.X)
