@@ -217,6 +217,7 @@ Public Class NavigationTests
     <InlineData("178 264 460 570", "178 264 460 570", False)>
     <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", False)>
     <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", True)>
+    <InlineData("150 193 242 297 358 * 498 577 662 753", "150 193 242 297 358 358 498 577 662 753", False)>
     Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude(lAlts As String, lExpected As String, lGll As Boolean)
         TestData.LoadDefs()
         App.gNmeDatum = App.gStdDatum
@@ -226,7 +227,8 @@ Public Class NavigationTests
         l.Start()
         App.gPreferences.talker.host = "127.0.0.1"
         App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
-        ' Fixes as a receiver sends them with RMC before GGA (a GLL between or not); a GGA may have an empty altitude.
+        ' Fixes as a receiver sends them with RMC before GGA (a GLL between or not); a GGA may have an empty altitude
+        ' or be cut after its HDOP (*).
         Dim lFile As String = Path.GetTempFileName()
         IO.File.WriteAllLines(lFile, lAlts.Split(" "c).SelectMany(Function(a, i) {
             "$GPRMC,12351" & i & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00",

@@ -26,7 +26,7 @@ Partial Friend Class frmMdi
     Private mPositionHandledTime As Date
     ' The fix time of the last altitude (a GGA without one counts). A position whose fix's first
     ' sentence brought no altitude (RMC before GGA) is kept, to be sent with the altitude a later
-    ' sentence brings (if none, the previous one), while the source sends one after the position.
+    ' sentence brings (if none, the previous one), unless no altitude came yet and a kept one's didn't.
     Private mAltitudeTime As Date
     Private mPositionToSend As FunctionsServer.RemoteDataType
     Private mAltitudeAfterPosition As Boolean = True
@@ -387,7 +387,7 @@ Partial Friend Class frmMdi
                 End If
                 Exit Sub
             End If
-            ' A position kept whose altitude did not come: the source sends none after the position.
+            ' A position kept whose altitude did not come: if no altitude came yet, the source sends none after it.
             If Not IsNothing(mPositionToSend) Then
                 SendPosition(mPositionToSend)
                 mPositionToSend = Nothing
@@ -402,7 +402,7 @@ Partial Friend Class frmMdi
             Dim lTick As Long = Environment.TickCount
             If mOldTickRefresh <> 0 AndAlso lTick - mOldTickRefresh < gPreferences.navigation.timeRefreshForm Then Exit Sub
             mOldTickRefresh = lTick
-            If mAltitudeTime <> gNavigation.dateTime AndAlso mAltitudeAfterPosition Then mPositionToSend = PositionRecord() Else SendPosition(PositionRecord())
+            If mAltitudeTime <> gNavigation.dateTime AndAlso (mAltitudeAfterPosition OrElse mAltitudeTime <> Date.MinValue) Then mPositionToSend = PositionRecord() Else SendPosition(PositionRecord())
             RefreshNavigationData()
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
