@@ -170,6 +170,8 @@ Public Class NavigationTests
             Dim lTrk As XsdGpx.trkType = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0)
             Assert.Equal("ACTIVE LOG", lTrk.name)
             Assert.Equal(1, lTrk.trksegCollection.Count)
+            ' The status bar counts the track as soon as it is made.
+            Assert.Equal(Global.My.Resources.Messages.TooltipTrk & " 1", lMdi.stsLblNumTracks.Text)
             Dim lPts As XsdGpx.wptType() = lTrk.trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).ToArray
             Assert.Equal(45.0, CDbl(lPts(0).lat), 3)
             For i As Integer = 1 To lPts.Length - 1

@@ -445,7 +445,8 @@ Partial Friend Class frmMdi
                 Next
             Next
         End If
-        If IsNothing(mTrkActiveLog) Then
+        Dim lMade As Boolean = IsNothing(mTrkActiveLog)
+        If lMade Then
             If IsNothing(gGpxs.gpxFileCollection) OrElse gGpxs.gpxFileCollection.Count = 0 Then
                 gGpxs.gpxFileCollection.Add()
                 gGpxs.gpxFileCollection.Item(0).gpxs = New XsdGpx.gpx
@@ -483,6 +484,7 @@ Partial Friend Class frmMdi
                 gGpxs.gpxFileCollection(I).flModGpx = True
             End If
         Next
+        If lMade Then StatusBarGpx() : SetMenuMdi(True) : RefreshFileManager()
     End Sub
 
 #End Region
