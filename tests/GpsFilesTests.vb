@@ -418,6 +418,34 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub WaypointListRefusesALongitudeThatIsNotANumberInItsNewRow()
+        ' Mono's grid committed the typed row without it (DBNull) and sorted it away from the cell still in
+        ' its edit: the value corrected went into another waypoint, and Ok ended the program
+        Dim lGpx As New XsdGpx.gpx
+        For Each lName As String In {"Duomo", "SanSiro", "Navigli"}
+            lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = lName, .lat = 45, .lon = 9})
+        Next
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            Dim lType = Sub(column As DataGridViewColumn, text As String)
+                            If column IsNot Nothing Then lGrd.CurrentCell = lGrd.Rows(3).Cells(column.Index) : lGrd.BeginEdit(True)
+                            lGrd.EditingControl.Text = text
+                            Key(lGrd, Keys.Tab)
+                        End Sub
+            lType(lFrm.wptNameDataGridViewTextBoxColumn, "BadLon")
+            lType(lFrm.wptLongitudeRadDataGridViewTextBoxColumn, "abc")
+            Assert.True(lGrd.IsCurrentCellInEditMode)
+            Assert.Equal(3, lFrm.Dataset11.Waypoints.Rows.Count)
+            lType(Nothing, "0.1")
+            lType(lFrm.wptLatitudeRadDataGridViewTextBoxColumn, "0.8")
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"Duomo 9", "SanSiro 9", "Navigli 9", "BadLon 5.73"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name & " " & Math.Round(w.lon, 2)).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub TrialPerformanceShowsTheDemoTrackAndKeepsTheUsersFiles()
         Dim lGpx As New XsdGpx.gpx
         lGpx.trkCollection.Add(New XsdGpx.trkType With {.name = "Mine"})

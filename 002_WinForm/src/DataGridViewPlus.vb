@@ -113,6 +113,7 @@ Public Class DataGridViewPlus
     Private mNewRowEdited As Boolean
     Private mNewRowKept As Boolean
     Private mMoves As Integer
+    Private mNewRowRefused As Boolean
 
     ''' <summary>
     ''' Mono's grid keeps the row being added as its last row: once an edit ends there it adds an
@@ -151,7 +152,10 @@ Public Class DataGridViewPlus
     ' rows, or the row being added dropped, leaves Mono's grid on its empty row, entered amid the
     ' removal (no row added, see OnUserAddedRow): it is entered again now, by its place (leaving an
     ' untouched new row, as on Delete of it, Mono's grid makes its rows anew). Return in another row
-    ' ends its edit held first: on the last row of a list with no new row Mono's grid ends it unheld.
+    ' ends its edit held first: on the last row of a list with no new row Mono's grid ends it unheld;
+    ' in the row being added, its cell is committed first (a value refused keeps the row, see
+    ' EndEditHeld). Escape that cancelled a cell's edit left the focus on Mono's editing control, now
+    ' removed: no more keys came to the grid, nor was it validated as it was left; it takes it back.
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         Dim lDropped As Boolean = e.KeyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode AndAlso CurrentCellAddress.Y <> NewRowIndex AndAlso lBs IsNot Nothing AndAlso TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew
@@ -176,6 +180,7 @@ Public Class DataGridViewPlus
         End If
         Dim lTyped As Boolean = e.KeyData = Keys.Enter AndAlso CurrentCellAddress.Y = NewRowIndex
         If e.KeyData = Keys.Enter AndAlso Not lTyped AndAlso Not EndEditHeld() Then Return True
+        If lTyped AndAlso IsCurrentCellInEditMode AndAlso Not CommitEdit(DataGridViewDataErrorContexts.Commit) Then Return True
         Dim lDone As Boolean = lDropped OrElse MyBase.ProcessDataGridViewKey(e)
         If lCurrent IsNot Nothing AndAlso lBs.IndexOf(lCurrent) >= 0 Then CurrentCell = Rows(lBs.IndexOf(lCurrent)).Cells(CurrentCellAddress.X)
         ' Tab that followed a row placed anew (see SetCurrentCellAddressCore): Mono's grid selected and showed the row's old place.
@@ -186,6 +191,7 @@ Public Class DataGridViewPlus
             CurrentCell = Nothing
             CurrentCell = Rows(NewRowIndex).Cells(lColumn)
         End If
+        If e.KeyData = Keys.Escape AndAlso lDone AndAlso Not lDropped Then Focus()
         Return lDone
     End Function
 
@@ -216,15 +222,14 @@ Public Class DataGridViewPlus
         If EndNewRow() Then MyBase.Sort(dataGridViewColumn, direction)
     End Sub
 
-    ' Mono's grid ends the edit as a click in it begins and as it is left: it is ended here first.
+    ' Mono's grid ends the edit as a click in it begins and as it is left: it is ended here first
+    ' (a value the row being added refused, see EndEditHeld, is not ended again).
     Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
-        EndEditHeld()
-        MyBase.OnMouseDown(e)
+        If EndEditHeld() OrElse Not mNewRowRefused Then MyBase.OnMouseDown(e)
     End Sub
 
     Protected Overrides Sub OnLeave(e As EventArgs)
-        EndEditHeld(DataGridViewDataErrorContexts.LeaveControl)
-        MyBase.OnLeave(e)
+        If EndEditHeld(DataGridViewDataErrorContexts.LeaveControl) OrElse Not mNewRowRefused Then MyBase.OnLeave(e)
     End Sub
 
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
@@ -279,13 +284,17 @@ Public Class DataGridViewPlus
     ''' Mono's grid writes a cell into its bound row at once: a sorted list moves the row and the
     ''' grid rebuilds its rows amid the edit's end, then writes the value again into the row now in
     ''' its place. The list's notices are held back meanwhile; the grid shows the new order.
+    ''' A value Mono's grid refuses (DataError, CellValidating) still ends its list's current edit,
+    ''' which commits the row being added without it: a cell of that row is committed first, and a
+    ''' value refused keeps the row and the cell in its edit, as on .NET.
     ''' </summary>
     Public Function EndEditHeld(Optional context As DataGridViewDataErrorContexts = DataGridViewDataErrorContexts.Commit) As Boolean
         Dim lBs As BindingSource = TryCast(DataSource, BindingSource)
         If lBs Is Nothing OrElse Not IsCurrentCellInEditMode Then Return EndEdit(context)
         lBs.RaiseListChangedEvents = False
         Try
-            Return EndEdit(context)
+            mNewRowRefused = TypeOf lBs.Current Is DataRowView AndAlso CType(lBs.Current, DataRowView).IsNew AndAlso Not CommitEdit(context)
+            Return Not mNewRowRefused AndAlso EndEdit(context)
         Finally
             lBs.RaiseListChangedEvents = True
             Invalidate()
