@@ -390,4 +390,32 @@ Public Class MapWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub MapFollowingThePositionDrawsTheGpxLayerAtItsNewPlace()
+        Dim lForm As frmMap = OpenMap()
+        ' A window lower than the map (30 pixels high at zoom 0.1), so that the map pans.
+        lForm.Size = New Size(30, 40)
+        lForm.mView.CenterMapOnNavChecked = True
+        Windows.Forms.Application.DoEvents()
+        ' A waypoint at image pixel (200, 200), below the window before the pan, and the position there.
+        Dim lGeo As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 200).ProjectionInverse(App.gStdDatum, lForm.mMap.projectionPreset.projection)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)})
+        App.gNmeDatum = App.gStdDatum
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            App.gNavigation.active = GPSComm.ActiveType.ActiveSimFile
+            App.gNavigation.coordinate = lGeo
+            ' What a fix redraws (RefreshNavigationData): the navigation layer; the map centres on the position.
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, False, False, True)
+            Dim lNow As Point = CType(Invoke(lForm, "LDistToPix", lGeo.ProjectionForward(lForm.mMapDatum, lForm.mMap.projectionPreset.projection)), Point)
+            Assert.Contains(CType(Invoke(lForm, "GetAnnotationsCurrent", lNow.X, lNow.Y, 10), List(Of frmMap.Annotation)), Function(a) a.type = frmMap.AnnotationType.waypoint)
+        Finally
+            App.gNavigation.active = GPSComm.ActiveType.NoActive
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
 End Class

@@ -485,6 +485,13 @@ Partial Public Class frmMap
 
       End If
 
+      ' A map that follows the position moves before any layer is drawn, and then every layer is
+      ' drawn at its new place, as when the map is moved by hand.
+      If lFlagDrawLayersNav AndAlso mView.CenterMapOnNavChecked AndAlso gNavigation.active <> GPSComm.ActiveType.NoActive AndAlso gNavigation.coordinate IsNot Nothing Then
+        CenterMap(gNavigation.coordinate, False)
+        lFlagDrawLayersGrd = True : lFlagDrawLayersVct = True : lFlagDrawLayersTop = True : lFlagDrawLayersPho = True : lFlagDrawLayersGpx = True : lFlagDrawLayersOts = True
+      End If
+
       ' Only flagged layers are rendered again. The others keep the bitmaps from earlier calls.
       If lFlagDrawLayersGrd Then DrawLayersGrd(lPicImage)
       If lFlagDrawLayersVct Then DrawLayersVct(lPicImage)
