@@ -393,9 +393,9 @@ Public Class MapWindowTests
     <Fact>
     Public Sub MapFollowingThePositionDrawsTheGpxLayerAtItsNewPlace()
         Dim lForm As frmMap = OpenMap()
-        ' A window lower than the map (30 pixels high at zoom 0.1), so that the map pans.
+        ' A window lower than the map (30 pixels high at zoom 0.1), so that the map pans; it follows the position
+        ' as the preferences' default says.
         lForm.Size = New Size(30, 40)
-        lForm.mView.CenterMapOnNavChecked = True
         Windows.Forms.Application.DoEvents()
         ' A waypoint at image pixel (200, 200), below the window before the pan, and the position there.
         Dim lGeo As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 200).ProjectionInverse(App.gStdDatum, lForm.mMap.projectionPreset.projection)

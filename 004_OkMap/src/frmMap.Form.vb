@@ -47,6 +47,9 @@ Partial Public Class frmMap
 
             With gPreferences.view
                 mView.ToolSelected = App.ToolType.Selection
+                mView.AutoInfoChecked = .viewAutoInfo
+                mView.CenterMapOnNavChecked = .viewCenterMapOnNav
+                mView.LockObjOnMapChecked = .viewLockObjOnMap
                 mView.DemBoundsChecked = .viewDemBounds
                 mView.DemLabChecked = .viewDemLab
                 mView.GpxBoundsChecked = .viewGpxBounds
@@ -86,6 +89,7 @@ Partial Public Class frmMap
                 mView.WebGridLatLonSubChecked = .viewWebGridLatLonSub
                 mView.WebGridMetChecked = .viewWebGridMet
                 mView.WebGridMetSubChecked = .viewWebGridMetSub
+                mView.WebGridMetLabChecked = .viewWebGridMetLab
             End With
 
             pnlCalibrate.Visible = False
