@@ -220,6 +220,7 @@ Public Class NavigationTests
     <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", False)>
     <InlineData("150 193 242 297 358  498 577 662 753", "150 193 242 297 358 358 498 577 662 753", True)>
     <InlineData("150 193 242 297 358 * 498 577 662 753", "150 193 242 297 358 358 498 577 662 753", False)>
+    <InlineData("- - - -", "   ", False)>
     Public Sub ReplayedNmeaFileSharesEachFixWithItsOwnAltitude(lAlts As String, lExpected As String, lGll As Boolean)
         TestData.LoadDefs()
         App.gNmeDatum = App.gStdDatum
@@ -230,12 +231,12 @@ Public Class NavigationTests
         App.gPreferences.talker.host = "127.0.0.1"
         App.gPreferences.talker.port = CType(l.LocalEndpoint, IPEndPoint).Port
         ' Fixes as a receiver sends them with RMC before GGA (a GLL between or not); a GGA may have an empty altitude
-        ' or be cut after its HDOP (*).
+        ' or be cut after its HDOP (*) or be left out (-: no altitude is sent).
         Dim lFile As String = Path.GetTempFileName()
         IO.File.WriteAllLines(lFile, lAlts.Split(" "c).SelectMany(Function(a, i) {
             "$GPRMC,12351" & i & ".00,A,4807.0380,N,01131.0000,E,000.0,000.0,240507,,,A*00",
             If(lGll, "$GPGLL,4807.0380,N,01131.0000,E,12351" & i & ".00,A,A*00", ""),
-            "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ",M,46.9,M,,*00"}))
+            If(a = "-", "", "$GPGGA,12351" & i & ".00,4807.0380,N,01131.0000,E,1,08,0.9," & a & ",M,46.9,M,,*00")}))
         Dim lWant As String() = lExpected.Split(" "c).Select(Function(a, i) "12:35:1" & i & " " & a).ToArray()
         Dim lSent As New List(Of String)
         Try
@@ -244,26 +245,32 @@ Public Class NavigationTests
                 Dim lFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
                 GetType(frmMdi).GetMethod("DefineRibbonQuickMenu", lFlags).Invoke(lMdi, Nothing)
                 lMdi.mnuNavSendPositionOkMap.Checked = True
-                GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
-                lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 100)
-                For Each w As String In lWant
+                ' With no altitude the first two fixes are sent at one step, and cross only at times: replayed five times.
+                For lRun As Integer = 1 To If(lAlts.StartsWith("-"), 5, 1)
+                    GetType(frmMdi).GetMethod("ResetNavigation", lFlags).Invoke(lMdi, {GPSComm.ActiveType.ActiveSimFile})
+                    lMdi.mGPSComm.StartReceiveNMEASimulationFile(lFile, App.gNmeDatum, 100)
+                    For Each w As String In lWant
+                        Assert.True(WaitFor(Function()
+                                                Windows.Forms.Application.DoEvents()
+                                                Return l.Pending()
+                                            End Function, 5000), "position not sent")
+                        Using c As TcpClient = l.AcceptTcpClient(), r As New StreamReader(c.GetStream())
+                            Dim lFields As String() = r.ReadLine().Split(";"c)
+                            lSent.Add(lFields(4).Substring(11, 8) & " " & lFields(5))
+                        End Using
+                    Next
                     Assert.True(WaitFor(Function()
                                             Windows.Forms.Application.DoEvents()
-                                            Return l.Pending()
-                                        End Function, 5000), "position not sent")
-                    Using c As TcpClient = l.AcceptTcpClient(), r As New StreamReader(c.GetStream())
-                        Dim lFields As String() = r.ReadLine().Split(";"c)
-                        lSent.Add(lFields(4).Substring(11, 8) & " " & lFields(5))
-                    End Using
+                                            Return App.gNavigation.active = GPSComm.ActiveType.NoActive
+                                        End Function, 5000), "the replay did not end")
+                    Assert.Equal(lWant, lSent)
+                    lSent.Clear()
                 Next
-                lMdi.mGPSComm.StopReceive()
             End Using
         Finally
             l.Stop()
             IO.File.Delete(lFile)
         End Try
-        ' Sent from the thread pool, in any order.
-        Assert.Equal(lWant, lSent.OrderBy(Function(s) s))
     End Sub
 
     <Fact>

@@ -15,11 +15,11 @@ Public Class TalkerApi
     Public Event Notifications(ByVal notify As Notification, ByVal dataTx As String, ByVal dataRx As String)
 
     ''' <summary>
-    ''' Async Sub returns at the first Await. Callers cannot await or catch; the outcome comes
+    ''' Returns at the first Await; the task it returns ends with the post. The outcome comes
     ''' only through Notifications, possibly on a pool thread.
     ''' </summary>
-    Public Async Sub PostData(ByVal url As String, jsonData As String, user As String, password As String, Optional proxyhostname As String = "", Optional proxyport As Integer = 0,
-                              Optional proxyusername As String = "", Optional proxypassword As String = "", Optional timeout As Integer = 10000)
+    Public Async Function PostData(ByVal url As String, jsonData As String, user As String, password As String, Optional proxyhostname As String = "", Optional proxyport As Integer = 0,
+                                   Optional proxyusername As String = "", Optional proxypassword As String = "", Optional timeout As Integer = 10000) As Task
         Try
             Dim ClientHandler = New HttpClientHandler()
             If Not String.IsNullOrEmpty(proxyhostname) Then
@@ -57,6 +57,6 @@ Public Class TalkerApi
             ' jsonData goes with every failure so a handler can tell which post failed.
             RaiseEvent Notifications(Notification.ErrorNotify, jsonData, ex.Message)
         End Try
-    End Sub
+    End Function
 
 End Class

@@ -30,6 +30,9 @@ Partial Friend Class frmMdi
     Private mAltitudeTime As Date
     Private mPositionToSend As FunctionsServer.RemoteDataType
     Private mAltitudeAfterPosition As Boolean = True
+    ' The sends of positions, each after the one before, so that they arrive in the order of their fixes.
+    Private mTalkerSends As Task = Task.CompletedTask
+    Private mWebSends As Task = Task.CompletedTask
 
     ' Proximity waypoint mode: the waypoints whose proximity circle holds the position.
     Private mWptProxInside As New HashSet(Of XsdGpx.wptType)
@@ -601,7 +604,7 @@ Partial Friend Class frmMdi
                 Dim lEncoding As System.Text.Encoding = FunctionsServer.GetEncodingTalker()
                 Dim lHost As String = .host
                 Dim lPort As Integer = .port
-                Threading.ThreadPool.QueueUserWorkItem(Sub(state) mTalker.Send(lLine, lEncoding, lHost, lPort, 5000))
+                mTalkerSends = mTalkerSends.ContinueWith(Sub(t) mTalker.Send(lLine, lEncoding, lHost, lPort, 5000))
             End With
         End If
 
@@ -612,8 +615,8 @@ Partial Friend Class frmMdi
                 lRec.TrackColor = Functions.RgbToColor(.line.color).ToArgb
                 Dim lBody As String = FunctionsServer.GetWebRemoteData(.idSenderTx, lRec.ToLine)
                 For Each lIdRecipient As String In .idRecipientTxCollection
-                    mTalkerApi.PostData(.host.TrimEnd("/"c) & "/api/OkMap/PostRecipient/" & Uri.EscapeDataString(lIdRecipient), lBody, .user, .password,
-                                        gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password, 10000)
+                    mWebSends = mWebSends.ContinueWith(Function(t) mTalkerApi.PostData(.host.TrimEnd("/"c) & "/api/OkMap/PostRecipient/" & Uri.EscapeDataString(lIdRecipient), lBody, .user, .password,
+                                                                                       gPreferences.proxy.host, gPreferences.proxy.port, gPreferences.proxy.userName, gPreferences.proxy.password, 10000)).Unwrap()
                 Next
             End With
         End If
