@@ -391,6 +391,33 @@ Public Class MapWindowTests
     End Sub
 
     <Fact>
+    Public Sub AutoInfoTipsTheObjectUnderThePointer()
+        Dim lForm As frmMap = OpenMap()
+        ' A waypoint at image pixel (200, 100): screen pixel (20, 10) at zoom 0.1.
+        Dim lGeo As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 100).ProjectionInverse(App.gStdDatum, lForm.mMap.projectionPreset.projection)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)})
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            Dim lMove As Func(Of Integer, Integer, String) =
+                Function(x, y)
+                    Invoke(lForm, "picImage_MouseMove", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.None, 0, x, y, 0))
+                    Return CType(GetType(frmMap).GetProperty("ToolTip1", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(lForm), Windows.Forms.ToolTip).GetToolTip(lForm.picImage)
+                End Function
+            If Not lForm.mView.AutoInfoChecked Then lForm.mnuModeAutoInfo()
+            Assert.Contains("Hut", lMove(20, 10))
+            ' An empty place takes the tip away; with Auto info off the waypoint has none.
+            Assert.Equal("", lMove(20, 25))
+            lForm.mnuModeAutoInfo()
+            Assert.Equal("", lMove(20, 10))
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MapFollowingThePositionDrawsTheGpxLayerAtItsNewPlace()
         Dim lForm As frmMap = OpenMap()
         ' A window lower than the map (30 pixels high at zoom 0.1), so that the map pans; it follows the position

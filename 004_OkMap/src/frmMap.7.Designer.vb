@@ -1885,6 +1885,7 @@ Partial Class frmMap
         Me.ToolTip1.InitialDelay = cStepMapMoveShift
         Me.ToolTip1.OwnerDraw = True
         Me.ToolTip1.ReshowDelay = cStepMapMove
+        Me.ToolTip1.ShowAlways = True
         '
         'cmdPointCenter
         '
