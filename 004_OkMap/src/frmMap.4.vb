@@ -84,7 +84,7 @@ Partial Public Class frmMap
             'To see If we are zooming
             If mAlt Then
                 If ToolTip1.GetToolTip(picImage) <> "" Then
-                    ToolTip1.SetToolTip(picImage, "")
+                    ToolTip1.SetToolTip(picImage, Nothing)
                 End If
                 picImage.Cursor = Cursors.Cross
 
@@ -195,7 +195,7 @@ Partial Public Class frmMap
                 ' The tooltip is cleared only when it is set, which avoids a SetToolTip call on
                 ' every move.
                 If ToolTip1.GetToolTip(picImage) <> "" Then
-                    ToolTip1.SetToolTip(picImage, "")
+                    ToolTip1.SetToolTip(picImage, Nothing)
                 End If
                 If mView.ToolSelected = App.ToolType.Eraser Then
                     picImage.Cursor = mCurEraser
@@ -466,7 +466,7 @@ Partial Public Class frmMap
                 If mSelAreaSpecified Then   ' Verify if a selAreaSpecified
 
                     If ToolTip1.GetToolTip(picImage) <> "" Then
-                        ToolTip1.SetToolTip(picImage, "")
+                        ToolTip1.SetToolTip(picImage, Nothing)
                     End If
                     picImage.Cursor = Cursors.Default
 
@@ -560,7 +560,7 @@ Partial Public Class frmMap
                         Dim annotations As List(Of Annotation) = GetAnnotationsCurrent(e.X, e.Y, 1)
                         If (annotations Is Nothing) OrElse (annotations.Count = 0) Then
                             If ToolTip1.GetToolTip(picImage) <> "" Then
-                                ToolTip1.SetToolTip(picImage, "")
+                                ToolTip1.SetToolTip(picImage, Nothing)
                             End If
                             picImage.Cursor = Cursors.Default
                         Else
@@ -569,6 +569,8 @@ Partial Public Class frmMap
                                 ' The tooltip is set only when it differs, so an unchanged tooltip
                                 ' is not re-shown on every move.
                                 If ToolTip1.GetToolTip(picImage) <> annotations(0).tooltip Then
+                                    ' A tip still open for another object is hidden, so that the new one opens at the pointer.
+                                    ToolTip1.Hide(picImage)
                                     Select Case annotations(0).cluster
                                         Case cClusterWpt
                                             ToolTip1.SetToolTip(picImage, My.Resources.Messages.ClusterWaypoints & vbNewLine &
@@ -584,7 +586,7 @@ Partial Public Class frmMap
                                 End If
                             Else  ' Not AutoInfo of no object tooltip
                                 If ToolTip1.GetToolTip(picImage) <> "" Then
-                                    ToolTip1.SetToolTip(picImage, "")
+                                    ToolTip1.SetToolTip(picImage, Nothing)
                                 End If
                             End If
                         End If

@@ -653,6 +653,13 @@ Partial Public Class frmMap
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A tip whose text was taken away (no object under the pointer) is not shown.
+    ''' </summary>
+    Private Sub ToolTip1_Popup(ByVal sender As Object, ByVal e As PopupEventArgs) Handles ToolTip1.Popup
+        e.Cancel = (ToolTip1.GetToolTip(e.AssociatedControl) = "")
+    End Sub
+
 #End Region
 
 End Class
