@@ -647,10 +647,10 @@ Public Module PjOrthographic
             '(EQ.22)		
             temp = cosC - sinLatOrg * Math.Sin(lat)
 
-            ' This general formula runs after the polar branch and replaces its longitude whenever
+            ' This general formula applies only when the centre is not at a pole, and only when
             ' temp or deltaX is not negligible. When both are below 1e-10, the longitude set above
             ' is kept.
-            If Math.Abs(temp) >= 1.0E-10 Or Math.Abs(deltaX) >= 1.0E-10 Then
+            If Math.Abs(Math.Abs(projCenterLatRad) - Math.PI / 2) > 1.0E-10 AndAlso (Math.Abs(temp) >= 1.0E-10 Or Math.Abs(deltaX) >= 1.0E-10) Then
                 lon = AdjustRad(projCenterLonRad + Math.Atan2(deltaX * sinC * cosLatOrg, (temp * cRho)), Math.PI)
             End If
             '(EQ.23)
