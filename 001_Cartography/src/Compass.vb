@@ -401,6 +401,9 @@ End Try
             gr.DrawPath(New Pen(mNeedle1BColor), lArea1b)
             gr.FillPath(New SolidBrush(mNeedle1BColor), lArea1b)
 
+        Else
+            lArea1a = Nothing
+            lArea1b = Nothing
         End If
 
         ' Draw the needle 2
@@ -429,6 +432,9 @@ End Try
             gr.DrawPath(New Pen(mNeedle2BColor), lArea2b)
             gr.FillPath(New SolidBrush(mNeedle2BColor), lArea2b)
 
+        Else
+            lArea2a = Nothing
+            lArea2b = Nothing
         End If
 
         ' Reset the transform 
