@@ -166,11 +166,13 @@ Public Class FormSettings
         ' False overwrites any earlier file. Exceptions from writing reach the caller; the result
         ' is always True.
         writer = New System.IO.StreamWriter(settingsFile, False)
-        s.Serialize(writer, Me)
-
-        If Not writer Is Nothing Then
-            writer.Close()
-        End If
+        Try
+            s.Serialize(writer, Me)
+        Finally
+            If Not writer Is Nothing Then
+                writer.Close()
+            End If
+        End Try
 
         Return True
 
@@ -192,20 +194,24 @@ Public Class FormSettings
 
             fileStream = fileInformation.OpenRead()
 
-            ' The values are copied into this instance instead of replacing it, because FormPlus
-            ' keeps one FormSettings object for its whole lifetime.
-            Dim module2 As FormSettings = CType(xmlSerial.Deserialize(fileStream), FormSettings)
-            mFormSize = module2.FormSize
-            mFormLocation = module2.FormLocation
-            mFormState = module2.FormState
+            Try
+                ' The values are copied into this instance instead of replacing it, because FormPlus
+                ' keeps one FormSettings object for its whole lifetime.
+                Dim module2 As FormSettings = CType(xmlSerial.Deserialize(fileStream), FormSettings)
+                mFormSize = module2.FormSize
+                mFormLocation = module2.FormLocation
+                mFormState = module2.FormState
 
-            bRet = True
+                bRet = True
+            Catch ex As InvalidOperationException
+                bRet = False
+            Finally
+                'Rilascia la risorsa di file, in questo modo lo rendiamo disponibile per essere chiamato
+                If Not (fileStream Is Nothing) Then
+                    fileStream.Close()
+                End If
+            End Try
 
-        End If
-
-        'Rilascia la risorsa di file, in questo modo lo rendiamo disponibile per essere chiamato
-        If Not (fileStream Is Nothing) Then
-            fileStream.Close()
         End If
 
         Return bRet
