@@ -330,6 +330,7 @@ Public NotInheritable Class Functions2D
             Else
                 ' non abbiamo ancora iniziato a trovare, continuiamo con lo step
                 ' consecutivo.
+                If Not polygon.Exists(Function(p) (p.Y - scanY) * stepY >= 0) Then Exit Do
             End If
             scanY += stepY
         Loop
