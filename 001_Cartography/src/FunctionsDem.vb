@@ -143,7 +143,7 @@ Public Module FunctionsDem
             ' FileInfo.Extension includes the dot and is lower-cased here, so
             ' App.cExtGdalDemManager entries must be lower-case with a leading dot to be found.
             Dim currentIndex As Integer = Array.IndexOf(App.cExtGdalDemManager, currentFileExt)
-            openFilesByExtCount(currentIndex) += 1
+            If currentIndex >= 0 Then openFilesByExtCount(currentIndex) += 1
         Next
 
         ' Inserisce il LOG con la lista dei files aperti
