@@ -28,7 +28,7 @@ Public Module FunctionsGeo
 
         Dim oOutputData As GeocodingOutput = New GeocodingOutput
 
-        Dim textUrl As String = cUrlGeocoding.Replace("@ADDR@", PlaceText).Replace("@LANG@", Globalization.CultureInfo.InstalledUICulture.Name)
+        Dim textUrl As String = cUrlGeocoding.Replace("@ADDR@", Uri.EscapeDataString(If(PlaceText, ""))).Replace("@LANG@", Globalization.CultureInfo.InstalledUICulture.Name)
 
         Dim oXMLDocument As Xml.XmlDocument
 
