@@ -142,11 +142,12 @@ Public Class FunctionsGeotiff
 
         'Coordinate in (0.5,0.5)
         If Not IsNothing(lGeoTiffTags.lGeoTransformationMatrix) AndAlso lGeoTiffTags.lGeoTransformationMatrix.Length = 16 Then
+            Dim lIsGeographic As Boolean = Not IsNothing(lGeoTiffTags.lGTModelTypeGeoKey) AndAlso CUShort(lGeoTiffTags.lGTModelTypeGeoKey) = 2 'ModelTypeGeographic=2
 
             'Primo punto
             Dim lPointPixel1 As New Point(0, 0)
             Dim lCartMeters1 As New FunctionsCoord.CartMeters(lPointPixel1.X * lGeoTiffTags.lGeoTransformationMatrix(0) + lPointPixel1.Y * lGeoTiffTags.lGeoTransformationMatrix(1) + lGeoTiffTags.lGeoTransformationMatrix(3), lPointPixel1.Y * lGeoTiffTags.lGeoTransformationMatrix(5) + lPointPixel1.X * lGeoTiffTags.lGeoTransformationMatrix(4) + lGeoTiffTags.lGeoTransformationMatrix(7), 0)
-            Dim lGeoCoordRad1 As FunctionsCoord.GeoCoordRad = lCartMeters1.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection)
+            Dim lGeoCoordRad1 As FunctionsCoord.GeoCoordRad = If(lIsGeographic, MatrixToGeoCoordRad(lGeoTiffTags, lPointPixel1), lCartMeters1.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection))
             If IsNothing(lGeoCoordRad1) Then
                 Cursor.Current = System.Windows.Forms.Cursors.Default
                 Throw New Exception(My.Resources.Messages.ErrCoordinate)
@@ -162,7 +163,7 @@ Public Class FunctionsGeotiff
             'Secondo punto
             Dim lPointPixel2 As New Point(lImageSize.Width, lImageSize.Height)
             Dim lCartMeters2 As New FunctionsCoord.CartMeters(lPointPixel2.X * lGeoTiffTags.lGeoTransformationMatrix(0) + lPointPixel2.Y * lGeoTiffTags.lGeoTransformationMatrix(1) + lGeoTiffTags.lGeoTransformationMatrix(3), lPointPixel2.Y * lGeoTiffTags.lGeoTransformationMatrix(5) + lPointPixel2.X * lGeoTiffTags.lGeoTransformationMatrix(4) + lGeoTiffTags.lGeoTransformationMatrix(7), 0)
-            Dim lGeoCoordRad2 As FunctionsCoord.GeoCoordRad = lCartMeters2.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection)
+            Dim lGeoCoordRad2 As FunctionsCoord.GeoCoordRad = If(lIsGeographic, MatrixToGeoCoordRad(lGeoTiffTags, lPointPixel2), lCartMeters2.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection))
             If IsNothing(lGeoCoordRad2) Then
                 Cursor.Current = System.Windows.Forms.Cursors.Default
                 Throw New Exception(My.Resources.Messages.ErrCoordinate)
@@ -178,7 +179,7 @@ Public Class FunctionsGeotiff
             'Terzo punto
             Dim lPointPixel3 As New Point(CInt(lImageSize.Width * 3 / 4), CInt(lImageSize.Height / 4))
             Dim lCartMeters3 As New FunctionsCoord.CartMeters(lPointPixel3.X * lGeoTiffTags.lGeoTransformationMatrix(0) + lPointPixel3.Y * lGeoTiffTags.lGeoTransformationMatrix(1) + lGeoTiffTags.lGeoTransformationMatrix(3), lPointPixel3.Y * lGeoTiffTags.lGeoTransformationMatrix(5) + lPointPixel3.X * lGeoTiffTags.lGeoTransformationMatrix(4) + lGeoTiffTags.lGeoTransformationMatrix(7), 0)
-            Dim lGeoCoordRad3 As FunctionsCoord.GeoCoordRad = lCartMeters3.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection)
+            Dim lGeoCoordRad3 As FunctionsCoord.GeoCoordRad = If(lIsGeographic, MatrixToGeoCoordRad(lGeoTiffTags, lPointPixel3), lCartMeters3.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection))
             If IsNothing(lGeoCoordRad3) Then
                 Cursor.Current = System.Windows.Forms.Cursors.Default
                 Throw New Exception(My.Resources.Messages.ErrCoordinate)
@@ -194,7 +195,7 @@ Public Class FunctionsGeotiff
             'quarto punto
             Dim lPointPixel4 As New Point(CInt(lImageSize.Width / 4), CInt(lImageSize.Height * 3 / 4))
             Dim lCartMeters4 As New FunctionsCoord.CartMeters(lPointPixel4.X * lGeoTiffTags.lGeoTransformationMatrix(0) + lPointPixel4.Y * lGeoTiffTags.lGeoTransformationMatrix(1) + lGeoTiffTags.lGeoTransformationMatrix(3), lPointPixel4.Y * lGeoTiffTags.lGeoTransformationMatrix(5) + lPointPixel4.X * lGeoTiffTags.lGeoTransformationMatrix(4) + lGeoTiffTags.lGeoTransformationMatrix(7), 0)
-            Dim lGeoCoordRad4 As FunctionsCoord.GeoCoordRad = lCartMeters4.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection)
+            Dim lGeoCoordRad4 As FunctionsCoord.GeoCoordRad = If(lIsGeographic, MatrixToGeoCoordRad(lGeoTiffTags, lPointPixel4), lCartMeters4.ProjectionInverse(lDatumXml, lMap.projectionPreset.projection))
             If IsNothing(lGeoCoordRad4) Then
                 Cursor.Current = System.Windows.Forms.Cursors.Default
                 Throw New Exception(My.Resources.Messages.ErrCoordinate)
@@ -376,6 +377,14 @@ Public Class FunctionsGeotiff
         'Assegna creazione
         Return lMap
 
+    End Function
+    ''' <summary>
+    ''' Applies the transformation matrix to a pixel and reads the result as degrees.
+    ''' </summary>
+    Private Shared Function MatrixToGeoCoordRad(ByVal lGeoTiffTags As GeoTiffTagsType, ByVal lPointPixel As Point) As FunctionsCoord.GeoCoordRad
+        Dim lX As Double = lPointPixel.X * lGeoTiffTags.lGeoTransformationMatrix(0) + lPointPixel.Y * lGeoTiffTags.lGeoTransformationMatrix(1) + lGeoTiffTags.lGeoTransformationMatrix(3)
+        Dim lY As Double = lPointPixel.Y * lGeoTiffTags.lGeoTransformationMatrix(5) + lPointPixel.X * lGeoTiffTags.lGeoTransformationMatrix(4) + lGeoTiffTags.lGeoTransformationMatrix(7)
+        Return New FunctionsCoord.GeoCoordRad(Functions.DegToRad(lX), Functions.DegToRad(lY), 0)
     End Function
     ''' <summary>
     ''' Resolution order: a ProjectedCSType code resolves the projection and its datum at once and
