@@ -43,6 +43,7 @@ Public Class FunctionsGpsTuner
       ' Reads text with the system default ANSI code page.
       Using sr As New StreamReader(New StreamReader(fs).BaseStream, System.Text.Encoding.Default)
         intRowCount = -1
+        GpsTunerGrefPntCollection = Nothing
         ' Until a line starting with "Border" is seen, every line from the fifth on is taken as a
         ' control point. This value also keeps the two checks below false.
         intRowBorder = Int32.MaxValue
@@ -102,11 +103,9 @@ Public Class FunctionsGpsTuner
     End Using
   End Sub
   Public Sub WriteFile(FileGpsTuner As String)
-    Dim fs As FileStream
-    Dim sw As StreamWriter
     
-    fs = New FileStream(FileGpsTuner, FileMode.Create, FileAccess.Write, FileShare.None)
-    sw = New StreamWriter(fs)
+    Using fs As New FileStream(FileGpsTuner, FileMode.Create, FileAccess.Write, FileShare.None)
+    Using sw As New StreamWriter(fs)
     ' This type line is fixed; a GpsTunerFileType read from a file is not written back.
     sw.Write("Map Calibration data file v3.0" & vbCrLf)
     sw.Write(GpsTunerImageFileName & vbCrLf)
@@ -121,6 +120,8 @@ Public Class FunctionsGpsTuner
     sw.Write(GpsTunerBoundsMaxLat.ToString(App.gAppUSCultureInfo) & ";" & GpsTunerBoundsMinLon.ToString(App.gAppUSCultureInfo) & ";" & GpsTunerBoundsMinLat.ToString(App.gAppUSCultureInfo) & ";" & GpsTunerBoundsMaxLon.ToString(App.gAppUSCultureInfo) & vbCrLf)
     sw.Write(GpsTunerScaleX.ToString(App.gAppUSCultureInfo) & ";" & GpsTunerScaleY.ToString(App.gAppUSCultureInfo) & vbCrLf)
     sw.Close()
+    End Using
+    End Using
   End Sub
 
 End Class
