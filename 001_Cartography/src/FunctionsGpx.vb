@@ -342,7 +342,7 @@ Public Module FunctionsGpx
     Dim wptnums() As String, iWpt As Integer
     Dim civ As Integer = -1
     For iWpt = 0 To gpx.wptCollection.Count - 1
-      If IsNumeric(gpx.wptCollection(iWpt).name) Then
+      If IsNumeric(gpx.wptCollection(iWpt).name) AndAlso CDbl(gpx.wptCollection(iWpt).name) >= 0 Then
         civ = civ + 1
         ReDim Preserve wptnums(civ)
         wptnums(civ) = Format(CULng(gpx.wptCollection(iWpt).name), "00000000000000000000")
@@ -350,7 +350,7 @@ Public Module FunctionsGpx
     Next
     For iRte = 0 To gpx.rteCollection.Count - 1
       For iPnt = 0 To gpx.rteCollection(iRte).rteptCollection.Count - 1
-        If IsNumeric(gpx.rteCollection(iRte).rteptCollection(iPnt).name) Then
+        If IsNumeric(gpx.rteCollection(iRte).rteptCollection(iPnt).name) AndAlso CDbl(gpx.rteCollection(iRte).rteptCollection(iPnt).name) >= 0 Then
           civ = civ + 1
           ReDim Preserve wptnums(civ)
           wptnums(civ) = Format(CULng(gpx.rteCollection(iRte).rteptCollection(iPnt).name), "00000000000000000000")
@@ -386,7 +386,7 @@ Public Module FunctionsGpx
     Dim rtenums() As String, iRte As Integer
     Dim civ As Integer = -1
     For iRte = 0 To gpx.rteCollection.Count - 1
-      If IsNumeric(gpx.rteCollection(iRte).name) Then
+      If IsNumeric(gpx.rteCollection(iRte).name) AndAlso CDbl(gpx.rteCollection(iRte).name) >= 0 Then
         civ = civ + 1
         ReDim Preserve rtenums(civ)
         rtenums(civ) = Format(CULng(gpx.rteCollection(iRte).name), "00000000000000000000")
@@ -416,7 +416,7 @@ Public Module FunctionsGpx
     Dim trknums() As String, iTrk As Integer
     Dim civ As Integer = -1
     For iTrk = 0 To gpx.trkCollection.Count - 1
-      If IsNumeric(gpx.trkCollection(iTrk).name) Then
+      If IsNumeric(gpx.trkCollection(iTrk).name) AndAlso CDbl(gpx.trkCollection(iTrk).name) >= 0 Then
         civ = civ + 1
         ReDim Preserve trknums(civ)
         trknums(civ) = Format(CULng(gpx.trkCollection(iTrk).name), "00000000000000000000")
