@@ -84,7 +84,7 @@ Public Class FunctionsJnx
                 JnxDrawOrder = 30
             End If
 
-            Dim jnxLevelsToRead = Math.Max(Math.Min(JnxNumLevels, 5), 0)
+            Dim jnxLevelsToRead = CInt(Math.Max(Math.Min(CLng(JnxNumLevels), (brJnx.BaseStream.Length - brJnx.BaseStream.Position) \ 12), 0L))
             ReDim JnxLevels(jnxLevelsToRead - 1)
             For ind = 0 To jnxLevelsToRead - 1
                 JnxLevels(ind).JnxNumTiles = brJnx.ReadInt32
