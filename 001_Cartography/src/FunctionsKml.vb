@@ -90,7 +90,7 @@ Public Class FunctionsKml
             ReDim Preserve KmlGroundOverlays(mInd)
         End If
 
-        For Each elementChild As XmlElement In element.ChildNodes
+        For Each elementChild As XmlElement In element.SelectNodes("*")
 
             If elementChild.Name.ToLower = "name" Then
                 KmlGroundOverlays(mInd).KmlName = elementChild.InnerText
@@ -135,7 +135,7 @@ Public Class FunctionsKml
             If elementChild.Name.ToLower.EndsWith(":latlonquad") Then '2.2 extension
                 Kml22Extensions = True
                 If Not IsNothing(elementChild("coordinates")) Then
-                    Dim spaceSeparatedStrings() As String = elementChild("coordinates").InnerText.Trim.Replace("  ", " ").Replace("  ", " ").Replace("  ", " ").Split(CType(" ", Char))
+                    Dim spaceSeparatedStrings() As String = elementChild("coordinates").InnerText.Trim.Replace("  ", " ").Replace("  ", " ").Replace("  ", " ").Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
                     If spaceSeparatedStrings.Length = 4 Then
                         Dim commaSeparatedStrings1() As String = spaceSeparatedStrings(0).Split(CType(",", Char))
                         If commaSeparatedStrings1.Length = 2 Or commaSeparatedStrings1.Length = 3 Then 'Some implementations even include cotes
