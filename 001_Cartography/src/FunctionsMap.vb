@@ -1354,8 +1354,11 @@ Public Module FunctionsMap
             Dim yPtImg As New Point(0, 0)
             Dim yPtRef As New Point(0, 0)
             Dim lGeoCoordRad As FunctionsCoord.GeoCoordRad = PixToDist(1, yPtImg, yPtRef, lMap).ProjectionInverse(lDatum, lMap.projectionPreset.projection)
-            Dim lGeoCoordUTM As FunctionsCoord.GeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
-            Dim lCartMeters As FunctionsCoord.CartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
+            Dim lGeoCoordUTM As FunctionsCoord.GeoCoordUTM = Nothing
+            Dim lCartMeters As FunctionsCoord.CartMeters = Nothing
+            If IsNothing(lGeoCoordRad) = False Then
+            lGeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
+            lCartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
             lNwl &= vbCrLf
             lNwl &= My.Resources.Messages.MapUpperLeftCoord & vbCrLf
             lNwl &= lTab & My.Resources.Messages.MapPixel & " X: 0" & lTab & My.Resources.Messages.MapPixel & " Y: 0" & vbCrLf
@@ -1366,10 +1369,12 @@ Public Module FunctionsMap
                 lNwl &= lTab & My.Resources.Messages.MapProjEast & ": " & Math.Round(lCartMeters.X, 1).ToString() & " " & lMap.projectionPreset.projection.unit & lTab & My.Resources.Messages.MapProjNorth & ": " & Math.Round(lCartMeters.Y, 1).ToString() & " " & lMap.projectionPreset.projection.unit & vbCrLf
             End If
             lNwl &= lTab & My.Resources.Messages.MapUTMEast & ": " & Math.Round(lGeoCoordUTM.X, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMNorth & ": " & Math.Round(lGeoCoordUTM.Y, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMZone & ": " & lGeoCoordUTM.Zone.ToString() & lGeoCoordUTM.ZoneNS & vbCrLf
+            End If
             'Lower-Left Coord
             yPtImg = New Point(0, lMap.size.height)
             yPtRef = New Point(0, 0)
             lGeoCoordRad = PixToDist(1, yPtImg, yPtRef, lMap).ProjectionInverse(lDatum, lMap.projectionPreset.projection)
+            If IsNothing(lGeoCoordRad) = False Then
             lGeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
             lCartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
             lNwl &= vbCrLf
@@ -1380,10 +1385,12 @@ Public Module FunctionsMap
                 lNwl &= lTab & My.Resources.Messages.MapProjEast & ": " & Math.Round(lCartMeters.X, 1).ToString() & " " & lMap.projectionPreset.projection.unit & lTab & My.Resources.Messages.MapProjNorth & ": " & Math.Round(lCartMeters.Y, 1).ToString() & " " & lMap.projectionPreset.projection.unit & vbCrLf
             End If
             lNwl &= lTab & My.Resources.Messages.MapUTMEast & ": " & Math.Round(lGeoCoordUTM.X, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMNorth & ": " & Math.Round(lGeoCoordUTM.Y, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMZone & ": " & lGeoCoordUTM.Zone.ToString() & lGeoCoordUTM.ZoneNS & vbCrLf
+            End If
             'Upper-Right Coord
             yPtImg = New Point(lMap.size.width, 0)
             yPtRef = New Point(0, 0)
             lGeoCoordRad = PixToDist(1, yPtImg, yPtRef, lMap).ProjectionInverse(lDatum, lMap.projectionPreset.projection)
+            If IsNothing(lGeoCoordRad) = False Then
             lGeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
             lCartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
             lNwl &= vbCrLf
@@ -1394,10 +1401,12 @@ Public Module FunctionsMap
                 lNwl &= lTab & My.Resources.Messages.MapProjEast & ": " & Math.Round(lCartMeters.X, 1).ToString() & " " & lMap.projectionPreset.projection.unit & lTab & My.Resources.Messages.MapProjNorth & ": " & Math.Round(lCartMeters.Y, 1).ToString() & " " & lMap.projectionPreset.projection.unit & vbCrLf
             End If
             lNwl &= lTab & My.Resources.Messages.MapUTMEast & ": " & Math.Round(lGeoCoordUTM.X, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMNorth & ": " & Math.Round(lGeoCoordUTM.Y, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMZone & ": " & lGeoCoordUTM.Zone.ToString() & lGeoCoordUTM.ZoneNS & vbCrLf
+            End If
             'Lower-Right Coord
             yPtImg = New Point(lMap.size.width, lMap.size.height)
             yPtRef = New Point(0, 0)
             lGeoCoordRad = PixToDist(1, yPtImg, yPtRef, lMap).ProjectionInverse(lDatum, lMap.projectionPreset.projection)
+            If IsNothing(lGeoCoordRad) = False Then
             lGeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
             lCartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
             lNwl &= vbCrLf
@@ -1408,10 +1417,12 @@ Public Module FunctionsMap
                 lNwl &= lTab & My.Resources.Messages.MapProjEast & ": " & Math.Round(lCartMeters.X, 1).ToString() & " " & lMap.projectionPreset.projection.unit & lTab & My.Resources.Messages.MapProjNorth & ": " & Math.Round(lCartMeters.Y, 1).ToString() & " " & lMap.projectionPreset.projection.unit & vbCrLf
             End If
             lNwl &= lTab & My.Resources.Messages.MapUTMEast & ": " & Math.Round(lGeoCoordUTM.X, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMNorth & ": " & Math.Round(lGeoCoordUTM.Y, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMZone & ": " & lGeoCoordUTM.Zone.ToString() & lGeoCoordUTM.ZoneNS & vbCrLf
+            End If
             'Center Coord
             yPtImg = New Point(lMap.size.width / 2, lMap.size.height / 2)
             yPtRef = New Point(0, 0)
             lGeoCoordRad = PixToDist(1, yPtImg, yPtRef, lMap).ProjectionInverse(lDatum, lMap.projectionPreset.projection)
+            If IsNothing(lGeoCoordRad) = False Then
             lGeoCoordUTM = lGeoCoordRad.ToGeoCoordUTM(lDatum)
             lCartMeters = lGeoCoordRad.ProjectionForward(lDatum, lMap.projectionPreset.projection)
             lNwl &= vbCrLf
@@ -1422,6 +1433,7 @@ Public Module FunctionsMap
                 lNwl &= lTab & My.Resources.Messages.MapProjEast & ": " & Math.Round(lCartMeters.X, 1).ToString() & " " & lMap.projectionPreset.projection.unit & lTab & My.Resources.Messages.MapProjNorth & ": " & Math.Round(lCartMeters.Y, 1).ToString() & " " & lMap.projectionPreset.projection.unit & vbCrLf
             End If
             lNwl &= lTab & My.Resources.Messages.MapUTMEast & ": " & Math.Round(lGeoCoordUTM.X, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMNorth & ": " & Math.Round(lGeoCoordUTM.Y, 1).ToString() & " " & lUnit & lTab & My.Resources.Messages.MapUTMZone & ": " & lGeoCoordUTM.Zone.ToString() & lGeoCoordUTM.ZoneNS & vbCrLf
+            End If
         Else
             'Bounds
             lNwl &= vbCrLf
@@ -1789,9 +1801,8 @@ Public Module FunctionsMap
                     Case "type" 'non usato
                         Dim type As Integer = part(1)
                 End Select
-                ' Point lines have keys of exactly two characters, P or M plus one more, so only
-                ' P0–P9 and M0–M9 are read.
-                If part(0).Length = 2 Then
+                ' Point lines have keys made of P or M followed by the point number.
+                If part(0).Length >= 2 AndAlso IsNumeric(part(0).Substring(1)) Then
                     If part(0).ToUpper.StartsWith("P") = True Then
                         Dim ptmpCalibration As New CompeGpsCalibrationType
                         Dim ptmptogliparentesi() As String = part(1).Split(",")
@@ -1889,7 +1900,7 @@ Public Module FunctionsMap
         ' MainPolygonBitmap
         lCompeGpsInfoString += "<MainPolygonBitmap>" & Chr(&HD) & Chr(&HA)
         For i As Integer = 0 To lCompeGpsInfo.CompeGpsMainPolygonBitmap.Count - 1
-            lCompeGpsInfoString += "M" & i.ToString() & "=" & lCompeGpsInfo.CompeGpsMainPolygonBitmap(i).x.ToString() & "," & lCompeGpsInfo.CompeGpsMainPolygonBitmap(i).y.ToString() & Chr(&HD) & Chr(&HA)
+            lCompeGpsInfoString += "M" & i.ToString() & "=" & lCompeGpsInfo.CompeGpsMainPolygonBitmap(i).x.ToString(gAppUSCultureInfo) & "," & lCompeGpsInfo.CompeGpsMainPolygonBitmap(i).y.ToString(gAppUSCultureInfo) & Chr(&HD) & Chr(&HA)
         Next
         lCompeGpsInfoString += "</MainPolygonBitmap>" & Chr(&HD) & Chr(&HA)
         Return lCompeGpsInfoString
