@@ -178,13 +178,14 @@ Public Module FunctionsStats
         ' Result is in minutes of time, and each degree of longitude adds 4 minutes, e.g. 10° east
         ' adds 40. Dividing by 4 and subtracting 180 below makes 720 minutes an hour angle of 0,
         ' and 900 minutes one of 45°.
-        ascensioneRetta = 4 * ascensioneRetta + 4 * longitudineDeg
+        ascensioneRetta = 4 * ascensioneRetta * 180 / Math.PI + 4 * longitudineDeg
 
         'Calc sun solar time
         Dim solarTime As Double = oreTotali * 60 + ascensioneRetta
 
         'Calc sun hour angle
         Dim sunHourAngle As Double = solarTime / 4 - 180
+        sunHourAngle = ((sunHourAngle + 180) Mod 360 + 360) Mod 360 - 180
 
         'Convert times in radiant
         sunHourAngle = sunHourAngle * Math.PI / 180
