@@ -95,7 +95,7 @@ Public Module FunctionsTop
             If CInt(names(i)) > num Then
                 Exit For
             Else
-                num = CInt(names(i)) + 1
+                num = Math.Max(num, CInt(names(i)) + 1)
             End If
         Next i
         Return num
