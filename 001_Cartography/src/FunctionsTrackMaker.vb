@@ -250,8 +250,8 @@ Public Class FunctionsTrackMaker
         End Try
     End Sub
     ''' <summary>
-    ''' Writes only the header, grid, image records and image bytes. Images and ImagesBytes must
-    ''' each hold at least n_maps entries, and every ImageContents must be non-null.
+    ''' Writes only the header, grid, image records and image bytes. Images must hold at least
+    ''' n_maps entries; when Header.map is set, ImagesBytes must too, with every ImageContents non-null.
     ''' </summary>
     Public Sub WriteFile(ByVal Filename As String)
         Dim stream As Integer = FreeFile()
@@ -269,9 +269,9 @@ Public Class FunctionsTrackMaker
             'guardar Registros Imagenes
             If Header.n_maps > 0 Then
                 For i = 0 To Header.n_maps - 1
-                    ' The record length is taken from the actual bytes so that ReadFile reads back
-                    ' the same block size.
-                    Images(i).imagemlen = ImagesBytes(i).ImageContents.Length
+                    ' When image bytes are written, the record length is taken from the actual bytes
+                    ' so that ReadFile reads back the same block size.
+                    If Header.map Then Images(i).imagemlen = ImagesBytes(i).ImageContents.Length
                     FilePut(stream, Images(i))
                 Next
             End If
