@@ -105,6 +105,7 @@ Public Class FunctionsWkt
           End If
 
           mProjectionPreset.projection.name = lProjection.name
+          mProjectionPreset.projection.idProjection = lProjection.idProjection
 
           'Parse remaining projection parameters
           lKey = "PROJCS.PARAMETER"
@@ -221,8 +222,9 @@ Public Class FunctionsWkt
         ' Look for datum by Name
         lKey = lProjKey & "GEOGCS.DATUM"
         lValue = WKTGetKey(lWkt, lKey)
-        lDatumName = lValue(0)
+        lDatumName = ""
         If Not IsNothing(lValue) Then
+          lDatumName = lValue(0)
           lDatum = FunctionsXml.GetDatumByName(App.gDatums, lDatumName)
         End If
         If Not IsNothing(lDatum) Then
