@@ -8,12 +8,15 @@ Public Module FunctionsXml
         Dim osmXmlSerializer As New Xml.Serialization.XmlSerializer(GetType(Cartography.XsdOsm.osm))
         Dim osm As Cartography.XsdOsm.osm
         Dim reader As New Xml.XmlTextReader(FileName)
-        ' Clearing the resolver stops the reader from fetching external DTDs or entities named in
-        ' the file.
-        reader.XmlResolver = Nothing
-        osm = osmXmlSerializer.Deserialize(reader)
-        reader.Close()
-        reader.Dispose()
+        Try
+            ' Clearing the resolver stops the reader from fetching external DTDs or entities named in
+            ' the file.
+            reader.XmlResolver = Nothing
+            osm = osmXmlSerializer.Deserialize(reader)
+        Finally
+            reader.Close()
+            reader.Dispose()
+        End Try
         Return osm
     End Function
 
@@ -344,14 +347,16 @@ Public Module FunctionsXml
             For n As Integer = 0 To projections.projectionCollection.Count - 1
                 ' Follows the same ";" splitting rules as the other alias lookups. The first
                 ' projection holding the alias wins.
-                namesArray = projections.projectionCollection(n).nameOkMap11.Split(";")
-                For w As Integer = 0 To namesArray.Length - 1
-                    If namesArray(w).ToLower = nameOkMap11.ToLower Then
-                        projectionTemp = projections.projectionCollection(n)
-                        nameLast = nameOkMap11
-                        Return projections.projectionCollection(n)
-                    End If
-                Next
+                If Not IsNothing(projections.projectionCollection(n).nameOkMap11) Then
+                    namesArray = projections.projectionCollection(n).nameOkMap11.Split(";")
+                    For w As Integer = 0 To namesArray.Length - 1
+                        If namesArray(w).ToLower = nameOkMap11.ToLower Then
+                            projectionTemp = projections.projectionCollection(n)
+                            nameLast = nameOkMap11
+                            Return projections.projectionCollection(n)
+                        End If
+                    Next
+                End If
             Next
         End If
         Return Nothing
@@ -781,9 +786,10 @@ Public Module FunctionsXml
     Public Function GetPhoto(ByVal Photos As XsdPhotos.photos, ByVal filename As String) As Cartography.XsdPhotos.photoType
         Static filenameLast As String = ""
         Static photoTemp As Cartography.XsdPhotos.photoType = Nothing
+        Static photosLast As XsdPhotos.photos = Nothing
         ' File names are compared as whole strings, ignoring case only. The same file written as a
         ' relative path or with other separators does not match.
-        If filename.ToLower = filenameLast.ToLower Then
+        If Photos Is photosLast AndAlso filename.ToLower = filenameLast.ToLower Then
             Return photoTemp
         ElseIf IsNothing(filename) Then
             Return Nothing
@@ -792,6 +798,7 @@ Public Module FunctionsXml
                 If Photos.photoCollection(n).filename.ToLower = filename.ToLower Then
                     photoTemp = Photos.photoCollection(n)
                     filenameLast = filename
+                    photosLast = Photos
                     Return Photos.photoCollection(n)
                 End If
             Next
@@ -802,8 +809,9 @@ Public Module FunctionsXml
     Public Function GetWptByLink(ByVal Gpx As XsdGpx.gpx, ByVal link As String) As Cartography.XsdGpx.wptType
         Static linkLast As String = ""
         Static wptTemp As Cartography.XsdGpx.wptType = Nothing
+        Static gpxLast As XsdGpx.gpx = Nothing
         ' The remembered link is compared ignoring case, as in the search.
-        If link.ToLower = linkLast.ToLower Then
+        If Gpx Is gpxLast AndAlso link.ToLower = linkLast.ToLower Then
             Return wptTemp
         ElseIf IsNothing(link) Then
             Return Nothing
@@ -815,6 +823,7 @@ Public Module FunctionsXml
                 If Not IsNothing(Gpx.wptCollection(n).linkCollection) AndAlso Gpx.wptCollection(n).linkCollection.Count > 0 AndAlso Gpx.wptCollection(n).linkCollection(0).href.ToLower = link.ToLower Then
                     wptTemp = Gpx.wptCollection(n)
                     linkLast = link
+                    gpxLast = Gpx
                     Return Gpx.wptCollection(n)
                 End If
             Next
