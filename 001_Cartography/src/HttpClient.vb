@@ -170,10 +170,6 @@ Public Class HttpClient
             Throw New ApplicationException(My.Resources.Messages.TargetFileExists)
         End If
 
-        If File.Exists(localFilename) Then
-            File.Delete(localFilename)
-        End If
-
         If url.StartsWith("https", StringComparison.OrdinalIgnoreCase) Then
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
         End If
@@ -198,6 +194,9 @@ Public Class HttpClient
         End If
 
         Using httpResponse As HttpWebResponse = CType(httpRequest.GetResponse, HttpWebResponse)
+            If File.Exists(localFilename) Then
+                File.Delete(localFilename)
+            End If
             Using httpResponseStream As Stream = httpResponse.GetResponseStream()
                 Using fileStream As New FileStream(localFilename, FileMode.Create, FileAccess.Write, FileShare.None)
                     Dim bufferSize As Integer = 256
