@@ -53,8 +53,9 @@ Public Class Listener
 
 
       While mListening
+        Dim client As System.Net.Sockets.TcpClient = Nothing
         Try
-          Dim client As System.Net.Sockets.TcpClient = mServer.AcceptTcpClient()
+          client = mServer.AcceptTcpClient()
           client.ReceiveTimeout = mTimeout
           client.SendTimeout = mTimeout
           readingClient = client.GetStream()
@@ -87,7 +88,7 @@ Public Class Listener
           End If
 
         Catch ex As System.IO.IOException
-
+          If client IsNot Nothing Then client.Close()
         Catch ex As Exception
           mListening = False
           RaiseEvent Notifications(Notification.ErrorNotify, ex.Message)
