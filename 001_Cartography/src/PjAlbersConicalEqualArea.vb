@@ -97,7 +97,7 @@ Public Module PjAlbersConicalEqualArea
             Dim r0 As Double = Datum.rMajor * Math.Pow(c - n * q0, 0.5) / n * Projection.scaleY
             Dim theta As Double = Math.Atan(x / (r0 - y))
             Dim r As Double = Math.Pow(Math.Pow(x, 2) + Math.Pow(r0 - y, 2), 0.5)
-            Dim q As Double = (c - Math.Pow(r, 2) * Math.Pow(n, 2) / Math.Pow(Datum.rMajor, 2)) / n
+            Dim q As Double = (c - Math.Pow(r / Projection.scaleY, 2) * Math.Pow(n, 2) / Math.Pow(Datum.rMajor, 2)) / n
             ' The denominator is q at the pole, which makes beta the authalic latitude. An
             ' argument beyond ±1 gives NaN and therefore Nothing.
             Dim beta As Double = Math.Asin(q / (1 - (1 - excenSq) / (2 * Datum.eccentricity) * Math.Log((1 - Datum.eccentricity) / (1 + Datum.eccentricity))))
