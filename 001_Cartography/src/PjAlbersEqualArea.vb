@@ -45,7 +45,7 @@ Public Module PjAlbersEqualArea
             Dim eccSquared As Double = datum.eccentricity ^ 2
             ' q is the authalic quantity for the point's latitude, and q0, q1 and q2 are the same
             ' quantity for the center and the standard parallels. An eccentricity of 0 makes
-            ' 1/(2e) infinite against Log(1) = 0, which gives NaN and a Nothing result.
+            ' 1/(2e) infinite against Log(1) = 0, so that case uses the spherical limit 2*sin(lat).
             Dim q As Double = (1 - eccSquared) *
                 (Sin(geoPointRel.Latitude) / (1 - eccSquared * Sin(geoPointRel.Latitude) ^ 2) -
                 1 / (2 * datum.eccentricity) * Log((1 - datum.eccentricity * Sin(geoPointRel.Latitude)) /
@@ -65,6 +65,12 @@ Public Module PjAlbersEqualArea
 
             Dim m1 As Double = Cos(firstStdLat) / (1 - eccSquared * Sin(firstStdLat) ^ 2) ^ 0.5
             Dim m2 As Double = Cos(secondStdLat) / (1 - eccSquared * Sin(secondStdLat) ^ 2) ^ 0.5
+            If datum.eccentricity = 0 Then
+                q = 2 * Sin(geoPointRel.Latitude)
+                q0 = 2 * Sin(centerLat)
+                q1 = 2 * Sin(firstStdLat)
+                q2 = 2 * Sin(secondStdLat)
+            End If
             ' Cone constant. Equal standard parallels give 0/0 and therefore a NaN result.
             Dim n As Double = (m1 ^ 2 - m2 ^ 2) / (q2 - q1)
             Dim C As Double = m1 ^ 2 + n * q1
@@ -160,21 +166,27 @@ Public Module PjAlbersEqualArea
 
             Dim m1 As Double = Cos(firstStdLat) / (1 - eccSquared * Sin(firstStdLat) ^ 2) ^ 0.5
             Dim m2 As Double = Cos(secondStdLat) / (1 - eccSquared * Sin(secondStdLat) ^ 2) ^ 0.5
+            If datum.eccentricity = 0 Then
+                q0 = 2 * Sin(centerLat)
+                q1 = 2 * Sin(firstStdLat)
+                q2 = 2 * Sin(secondStdLat)
+            End If
             Dim n As Double = (m1 ^ 2 - m2 ^ 2) / (q2 - q1)
             Dim C As Double = m1 ^ 2 + n * q1
 
             Dim rho0 As Double = rMajor * (C - n * q0) ^ 0.5 / n * CDbl(projection.scaleY)
 
             'calcul coordonnees geographiques
-            Dim rho As Double = (x ^ 2 + (rho0 - y) ^ 2) ^ 0.5
+            Dim rho As Double = (x ^ 2 + (rho0 - y) ^ 2) ^ 0.5 / CDbl(projection.scaleY)
 
-            Dim beta As Double = Atan(x / (rho0 - y))
+            Dim beta As Double = Atan2(Sign(n) * x, Sign(n) * (rho0 - y))
             ' Inverts rho = rMajor*sqrt(C - n*q)/n to recover q from the radius.
             Dim q As Double = (C - rho ^ 2 * n ^ 2 / rMajor ^ 2) / n
             ' The denominator is q at the pole, so the ratio is the sine of the authalic latitude.
             ' A ratio beyond ±1 makes Asin NaN and the point is rejected.
             Dim geoLatRad As Double = Asin(q / (1 - (1 - eccSquared) / (2 * datum.eccentricity) *
                 Log((1 - datum.eccentricity) / (1 + datum.eccentricity))))
+            If datum.eccentricity = 0 Then geoLatRad = Asin(q / 2)
 
             'calcul des coordonnees geographiques
             geoLon = beta / n + centerLon
