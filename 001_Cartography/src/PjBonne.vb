@@ -166,7 +166,7 @@ Public Module PjBonne
         X2_Lon = Long0
       Else
         If Long0 < 0 Then
-          X2_Lon = Long0 + Bee * Atan(-E / F - (rMajor * Nc / Sin(Lat0))) / (rMajor * N1)
+          X2_Lon = Long0 + Bee * Atan(-E / (F - (rMajor * Nc / Sin(Lat0)))) / (rMajor * N1)
         Else
           X2_Lon = Long0 + Bee * Atan(E / ((rMajor * Nc / Sin(Lat0)) - F)) / (rMajor * N1)
         End If
