@@ -69,6 +69,7 @@ Public Module PjLambertAzimuthalEqualArea
       Dim q0 As Double = (1 - w) * ((Sin(Lat0) / (1.0 - w * Pow(Sin(Lat0), 2))) - (1.0 / (2.0 * datum.eccentricity)) * Log((1.0 - datum.eccentricity * Sin(Lat0)) / (1.0 + datum.eccentricity * Sin(Lat0))))
 
       Dim q As Double = (1 - w) * ((Sin(geo.Latitude) / (1.0 - w * Pow(Sin(geo.Latitude), 2))) - (1.0 / (2.0 * datum.eccentricity)) * Log((1.0 - datum.eccentricity * Sin(geo.Latitude)) / (1.0 + datum.eccentricity * Sin(geo.Latitude))))
+      If datum.eccentricity = 0 Then qp = 2.0 : q0 = 2.0 * Sin(Lat0) : q = 2.0 * Sin(geo.Latitude)
 
       'Lambert Azimuthal Equal Area Easting (m) Function
       '---------------------------------------------
@@ -163,6 +164,7 @@ Public Module PjLambertAzimuthalEqualArea
       Dim qp As Double = (1 - w / 1.0) * ((1.0 / (1 - w / 1.0)) - (1.0 / (2.0 * datum.eccentricity)) * Log((1.0 - datum.eccentricity) / (1.0 + datum.eccentricity)))
 
       Dim q0 As Double = Asin((1.0 - w) * ((Sin(Lat0) / (1.0 - w * Pow(Sin(Lat0), 2.0))) - (1.0 / (2.0 * datum.eccentricity)) * Log((1.0 - datum.eccentricity * Sin(Lat0)) / (1.0 + datum.eccentricity * Sin(Lat0)))) / qp)
+      If datum.eccentricity = 0 Then qp = 2.0 : q0 = Lat0
 
 
       '      ' Calculate RQ, and B
@@ -177,7 +179,7 @@ Public Module PjLambertAzimuthalEqualArea
       '      ' ----------------------------------
 
       Dim C As Double = 2.0 * Asin(B / (2 * RQ))
-      Dim beta As Double = Asin(Cos(C) * Sin(q0) + ((ShortC * Y * Sin(C) * Cos(q0)) / B))
+      Dim beta As Double = If(B = 0.0, q0, Asin(Cos(C) * Sin(q0) + ((ShortC * Y * Sin(C) * Cos(q0)) / B)))
 
       X2_Lon = Long0 + Atan2(X * Sin(C), ((ShortC * B * Cos(q0) * Cos(C)) - (Pow(ShortC, 2.0) * Y * Sin(q0) * Sin(C))))
 
