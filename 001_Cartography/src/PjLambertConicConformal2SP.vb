@@ -174,7 +174,7 @@ Public Module PjLambertConicConformal2SP
             ' rho takes the sign of n, so a cone with a negative n inverts with the same formulas.
             If Not Sign(rho) = Sign(n) Then rho = -rho
             Dim t As Double = (rho / (rMajor * CDbl(projection.scaleY) * f)) ^ (1 / n)
-            geoLon = Atan(x / (rho0 - y)) / n + centerLon
+            geoLon = Atan2(Sign(n) * x, Sign(n) * (rho0 - y)) / n + centerLon
             ' Starts from the spherical latitude and iterates the conformal latitude equation. The
             ' loop ends when a pass repeats the previous value exactly or after 101 passes, and
             ' the last value is kept either way.
