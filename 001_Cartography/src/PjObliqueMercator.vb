@@ -184,7 +184,7 @@ Friend Module PjObliqueMercator
                 Math.Sin(8 * Chi) * (4279 * EccSquared ^ 4 / 161280)
 
             Dim LonOffset As Double = Math.Atan((S * Math.Cos(Gamma0) - BigV * Math.Sin(Gamma0)) / Math.Cos(B * SmallU / A))
-            If LonOffset > 0 Then LonOffset = LonOffset - Math.PI
+            If Math.Cos(B * SmallU / A) < 0 Then LonOffset = LonOffset - Math.PI * Math.Sign(LonOffset)
 
             GeodeticLongitude = Lambda0 - LonOffset / B
 
