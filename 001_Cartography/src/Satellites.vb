@@ -189,10 +189,14 @@ Public Class Satellites
                 .AddArc(rect, 0, 360)
                 .CloseFigure()
 
-                Dim brush As New LinearGradientBrush(rect, mBackgroundColor1, mBackgroundColor2, LinearGradientMode.ForwardDiagonal)
+                Using brush As New LinearGradientBrush(rect, mBackgroundColor1, mBackgroundColor2, LinearGradientMode.ForwardDiagonal), _
+                    path As GraphicsPath = CType(.Clone, GraphicsPath)
 
-                g.FillPath(brush, .Clone)
-                g.DrawPath(New Pen(Color.Black, 1), .Clone)
+                    g.FillPath(brush, path)
+                    g.DrawPath(Pens.Black, path)
+
+                End Using
+                .Dispose()
 
             End With
 
@@ -206,7 +210,10 @@ Public Class Satellites
                 .AddArc(rect, 0, 360)
                 .CloseFigure()
 
-                g.DrawPath(New Pen(Color.Black, 1), .Clone)
+                Using path As GraphicsPath = CType(.Clone, GraphicsPath)
+                    g.DrawPath(Pens.Black, path)
+                End Using
+                .Dispose()
 
             End With
 
@@ -244,6 +251,7 @@ Public Class Satellites
             g.DrawString("E", mCardinalPointsFont, BB, M3, M4)
             g.DrawString("S", mCardinalPointsFont, BB, M5, M6)
             g.DrawString("W", mCardinalPointsFont, BB, M7, M8)
+            BB.Dispose()
 
             ' disegna le posizioni di tutti i satelliti in lista
             ' (le elimina tutte...)
@@ -298,16 +306,22 @@ Public Class Satellites
                                     Colore = Color.LightGreen
                                 End If
 
-                                g.FillPath(New SolidBrush(Colore), .Clone)
+                                Using fill As New SolidBrush(Colore), textBrush As New SolidBrush(mSatellitesNumColor), _
+                                    path As GraphicsPath = CType(.Clone, GraphicsPath)
 
-                                ' disegna il contorno del cerchio
-                                g.DrawPath(New Pen(Color.Black, 1), .Clone)
+                                    g.FillPath(fill, path)
 
-                                ' scrive il numero del satellite
-                                g.DrawString(Format(mSatellites.PseudoRandomCode(i), "00"), _
-                                    mSatellitesNumFont, _
-                                    New SolidBrush(mSatellitesNumColor), _
-                                    CSng(rX - cCircleSat + 1), CSng(rY - cCircleSat + 1))
+                                    ' disegna il contorno del cerchio
+                                    g.DrawPath(Pens.Black, path)
+
+                                    ' scrive il numero del satellite
+                                    g.DrawString(Format(mSatellites.PseudoRandomCode(i), "00"), _
+                                        mSatellitesNumFont, _
+                                        textBrush, _
+                                        CSng(rX - cCircleSat + 1), CSng(rY - cCircleSat + 1))
+
+                                End Using
+                                .Dispose()
 
                             End With
 
@@ -354,7 +368,7 @@ Public Class Satellites
         If Not IsNothing(mArea) Then
 
             For i As Integer = 0 To UBound(mArea)
-                If Not IsNothing(mArea(i)) Then
+                If Not IsNothing(mArea(i)) AndAlso i < mSatellites.NumChannels Then
                     If mArea(i).IsVisible(e.X, e.Y) Then
 
                         Me.Cursor = Cursors.Hand
