@@ -12,7 +12,7 @@ Public Class frmGeocoding
     Public mProxyUserName As String = ""
     Public mProxyPassword As String = ""
     Public mGeoCoordRad As FunctionsCoord.GeoCoordRad
-    Public mResult As ResultType
+    Public mResult As ResultType = ResultType.cancel
     ''' <summary>
     ''' Point from the last search. It stays Nothing until a search returns coordinates, and Accept
     ''' refuses to close while it is Nothing.
