@@ -74,6 +74,9 @@ Public Class BarGraph
     Private mMarginLeft As Integer = 10
     Private mMarginLeftUnits As Integer = 0
     Private mMarginBottomUnits As Integer = 0
+    Private mAutoMarginTitle As Boolean = True
+    Private mAutoMarginLeftUnits As Boolean = True
+    Private mAutoMarginBottomUnits As Boolean = True
 
     Private mXDisplayUnits As Boolean = True
     Private mYDisplayUnits As Boolean = True
@@ -386,6 +389,7 @@ Public Class BarGraph
         End Get
         Set(ByVal value As Integer)
             mMarginTitle = value
+            mAutoMarginTitle = (value <= 0)
         End Set
     End Property
 
@@ -471,6 +475,7 @@ Public Class BarGraph
         End Get
         Set(ByVal value As Integer)
             mMarginLeftUnits = value
+            mAutoMarginLeftUnits = (value <= 0)
         End Set
     End Property
 
@@ -485,6 +490,7 @@ Public Class BarGraph
         End Get
         Set(ByVal value As Integer)
             mMarginBottomUnits = value
+            mAutoMarginBottomUnits = (value <= 0)
         End Set
     End Property
 
@@ -534,7 +540,7 @@ Public Class BarGraph
     ''' Indicatore se visualizzare le informazioni sui punti del grafico in automatico
     ''' </summary>
     <Description("Indicatore se visualizzare le informazioni sui punti del grafico in automatico")> _
-    <DefaultValue(True)> _
+    <DefaultValue(False)> _
     Public Property AutoInfo() As Boolean
         Get
             Return mAutoInfo
@@ -570,6 +576,11 @@ Public Class BarGraph
             CreateBufferedGraphicsImage()
 
             'Cancello eventuali aree dei punti in precedenza disegnati
+            If Not IsNothing(mAree) Then
+                For Each area As Drawing2D.GraphicsPath In mAree
+                    If Not IsNothing(area) Then area.Dispose()
+                Next
+            End If
             mAree = Nothing
             ' Clearing the areas restarts the bar indices at 0 for the next DrawGraph.
             mAreeDescr = Nothing
@@ -579,16 +590,15 @@ Public Class BarGraph
             mBufferedGraphicsImage.Graphics.FillRectangle(myLinearGradientBrush, Me.ClientRectangle)
 
             'Vedo se c'è il titolo
-            If mMarginTitle <= 0 Then
-                ' The measured value is written back to the property, so later calls keep it even
-                ' if the title or font changes. Set it to 0 again to measure it anew.
+            If mAutoMarginTitle Then
+                ' A margin set to 0 is measured anew on each call, so it follows the title and font.
                 mMarginTitle = TextRenderer.MeasureText(mTitle, mTitleFont).Height
             End If
 
             'Margine a sx per le scale
-            If mMarginLeftUnits <= 0 Then
-                ' This margin is kept after the first measure, as with the title. Minutes are
-                ' measured on "00:00", numbers on the YScaleMax label.
+            If mAutoMarginLeftUnits Then
+                ' Measured anew on each call, as with the title. Minutes are measured on "00:00",
+                ' numbers on the YScaleMax label.
                 If mYMeasureUnit = MeasureUnit.Minutes Then
                     mMarginLeftUnits = TextRenderer.MeasureText("00:00", mUnitFont).Width
                 Else
@@ -597,9 +607,8 @@ Public Class BarGraph
             End If
 
             'Margine in basso per le scale
-            If mMarginBottomUnits <= 0 Then
-                ' Measured on the XScaleMax label and kept in the same way as the other auto
-                ' margins.
+            If mAutoMarginBottomUnits Then
+                ' Measured on the XScaleMax label, in the same way as the other auto margins.
                 mMarginBottomUnits = TextRenderer.MeasureText(mXScaleMax.ToString, mUnitFont).Height
             End If
 
@@ -634,14 +643,18 @@ Public Class BarGraph
 
                 '#1 Asse X
                 If mShowGridLines = True Then
-                    mBufferedGraphicsImage.Graphics.DrawLine(New Pen(mGridColor, mGridLineWidth), vX, vY2, vX, vY)
+                    Using gridPen As New Pen(mGridColor, mGridLineWidth)
+                        mBufferedGraphicsImage.Graphics.DrawLine(gridPen, vX, vY2, vX, vY)
+                    End Using
                 End If
 
                 '#1 Asse X: Scala sotto ai valori
                 If mXDisplayUnits = True Then
                     Dim s As String = i.ToString
                     ' Centred under its grid line, 2 px below the plot bottom.
-                    mBufferedGraphicsImage.Graphics.DrawString(s, mUnitFont, New SolidBrush(mUnitColor), vX - (TextRenderer.MeasureText(s, mUnitFont).Width / 2) + 2, vY2 + 2)
+                    Using unitBrush As New SolidBrush(mUnitColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(s, mUnitFont, unitBrush, vX - (TextRenderer.MeasureText(s, mUnitFont).Width / 2) + 2, vY2 + 2)
+                    End Using
                 End If
             Next
 
@@ -656,7 +669,9 @@ Public Class BarGraph
 
                 '#2 Asse Y
                 If mShowGridLines = True Then
-                    mBufferedGraphicsImage.Graphics.DrawLine(New Pen(mGridColor, mGridLineWidth), vX, vY, vX2, vY)
+                    Using gridPen As New Pen(mGridColor, mGridLineWidth)
+                        mBufferedGraphicsImage.Graphics.DrawLine(gridPen, vX, vY, vX2, vY)
+                    End Using
                 End If
 
                 '#2 Asse Y: Scala a fianco dei valori
@@ -668,12 +683,14 @@ Public Class BarGraph
                     If mYMeasureUnit = MeasureUnit.Minutes Then
                         ' Minutes are split into hours and minutes: 90 gives 1:30.
                         Dim t As TimeSpan = New TimeSpan(0, v, 0)
-                        s = t.Hours.ToString & ":" & Format(t.Minutes, "00")
+                        s = Fix(t.TotalHours).ToString & ":" & Format(t.Minutes, "00")
                     Else
                         s = v.ToString
                     End If
                     ' Left-aligned at MarginLeft and centred on its grid line.
-                    mBufferedGraphicsImage.Graphics.DrawString(s, mUnitFont, New SolidBrush(mUnitColor), mMarginLeft, vY - (TextRenderer.MeasureText(s, mUnitFont).Height / 2))
+                    Using unitBrush As New SolidBrush(mUnitColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(s, mUnitFont, unitBrush, mMarginLeft, vY - (TextRenderer.MeasureText(s, mUnitFont).Height / 2))
+                    End Using
                 End If
             Next
 
@@ -724,8 +741,12 @@ Public Class BarGraph
                 mPointsTip(i) = Values(i).tip
                 mPointsComment(i) = Values(i).comment
                 'Disegno la barra
-                mBufferedGraphicsImage.Graphics.FillRectangle(New SolidBrush(FillColor), mRectangles(i).X, mRectangles(i).Y, mRectangles(i).Width, mRectangles(i).Height)
-                mBufferedGraphicsImage.Graphics.DrawRectangle(New Pen(LineColor, LineWidth), mRectangles(i).X, mRectangles(i).Y, mRectangles(i).Width, mRectangles(i).Height)
+                Using barBrush As New SolidBrush(FillColor)
+                    mBufferedGraphicsImage.Graphics.FillRectangle(barBrush, mRectangles(i).X, mRectangles(i).Y, mRectangles(i).Width, mRectangles(i).Height)
+                End Using
+                Using barPen As New Pen(LineColor, LineWidth)
+                    mBufferedGraphicsImage.Graphics.DrawRectangle(barPen, mRectangles(i).X, mRectangles(i).Y, mRectangles(i).Width, mRectangles(i).Height)
+                End Using
             Next
 
             'Redim delle aree
@@ -770,10 +791,14 @@ Public Class BarGraph
                     ' The box is 1.3 times MarginComments long (60 gives 78 px) and CommentsRows
                     ' rows high, less 1 px per row. Long comments wrap inside it.
                     Dim momentLayout As RectangleF = New RectangleF(tPoint, New SizeF(mMarginComments * 1.3, mCommentsRows * TextRenderer.MeasureText(mPointsComment(i), mCommentsFont).Height - mCommentsRows))
-                    mBufferedGraphicsImage.Graphics.DrawString(mPointsComment(i), mCommentsFont, New SolidBrush(mCommentsColor), momentLayout)
+                    Using commentBrush As New SolidBrush(mCommentsColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(mPointsComment(i), mCommentsFont, commentBrush, momentLayout)
+                    End Using
                     ' The next bar's origin is computed in unrotated coordinates, so the rotation
                     ' must not carry over.
                     mBufferedGraphicsImage.Graphics.ResetTransform()
+                    rotatedGr.Dispose()
+                    pen.Dispose()
                 End If
             Next
 
@@ -812,7 +837,9 @@ Public Class BarGraph
         End If
 
         ' The clipboard needs the calling thread to be STA, as the UI thread is.
-        My.Computer.Clipboard.SetImage(GetBitmap(imageFormat))
+        Using bmp As Bitmap = GetBitmap(imageFormat)
+            My.Computer.Clipboard.SetImage(bmp)
+        End Using
 
     End Sub
 
@@ -848,7 +875,9 @@ Public Class BarGraph
             formato = Imaging.ImageFormat.Jpeg
         End If
         'salva
-        GetBitmap(imageFormat).Save(filename, formato)
+        Using bmp As Bitmap = GetBitmap(imageFormat)
+            bmp.Save(filename, formato)
+        End Using
 
     End Sub
 
@@ -872,7 +901,9 @@ Public Class BarGraph
             GC.Collect()
             ' The buffer takes the size the control has now. After a resize, InitializeGraphSheet
             ' must run again to match it.
-            mBufferedGraphicsImage = mBufferedGraphicsContextImage.Allocate(Me.CreateGraphics(), New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height))
+            Using targetGraphics As Graphics = Me.CreateGraphics()
+                mBufferedGraphicsImage = mBufferedGraphicsContextImage.Allocate(targetGraphics, New System.Drawing.Rectangle(0, 0, Me.Width, Me.Height))
+            End Using
             mBufferedGraphicsImage.Graphics.Clear(MyBase.BackColor)
         End If
 
@@ -962,10 +993,12 @@ Public Class BarGraph
 
         Try
             image = New Bitmap(Me.Width, Me.Height, imageFormat)
-            pe = New PaintEventArgs(Graphics.FromImage(image), New Rectangle(Point.Empty, image.Size))
-            ' InvokePaint raises Paint against the bitmap, so the image is the buffer copy. Child
-            ' controls such as the tip are not included.
-            MyBase.InvokePaint(Me, pe)
+            Using g As Graphics = Graphics.FromImage(image)
+                pe = New PaintEventArgs(g, New Rectangle(Point.Empty, image.Size))
+                ' InvokePaint raises Paint against the bitmap, so the image is the buffer copy. Child
+                ' controls such as the tip are not included.
+                MyBase.InvokePaint(Me, pe)
+            End Using
         Catch ex As Exception
             Throw New Exception(ex.Message)
         End Try
