@@ -138,15 +138,15 @@ Public Class DataGridViewCustomCalendarEditingControl
         ' The calendar opens just below the control. It is measured against the primary screen's
         ' bounds. For example, with a screen 1920 wide and a calendar 250 wide, an x of 1800 is
         ' pulled back to 1670.
-        Dim formX As Int32 = Me.PointToScreen(Me.Location).X
-        Dim formY As Int32 = Me.PointToScreen(Me.Location).Y + Me.Height
+        Dim formX As Int32 = Me.PointToScreen(Point.Empty).X
+        Dim formY As Int32 = Me.PointToScreen(Point.Empty).Y + Me.Height
         If formX > (System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size.Width - mfrmCalendar.Width) Then
             formX = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size.Width - mfrmCalendar.Width
         End If
         ' If the calendar would run past the bottom of the screen, it opens above the control
         ' instead.
         If formY > (System.Windows.Forms.Screen.PrimaryScreen.Bounds.Size.Height - mfrmCalendar.Height) Then
-            formY = Me.PointToScreen(Me.Location).Y - mfrmCalendar.Height
+            formY = Me.PointToScreen(Point.Empty).Y - mfrmCalendar.Height
         End If
         ' The final clamp keeps the dialog from starting off the top or left edge of the screen.
         If formX < 0 Then formX = 0
@@ -171,5 +171,6 @@ Public Class DataGridViewCustomCalendarEditingControl
             mValueIsChanged = True
             EditingControlDataGridView.NotifyCurrentCellDirty(True)
         End If
+        mfrmCalendar.Dispose()
     End Sub
 End Class
