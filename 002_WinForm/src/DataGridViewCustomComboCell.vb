@@ -26,8 +26,8 @@ Public Class DataGridViewCustomComboCell
         ctlDataGridViewCustomComboEditingControl = TryCast(DataGridView.EditingControl, DataGridViewCustomComboEditingControl)
         If ctlDataGridViewCustomComboEditingControl Is Nothing Then Return
 
-        ' DBNull becomes empty text.
-        If IsDBNull(Me.Value) Then
+        ' DBNull or Nothing becomes empty text.
+        If IsDBNull(Me.Value) OrElse Me.Value Is Nothing Then
             ctlDataGridViewCustomComboEditingControl.txtCell.Text = String.Empty
         Else
             ctlDataGridViewCustomComboEditingControl.txtCell.Text = Me.Value.ToString()
@@ -45,7 +45,7 @@ Public Class DataGridViewCustomComboCell
             ' Writes back only when the text differs from the value. Empty text is stored as
             ' DBNull so a cleared cell matches an empty database field. Any exception here is
             ' caught and discarded, and the value is left as it was.
-            If Me.Value.ToString <> ctlDataGridViewCustomComboEditingControl.txtCell.Text Then
+            If Convert.ToString(Me.Value) <> ctlDataGridViewCustomComboEditingControl.txtCell.Text Then
                 If String.IsNullOrEmpty(ctlDataGridViewCustomComboEditingControl.txtCell.Text) Then
                     Me.Value = DBNull.Value
                 Else
@@ -77,10 +77,12 @@ Public Class DataGridViewCustomComboCell
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
                    (DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentBackground Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground))
 
-        graphics.DrawImage(My.Resources.Immagini.combo, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(My.Resources.Immagini.combo.Width) - 3, CInt(cellBounds.Y) + 2))
-        ' Same icon layout as DataGridViewCustomImageComboCell: the error icon is shifted left of
-        ' the drop-down icon.
-        graphics.TranslateTransform(0 - My.Resources.Immagini.combo.Width - 3, 0)
+        Using comboImage As Image = My.Resources.Immagini.combo
+            graphics.DrawImage(comboImage, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(comboImage.Width) - 3, CInt(cellBounds.Y) + 2))
+            ' Same icon layout as DataGridViewCustomImageComboCell: the error icon is shifted left of
+            ' the drop-down icon.
+            graphics.TranslateTransform(0 - comboImage.Width - 3, 0)
+        End Using
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
             (DataGridViewPaintParts.ErrorIcon))
         graphics.ResetTransform()
