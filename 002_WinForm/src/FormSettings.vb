@@ -55,8 +55,11 @@ Public Class FormSettings
 
         ' False overwrites any existing file instead of appending.
         writer = New StreamWriter(settingsFile, False)
-        serializer.Serialize(writer, Me)
-        If writer IsNot Nothing Then writer.Close()
+        Try
+            serializer.Serialize(writer, Me)
+        Finally
+            If writer IsNot Nothing Then writer.Close()
+        End Try
         ' Never returns False. Write errors reach the caller as exceptions.
         Return True
     End Function
@@ -74,13 +77,17 @@ Public Class FormSettings
             Dim fi As FileInfo = New FileInfo(settingsFile)
             If fi.Exists Then
                 reader = fi.OpenRead()
-                Dim s As FormSettings = CType(serializer.Deserialize(reader), FormSettings)
-                ' Values are copied into this instance, so callers already holding it see the
-                ' loaded settings.
-                mFormSize = s.FormSize
-                mFormLocation = s.FormLocation
-                mFormState = s.FormState
-                result = True
+                Try
+                    Dim s As FormSettings = CType(serializer.Deserialize(reader), FormSettings)
+                    ' Values are copied into this instance, so callers already holding it see the
+                    ' loaded settings.
+                    mFormSize = s.FormSize
+                    mFormLocation = s.FormLocation
+                    mFormState = s.FormState
+                    result = True
+                Finally
+                    reader.Close()
+                End Try
             End If
             If reader IsNot Nothing Then reader.Close()
             Return result
