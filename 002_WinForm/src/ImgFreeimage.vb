@@ -63,6 +63,7 @@ Public Class ImgFreeimage
             ' A zero width or height counts as a failed load.
             If (FreeImage.GetWidth(mImage) = 0 Or FreeImage.GetHeight(mImage) = 0) Then
                 UnloadImage(mImage)
+                mImage = New FIBITMAP
                 Throw New Exception(My.Resources.Messages.InvalidImage.Replace("{0}", filename))
             End If
         Catch ex As Exception
@@ -147,6 +148,8 @@ Public Class ImgFreeimage
                 bpp = 24
             ElseIf bpp = 24 Then
                 bpp = 32
+            Else
+                Exit Do
             End If
         Loop Until bpp = 32
 
@@ -166,6 +169,8 @@ Public Class ImgFreeimage
                 bpp = 4
             ElseIf bpp = 4 Then
                 bpp = 1
+            Else
+                Exit Do
             End If
         Loop Until bpp = 1
 
@@ -177,6 +182,7 @@ Public Class ImgFreeimage
 
             Dim tmpImage As FIBITMAP = FreeImage.Allocate(w, h, bpp)
 
+            UnloadImage(tmpImage)
             tmpImage = FreeImage.ConvertTo24Bits(mImage)
 
             UnloadImage(mImage)
@@ -195,6 +201,7 @@ Public Class ImgFreeimage
 
             Dim tmpImage As FIBITMAP = FreeImage.Allocate(w, h, bpp)
 
+            UnloadImage(tmpImage)
             tmpImage = FreeImage.ConvertToGreyscale(mImage)
             FreeImage.CloneMetadata(tmpImage, mImage)
 
@@ -304,7 +311,9 @@ Public Class ImgFreeimage
 
         ' The source region is forced to 24 bpp. Only destinations below that depth trigger a
         ' conversion, and a deeper destination gets no conversion here.
-        image = FreeImage.CreateFromBitmap(bitmap.Clone(srcRect, Imaging.PixelFormat.Format24bppRgb))
+        Dim srcBitmap As Bitmap = bitmap.Clone(srcRect, Imaging.PixelFormat.Format24bppRgb)
+        image = FreeImage.CreateFromBitmap(srcBitmap)
+        srcBitmap.Dispose()
 
         Dim bppNew As UInteger
         Dim bppOld As UInteger
@@ -318,16 +327,16 @@ Public Class ImgFreeimage
                 Case 1
                     ' Palettised destinations receive grey values, because the region passes
                     ' through greyscale first.
-                    image = FreeImage.ConvertToGreyscale(image)
-                    image = FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_01_BPP)
+                    ReplaceImage(image, FreeImage.ConvertToGreyscale(image))
+                    ReplaceImage(image, FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_01_BPP))
                 Case 4
-                    image = FreeImage.ConvertToGreyscale(image)
-                    image = FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_04_BPP)
+                    ReplaceImage(image, FreeImage.ConvertToGreyscale(image))
+                    ReplaceImage(image, FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_04_BPP))
                 Case 8
-                    image = FreeImage.ConvertToGreyscale(image)
-                    image = FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_08_BPP)
+                    ReplaceImage(image, FreeImage.ConvertToGreyscale(image))
+                    ReplaceImage(image, FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_08_BPP))
                 Case 16
-                    image = FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_16_BPP)
+                    ReplaceImage(image, FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_16_BPP))
                 Case 24
                     image = FreeImage.ConvertColorDepth(image, FREE_IMAGE_COLOR_DEPTH.FICD_24_BPP)
                 Case 32
@@ -468,6 +477,7 @@ Public Class ImgFreeimage
     Public Sub LoadFromStream(lStream As IO.Stream)
         ' The format is detected from the stream content. No load flags are passed, so no EXIF
         ' rotation is applied.
+        UnloadImage(mImage)
         mImage = FreeImage.LoadFromStream(lStream)
     End Sub
 
@@ -906,6 +916,13 @@ Public Class ImgFreeimage
         End If
         lImage = New FIBITMAP
         System.GC.Collect()
+    End Sub
+
+    Private Sub ReplaceImage(ByRef lImage As FIBITMAP, lNewImage As FIBITMAP)
+        If Not lNewImage.Equals(lImage) Then
+            UnloadImage(lImage)
+        End If
+        lImage = lNewImage
     End Sub
 
 #Region " PaletteGreyScale "
