@@ -71,6 +71,9 @@ Partial Public Class LineGraph
     Private mMarginLeft As Integer = 10
     Private mMarginLeftUnits As Integer = 0
     Private mMarginBottomUnits As Integer = 0
+    Private mAutoMarginTitle As Boolean = True
+    Private mAutoMarginLeftUnits As Boolean = True
+    Private mAutoMarginBottomUnits As Boolean = True
     Private mXDisplayUnits As Boolean = True
     Private mYDisplayUnits As Boolean = True
     Private mShowGridLines As Boolean = True
@@ -330,6 +333,7 @@ Partial Public Class LineGraph
         End Get
         Set(ByVal value As Integer)
             mMarginTitle = value
+            mAutoMarginTitle = (value <= 0)
         End Set
     End Property
     <Description("Il margine dedicato ai commenti dei punti")>
@@ -390,6 +394,7 @@ Partial Public Class LineGraph
         End Get
         Set(ByVal value As Integer)
             mMarginLeftUnits = value
+            mAutoMarginLeftUnits = (value <= 0)
         End Set
     End Property
     <Description("Il margine per i valori di scala dell'asse X (0=Auto)")>
@@ -400,6 +405,7 @@ Partial Public Class LineGraph
         End Get
         Set(ByVal value As Integer)
             mMarginBottomUnits = value
+            mAutoMarginBottomUnits = (value <= 0)
         End Set
     End Property
 
@@ -502,6 +508,11 @@ Partial Public Class LineGraph
             CreateBufferedGraphicsImage()
 
             ' Rimuove le eventuali aree (pezzi) di grafico già disegnato in cache
+            If Not IsNothing(mAree) Then
+                For Each area As GraphicsPath In mAree
+                    If Not IsNothing(area) Then area.Dispose()
+                Next
+            End If
             mAree = Nothing
             mAreeDescr = Nothing
 
@@ -511,11 +522,12 @@ Partial Public Class LineGraph
                                                                                        mGradientTopColor,
                                                                                        mGradientBottomColor)
             mBufferedGraphicsImage.Graphics.FillRectangle(PictureGrad, Me.ClientRectangle)
+            PictureGrad.Dispose()
 
             ' Calcola le dimensioni per la visualizzazione sul grafico
-            If mMarginTitle <= 0 Then mMarginTitle = TextRenderer.MeasureText(mTitle, mTitleFont).Height
+            If mAutoMarginTitle Then mMarginTitle = TextRenderer.MeasureText(mTitle, mTitleFont).Height
 
-            If mMarginLeftUnits <= 0 Then
+            If mAutoMarginLeftUnits Then
                 If mYMeasureUnit = MeasureUnit.Minutes Then
                     ' "00:00" is used as the width template for hour labels, since the Y values
                     ' are not measured individually in this mode.
@@ -524,7 +536,7 @@ Partial Public Class LineGraph
                     mMarginLeftUnits = TextRenderer.MeasureText(mYScaleMax.ToString, mUnitFont).Width
                 End If
             End If
-            If mMarginBottomUnits <= 0 Then
+            If mAutoMarginBottomUnits Then
                 If mXMeasureUnit = MeasureUnit.Minutes Then
                     mMarginBottomUnits = TextRenderer.MeasureText("00:00", mUnitFont).Height
                 Else
@@ -544,7 +556,11 @@ Partial Public Class LineGraph
             mYAxisScale = Math.Max(1, CDec((Me.Height - mMarginTitle - mMarginComments - mMarginTop - mMarginBottom - mMarginBottomUnits) / mYPoints))
 
             ' Disegna il titolo
-            If mTitle <> "" Then mBufferedGraphicsImage.Graphics.DrawString(mTitle, mTitleFont, New SolidBrush(mTitleColor), mMarginLeft, mMarginTitle - TextRenderer.MeasureText(mTitle, mTitleFont).Height + 2)
+            If mTitle <> "" Then
+                Using titleBrush As New SolidBrush(mTitleColor)
+                    mBufferedGraphicsImage.Graphics.DrawString(mTitle, mTitleFont, titleBrush, mMarginLeft, mMarginTitle - TextRenderer.MeasureText(mTitle, mTitleFont).Height + 2)
+                End Using
+            End If
 
             ' Disegna le linee della griglia
             For xPoint = 0 To mXPoints
@@ -558,19 +574,25 @@ Partial Public Class LineGraph
                 Dim yLineaBOTTOM As Single = Math.Max(yLineaTOP, (Me.Height - mMarginBottom - mMarginBottomUnits))
 
                 ' Se visibili, proietta la linea della griglia e stampa la relativa unita` di misura
-                If mShowGridLines Then mBufferedGraphicsImage.Graphics.DrawLine(New Pen(mGridColor, mGridLineWidth), xLinea, yLineaBOTTOM, xLinea, yLineaTOP)
+                If mShowGridLines Then
+                    Using gridPen As New Pen(mGridColor, mGridLineWidth)
+                        mBufferedGraphicsImage.Graphics.DrawLine(gridPen, xLinea, yLineaBOTTOM, xLinea, yLineaTOP)
+                    End Using
+                End If
                 If mXDisplayUnits Then
-                    Dim Valore As Integer = xPoint * mXScaleUnits
+                    Dim Valore As Integer = mXScaleMin + xPoint * mXScaleUnits
                     Dim StrUnit As String
                     If mXMeasureUnit = MeasureUnit.Minutes Then
-                        ' Only TimeSpan.Hours (0-23) and Minutes are printed, so 90 shows as 1:30
-                        ' and whole days are not shown.
+                        ' Hours and minutes, with whole days counted in the hours: 90 shows as 1:30
+                        ' and 1500 as 25:00.
                         Dim ts As New TimeSpan(0, Valore, 0)
-                        StrUnit = ts.Hours.ToString + ":" + Format(ts.Minutes, "00")
+                        StrUnit = Fix(ts.TotalHours).ToString + ":" + Format(ts.Minutes, "00")
                     Else
                         StrUnit = Valore.ToString
                     End If
-                    mBufferedGraphicsImage.Graphics.DrawString(StrUnit, mUnitFont, New SolidBrush(mUnitColor), xLinea - TextRenderer.MeasureText(StrUnit, mUnitFont).Width / 2 + 2, yLineaBOTTOM + 2)
+                    Using unitBrush As New SolidBrush(mUnitColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(StrUnit, mUnitFont, unitBrush, xLinea - TextRenderer.MeasureText(StrUnit, mUnitFont).Width / 2 + 2, yLineaBOTTOM + 2)
+                    End Using
                 End If
 
             Next
@@ -582,7 +604,11 @@ Partial Public Class LineGraph
                 Dim yLinea As Single = yPoint * mYAxisScale + mMarginTitle + mMarginComments + mMarginTop
 
                 ' Se visibili, proietta la linea della griglia e stampa la relativa unita` di misura
-                If mShowGridLines Then mBufferedGraphicsImage.Graphics.DrawLine(New Pen(mGridColor, mGridLineWidth), xLineaLEFT, yLinea, xLineaRIGHT, yLinea)
+                If mShowGridLines Then
+                    Using gridPen As New Pen(mGridColor, mGridLineWidth)
+                        mBufferedGraphicsImage.Graphics.DrawLine(gridPen, xLineaLEFT, yLinea, xLineaRIGHT, yLinea)
+                    End Using
+                End If
 
                 If mYDisplayUnits Then
                     ' Y labels count down from YScaleMax, so the top line carries the maximum.
@@ -590,11 +616,13 @@ Partial Public Class LineGraph
                     Dim StrUnit As String
                     If mYMeasureUnit = MeasureUnit.Minutes Then
                         Dim ts As New TimeSpan(0, Valore, 0)
-                        StrUnit = ts.Hours.ToString + ":" + Format(ts.Minutes, "00")
+                        StrUnit = Fix(ts.TotalHours).ToString + ":" + Format(ts.Minutes, "00")
                     Else
                         StrUnit = Valore.ToString
                     End If
-                    mBufferedGraphicsImage.Graphics.DrawString(StrUnit, mUnitFont, New SolidBrush(mUnitColor), mMarginLeft, yLinea - TextRenderer.MeasureText(StrUnit, mUnitFont).Height / 2)
+                    Using unitBrush As New SolidBrush(mUnitColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(StrUnit, mUnitFont, unitBrush, mMarginLeft, yLinea - TextRenderer.MeasureText(StrUnit, mUnitFont).Height / 2)
+                    End Using
                 End If
 
             Next
@@ -606,7 +634,9 @@ Partial Public Class LineGraph
                 ' units 1 and 10 px per step, it lies 30 px below the top. It is drawn only when
                 ' the range strictly straddles zero.
                 Dim yLinea As Single = CSng((mYScaleMax / mYScaleUnits) * mYAxisScale + mMarginTitle + mMarginComments + mMarginTop)
-                mBufferedGraphicsImage.Graphics.DrawLine(New Pen(mZeroLineColor, mZeroLineWidth), xLineaLEFT, yLinea, xLineaRIGHT, yLinea)
+                Using zeroPen As New Pen(mZeroLineColor, mZeroLineWidth)
+                    mBufferedGraphicsImage.Graphics.DrawLine(zeroPen, xLineaLEFT, yLinea, xLineaRIGHT, yLinea)
+                End Using
             End If
 
         Catch ex As Exception
@@ -665,11 +695,13 @@ Partial Public Class LineGraph
             Next
 
             ' Effettua le operazioni grafiche vere e proprie per realizzare il disegno del grafico
-            If PlotType = LineGraph.PlotType.Curve Then
-                mBufferedGraphicsImage.Graphics.DrawCurve(New Pen(LineColor, LineWidth), mPoints)
-            Else
-                mBufferedGraphicsImage.Graphics.DrawLines(New Pen(LineColor, LineWidth), mPoints)
-            End If
+            Using linePen As New Pen(LineColor, LineWidth)
+                If PlotType = LineGraph.PlotType.Curve Then
+                    mBufferedGraphicsImage.Graphics.DrawCurve(linePen, mPoints)
+                Else
+                    mBufferedGraphicsImage.Graphics.DrawLines(linePen, mPoints)
+                End If
+            End Using
 
             Dim AttivitaAree As Integer = 0
             If Not IsNothing(mAree) Then AttivitaAree = mAree.Length
@@ -687,7 +719,11 @@ Partial Public Class LineGraph
                 mAree(AttivitaAree + i) = myPath
                 mAreeDescr(AttivitaAree + i) = mPointsTip(i)
 
-                If Not IsNothing(PointColor) Then mBufferedGraphicsImage.Graphics.FillEllipse(New SolidBrush(PointColor), xPInizio, yPInizio, PointSize, PointSize)
+                If Not IsNothing(PointColor) Then
+                    Using pointBrush As New SolidBrush(PointColor)
+                        mBufferedGraphicsImage.Graphics.FillEllipse(pointBrush, xPInizio, yPInizio, PointSize, PointSize)
+                    End Using
+                End If
 
                 ' Stampa le info del punto se sono stato specificati dei commenti (se impostati dei margini per visualizzare i commenti)
                 If mMarginComments > 0 And mPointsComment(i) <> "" Then
@@ -709,9 +745,13 @@ Partial Public Class LineGraph
                     ' line give 24 px. DrawString wraps text inside this box and clips what does
                     ' not fit.
                     Dim areaPerDisegnareTesto As New RectangleF(pointCentro, New SizeF(mMarginComments * 1.3D, mCommentsRows * TextRenderer.MeasureText(mPointsComment(i), mCommentsFont).Height - mCommentsRows))
-                    mBufferedGraphicsImage.Graphics.DrawString(mPointsComment(i), mCommentsFont, New SolidBrush(mCommentsColor), areaPerDisegnareTesto)
+                    Using commentBrush As New SolidBrush(mCommentsColor)
+                        mBufferedGraphicsImage.Graphics.DrawString(mPointsComment(i), mCommentsFont, commentBrush, areaPerDisegnareTesto)
+                    End Using
                     ' Without this reset, the following points and series would be drawn rotated.
                     mBufferedGraphicsImage.Graphics.ResetTransform()
+                    matrice.Dispose()
+                    penna.Dispose()
                 End If
 
             Next
@@ -742,7 +782,9 @@ Partial Public Class LineGraph
         If Not mInitializedGraph Then Throw New Exception(My.Resources.Messages.GrapNotIni)
 
         ' L'immagine viene catturata e copiata nella clipboard
-        My.Computer.Clipboard.SetImage(GetBitmap(imageFormat))
+        Using bm As Bitmap = GetBitmap(imageFormat)
+            My.Computer.Clipboard.SetImage(bm)
+        End Using
 
     End Sub
 
@@ -775,7 +817,9 @@ Partial Public Class LineGraph
 
         ' imageFormat sets the bitmap's pixel format; fileFormat sets the encoding written to
         ' disk.
-        GetBitmap(imageFormat).Save(filename, fileFormat)
+        Using bm As Bitmap = GetBitmap(imageFormat)
+            bm.Save(filename, fileFormat)
+        End Using
 
     End Sub
 
@@ -811,7 +855,9 @@ Partial Public Class LineGraph
             ' oggetti (bufferedGraphicsImage) normalmente dovrebbero rimanere in memoria finchè non vengono richiesti
             ' nuovi oggetti a BufferedGraphicsContext, oppure se vengono modificate le dimensioni del MaximumBuffer,
             ' oppure se viene invocato il metodo di Dispose, oppure se termina la durata di memorizzazione.
-            mBufferedGraphicsImage = mBufferedGraphicsContextImage.Allocate(Me.CreateGraphics, New Rectangle(0, 0, Me.Width, Me.Height))
+            Using g As Graphics = Me.CreateGraphics
+                mBufferedGraphicsImage = mBufferedGraphicsContextImage.Allocate(g, New Rectangle(0, 0, Me.Width, Me.Height))
+            End Using
 
             mBufferedGraphicsImage.Graphics.Clear(MyBase.BackColor)
 
@@ -911,10 +957,12 @@ Partial Public Class LineGraph
         Try
             bm = New Bitmap(Me.Width, Me.Height, imageFormat)
 
-            Dim e As New PaintEventArgs(Graphics.FromImage(bm), New Rectangle(Point.Empty, bm.Size))
-            ' Runs this control's Paint handler against the bitmap, so the image is a copy of the
-            ' buffer. The tip label is a child control and is not included.
-            Me.InvokePaint(Me, e)
+            Using g As Graphics = Graphics.FromImage(bm)
+                Dim e As New PaintEventArgs(g, New Rectangle(Point.Empty, bm.Size))
+                ' Runs this control's Paint handler against the bitmap, so the image is a copy of the
+                ' buffer. The tip label is a child control and is not included.
+                Me.InvokePaint(Me, e)
+            End Using
 
         Catch ex As Exception
             Throw New Exception(ex.Message)
