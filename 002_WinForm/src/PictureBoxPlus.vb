@@ -339,7 +339,7 @@ Public Class PictureBoxPlus
                 Catch ex As OutOfMemoryException
 
                     'exception
-                    Throw New Exception(My.Resources.Messages.ImageTooLarge.Replace("{0}", ImageFile), ex)
+                    Throw
 
                 End Try
 
@@ -612,6 +612,8 @@ Public Class PictureBoxPlus
         ' drawn.
         If mDestPart > 0 Then
             'toplefts immagine origine
+            ' Copy counts rows from the top, so a bottom-based source Y is turned around.
+            Dim mTopY As Integer = If(mImageSize.Height > Short.MaxValue, yOrig, mImageSize.Height - yOrig - hOrig)
             Dim mOrigX = 0
             Dim mOrigY As Integer
 
@@ -635,7 +637,7 @@ Public Class PictureBoxPlus
                     Dim mPartDestY = Math.Min(mDestPart, hDest - mDestY)
 
                     'Copia la sottoimmagine
-                    Dim mPartImage As FIBITMAP = FreeImage.Copy(mImage, xOrig + mOrigX, yOrig + mOrigY, xOrig + mOrigX + mPartOrigX, yOrig + mOrigY + mPartOrigY)
+                    Dim mPartImage As FIBITMAP = FreeImage.Copy(mImage, xOrig + mOrigX, mTopY + mOrigY, xOrig + mOrigX + mPartOrigX, mTopY + mOrigY + mPartOrigY)
                     If mPartImage.IsNull Then
                         Throw New Exception(My.Resources.Messages.ImageDisplayError)
                     End If
@@ -1010,7 +1012,7 @@ Public Class PictureBoxPlus
         If mCurrentMouse.Y < 0 Then mCurrentMouse.Y = 0
 
         'disegna lente
-        If IsOpenLens() AndAlso Not mImage.IsNull Then
+        If IsOpenLens() AndAlso (Not mImage.IsNull OrElse mEcwOpen) Then
             DrawLens()
         End If
 
@@ -1070,6 +1072,9 @@ Public Class PictureBoxPlus
             If Not mImage.IsNull Then
                 FreeImage.Unload(mImage)
             End If
+            If mImageThumbnailLoaded Then
+                FreeImage.Unload(mImageThumbnail)
+            End If
         Finally
 
             'chiude l'immagine ecw
@@ -1085,6 +1090,8 @@ Public Class PictureBoxPlus
                 mImage = New FIBITMAP
                 mBits = IntPtr.Zero
                 mInfo = IntPtr.Zero
+                mImageThumbnail = New FIBITMAP
+                mImageThumbnailLoaded = False
                 mImageLoaded = False
                 mImageFileName = ""
                 mExtension = ""
@@ -1392,7 +1399,9 @@ Public Class PictureBoxPlus
         frmPictureBoxPlusThumbnail.LoadLayout("")
 
         'set height
-        frmPictureBoxPlusThumbnail.Size = New Size(frmPictureBoxPlusThumbnail.Size.Width, ImageSize.Height * frmPictureBoxPlusThumbnail.Size.Width / ImageSize.Width + cThumbCaptionHeight)
+        If ImageSize.Width > 0 Then
+            frmPictureBoxPlusThumbnail.Size = New Size(frmPictureBoxPlusThumbnail.Size.Width, ImageSize.Height * frmPictureBoxPlusThumbnail.Size.Width / ImageSize.Width + cThumbCaptionHeight)
+        End If
 
         'buffered graphics
         mBufferedGraphicsContextThumbnail = BufferedGraphicsManager.Current
@@ -1431,7 +1440,9 @@ Public Class PictureBoxPlus
     Private Sub frmPictureBoxPlusThumbnail_ResizeEnd(sender As Object, e As EventArgs) Handles frmPictureBoxPlusThumbnail.ResizeEnd
 
         'set height
-        frmPictureBoxPlusThumbnail.Size = New Size(frmPictureBoxPlusThumbnail.Size.Width, ImageSize.Height * frmPictureBoxPlusThumbnail.Size.Width / ImageSize.Width + cThumbCaptionHeight)
+        If ImageSize.Width > 0 Then
+            frmPictureBoxPlusThumbnail.Size = New Size(frmPictureBoxPlusThumbnail.Size.Width, ImageSize.Height * frmPictureBoxPlusThumbnail.Size.Width / ImageSize.Width + cThumbCaptionHeight)
+        End If
 
         'resize
         If (mThumbnailSize.Width <> frmPictureBoxPlusThumbnail.picThumbnail.Size.Width OrElse mThumbnailSize.Height <> frmPictureBoxPlusThumbnail.picThumbnail.Size.Height) Then
