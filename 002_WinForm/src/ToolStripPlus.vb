@@ -118,11 +118,11 @@ Public Class ToolStripPlus
 
                             If toolStripSetting.ToolStripItemSettings(i).ToolStripItemName = mToolStripItem.Name Then
 
-                                Dim mNewToolStripItem As ToolStripItem = Items(mToolStripItem.Name)
+                                Dim mNewToolStripItem As ToolStripItem = mToolStripItem
 
                                 mNewToolStripItem.Visible = True
                                 ' Remove followed by Add moves the item to the end of Items.
-                                Items.RemoveByKey(mToolStripItem.Name)
+                                Items.Remove(mToolStripItem)
                                 Items.Add(mNewToolStripItem)
 
                             End If
@@ -256,9 +256,9 @@ Public Class ToolStripPlus
 
                     For Each mToolStripItem As ToolStripItem In mToolStripListOld
                         If mListViewItem.Name = mToolStripItem.Name Then
-                            Dim mNewToolStripItem As ToolStripItem = Items(mToolStripItem.Name)
+                            Dim mNewToolStripItem As ToolStripItem = mToolStripItem
                             mNewToolStripItem.Visible = True
-                            Items.RemoveByKey(mToolStripItem.Name)
+                            Items.Remove(mToolStripItem)
                             Items.Add(mNewToolStripItem)
                         End If
                     Next
@@ -269,6 +269,8 @@ Public Class ToolStripPlus
         Else
 
         End If
+
+        ToolStripCustomize.Dispose()
 
         Return mResult
 
