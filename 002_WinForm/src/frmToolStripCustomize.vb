@@ -239,7 +239,7 @@ Friend Class frmToolStripCustomize
                     itmSeparator.Remove()
                 End If
                 'maintaining highlighting
-                If itmAux IsNot Nothing Then
+                If itmAux IsNot Nothing AndAlso itmAux.ListView IsNot Nothing Then
                     ' The clone was inserted just before itmAux, so the item at itmAux.Index - 1
                     ' is the new separator.
                     DropSource.Items(itmAux.Index - 1).Selected = True
