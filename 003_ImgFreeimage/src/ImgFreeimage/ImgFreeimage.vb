@@ -153,6 +153,8 @@ Public Class ImgFreeimage
                     lBitsPerPixel = 24
                 Case 24
                     lBitsPerPixel = 32
+                Case Else
+                    Exit Do
             End Select
             If lBitsPerPixel = 32 Then Exit Do
         Loop
@@ -169,6 +171,8 @@ Public Class ImgFreeimage
                     lBitsPerPixel = 4
                 Case 4
                     lBitsPerPixel = 1
+                Case Else
+                    Exit Do
             End Select
             If lBitsPerPixel = 1 Then Exit Do
         Loop
@@ -948,8 +952,9 @@ Public Class ImgFreeimage
             Case FREE_IMAGE_MDTYPE.FIDT_ASCII
                 Return System.Text.Encoding.ASCII.GetBytes(lValue.ToString)
             Case FREE_IMAGE_MDTYPE.FIDT_UNDEFINED
-                ' FIDT_UNDEFINED expects a single Byte. FIDT_IFD expects a UInteger written in the
+                ' FIDT_UNDEFINED expects a Byte or a Byte array. FIDT_IFD expects a UInteger written in the
                 ' machine's byte order.
+                If TypeOf lValue Is Byte() Then Return DirectCast(lValue, Byte())
                 Return {DirectCast(lValue, Byte)}
             Case FREE_IMAGE_MDTYPE.FIDT_IFD
                 Return BitConverter.GetBytes(DirectCast(lValue, UInteger))
