@@ -978,8 +978,8 @@ Module FunctionsVectFiles
     ''' <param name="lWktType">Op 1: Nothing, 2: Combined, 3: ESRI</param>
     Public Sub SaveMapToShp(ByRef map As XsdMap.map, ByVal dirShp As String, ByVal lWktType As String)
 
-        Dim fsShp As FileStream, fsShx As FileStream
-        Dim sReadShp As StreamWriter, sReadShx As StreamWriter
+        Dim fsShp As FileStream = Nothing, fsShx As FileStream = Nothing
+        Dim sReadShp As StreamWriter = Nothing, sReadShx As StreamWriter = Nothing
         Dim vectConverted As New XsdMap.vectType
 
         ' Get datum
@@ -997,6 +997,7 @@ Module FunctionsVectFiles
         dtReadDBF.Columns.Add(dcId)
         dtReadDBF.Columns.Add(dcName)
 
+        Try
         For T As Integer = 0 To vectConverted.themeCollection.Count - 1
             'save Points
             If vectConverted.themeCollection(T).pointsCollection.Count > 0 Then
@@ -1575,6 +1576,16 @@ Module FunctionsVectFiles
                 End Try
             End If
         Next
+        Finally
+            ' Streams still open after an error are closed here. A failed close must not hide the
+            ' exception that is already on its way out.
+            For Each lStream As IDisposable In New IDisposable() {sReadShp, sReadShx, fsShp, fsShx}
+                Try
+                    If Not IsNothing(lStream) Then lStream.Dispose()
+                Catch ex As Exception
+                End Try
+            Next
+        End Try
 
     End Sub
 
