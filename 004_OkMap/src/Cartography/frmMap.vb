@@ -273,7 +273,7 @@ Partial Public Class frmMap
 
       'set again the map default zone UTM
       If Not IsNothing(mDefZoneUTM) Then cntCoordinate.ZoneUTM = mDefZoneUTM
-      If Not IsNothing(mDefNSUTM) Then cntCoordinate.ZoneNSUTM = mDefNSUTM
+      If mDefNSUTM <> Nothing Then cntCoordinate.ZoneNSUTM = mDefNSUTM
 
     Catch ex As Exception
 
@@ -304,7 +304,7 @@ Partial Public Class frmMap
       ' 2 drops item "4", and the former point 3 becomes 2.
       cboPoint.Items.Remove(CStr(mMap.gref.grefpntCollection.Count + 1))
       ' If the selection was cleared by the removal, the last remaining number is selected.
-      If cboPoint.Text = "" Then cboPoint.Text = mMap.gref.grefpntCollection.Count.ToString
+      If cboPoint.Text = "" AndAlso mMap.gref.grefpntCollection.Count > 0 Then cboPoint.Text = mMap.gref.grefpntCollection.Count.ToString
 
       ' With no number left, the collection is set to Nothing, which the guards in the other
       ' handlers check first.
