@@ -71,6 +71,7 @@ Public Class DockPanelSettings
         Dim fi As New System.IO.FileInfo(settingsFile)
         ' If the file is missing, the current portions stay unchanged and the method returns
         ' False.
+        Try
         If fi.Exists Then
             ifs = fi.OpenRead()
             ' Deserialize builds a separate instance, so its values are copied into this object
@@ -83,8 +84,9 @@ Public Class DockPanelSettings
 
             ret = True
         End If
-
+        Finally
         If Not IsNothing(ifs) Then ifs.Close()
+        End Try
         Return ret
     End Function
 End Class
