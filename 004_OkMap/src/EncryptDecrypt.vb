@@ -3,7 +3,7 @@ Imports System.Security.Cryptography
 
 Public Class EncryptDecrypt
     Public Shared Function EncryptString(ByVal sourceString As String, ByVal passPhrase As String) As String
-        Return Convert.ToBase64String(EncryptBytes(System.Text.ASCIIEncoding.ASCII.GetBytes(sourceString), passPhrase))
+        Return Convert.ToBase64String(EncryptBytes(System.Text.Encoding.UTF8.GetBytes(sourceString), passPhrase))
     End Function
 
     Public Shared Function EncryptBytes(ByVal sourceBytes As Byte(), ByVal passPhrase As String) As Byte()
@@ -19,7 +19,7 @@ Public Class EncryptDecrypt
 
     Public Shared Function DecryptString(ByVal sourceString As String, ByVal passphrase As String) As String
         Dim RawBytes = DecryptBytes(Convert.FromBase64String(sourceString), passphrase)
-        Return System.Text.ASCIIEncoding.ASCII.GetString(RawBytes)
+        Return System.Text.Encoding.UTF8.GetString(RawBytes)
     End Function
 
     Public Shared Function DecryptBytes(ByVal RawBytes As Byte(), ByVal passphrase As String) As Byte()
