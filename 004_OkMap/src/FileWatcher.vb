@@ -10,6 +10,7 @@ Friend Class FileWatcher
     Private mOldFileDate As Date = New Date(1900, 1, 1)
     Private mOldFileSize As Long = -1
     Private mOldFileChangeType As WatcherChangeTypes = WatcherChangeTypes.All
+    Private ReadOnly mChangedLock As New Object
 
 #Region "EVENTS"
 
@@ -92,6 +93,7 @@ Friend Class FileWatcher
                 RemoveHandler lFileSystemWatcher.Deleted, AddressOf Me.MeFileWatcherDeleted
                 RemoveHandler lFileSystemWatcher.Error, AddressOf Me.MeFileWatcherError
                 mFileSystemWatcherArray.Remove(lFileSystemWatcher)
+                lFileSystemWatcher.Dispose()
                 lFileSystemWatcher = Nothing
             End If
         Next
@@ -105,9 +107,11 @@ Friend Class FileWatcher
 
         ' Compare against the previous notice before the stored values are overwritten. One set of
         ' old values is shared by every watcher, so a notice for another file resets it.
+        Dim lRaiseChanged As Boolean
+        SyncLock mChangedLock
         Dim lFileNameUnchanged As Boolean = (mOldFileName = e.FullPath)
         Dim lFileDateUnchanged As Boolean = (mOldFileDate = File.GetLastWriteTime(e.FullPath))
-        Dim lFileSizeUnchanged As Boolean = (mOldFileSize = (New IO.FileInfo(e.FullPath)).Length)
+        Dim lFileSizeUnchanged As Boolean = (mOldFileSize = GetFileSize(e.FullPath))
         Dim lFileChangeTypeUnchanged As Boolean = (mOldFileChangeType = e.ChangeType)
 
         'Sleep to prevent thread lock with other trigered routine
@@ -118,11 +122,13 @@ Friend Class FileWatcher
         ' Reread after the pause, so the stored values describe the file as it is 100 ms after the
         ' notice.
         mOldFileDate = File.GetLastWriteTime(e.FullPath)
-        mOldFileSize = (New IO.FileInfo(e.FullPath)).Length
+        mOldFileSize = GetFileSize(e.FullPath)
         mOldFileChangeType = e.ChangeType
 
         'prveting changed trigger multiplle event if file characteristic are the same of last time
-        If (Not (lFileNameUnchanged And lFileDateUnchanged And lFileSizeUnchanged And lFileChangeTypeUnchanged)) Then
+        lRaiseChanged = (Not (lFileNameUnchanged And lFileDateUnchanged And lFileSizeUnchanged And lFileChangeTypeUnchanged))
+        End SyncLock
+        If lRaiseChanged Then
             RaiseEvent FileWatcherChanged(sender, e)
         End If
 
@@ -143,6 +149,14 @@ Friend Class FileWatcher
     Private Sub MeFileWatcherError(ByVal sender As Object, ByVal e As ErrorEventArgs)
         RaiseEvent FileWatcherError(sender, e)
     End Sub
+
+    Private Function GetFileSize(ByVal lFullPath As String) As Long
+        Try
+            Return (New IO.FileInfo(lFullPath)).Length
+        Catch ex As IOException
+            Return -1
+        End Try
+    End Function
 
 #End Region
 
