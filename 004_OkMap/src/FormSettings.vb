@@ -106,9 +106,15 @@ Module FunctionsFrm
         ' same way, so a form and a dock panel must not share a name and key.
         Dim formSettingsFile As String = System.Windows.Forms.Application.LocalUserAppDataPath & "\" & frm.Name & IIf(key = "", "", "_" & key).ToString & cExtXml
         Dim adjSeries As New FormSettings
-        If adjSeries.LoadFormSettings(formSettingsFile) Then
-            ' Only applying the size and location is guarded here. An error while reading or
-            ' parsing the file comes from LoadFormSettings and is not caught.
+        Dim settingsLoaded As Boolean = False
+        Try
+            settingsLoaded = adjSeries.LoadFormSettings(formSettingsFile)
+        Catch ex As Exception
+            settingsLoaded = False
+        End Try
+        If settingsLoaded Then
+            ' Applying the size and location is guarded here. An error while reading or
+            ' parsing the file is caught above and returns Nothing.
             Try
                 frm.Size = adjSeries.FormSize
                 frm.Location = adjSeries.FormLocation
@@ -265,9 +271,12 @@ Public Class FormSettings
         Dim serializer As New XmlSerializer(GetType(FormSettings))
         ' Passing False overwrites any existing file. The function returns True on success, and a
         ' failure raises an exception instead of returning False.
-        writer = New StreamWriter(settingsFile, False)
-        serializer.Serialize(writer, Me)
-        If writer IsNot Nothing Then writer.Close()
+        Try
+            writer = New StreamWriter(settingsFile, False)
+            serializer.Serialize(writer, Me)
+        Finally
+            If writer IsNot Nothing Then writer.Close()
+        End Try
         Return True
     End Function
 
@@ -286,18 +295,20 @@ Public Class FormSettings
         reader = New XmlSerializer(GetType(FormSettings))
         Dim xmlFile As New System.IO.FileInfo(settingsFile)
         ' A missing file returns False and leaves the current values untouched.
-        If xmlFile.Exists Then
-            file = xmlFile.OpenRead()
-            ' Values are copied into this instance field by field, so the caller keeps its own
-            ' object.
-            Dim settingsData As FormSettings = CType(reader.Deserialize(file), FormSettings)
-            mFormSize = settingsData.FormSize
-            mFormLocation = settingsData.FormLocation
-            mFormDockState = settingsData.FormDockState
-            formSettingOk = True
-        End If
-
-        If file IsNot Nothing Then file.Close()
+        Try
+            If xmlFile.Exists Then
+                file = xmlFile.OpenRead()
+                ' Values are copied into this instance field by field, so the caller keeps its own
+                ' object.
+                Dim settingsData As FormSettings = CType(reader.Deserialize(file), FormSettings)
+                mFormSize = settingsData.FormSize
+                mFormLocation = settingsData.FormLocation
+                mFormDockState = settingsData.FormDockState
+                formSettingOk = True
+            End If
+        Finally
+            If file IsNot Nothing Then file.Close()
+        End Try
 
         Return formSettingOk
     End Function
