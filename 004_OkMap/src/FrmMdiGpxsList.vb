@@ -456,7 +456,8 @@ Friend Class frmMdiGpxsList
                         Else
                             ' Both boxes are in degrees here. The first four tests keep the file
                             ' when a corner of its box lies inside the map box. The last four keep
-                            ' it when a corner of the map box lies inside the file box.
+                            ' it when a corner of the map box lies inside the file box. The final
+                            ' test keeps it when the two boxes overlap in both longitude and latitude.
                             If App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlon >= mMap.metadata.bounds.minlon And App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlon <= mMap.metadata.bounds.maxlon And
                                App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlat >= mMap.metadata.bounds.minlat And App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlat <= mMap.metadata.bounds.maxlat Then
                                 visible = True
@@ -482,6 +483,9 @@ Friend Class frmMdiGpxsList
                                 visible = True
                             ElseIf mMap.metadata.bounds.minlon >= App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlon And mMap.metadata.bounds.minlon <= App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.maxlon And
                                mMap.metadata.bounds.maxlat >= App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlat And mMap.metadata.bounds.maxlat <= App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.maxlat Then
+                                visible = True
+                            ElseIf App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlon <= mMap.metadata.bounds.maxlon And App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.maxlon >= mMap.metadata.bounds.minlon And
+                               App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.minlat <= mMap.metadata.bounds.maxlat And App.gIndexedGpxs.indexedGpxCollection(i).metadata.bounds.maxlat >= mMap.metadata.bounds.minlat Then
                                 visible = True
 
                             End If
