@@ -128,7 +128,7 @@ Module FunctionsCoordMenu
       ' Waypoint selected
       If e.ClickedItem.Name = "SetCoordinatesToolStripMenuItem" Then
 
-        App.gGeoCoordFind = ConvDatum(New GeoCoordRad(coordinate.LongitudeRad, coordinate.LatitudeRad, 0), App.gGpxDatum, coordinate.DatumRif)
+        App.gGeoCoordFind = ConvDatum(New GeoCoordRad(coordinate.LongitudeRad, coordinate.LatitudeRad, 0), coordinate.DatumRif, App.gGpxDatum)
 
         frmMdi.DrawMapForms(True, True, True, True, True, True, True, App.gGeoCoordFind)
 
