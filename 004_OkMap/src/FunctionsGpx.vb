@@ -292,7 +292,7 @@ Friend Module FunctionsGpx
                 Dim lFileExt As String = fi.Extension
                 ' Extension includes the leading dot and is lowercased here, so fileExtension must
                 ' be stored lowercase and without the dot to match.
-                If lFileExt.Substring(1).ToLower <> .fileExtension Then Continue For
+                If lFileExt = "" OrElse lFileExt.Substring(1).ToLower <> .fileExtension Then Continue For
                 Select Case .command
                     Case ""
                         Select Case .fileFormat
@@ -673,7 +673,11 @@ Friend Module FunctionsGpx
                                 Dim mstream As New MemoryStream()
                                 img2.Save(mstream, System.Drawing.Imaging.ImageFormat.Jpeg)
                                 lWpt.extensions.wptoptions.image = Convert.ToBase64String(mstream.ToArray())
+                                mstream.Dispose()
+                                img2.Dispose()
 
+                                lImgFree.Dispose()
+                            Else
                                 lImgFree.Dispose()
                             End If
                         End If
@@ -1667,6 +1671,10 @@ Friend Module FunctionsGpx
             ' stay 0.
             If lIpTmp = lSegments.GetLength(0) - 1 And lInTmp = lSegments(lIpTmp).points.GetLength(0) - 1 Then Exit Do
             If lInTmp = lSegments(lIpTmp).points.GetLength(0) - 1 Then lIpTmp = lIpTmp + 1 : lInTmp = 0 Else lInTmp = lInTmp + 1
+            Do While lSegments(lIpTmp).points.GetLength(0) = 0 AndAlso lIpTmp < lSegments.GetLength(0) - 1
+                lIpTmp = lIpTmp + 1
+            Loop
+            If lSegments(lIpTmp).points.GetLength(0) = 0 Then Exit Do
             lTrkPointForward.altitude = If(lSegments(lIpTmp).points(lInTmp).ele <> Double.MinValue, lSegments(lIpTmp).points(lInTmp).ele, 0)
             lTrkPointForward.distance += lSegments(lIpTmp).points(lInTmp).distanceFromPrev
             lTrkPointForward.timeSecs += lSegments(lIpTmp).points(lInTmp).timeFromPrev
@@ -1697,6 +1705,10 @@ Friend Module FunctionsGpx
             If lTrkPointBackward.distance >= lDistanceForSlope Then Exit Do
             If lIpTmp = 0 And lInTmp = 0 Then Exit Do
             If lInTmp = 0 Then lIpTmp = lIpTmp - 1 : lInTmp = lSegments(lIpTmp).points.GetLength(0) - 1 Else lInTmp = lInTmp - 1
+            Do While lInTmp < 0 AndAlso lIpTmp > 0
+                lIpTmp = lIpTmp - 1 : lInTmp = lSegments(lIpTmp).points.GetLength(0) - 1
+            Loop
+            If lInTmp < 0 Then Exit Do
         Loop
 
         If lIpTmp = 0 And lInTmp = 0 Then
@@ -1719,11 +1731,14 @@ Friend Module FunctionsGpx
             TrkCalcDist = 0
         Else
             If lIpTmp = 0 Then
-                lIsTmp = lIsTmp - 1
-                lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Do
+                    lIsTmp = lIsTmp - 1
+                    lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Loop While lIpTmp < 0 AndAlso lIsTmp > 0
             Else
                 lIpTmp = lIpTmp - 1
             End If
+            If lIpTmp < 0 Then Return 0
             Dim lGeoCoordP1 As New GeoCoordRad(DegToRad(lTrk.trksegCollection(iSeg).trkptCollection(iPnt).lon), DegToRad(lTrk.trksegCollection(iSeg).trkptCollection(iPnt).lat), 0)
             lGeoCoordP2 = New GeoCoordRad(DegToRad(lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).lon), DegToRad(lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).lat), 0)
             TrkCalcDist = OrthodromicDistance(lGeoCoordP1, lGeoCoordP2, gGpxDatum)
@@ -1741,11 +1756,14 @@ Friend Module FunctionsGpx
             TrkCalcTime = 0
         Else
             If lIpTmp = 0 Then
-                lIsTmp = lIsTmp - 1
-                lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Do
+                    lIsTmp = lIsTmp - 1
+                    lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Loop While lIpTmp < 0 AndAlso lIsTmp > 0
             Else
                 lIpTmp = lIpTmp - 1
             End If
+            If lIpTmp < 0 Then Return 0
             If lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).ptimeSpecified And lTrk.trksegCollection(iSeg).trkptCollection(iPnt).ptimeSpecified Then
                 TrkCalcTime = (lTrk.trksegCollection(iSeg).trkptCollection(iPnt).time - lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).time).TotalMilliseconds / 1000
             Else
@@ -1765,11 +1783,14 @@ Friend Module FunctionsGpx
             TrkCalcAzi = 0
         Else
             If lIpTmp = 0 Then
-                lIsTmp = lIsTmp - 1
-                lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Do
+                    lIsTmp = lIsTmp - 1
+                    lIpTmp = lTrk.trksegCollection(lIsTmp).trkptCollection.Count - 1
+                Loop While lIpTmp < 0 AndAlso lIsTmp > 0
             Else
                 lIpTmp = lIpTmp - 1
             End If
+            If lIpTmp < 0 Then Return 0
             lGeoCoordP2 = New GeoCoordRad(DegToRad(lTrk.trksegCollection(iSeg).trkptCollection(iPnt).lon), DegToRad(lTrk.trksegCollection(iSeg).trkptCollection(iPnt).lat), 0)
             TrkCalcAzi = ComputeAzimuth(New GeoCoordRad(DegToRad(lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).lon), DegToRad(lTrk.trksegCollection(lIsTmp).trkptCollection(lIpTmp).lat), 0), lGeoCoordP2, gGpxDatum)
         End If
@@ -1791,7 +1812,7 @@ Friend Module FunctionsGpx
         If Not IsNothing(lTrk.extensions.trkoptions.activity) Then strAct = lTrk.extensions.trkoptions.activity
 
 
-        sw.Write("""" & lTrk.name & """;""" & lTrk.desc & """;""" & lTrk.cmt & """;""" & strAct & """;" & vbCrLf)
+        sw.Write("""" & Replace(lTrk.name, """", """""") & """;""" & Replace(lTrk.desc, """", """""") & """;""" & Replace(lTrk.cmt, """", """""") & """;""" & strAct & """;" & vbCrLf)
 
         sw.Write("""" & My.Resources.Messages.ExpSegmentNumber & """;""" & My.Resources.Messages.ExpPointNumber & """;""" & My.Resources.Messages.ExpName & """;""" & My.Resources.Messages.ExpComment & """;""" & My.Resources.Messages.ExpDescription & """;""" & My.Resources.Messages.ExpSource & """;""" & My.Resources.Messages.ExpLink & """;""" & My.Resources.Messages.ExpSymbol & """;""" & My.Resources.Messages.ExpType & """;""" & My.Resources.Messages.ExpCoordinates & " 1"";""" & My.Resources.Messages.ExpCoordinates & " 2"";""" & My.Resources.Messages.ExpDateTime & """;""" &
                  My.Resources.Messages.ExpTimeFromPrevious & """;""" & My.Resources.Messages.ExpTimeFromStart & """;""" & My.Resources.Messages.ExpDistanceFromPrevious & " (" & gDistanceNick & ")"";""" & My.Resources.Messages.ExpDistanceFromStart & " (" & gDistanceNick & ")"";""" & My.Resources.Messages.ExpAzimuthFromPrevious & " (" & gCourseNick & ")"";""" & My.Resources.Messages.ExpElevation & " (" & gElevationNick & ")"";""" & My.Resources.Messages.ExpElevationDEM & " (" & gElevationNick & ")"";""" & My.Resources.Messages.ExpSpeed & " (" & gSpeedNick & ")"";""" & My.Resources.Messages.ExpRateHill & " (" & gRateNick & ")"";""" &
@@ -1916,7 +1937,7 @@ Friend Module FunctionsGpx
                     lEstEffort = Format(lTrkComputeData.lSegments(lCont1).points(lCont2).estEffort, "0.#")
                 End If
 
-                sw.Write("""" & (lCont1 + 1).ToString & """;""" & (lCont2 + 1).ToString & """;""" & lWpt.name & """;""" & lWpt.cmt & """;""" & lWpt.desc & """;""" & lWpt.src & """;""" & lLinks & """;""" & lWpt.sym & """;""" & lWpt.type & """;""" & lCoordLat1 & """;""" & lCoordLat2 & """;""" & lDate & """;""" & lTimePnt & """;""" & lTimeTrk & """;""" & lDistPnt & """;""" & lDistTrk & """;""" & lAzimuth & """;""" & lAlt1 & """;""" & lAleDem & """;""" & lSpeed & """;""" & lRate1 & """;""" & lSlopePerc & """;""" & lSlopeDeg & """;""" &
+                sw.Write("""" & (lCont1 + 1).ToString & """;""" & (lCont2 + 1).ToString & """;""" & Replace(lWpt.name, """", """""") & """;""" & Replace(lWpt.cmt, """", """""") & """;""" & Replace(lWpt.desc, """", """""") & """;""" & lWpt.src & """;""" & lLinks & """;""" & lWpt.sym & """;""" & lWpt.type & """;""" & lCoordLat1 & """;""" & lCoordLat2 & """;""" & lDate & """;""" & lTimePnt & """;""" & lTimeTrk & """;""" & lDistPnt & """;""" & lDistTrk & """;""" & lAzimuth & """;""" & lAlt1 & """;""" & lAleDem & """;""" & lSpeed & """;""" & lRate1 & """;""" & lSlopePerc & """;""" & lSlopeDeg & """;""" &
                          lExtATemp & """;""" & lExtWTemp & """;""" & lExtDepth & """;""" & lExtHR & """;""" & lExtCad & """;""" & lExtSpeed & """;""" & lExtCourse & """;""" & lExtBearing & """;""" &
                          lEstSunExposure & """;""" & lEstTemperature & """;""" & lEstEffort & """;""" &
                          lTrkComputeData.lSegments(lCont1).points(lCont2).wptName & """;""" & lTrkComputeData.lSegments(lCont1).points(lCont2).wptDesc & """;""" & lTrkComputeData.lSegments(lCont1).points(lCont2).wptCmt & """;""" & lWptTime & """;""" & lWptDist & """;""" & lTrkComputeData.lSegments(lCont1).points(lCont2).topName & """;""" & lTopTime & """;""" & lTopDist & """;" & vbCrLf)
@@ -2096,7 +2117,7 @@ Friend Module FunctionsGpx
         Dim fs As FileStream = New FileStream(lFilename, FileMode.Create, FileAccess.Write, FileShare.None)
         Dim sw As StreamWriter = New StreamWriter(fs, Encoding.Default)
 
-        sw.Write("""" & lRte.name & """;""" & lRte.desc & """;""" & lRte.cmt & """;" & vbCrLf)
+        sw.Write("""" & Replace(lRte.name, """", """""") & """;""" & Replace(lRte.desc, """", """""") & """;""" & Replace(lRte.cmt, """", """""") & """;" & vbCrLf)
 
         sw.Write("""" & My.Resources.Messages.ExpPointNumber & """;""" & My.Resources.Messages.ExpName & """;""" & My.Resources.Messages.ExpComment & """;""" & My.Resources.Messages.ExpDescription & """;""" & My.Resources.Messages.ExpSource & """;""" & My.Resources.Messages.ExpLink & """;""" & My.Resources.Messages.ExpSymbol & """;""" & My.Resources.Messages.ExpType & """;""" & My.Resources.Messages.ExpCoordinates & " 1"";""" & My.Resources.Messages.ExpCoordinates & " 2"";""" & My.Resources.Messages.ExpDistanceFromPrevious & " (" & gDistanceNick & ")"";""" & My.Resources.Messages.ExpDistanceFromStart & " (" & gDistanceNick & ")"";""" & My.Resources.Messages.ExpAzimuthFromPrevious & " (" & gCourseNick & ")"";" & vbCrLf)
 
@@ -2117,7 +2138,7 @@ Friend Module FunctionsGpx
             Dim lDistTrk As String = Math.Round(lRteComputeData.lPoints(lCont1).distanceFromBegin / gDistanceScale, gPreferences.distance.decimal)
             Dim lAzimuth As String = Math.Round(lRteComputeData.lPoints(lCont1).azimuthFromPrev / gCourseScale, gPreferences.course.decimal)
 
-            sw.Write("""" & (lCont1 + 1).ToString & """;""" & lWpt.name & """;""" & lWpt.cmt & """;""" & lWpt.desc & """;""" & lWpt.src & """;""" & lLinks & """;""" & lWpt.sym & """;""" & lWpt.type & """;""" & lCoordLat1 & """;""" & lCoordLat2 & """;""" & lDistPnt & """;""" & lDistTrk & """;""" & lAzimuth & """;" & vbCrLf)
+            sw.Write("""" & (lCont1 + 1).ToString & """;""" & Replace(lWpt.name, """", """""") & """;""" & Replace(lWpt.cmt, """", """""") & """;""" & Replace(lWpt.desc, """", """""") & """;""" & lWpt.src & """;""" & lLinks & """;""" & lWpt.sym & """;""" & lWpt.type & """;""" & lCoordLat1 & """;""" & lCoordLat2 & """;""" & lDistPnt & """;""" & lDistTrk & """;""" & lAzimuth & """;" & vbCrLf)
         Next
         sw.Close()
     End Sub
