@@ -809,6 +809,10 @@ Friend Module FunctionsMap
             Throw New System.Exception(My.Resources.Messages.UnableToGetImage)
         End Try
 
+        ' the initial image is not needed past this point
+        lWarpedMap.lImage.Dispose()
+        lWarpedMap.lImage = Nothing
+
         ' test if the same projection is asked
         If (lWarpedMap.lMap.projectionPreset.name = lProjectionPreset.name) Then
             Throw New System.Exception(My.Resources.Messages.SelectedProjEqualMapProj)
@@ -990,6 +994,12 @@ Friend Module FunctionsMap
             Throw New System.Exception(ex.Message)
         End Try
 
+        ' free the temporary picture and oriented image
+        lPicO1.Dispose()
+        lPicO1 = Nothing
+        lOrientedMap.lImage.Dispose()
+        lOrientedMap.lImage = Nothing
+
         ' get the coord of image limit for first map
         lMP1TopLeftO = New System.Drawing.Point(0, 0)
         lMP1TopLeftO_G = Cartography.Functions.PixToDist(1, lMP1TopLeftO, New System.Drawing.Point(0, 0), lResizedMapO1.lMap).ProjectionInverse(lDatum, lResizedMapO1.lMap.projectionPreset.projection)
@@ -1066,6 +1076,12 @@ Friend Module FunctionsMap
         Catch
             Throw New System.Exception(My.Resources.Messages.UnableToPasteImage)
         End Try
+
+        ' free the resized images
+        lResizedMapO1.lImage.Dispose()
+        lResizedMapO1.lImage = Nothing
+        lResizedMap02.lImage.Dispose()
+        lResizedMap02.lImage = Nothing
 
         ' Adjust gReference points
         lMergedMap.lMap.gref.grefpntCollection.Clear()
