@@ -79,6 +79,7 @@ Public Class FunctionsMapSets
         serializer = New XmlSerializer(GetType(FunctionsMapSets))
         fai = New IO.FileInfo(mySettingsFile)
         ' With no file, False is returned and the current values stay unchanged.
+        Try
         If fai.Exists Then
             fs = fai.OpenRead
             Dim loadedSettings As FunctionsMapSets = DirectCast(serializer.Deserialize(fs), FunctionsMapSets)
@@ -87,7 +88,9 @@ Public Class FunctionsMapSets
             Me.mScrollPosition = loadedSettings.mScrollPosition  ' ScrollPosition
             ret = True
         End If
-        If fs IsNot Nothing Then fs.Close()
+        Finally
+            If fs IsNot Nothing Then fs.Close()
+        End Try
         Return ret
     End Function
 End Class
