@@ -648,9 +648,10 @@ Friend Module FunctionsOSM
                     tagFeatureValue = Trim(tag.v)
 
                 Case "ele"
-                    ' Only digits and a period that directly follows a digit are kept. Reading
-                    ' stops at the first comma or semicolon. For example, "1234.5 m" gives
-                    ' "1234.5" and "12,5" gives "12". An empty result leaves the elevation unset.
+                    ' Only a leading minus sign, digits and a period that directly follows a
+                    ' digit are kept. Reading stops at the first comma or semicolon or where the
+                    ' first number ends. For example, "1234.5 m" gives "1234.5" and "12,5" gives
+                    ' "12". An empty result leaves the elevation unset.
                     Dim elevaltionString As String = Trim(GetNumberFromString(tag.v))
                     If elevaltionString <> "" Then
                         ' The US culture makes the period the decimal separator, matching what
@@ -780,12 +781,16 @@ Friend Module FunctionsOSM
             Dim char0 As Char = lString.Chars(ind)
             If char0 = ","c Or char0 = ";"c Then
                 Exit For
+            ElseIf char0 = "-"c AndAlso retNumber = "" AndAlso ind < lString.Length - 1 AndAlso IsNumeric(lString.Chars(ind + 1)) Then
+                retNumber = CStr(char0)
             ElseIf ind = 0 AndAlso CStr(char0) = "." AndAlso lString.Length > 1 AndAlso IsNumeric(lString.Chars(ind + 1)) Then
                 retNumber = retNumber & "0" & CStr(char0)
-            ElseIf ind > 0 AndAlso CStr(char0) = "." AndAlso IsNumeric(lString.Chars(ind - 1)) Then
+            ElseIf ind > 0 AndAlso CStr(char0) = "." AndAlso IsNumeric(lString.Chars(ind - 1)) AndAlso Not retNumber.Contains(".") Then
                 retNumber = retNumber & CStr(char0)
             ElseIf IsNumeric(char0) Then
                 retNumber = retNumber & CStr(char0)
+            ElseIf retNumber <> "" Then
+                Exit For
             End If
         Next ind
 
