@@ -190,8 +190,12 @@ Friend Module FunctionsXml
             ' With no resolver, the reader does not fetch external entities or DTDs referenced by
             ' the file.
             reader.XmlResolver = Nothing
-            Dim map11 As XsdMap11.map = DirectCast(serializer.Deserialize(reader), XsdMap11.map)
-            reader.Close()
+            Dim map11 As XsdMap11.map = Nothing
+            Try
+                map11 = DirectCast(serializer.Deserialize(reader), XsdMap11.map)
+            Finally
+                reader.Close()
+            End Try
             reader.Dispose()
             reader = Nothing
             serializer = Nothing
@@ -265,8 +269,12 @@ Friend Module FunctionsXml
         Dim serializer As XmlSerializer = New XmlSerializer(GetType(XsdGpx.gpx))
         Dim reader As XmlTextReader = New XmlTextReader(fileName1)
         reader.XmlResolver = Nothing
-        Dim gpx As XsdGpx.gpx = DirectCast(serializer.Deserialize(reader), XsdGpx.gpx)
-        reader.Close()
+        Dim gpx As XsdGpx.gpx = Nothing
+        Try
+            gpx = DirectCast(serializer.Deserialize(reader), XsdGpx.gpx)
+        Finally
+            reader.Close()
+        End Try
         reader.Dispose()
         reader = Nothing
         serializer = Nothing
@@ -404,6 +412,7 @@ Friend Module FunctionsXml
             reader = Nothing
             serializer = Nothing
         Catch ex As Exception
+            reader.Close()
             ' On a read error the recent list comes back as Nothing, but unlike the indexed files
             ' it is not deleted from disk.
             recentfiles = Nothing
