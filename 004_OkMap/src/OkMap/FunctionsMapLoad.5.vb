@@ -74,6 +74,9 @@ Partial Module FunctionsMapLoad
             lProcess.StartInfo.RedirectStandardError = True
             lProcess.StartInfo.CreateNoWindow = True
 
+            For Each lOldKml As String In Directory.GetFiles(lSourceDirectory, "*.kml", SearchOption.TopDirectoryOnly)
+                File.Delete(lOldKml)
+            Next
             lProcess.Start()
             ' Stderr is read to the end before waiting for exit, so the child never blocks on a
             ' full redirected pipe. ReadToEnd returns only once the process closes stderr.
@@ -168,17 +171,21 @@ Partial Module FunctionsMapLoad
                 End If
             End If
             Dim lStreamReader As New IO.StreamReader(lFileInfoImage.FullName)
-            ' The last argument turns off image data validation.
-            Dim lImageFromFile As Image = Image.FromStream(lStreamReader.BaseStream, False, False)
-            ' GDI+ needs the source stream for as long as an image made by FromStream lives.
-            ' Copying into a new Bitmap lets the stream and the decoded image be released straight
-            ' away.
-            lTile.lImage = New Bitmap(lImageFromFile)
-            lTile.lPixWidth = lImageFromFile.Size.Width
-            lTile.lPixHeight = lImageFromFile.Size.Height
-            lImageFromFile.Dispose()
-            lStreamReader.Close()
-            lStreamReader.Dispose()
+            Dim lImageFromFile As Image = Nothing
+            Try
+                ' The last argument turns off image data validation.
+                lImageFromFile = Image.FromStream(lStreamReader.BaseStream, False, False)
+                ' GDI+ needs the source stream for as long as an image made by FromStream lives.
+                ' Copying into a new Bitmap lets the stream and the decoded image be released straight
+                ' away.
+                lTile.lImage = New Bitmap(lImageFromFile)
+                lTile.lPixWidth = lImageFromFile.Size.Width
+                lTile.lPixHeight = lImageFromFile.Size.Height
+            Finally
+                If lImageFromFile IsNot Nothing Then lImageFromFile.Dispose()
+                lStreamReader.Close()
+                lStreamReader.Dispose()
+            End Try
 
             '**** Calculate the four coords
             If lKmlMaps.Kml22Extensions Then
