@@ -155,6 +155,7 @@ Partial Module FunctionsMapLoad
             For lIdx As Integer = 0 To lTiles.Count - 1
                 ' Stopping returns Nothing before anything is saved or calibrated.
                 If mStop = True Then
+                    lImg.Dispose()
                     Cursor.Current = Cursors.Default
                     Return Nothing
                 End If
