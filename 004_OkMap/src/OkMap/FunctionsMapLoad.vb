@@ -341,8 +341,7 @@ Partial Module FunctionsMapLoad
             ' (0,height) and (width,0). The forward coefficients are already loaded when PixToDist
             ' is given the map.
             Dim pixFirst As New Point(0, 0)
-            Dim cartFirst As New CartMeters(PixToDist(1.0, pixFirst, New Point(0, 0), object_map).X, PixToDist(1.0, pixFirst, New Point(0, 0), object_map).Y, 0)
-            Dim geoFirst As GeoCoordRad = cartFirst.ProjectionInverse(mOrig, object_map.proj)
+            Dim geoFirst As GeoCoordRad = MatrixModelToGeo(PixToDist(1.0, pixFirst, New Point(0, 0), object_map).X, PixToDist(1.0, pixFirst, New Point(0, 0), object_map).Y, CUShort(tags.lGTModelTypeGeoKey), fLinearUnit, fGeoAngularUnit, mOrig, object_map)
             Dim metadataFirst As New grefpntType
             metadataFirst.x = pixFirst.X
             metadataFirst.y = pixFirst.Y
@@ -351,8 +350,7 @@ Partial Module FunctionsMapLoad
             object_map.gref.grefpntCollection.Add(metadataFirst)
 
             Dim pixSecond As New Point(0, object_map.size.height)
-            Dim cartSecond As New CartMeters(PixToDist(1.0, pixSecond, New Point(0, 0), object_map).X, PixToDist(1.0, pixSecond, New Point(0, 0), object_map).Y, 0)
-            Dim geoSecond As GeoCoordRad = cartSecond.ProjectionInverse(mOrig, object_map.proj)
+            Dim geoSecond As GeoCoordRad = MatrixModelToGeo(PixToDist(1.0, pixSecond, New Point(0, 0), object_map).X, PixToDist(1.0, pixSecond, New Point(0, 0), object_map).Y, CUShort(tags.lGTModelTypeGeoKey), fLinearUnit, fGeoAngularUnit, mOrig, object_map)
             Dim metadataSecond As New grefpntType
             metadataSecond.x = pixSecond.X
             metadataSecond.y = pixSecond.Y
@@ -361,8 +359,7 @@ Partial Module FunctionsMapLoad
             object_map.gref.grefpntCollection.Add(metadataSecond)
 
             Dim pixTherd As New Point(object_map.size.width, 0)
-            Dim cartTherd As New CartMeters(PixToDist(1.0, pixTherd, New Point(0, 0), object_map).X, PixToDist(1.0, pixTherd, New Point(0, 0), object_map).Y, 0)
-            Dim geoTherd As GeoCoordRad = cartTherd.ProjectionInverse(mOrig, object_map.proj)
+            Dim geoTherd As GeoCoordRad = MatrixModelToGeo(PixToDist(1.0, pixTherd, New Point(0, 0), object_map).X, PixToDist(1.0, pixTherd, New Point(0, 0), object_map).Y, CUShort(tags.lGTModelTypeGeoKey), fLinearUnit, fGeoAngularUnit, mOrig, object_map)
             Dim metadataTherd As New grefpntType
             metadataTherd.x = pixTherd.X
             metadataTherd.y = pixTherd.Y
@@ -389,6 +386,30 @@ Partial Module FunctionsMapLoad
         Cursor.Current = Cursors.Default
         Return object_map
 
+    End Function
+
+    '-----------------------------------------------------------------------------
+    ' Converte coordinate modello in coordinate geografiche secondo il tipo di modello
+    '-----------------------------------------------------------------------------
+    Private Function MatrixModelToGeo(ByVal modelX As Double, ByVal modelY As Double, ByVal modelType As UShort, ByVal fLinearUnit As Double, ByVal fGeoAngularUnit As Double, ByVal mOrig As datumType, ByVal oMap As map) As GeoCoordRad
+        Dim geo As GeoCoordRad = Nothing
+        If modelType = 1 Then                                                   ' Projected model
+            Dim cart As New CartMeters(modelX * fLinearUnit, modelY * fLinearUnit, 0)
+            geo = cart.ProjectionInverse(mOrig, oMap.proj)
+        ElseIf modelType = 2 Then                                               ' Geographic Grid model
+            geo = New GeoCoordRad(DegToRad(modelX * fGeoAngularUnit), DegToRad(modelY * fGeoAngularUnit), 0)
+        ElseIf modelType = 3 Then                                               ' Geocentric model
+            Cursor.Current = Cursors.Default
+            Throw New System.Exception(My.Resources.Messages.GeoTiffGeocentricNotSupp)
+        Else
+            Cursor.Current = Cursors.Default
+            Throw New System.Exception(My.Resources.Messages.GeoTiffWrongModelType)
+        End If
+        If IsNothing(geo) Then
+            Cursor.Current = Cursors.Default
+            Throw New System.Exception(My.Resources.Messages.ErrCoordinate)
+        End If
+        Return geo
     End Function
 #End Region
 
