@@ -54,13 +54,13 @@ Friend Class frmAttribTrackStatsOld
     End Sub
 
     Friend Sub RefreshData()
+        ' This guard stops a nested refresh, for example one triggered by focus changes while
+        ' the labels are updated. WaitDrawing reads the same flag to hold off closing.
+        If mRefreshActive Then Exit Sub
         Try
 
             ' A hidden form is not recomputed. GotFocus calls this again once the form is shown.
             If Visible = False Then Exit Sub
-            ' This guard stops a nested refresh, for example one triggered by focus changes while
-            ' the labels are updated. WaitDrawing reads the same flag to hold off closing.
-            If mRefreshActive Then Exit Sub
             mRefreshActive = True
             SuspendLayout()
 
@@ -112,6 +112,7 @@ Friend Class frmAttribTrackStatsOld
                     Dim douMaxEle As Double = Double.MinValue
                     Dim eleCur As Double = Double.MinValue
                     Dim eleBeg As Object = Nothing
+                    Dim tPrev As Object = Nothing
                     ' These Object values stay Nothing to mean not computed, which keeps the
                     ' matching label empty.
                     Dim totAscent As Object = Nothing
@@ -152,13 +153,13 @@ Friend Class frmAttribTrackStatsOld
                                     tEnd = mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).time
                                 End If
                             End If
-                            ' eleBeg still holds the time of the previous timed point with
-                            ' elevation, because it is only advanced further down in this same
-                            ' iteration. Moving that update above this block would make every
-                            ' interval zero. When fl3DOk is false, eleBeg is never set, so moving
-                            ' and stopped time stay empty.
-                            If Not IsNothing(eleBeg) And mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).ptimeSpecified Then
-                                Dim piVel As Double = DateDiff(DateInterval.Second, CDate(eleBeg), mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).time)
+                            ' tPrev still holds the time of the previous timed point, because it
+                            ' is only advanced after this block in this same iteration. Moving
+                            ' that update above this block would make every interval zero. When
+                            ' fl3DOk is false, tPrev is never set, so moving and stopped time stay
+                            ' empty.
+                            If Not IsNothing(tPrev) And mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).ptimeSpecified Then
+                                Dim piVel As Double = DateDiff(DateInterval.Second, CDate(tPrev), mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).time)
                                 ' Two points with the same second give piVel = 0, so the division
                                 ' yields infinity or NaN. Neither is below the threshold, so the
                                 ' pair counts as moving with zero seconds added.
@@ -170,6 +171,9 @@ Friend Class frmAttribTrackStatsOld
                                     intVelStwith = intVelStwith + piVel
                                     douOdometerStop = douOdometerStop + distCur
                                 End If
+                            End If
+                            If fl3DOk And mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).ptimeSpecified Then
+                                tPrev = mTrk.trksegCollection(iSeg).ptrkptCollection(iPnt).time
                             End If
 
                             'AGGIORNA ELEVAZIONI
@@ -426,8 +430,8 @@ Friend Class frmAttribTrackStatsOld
 
     ''' <summary>
     ''' Returns the great-circle distance from the previous point, using zero height. At the start
-    ''' of a segment, the previous point is the last point of the preceding segment, so gaps between
-    ''' segments are included in the total. That preceding segment must contain at least one point.
+    ''' of a segment, the previous point is the last point of the nearest preceding segment that has
+    ''' points, so gaps between segments are included in the total. If there is none, 0 is returned.
     ''' The very first point of the track returns 0.
     ''' </summary>
     Private Function CalcDist(ByVal trk As Cartography.XsdGpx.trkType, ByVal iSeg As Integer, ByVal iPnt As Integer) As Double
@@ -440,8 +444,13 @@ Friend Class frmAttribTrackStatsOld
                 Return 0
             End If
             If iPnt2 = 0 Then
-                iSeg2 = iSeg2 - 1
-                iPnt2 = trk.trksegCollection(iSeg2).ptrkptCollection.Count - 1
+                Do
+                    iSeg2 = iSeg2 - 1
+                    iPnt2 = trk.trksegCollection(iSeg2).ptrkptCollection.Count - 1
+                Loop While iPnt2 < 0 And iSeg2 > 0
+                If iPnt2 < 0 Then
+                    Return 0
+                End If
             Else
                 iPnt2 = iPnt2 - 1
             End If
