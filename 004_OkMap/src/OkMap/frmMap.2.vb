@@ -416,8 +416,8 @@ Partial Friend Class frmMap
                         ' the same object as the first point, so moving one later does not move
                         ' the other.
                         NewPoint = New XsdMap.pntType
-                        NewPoint.x = CType(mMap, XsdMap.mapType).vect.themeCollection.Item(PlgNum.iThm).polygonsCollection.Item(PlgNum.iPol).partsCollection.Item(0).pointsCollection.Item(0).x
-                        NewPoint.y = CType(mMap, XsdMap.mapType).vect.themeCollection.Item(PlgNum.iThm).polygonsCollection.Item(PlgNum.iPol).partsCollection.Item(0).pointsCollection.Item(0).y
+                        NewPoint.x = CType(mMap, XsdMap.mapType).vect.themeCollection.Item(PlgNum.iThm).polygonsCollection.Item(PlgNum.iPol).partsCollection.Item(IPrt).pointsCollection.Item(0).x
+                        NewPoint.y = CType(mMap, XsdMap.mapType).vect.themeCollection.Item(PlgNum.iThm).polygonsCollection.Item(PlgNum.iPol).partsCollection.Item(IPrt).pointsCollection.Item(0).y
                         CType(mMap, XsdMap.mapType).vect.themeCollection.Item(PlgNum.iThm).polygonsCollection(PlgNum.iPol).partsCollection(IPrt).Add(NewPoint)
                     End If
                     FunctionsVect.SetVectBounds(mMap)
@@ -606,6 +606,10 @@ Partial Friend Class frmMap
                         Dim ISeg As Integer = CType(gGpxs.gpxFileCollection(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(SelTrack.iTrk).trksegCollection.Count - 1
                         CType(gGpxs.gpxFileCollection(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(SelTrack.iTrk).trksegCollection(ISeg).trkptCollection.Add(NewWaypoint)
                     End If
+                    Cartography.FunctionsGpx.SetGpxBounds(gGpxs.gpxFileCollection(gGpxs.currentGpx).gpxs)
+                    gGpxs.gpxFileCollection(gGpxs.currentGpx).flModGpx = True
+                    FunctionsGpx.UndoRedoMemoAction()
+                    frmMdi.StatusBarGpx()
                 End If
             End If
 
