@@ -53,8 +53,8 @@ Partial Friend Class frmMap
                 ' in the waypoint options.
                 For i = 0 To CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection.Count - 1
                     CType(CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).extensions.trkoptions, Cartography.XsdGpxOkmap.trkoptionsType).selected = False
-                    For j As Integer = 0 To CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).ptrksegCollection.Count - 1
-                        For k As Integer = 0 To CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).ptrksegCollection(j).trkptCollection.Count - 1
+                    For j As Integer = 0 To CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).trksegCollection.Count - 1
+                        For k As Integer = 0 To CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).trksegCollection(j).trkptCollection.Count - 1
                             CType(CType(App.gGpxs.gpxFileCollection(nf).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).trksegCollection(j).trkptCollection(k).extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = False
                         Next
                     Next
