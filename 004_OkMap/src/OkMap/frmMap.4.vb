@@ -308,7 +308,7 @@ Partial Friend Class frmMap : Inherits WeifenLuo.WinFormsUI.Docking.DockContent
                             End If
 
                             Dim pDist As Double = 0
-                            If Not IsNothing(p3) Then pDist = Functions.OrthodromicDistance(p3, pCoords, mMapDatum)
+                            If Not IsNothing(p3) Then pDist = Functions.OrthodromicDistance(p3, pCoords, gGpxDatum)
                             If pDist > CDbl(gPreferences.track.freeHandMeters) Then
                                 Dim wpt As New wptType()
                                 wpt.lat = CDec(RadToDeg(pCoords.Latitude))
