@@ -93,10 +93,17 @@ Partial Public Class frmMap
 
                                 ' Show photo
                                 Dim bytes As Byte()
-                                bytes = System.Convert.FromBase64String(.extensions.wptoptions.image)
-                                Using ms As MemoryStream = New MemoryStream(bytes)
-                                    bmp = New Bitmap(ms)
-                                End Using
+                                Try
+                                    bytes = System.Convert.FromBase64String(.extensions.wptoptions.image)
+                                    Using ms As MemoryStream = New MemoryStream(bytes)
+                                        Using bmpSrc As New Bitmap(ms)
+                                            bmp = New Bitmap(bmpSrc)
+                                        End Using
+                                    End Using
+                                Catch ex As Exception
+                                    ' Unreadable photo data: only this waypoint is skipped.
+                                    Continue For
+                                End Try
 
                                 ' Marker sizes scale by objScalePercent and are converted to
                                 ' Integer. For example, a 200 x 150 photo at 50 percent becomes
@@ -124,7 +131,9 @@ Partial Public Class frmMap
                                     Try
 
                                         ' Personal waypoint
-                                        bmp = New Bitmap(App.GetWaypointImagePath(.extensions.wptoptions.posBitmap))
+                                        Using bmpFile As New Bitmap(App.GetWaypointImagePath(.extensions.wptoptions.posBitmap))
+                                            bmp = New Bitmap(bmpFile)
+                                        End Using
                                         bmp.MakeTransparent()
 
                                         Dim bmpSizeScale As New Size(bmp.Size.Width * App.gPreferences.maps.objScalePercent / 100, _
@@ -251,6 +260,7 @@ Next1:
                         If ListWp(j).cluster = i Then
                             ' Every member gets the same cluster icon, the same averaged point and
                             ' the same rectangle. This stacks them into a single marker.
+                            If ListWp(j).bmp IsNot Nothing AndAlso ListWp(j).bmp IsNot bmpWpt Then ListWp(j).bmp.Dispose()
                             ListWp(j).bmp = My.Resources.imgVarie.clusterWpt
                             ListWp(j).bmp.MakeTransparent()
                             ListWp(j).pnt = New Point(xTot, yTot)
@@ -274,7 +284,7 @@ Next1:
 
                     Dim txtName = .wpt.name
 
-                    Dim txtCoords As String = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, .wpt.lon, .wpt.lat, mapDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
+                    Dim txtCoords As String = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, .wpt.lon, .wpt.lat, App.gGpxDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
 
                     Dim txtEle As String = If(.wpt.peleSpecified, My.Resources.Messages.DescEle & ": " & Round(.wpt.ele / App.gElevationScale, App.gPreferences.elevation.decimal).ToString & " " & App.gElevationNick, "")
                     Dim txtTime As String = If(.wpt.ptimeSpecified, Format(.wpt.time.ToLocalTime, "G"), "")
@@ -397,7 +407,7 @@ Next1:
                             grpPathPhoto.AddLines(pntTriangle)
 
                             DrawRectangle(gra, .bmpRect, penFrame, Nothing)
-                            DrawPath(gra, grpPathPhoto, penFrame, New SolidBrush(Functions.RgbToColor(App.gPreferences.photo.frameColor)))
+                            DrawPath(gra, grpPathPhoto, penFrame, bruFrame)
 
                         End If
 
@@ -508,6 +518,9 @@ Next1:
             If Not bruFrame Is Nothing Then
                 bruFrame.Dispose()
             End If
+            For Each wp As DrawWaypoint In ListWp
+                If wp.bmp IsNot Nothing AndAlso wp.bmp IsNot bmpWpt Then wp.bmp.Dispose()
+            Next
 
         Catch ex As Exception
             Dim er As New WinForm.ErrorMessage(ex)
