@@ -455,8 +455,8 @@ Friend Class frmMapGpxsList
                     Dim visible As Boolean = False
 
                     ' A file counts as overlapping the map when any corner of its bounding box
-                    ' lies inside the map's box, or any corner of the map's box lies inside the
-                    ' file's box. Bounds are inclusive, so touching edges count. Example: map lon
+                    ' lies inside the map's box, any corner of the map's box lies inside the
+                    ' file's box, or the two boxes cross. Bounds are inclusive, so touching edges count. Example: map lon
                     ' 10..20, lat 40..50 and file lon 5..25, lat 45..55 have no file corner inside
                     ' the map, but the map corner (20, 50) lies inside the file, so the file is
                     ' marked visible. With no map, every file is visible.
@@ -501,6 +501,11 @@ Friend Class frmMapGpxsList
                         mMap.metadata.bounds.minlon <= gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.maxlon And
                         mMap.metadata.bounds.maxlat >= gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.minlat And
                         mMap.metadata.bounds.maxlat <= gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.maxlat) Then
+                        visible = True
+                    ElseIf (gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.minlon <= mMap.metadata.bounds.maxlon And
+                        gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.maxlon >= mMap.metadata.bounds.minlon And
+                        gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.minlat <= mMap.metadata.bounds.maxlat And
+                        gIndexedGpxs.indexedGpxCollection(indexedGpxIndex).metadata.bounds.maxlat >= mMap.metadata.bounds.minlat) Then
                         visible = True
                     End If
                     Dim riga As DataRow
@@ -631,14 +636,14 @@ Friend Class frmMapGpxsList
             GpxsBindingSource.RemoveFilter()
             If Column1 <> "" And Me.txtFilter1.Text <> "" Then
                 ' Single quotes are doubled to stay inside the string literal, so it's becomes
-                ' '*it''s*'. Other characters reach the LIKE pattern as typed.
-                GpxsBindingSource.Filter = "convert([" & Column1 & "], 'System.String') like '*" & Me.txtFilter1.Text.Replace("'", "''") & "*'"
+                ' '*it''s*'. Wildcard and bracket characters are wrapped in brackets so they match literally.
+                GpxsBindingSource.Filter = "convert([" & Column1 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter1.Text) & "*'"
             End If
             If Column2 <> "" And Me.txtFilter2.Text <> "" Then
                 If Not IsNothing(GpxsBindingSource.Filter) AndAlso GpxsBindingSource.Filter <> "" Then
-                    GpxsBindingSource.Filter &= " AND convert([" & Column2 & "], 'System.String') like '*" & Me.txtFilter2.Text.Replace("'", "''") & "*'"
+                    GpxsBindingSource.Filter &= " AND convert([" & Column2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
                 Else
-                    GpxsBindingSource.Filter = "convert([" & Column2 & "], 'System.String') like '*" & Me.txtFilter2.Text.Replace("'", "''") & "*'"
+                    GpxsBindingSource.Filter = "convert([" & Column2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
                 End If
             End If
 
@@ -648,5 +653,20 @@ Friend Class frmMapGpxsList
             End
         End Try
     End Sub
+
+    Private Function EscapeLike(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In value
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
 End Class
 End Namespace
