@@ -432,7 +432,7 @@ Friend Class frmMapOpenStreetMapWpt
 
                     Dataset11.OpenStreetMapFeatures.Rows.Add(lDataRow)
                 Next
-                Dataset11.Datums.AcceptChanges()
+                Dataset11.OpenStreetMapFeatures.AcceptChanges()
             End If
 
             If Me.grdOpenStreetMapFeatures.RowCount > 0 Then
@@ -784,7 +784,8 @@ Friend Class frmMapOpenStreetMapWpt
 
     ''' <summary>
     ''' Extracts the first number from a free-text elevation. It stops at the first comma or
-    ''' semicolon, keeps digits and any dot that follows a digit, and turns a leading dot into "0.".
+    ''' semicolon or where the first number ends, keeps a leading minus sign, digits and the first
+    ''' dot that follows a digit, and turns a leading dot into "0.".
     ''' Examples: "350 m" gives "350", ".5" gives "0.5", "1200;1250" gives "1200", and text with no
     ''' digits gives "", which the caller treats as no elevation.
     ''' </summary>
@@ -796,12 +797,16 @@ Friend Class frmMapOpenStreetMapWpt
         For i = 0 To lString.Length - 1
             lChar = lString(i)
             If lChar = ","c Or lChar = ";"c Then Exit For
-            If i = 0 AndAlso lChar = "." AndAlso lString.Length > 1 AndAlso IsNumeric(lString(i + 1)) Then
+            If lChar = "-"c AndAlso lStr = "" AndAlso i < lString.Length - 1 AndAlso IsNumeric(lString(i + 1)) Then
+                lStr = lChar
+            ElseIf i = 0 AndAlso lChar = "." AndAlso lString.Length > 1 AndAlso IsNumeric(lString(i + 1)) Then
                 lStr &= "0" & lChar
-            ElseIf i > 0 AndAlso lChar = "." AndAlso IsNumeric(lString(i - 1)) Then
+            ElseIf i > 0 AndAlso lChar = "." AndAlso IsNumeric(lString(i - 1)) AndAlso Not lStr.Contains(".") Then
                 lStr &= lChar
             ElseIf IsNumeric(lChar) Then
                 lStr &= lChar
+            ElseIf lStr <> "" Then
+                Exit For
             End If
 
         Next
