@@ -522,6 +522,7 @@ Partial Friend Class frmMdi
                         mnuViewGeoRef.Enabled = False
                         mnuViewAutoInfo.Enabled = True
                         mnuViewLockObjOnMap.Enabled = True
+                        mnuViewCenterMapOnNav.Enabled = False
                         mnuViewRefresh.Enabled = False
                         ' ==> ****   M E N U   N A V I G A T E   ****
                         mnuZoom.Visible = True
