@@ -206,6 +206,7 @@ Friend Class frmMdiUtGoogleMaps
             strLat = ""
             strLon = ""
             strDir = ""
+            If Not (IsNothing(App.gGpxs.gpxFileCollection)) Then
             For f As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
                 With App.gGpxs.gpxFileCollection(f).gpxs
@@ -262,26 +263,29 @@ Friend Class frmMdiUtGoogleMaps
                                                                 .rteCollection(n).rteptCollection(r).lon.ToString(App.gAppUSCultureInfo) & ")" & vbCrLf
 
                         Next
+                        If CType(.rteCollection(n).prteptCollection, ArrayList).Count > 0 Then
                         strLon &= "];" & vbCrLf
                         strLon &= "pathRte = new google.maps.Polyline({path: coordsRte, strokeColor: '#FF0000', strokeWeight: 3});" & vbCrLf
                         strLon &= "pathsRte.push(pathRte)" & vbCrLf
+                        End If
 
 
                     Next
 
                     ' Charge les trk
                     For n As Integer = 0 To CType(.trkCollection, ArrayList).Count - 1
+                        Dim trkOpened As Boolean = False
 
                         ' Charge les segments 
                         For s As Integer = 0 To CType(.trkCollection(n).ptrksegCollection, ArrayList).Count - 1
 
                             ' All segments of one track go into one coordsTrk array and one
                             ' polyline. The label and the opening bracket come only at the first
-                            ' point of the first segment, and every later point, including the
+                            ' point of the first non-empty segment, and every later point, including the
                             ' first point of the next segment, is preceded by a comma.
                             For r As Integer = 0 To CType(.trkCollection(n).ptrksegCollection(s).ptrkptCollection, ArrayList).Count - 1
 
-                                If s = 0 And r = 0 Then
+                                If Not trkOpened Then
 
                                     strDir &= vbCrLf
                                     strDir &= "labelTrk = new InfoBox({content: '" & _
@@ -291,6 +295,7 @@ Friend Class frmMdiUtGoogleMaps
 
                                     strDir &= "labelsTrk.push(labelTrk)" & vbCrLf
                                     strDir &= "coordsTrk = [" & vbCrLf
+                                    trkOpened = True
 
                                 Else
 
@@ -304,15 +309,18 @@ Friend Class frmMdiUtGoogleMaps
                             Next
 
                         Next
+                        If trkOpened Then
                         strDir &= "];" & vbCrLf
                         strDir &= "pathTrk = new google.maps.Polyline({path: coordsTrk, strokeColor: '#FF0000', strokeWeight: 3});" & vbCrLf
                         strDir &= "pathsTrk.push(pathTrk)" & vbCrLf
+                        End If
 
                     Next
 
                 End With
 
             Next
+            End If
 
             ' Charge les paramètres puis le contenu
             html = html.Replace("@LANG@", App.gPreferences.general.language.Substring(0, 2))
@@ -402,7 +410,7 @@ Friend Class frmMdiUtGoogleMaps
                 RefreshPage()
             End If
 
-            If Not (IsNothing(WebBrowser1.Document)) AndAlso Not (IsNothing(WebBrowser1.Document.GetElementById("Coords").InnerText)) AndAlso e.KeyCode = Keys.C And e.Control = True Then
+            If Not (IsNothing(WebBrowser1.Document)) AndAlso Not (IsNothing(WebBrowser1.Document.GetElementById("Coords"))) AndAlso Not (IsNothing(WebBrowser1.Document.GetElementById("Coords").InnerText)) AndAlso e.KeyCode = Keys.C And e.Control = True Then
                 Dim coords As String
                 Dim strLat, strLon As String
                 Dim coordsStartLonPtr, coordsEndLonPtr As Integer
@@ -429,8 +437,8 @@ Friend Class frmMdiUtGoogleMaps
                     Dim gwcSrc As ClipCoordinatesType
                     Dim geocoord As GeoCoordRad
 
-                    geocoord = New GeoCoordRad(Functions.DegToRad(Double.Parse(strLat, App.gAppUSCultureInfo)), _
-                                               Functions.DegToRad(Double.Parse(strLon, App.gAppUSCultureInfo)), _
+                    geocoord = New GeoCoordRad(Functions.DegToRad(Double.Parse(strLon, App.gAppUSCultureInfo)), _
+                                               Functions.DegToRad(Double.Parse(strLat, App.gAppUSCultureInfo)), _
                                                0)
 
 
