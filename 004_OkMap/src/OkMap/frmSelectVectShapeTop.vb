@@ -29,7 +29,7 @@ Friend Class frmSelectVectShapeTop
                 ' overwriting the copy left by the previous import.
                 System.IO.File.Copy(SourceFileDbf, DestFileDbf, True)
             Catch ex As Exception
-                MessageBox.Show(My.Resources.Messages.FileErrCopy.Replace("{0}", SourceFileDbf).Replace("{0}", DestFileDbf) & ": " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(My.Resources.Messages.FileErrCopy.Replace("{0}", SourceFileDbf).Replace("{1}", DestFileDbf) & ": " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' If the copy fails the form stays open with empty field lists, so accepting then
                 ' stores empty field names.
                 Exit Sub
