@@ -149,9 +149,8 @@ Partial Friend Class frmAttribTrackGraphs
             App.FatalError(New WinForm.ErrorMessage(ex))
         Finally
             ' The Finally block runs even after the early Return above, so with auto-locate on,
-            ' the map is redrawn even when no point is under the mouse. In that case it uses
-            ' whatever gGeoCoordFind already holds.
-            If chkAutoLocatePoint.Checked Then
+            ' the map is redrawn only when a point is under the mouse.
+            If chkAutoLocatePoint.Checked AndAlso mSeg <> -1 AndAlso mPnt <> -1 Then
                 frmMdi.SetMenuMdi(True)
                 frmMdi.DrawMapForms(True, True, True, True, True, True, True, gGeoCoordFind)
             End If
