@@ -161,7 +161,7 @@ Module FunctionsWebMap
                 sOL &= "source: new ol.source.TileWMS({"
                 sOL &= "url: '" & sMapUrl & "', "
                 sOL &= "params: {"
-                sOL &= "'LAYERS': '" & layer & "'"
+                sOL &= "'LAYERS': '" & If(layer, "").Replace("\", "\\").Replace("'", "\'") & "'"
                 ' VB compares Nothing as equal to "", so a Nothing version is left out too.
                 If version <> "" Then
                     sOL &= ", 'VERSION': '" & version & "'"
@@ -186,7 +186,7 @@ Module FunctionsWebMap
                 sOL &= "opacity: " & opacity.ToString(App.gAppUSCultureInfo) & ", "
                 sOL &= "source: new ol.source.WMTS({"
                 sOL &= "url: '" & sMapUrl & "', "
-                sOL &= "layer: '" & layer & "', "
+                sOL &= "layer: '" & If(layer, "").Replace("\", "\\").Replace("'", "\'") & "', "
                 sOL &= "matrixSet: '" & matrixSet & "', "
                 If mapFormat <> "" Then
                     sOL &= "format: '" & mapFormat & "', "
@@ -254,7 +254,7 @@ Module FunctionsWebMap
             ' SouthRight latitude, SouthRight longitude, NorthLeft latitude. US culture keeps a
             ' dot separator, e.g. 45.5 rather than 45,5, which would split an array element in
             ' two. The emitted code calls kmlOverlaySource, which the page script must define.
-            sbTiles.AppendLine("map.addLayer(new ol.layer.Image({opacity: " & lt.Opacity.ToString(App.gAppUSCultureInfo) & ", zIndex: " & lt.ZIndex.ToString & ", source: kmlOverlaySource('" & lt.TileName & "', [" & Cartography.Functions.RadToDeg(lt.NorthLeft.Longitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.SouthRight.Latitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.SouthRight.Longitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.NorthLeft.Latitude).ToString(App.gAppUSCultureInfo) & "], '" & lt.Url & "', " & lt.Rotation.ToString(App.gAppUSCultureInfo) & ", [" & lt.ImageSize.Width.ToString & " ," & lt.ImageSize.Height.ToString & "])}));")
+            sbTiles.AppendLine("map.addLayer(new ol.layer.Image({opacity: " & lt.Opacity.ToString(App.gAppUSCultureInfo) & ", zIndex: " & lt.ZIndex.ToString & ", source: kmlOverlaySource('" & lt.TileName.Replace("\", "\\").Replace("'", "\'") & "', [" & Cartography.Functions.RadToDeg(lt.NorthLeft.Longitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.SouthRight.Latitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.SouthRight.Longitude).ToString(App.gAppUSCultureInfo) & ", " & Cartography.Functions.RadToDeg(lt.NorthLeft.Latitude).ToString(App.gAppUSCultureInfo) & "], '" & lt.Url.Replace("\", "\\").Replace("'", "\'") & "', " & lt.Rotation.ToString(App.gAppUSCultureInfo) & ", [" & lt.ImageSize.Width.ToString & " ," & lt.ImageSize.Height.ToString & "])}));")
 
         Next
 
