@@ -89,7 +89,7 @@ Partial Public Class frmAttribGenerate
         If chkCenter.Checked = True Then
 
             'mi centro in primary screen
-            Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.X + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Y + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
 
             'nascondo tutti i puntini cardinali e visualizzo solo il centro
             Me.picImageCenter.Visible = True
