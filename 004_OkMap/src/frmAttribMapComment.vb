@@ -57,7 +57,7 @@ Public Class frmAttribMapComment
         If chkCenter.Checked Then
             ' Centres on the primary screen's working area, e.g. (1920 - 400) / 2 = 760. CInt
             ' rounds halves to even, so 380.5 becomes 380.
-            Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.Left + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Top + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
             picImageCenter.Visible = True
             picImageTopLeft.Visible = False
             picImageTopRight.Visible = False
