@@ -384,13 +384,13 @@ Friend Class frmAttribTrackStats
 
 #Region "Refresh Data"
     Friend Sub RefreshData()
+        ' A call made while a refresh is already running returns at once. Such calls come from
+        ' the option buttons, the focus handler and DoEvents below.
+        If mRefreshActive = True Then Exit Sub
         Try
             ' Nothing is computed while the window is hidden; the grid keeps its old content until
             ' a later call finds the window visible.
             If Not Visible Then Exit Sub
-            ' A call made while a refresh is already running returns at once. Such calls come from
-            ' the option buttons, the focus handler and DoEvents below.
-            If mRefreshActive = True Then Exit Sub
             mRefreshActive = True
 
             Cursor = Cursors.WaitCursor
@@ -1216,8 +1216,8 @@ Friend Class frmAttribTrackStats
                     grdTrackStatistics.Columns(i).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 Next
 
-                grdTrackStatistics.Columns(22).DefaultCellStyle.Format = "G"
                 grdTrackStatistics.Columns(23).DefaultCellStyle.Format = "G"
+                grdTrackStatistics.Columns(24).DefaultCellStyle.Format = "G"
 
                 ' Each row is a whole track here, so sorting by any column keeps rows intact. The
                 ' typed values sort numbers, durations and dates by value rather than as text.
@@ -1431,8 +1431,8 @@ Friend Class frmAttribTrackStats
             Dim trk As XsdGpx.trkType = mTrks(iRow)
 
             If Not IsNothing(trk.trksegCollection) Then
-                If trk.trksegCollection.Count > 0 AndAlso Not IsNothing(trk.trksegCollection(0).trkptCollection) Then
-                    If trk.trksegCollection(0).trkptCollection.Count > 0 Then
+                If trk.trksegCollection.Count > 0 AndAlso Not IsNothing(trk.trksegCollection(trk.trksegCollection.Count - 1).trkptCollection) Then
+                    If trk.trksegCollection(trk.trksegCollection.Count - 1).trkptCollection.Count > 0 Then
                         ' Last point of the last segment.
                         Dim iSeg As Integer = trk.trksegCollection.Count - 1
                         Dim iPnt As Integer = trk.trksegCollection(iSeg).trkptCollection.Count - 1
