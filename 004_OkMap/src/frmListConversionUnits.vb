@@ -343,7 +343,7 @@ Friend Class frmListConversionUnits
             ' This marks every loaded row Unchanged, so a freshly loaded row is not seen as dirty.
             Me.Dataset11.AcceptChanges()
             Me.grdConversionUnits.DataSource = Me.ConversionUnitsBindingSource
-            If grdConversionUnits.RowCount > 0 Then
+            If grdConversionUnits.RowCount > 0 AndAlso grdConversionUnits.Columns(NameDataGridViewTextBoxColumn.Name).Visible Then
                 ' Row 0 is the first row in the current sort order, which is Name unless the user
                 ' changed it.
                 Me.grdConversionUnits.CurrentCell = grdConversionUnits.Rows(0).Cells(NameDataGridViewTextBoxColumn.Name)
