@@ -98,7 +98,7 @@ Partial Friend Class frmListMapsServers
                                     MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     Exit Sub
                                 End Try
-                                Dim mLay As New frmListWmsLayers()
+                                Using mLay As New frmListWmsLayers()
                                 mLay.mName = mGrid.Rows(e.RowIndex).Cells(msvNameDataGridViewTextBoxColumn.Name).Value.ToString
                                 mLay.mType = mGrid.Rows(e.RowIndex).Cells(msvTypeDataGridViewComboBoxColumn.Name).Value.ToString
                                 mLay.mUrl = mGrid.Rows(e.RowIndex).Cells(msvUrlDataGridViewTextBoxColumn.Name).Value.ToString
@@ -131,6 +131,7 @@ Partial Friend Class frmListMapsServers
                                 ' For WMS, the picker's layer list is written back however the
                                 ' dialog was closed. Format, style and matrix set are not touched.
                                 mGrid.Rows(e.RowIndex).Cells(msvLayerDataGridViewCustomComboColumn.Name).Value = mLay.mLayers
+                                End Using
                             Case "WMTS"
                                 Dim mCap As FunctionsWebMap.WmtsCapabilitiesType = Nothing
                                 Try
@@ -139,7 +140,7 @@ Partial Friend Class frmListMapsServers
                                     MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     Exit Sub
                                 End Try
-                                Dim mLay As New frmListWmtsLayers()
+                                Using mLay As New frmListWmtsLayers()
                                 mLay.mName = mGrid.Rows(e.RowIndex).Cells(msvNameDataGridViewTextBoxColumn.Name).Value.ToString
                                 mLay.mType = mGrid.Rows(e.RowIndex).Cells(msvTypeDataGridViewComboBoxColumn.Name).Value.ToString
                                 mLay.mUrl = mGrid.Rows(e.RowIndex).Cells(msvUrlDataGridViewTextBoxColumn.Name).Value.ToString
@@ -200,10 +201,11 @@ Partial Friend Class frmListMapsServers
                                     ' it has at least one.
                                     grdMapsServers.CurrentRow.Cells(msvMatrixSetDataGridViewTextBoxColumn.Name).Value = FunctionsWebMap.GetBestTileMatrixSet(mLayer.TileMatrixSets)
                                 End If
+                                End Using
                         End Select
 
                     Case msvCoordinatesDataGridViewCustomComboColumn.Name
-                        Dim mFrmCoord As New frmSelectCoord()
+                        Using mFrmCoord As New frmSelectCoord()
                         mFrmCoord.mDatumRif = gGpxDatum
                         mFrmCoord.mDatumMet = mDatumMet
                         mFrmCoord.mProjectionMet = mProjectionMet
@@ -229,6 +231,7 @@ Partial Friend Class frmListMapsServers
                             ' This makes the cell under edit show the new display text.
                             mGrid.RefreshEdit()
                         End If
+                        End Using
                 End Select
             End If
         Catch ex As Exception
