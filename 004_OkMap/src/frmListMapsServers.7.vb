@@ -192,10 +192,10 @@ Partial Friend Class frmListMapsServers
                         End Select
 
                         ' Any preview already open for this server is closed first, so each server
-                        ' has at most one preview. The match is on the title prefix "Preview
-                        ' <name>", so a click on "OSM" also closes an open preview of "OSM Topo".
+                        ' has at most one preview. The match is on the whole title "Preview
+                        ' <name>", so a click on "OSM" leaves an open preview of "OSM Topo".
                         For Each a As Form In CType(frmMdi, Form).OwnedForms
-                            If a.Text.StartsWith(My.Resources.Messages.Preview & " " & r1.Item("Name").ToString) Then
+                            If a.Text = My.Resources.Messages.Preview & " " & r1.Item("Name").ToString Then
                                 a.Close()
                             End If
                         Next
