@@ -106,8 +106,8 @@ Partial Friend Class frmListMapsServers
                 If Not IsDBNull(mDataRow.Item("HttpReferer")) Then lNewMsv.httpReferer = CStr(mDataRow.Item("HttpReferer"))
                 ' The degree fields are rebuilt from the radian columns, the reverse of the
                 ' DegToRad conversion in AddMsv.
-                If Not IsDBNull(mDataRow.Item("LatitudeRad")) Then lNewMsv.lon = Functions.RadToDeg(CDbl(mDataRow.Item("LongitudeRad")))
-                If Not IsDBNull(mDataRow.Item("LongitudeRad")) Then lNewMsv.lat = Functions.RadToDeg(CDbl(mDataRow.Item("LatitudeRad")))
+                If Not IsDBNull(mDataRow.Item("LongitudeRad")) Then lNewMsv.lon = Functions.RadToDeg(CDbl(mDataRow.Item("LongitudeRad")))
+                If Not IsDBNull(mDataRow.Item("LatitudeRad")) Then lNewMsv.lat = Functions.RadToDeg(CDbl(mDataRow.Item("LatitudeRad")))
                 If Not IsDBNull(mDataRow.Item("Covered")) Then lNewMsv.covered = CStr(mDataRow.Item("Covered"))
                 If Not IsDBNull(mDataRow.Item("MinZoom")) Then lNewMsv.minZoom = CInt(mDataRow.Item("MinZoom"))
                 If Not IsDBNull(mDataRow.Item("MaxZoom")) Then lNewMsv.maxZoom = CInt(mDataRow.Item("MaxZoom"))
