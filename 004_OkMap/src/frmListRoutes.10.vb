@@ -98,7 +98,7 @@ Partial Class frmListRoutes
                 ' Fields of deleted or detached rows cannot be read with the default version, so
                 ' those rows are skipped.
                 If Not (lChildRow.RowState = DataRowState.Deleted) And Not (lChildRow.RowState = DataRowState.Detached) Then
-                    If Not IsDBNull(lDataRow("Selected")) Then
+                    If Not IsDBNull(lChildRow("Selected")) Then
                         If CBool(lChildRow("Selected")) Then
                             Dim lLongitudeRad As Double = CDbl(lChildRow("LongitudeRad"))
                             Dim lLatitudeRad As Double = CDbl(lChildRow("LatitudeRad"))
