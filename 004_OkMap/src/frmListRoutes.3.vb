@@ -258,7 +258,7 @@ Partial Friend Class frmListRoutes
                                 CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf CDec(e.FormattedValue.ToString) <= 0 Or CDec(e.FormattedValue.ToString) > 10000 / mShortDistanceScale Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", (10000D).ToString)
+                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", (10000 / mShortDistanceScale).ToString)
                                 e.Cancel = True
                             End If
                         Case rtewptTextShiftXDataGridViewTextBoxColumn.Name, rtewptTextShiftYDataGridViewTextBoxColumn.Name
