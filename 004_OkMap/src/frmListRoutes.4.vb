@@ -1,5 +1,9 @@
+Imports System.Collections.Generic
+
 Partial Friend Class frmListRoutes
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
+
+    Private ReadOnly posBitmapCache As New Dictionary(Of String, Bitmap)
 
     Private Sub DataGridViewUserDeletedRow(sender As System.Object, e As System.Windows.Forms.DataGridViewRowEventArgs)
 
@@ -75,7 +79,7 @@ Partial Friend Class frmListRoutes
                         Case (rteFontDataGridViewTextBoxColumn.Name)
                             ' A sample font is built only when a family is set and the size is
                             ' above zero. The Font constructor rejects a size of zero or less.
-                            If (Not IsDBNull(grd.Rows(e.RowIndex).Cells(rteFontFamilyDataGridViewTextBoxColumn.Name).Value)) AndAlso (CDec(grd.Rows(e.RowIndex).Cells(rteFontSizeDataGridViewTextBoxColumn.Name).Value) > 0) Then
+                            If (Not IsDBNull(grd.Rows(e.RowIndex).Cells(rteFontFamilyDataGridViewTextBoxColumn.Name).Value)) AndAlso (Not IsDBNull(grd.Rows(e.RowIndex).Cells(rteFontSizeDataGridViewTextBoxColumn.Name).Value)) AndAlso (CDec(grd.Rows(e.RowIndex).Cells(rteFontSizeDataGridViewTextBoxColumn.Name).Value) > 0) Then
                                 ' The fixed sample text replaces whatever the cell holds, so the
                                 ' cell previews the row's font, style and colour.
                                 e.Value = "Abc123"
@@ -111,19 +115,25 @@ Partial Friend Class frmListRoutes
                         Case (rtewptPosBitmapDataGridViewImageColumn.Name)
 
                             ' The hidden text column holds the icon file path. The image column is
-                            ' filled from it on each format pass.
+                            ' filled from it, each path being loaded only once.
                             If (Not IsDBNull(grd.Rows(e.RowIndex).Cells(rtewptPosBitmapDataGridViewTextBoxColumn.Name).Value)) AndAlso (CStr(grd.Rows(e.RowIndex).Cells(rtewptPosBitmapDataGridViewTextBoxColumn.Name).Value) <> "") Then
                                 Dim img As Bitmap = Nothing
-                                Try
-                                    ' A missing or unreadable file falls back to the noimg
-                                    ' resource, so the cell never throws on a bad path.
-                                    img = New Bitmap(grd.Rows(e.RowIndex).Cells(rtewptPosBitmapDataGridViewTextBoxColumn.Name).Value.ToString)
-                                Catch ex As Exception
-                                    img = My.Resources.imgVarie.noimg
-                                End Try
-                                ' Without arguments, MakeTransparent treats the colour of the
-                                ' lower-left pixel as transparent.
-                                img.MakeTransparent()
+                                Dim imgPath As String = grd.Rows(e.RowIndex).Cells(rtewptPosBitmapDataGridViewTextBoxColumn.Name).Value.ToString
+                                If (Not posBitmapCache.TryGetValue(imgPath, img)) Then
+                                    Try
+                                        ' A missing or unreadable file falls back to the noimg
+                                        ' resource, so the cell never throws on a bad path.
+                                        Using src As New Bitmap(imgPath)
+                                            img = New Bitmap(src)
+                                        End Using
+                                    Catch ex As Exception
+                                        img = My.Resources.imgVarie.noimg
+                                    End Try
+                                    ' Without arguments, MakeTransparent treats the colour of the
+                                    ' lower-left pixel as transparent.
+                                    img.MakeTransparent()
+                                    posBitmapCache(imgPath) = img
+                                End If
                                 e.Value = img
                             Else
                                 ' With no path, the image cell is left empty.
