@@ -72,7 +72,7 @@ Partial Friend Class frmListRoutes
                     Select Case columns
                         Case rtewptSymbolDataGridViewTextBoxColumn.Name
                             Dim frm As New frmListSymbol
-                            frm.mSymbolDesc = CType(dgv, DataGridView).Item(e.ColumnIndex, e.RowIndex).Value.ToString
+                            frm.mSymbolDesc = Convert.ToString(CType(dgv, DataGridView).Item(e.ColumnIndex, e.RowIndex).Value)
                             CType(frm, Form).ShowDialog()
                             ' An empty description on return leaves the cell unchanged; clearing
                             ' the symbol is done with Delete.
