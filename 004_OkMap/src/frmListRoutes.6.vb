@@ -213,6 +213,7 @@ Partial Friend Class frmListRoutes
                     drRte("FontSize") = lFont.Size
                     drRte("FontBold") = lFont.Bold
                     drRte("FontItalic") = lFont.Italic
+                    lFont.Dispose()
                 End If
             End If
             If Not IsNothing(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
@@ -311,6 +312,7 @@ Partial Friend Class frmListRoutes
                     drRteWpt("FontSize") = lFont.Size
                     drRteWpt("FontBold") = lFont.Bold
                     drRteWpt("FontItalic") = lFont.Italic
+                    lFont.Dispose()
                 End If
             End If
             If Not IsNothing(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
