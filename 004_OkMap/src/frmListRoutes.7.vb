@@ -66,6 +66,7 @@ Partial Friend Class frmListRoutes
                 If Not IsDBNull(dr("FontFamily")) Then
                     fnt = New Font(CType(dr("FontFamily"), String), CType(dr("FontSize"), Single), CType(CInt(IIf(CType(dr("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CType(dr("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular)), FontStyle))
                     trk.extensions.text.font = FontToGpxStyle(fnt)
+                    fnt.Dispose()
                 End If
 
                 If Not IsDBNull(dr("FontColor")) AndAlso CType(dr("FontColor"), String) <> "" Then
@@ -136,6 +137,7 @@ Partial Friend Class frmListRoutes
                     If Not IsDBNull(dr2("FontFamily")) Then
                         fnt = New Font(CType(dr2("FontFamily"), String), CType(dr2("FontSize"), Single), CType(CInt(IIf(CType(dr2("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CType(dr2("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular)), FontStyle))
                         pt.extensions.text.font = FontToGpxStyle(fnt)
+                        fnt.Dispose()
                     End If
                     If Not IsDBNull(dr2("FontColor")) AndAlso CType(dr2("FontColor"), String) <> "" Then
                         pt.extensions.text.color = ColorToRgb(Color.FromArgb(CType(dr2("FontColor"), Int32)))
