@@ -190,6 +190,8 @@ Partial Friend Class frmListRoutes
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
     End Sub
