@@ -101,6 +101,7 @@ Friend Class frmListSymbol
                     ' The comparison is exact and case-sensitive, and only the first matching row
                     ' is selected.
                     If r.Cells(DescDataGridViewTextBoxColumn.Name).Value.ToString = mSymbolDesc Then
+                        grdSymbols.CurrentCell = r.Cells(DescDataGridViewTextBoxColumn.Name)
                         ' Scrolls so the matched row is the top visible row.
                         grdSymbols.FirstDisplayedScrollingRowIndex = r.Index
                         r.Selected = True
