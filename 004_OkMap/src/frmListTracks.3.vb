@@ -107,17 +107,23 @@ Partial Friend Class frmListTracks
                         Case trkEndPosBitmapDataGridViewImageColumn.Name
                             If Not IsDBNull(.Rows(e.RowIndex).Cells(trkEndPosBitmapDataGridViewTextBoxColumn.Name).Value) AndAlso CStr(.Rows(e.RowIndex).Cells(trkEndPosBitmapDataGridViewTextBoxColumn.Name).Value) <> "" Then
                                 Dim bmp As System.Drawing.Bitmap = Nothing
-                                Try
-                                    ' The image column shows a bitmap loaded from the file path
-                                    ' held in the text column of the same row. If the file can't
-                                    ' be loaded, the noimg resource is shown instead.
-                                    bmp = New System.Drawing.Bitmap(.Rows(e.RowIndex).Cells(trkEndPosBitmapDataGridViewTextBoxColumn.Name).Value.ToString)
-                                Catch ex As Exception
-                                    bmp = My.Resources.imgVarie.noimg
-                                End Try
-                                ' Both the loaded file and the fallback image get their default
-                                ' transparent colour made transparent.
-                                bmp.MakeTransparent()
+                                Dim bmpPath As String = .Rows(e.RowIndex).Cells(trkEndPosBitmapDataGridViewTextBoxColumn.Name).Value.ToString
+                                If Not mEndPosBitmaps.TryGetValue(bmpPath, bmp) Then
+                                    Try
+                                        ' The image column shows a bitmap loaded from the file path
+                                        ' held in the text column of the same row. If the file can't
+                                        ' be loaded, the noimg resource is shown instead.
+                                        Using src As New System.Drawing.Bitmap(bmpPath)
+                                            bmp = New System.Drawing.Bitmap(src)
+                                        End Using
+                                    Catch ex As Exception
+                                        bmp = My.Resources.imgVarie.noimg
+                                    End Try
+                                    ' Both the loaded file and the fallback image get their default
+                                    ' transparent colour made transparent.
+                                    bmp.MakeTransparent()
+                                    mEndPosBitmaps.Add(bmpPath, bmp)
+                                End If
                                 e.Value = bmp
                             Else
                                 e.Value = Nothing
@@ -152,6 +158,15 @@ Partial Friend Class frmListTracks
         End Try
     End Sub
 
+
+    Private mEndPosBitmaps As New System.Collections.Generic.Dictionary(Of String, System.Drawing.Bitmap)
+
+    Private Sub DisposeEndPosBitmaps(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        For Each b As System.Drawing.Bitmap In mEndPosBitmaps.Values
+            b.Dispose()
+        Next
+        mEndPosBitmaps.Clear()
+    End Sub
 
     Private Sub DataGridViewCellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
         Try
