@@ -339,6 +339,8 @@ Partial Friend Class frmListTracks
 			Catch ex As Exception
 				MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 				Return
+			Finally
+				Me.Cursor = Cursors.Default
 			End Try
 
 			Dim ris As DialogResult =
