@@ -177,7 +177,7 @@ Partial Friend Class frmListTracks
             End If
 
             ' Only the first track named JOIN is used. It is created empty when none exists.
-            Dim drA As DataRow() = Dataset11.Tracks.Select("Name = 'JOIN'")
+            Dim drA As DataRow() = Array.FindAll(Dataset11.Tracks.Select("Name = 'JOIN'"), Function(r) r("Name").ToString = "JOIN")
             Dim drTarget As DataRow = Nothing
             If drA.Length <= 0 Then
                 drTarget = Dataset11.Tracks.NewRow()
