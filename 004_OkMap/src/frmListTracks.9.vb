@@ -388,9 +388,9 @@ Partial Friend Class frmListTracks
             Dim n As Integer = 0
             Dim seg = row.GetParentRow("Track Points").GetChildRows("Track Points", DataRowVersion.Current)
             For i = 0 To seg.Length - 1
-                ' Copies the current point, the points before it in its segment, and all points of
+                ' Copies the current point, the points after it in its segment, and all points of
                 ' later segments.
-                If (CInt(seg(i)("SegmentNumber")) = startSeg And CInt(seg(i)("PointNumber")) <= startPoint) Or
+                If (CInt(seg(i)("SegmentNumber")) = startSeg And CInt(seg(i)("PointNumber")) >= startPoint) Or
                     CInt(seg(i)("SegmentNumber")) > startSeg Then
                     Dim rPoints As DataRow = Me.Dataset11.TracksPoints.NewRow()
                     For j = 0 To rPoints.ItemArray.GetLength(0) - 1
@@ -418,9 +418,9 @@ Partial Friend Class frmListTracks
 
             ' delete points in source track
             For Each rowchild In r.GetChildRows("Track Points", DataRowVersion.Current)
-                ' Removes earlier segments and the points before the current one in its segment,
-                ' so the current point and the later segments also remain in this track.
-                If (CInt(rowchild("SegmentNumber")) < startSeg Or (CInt(rowchild("SegmentNumber")) = startSeg And CInt(rowchild("PointNumber")) < startPoint)) Then
+                ' Removes the points copied to the new track, so only the points before the
+                ' current one remain in this track.
+                If (CInt(rowchild("SegmentNumber")) > startSeg Or (CInt(rowchild("SegmentNumber")) = startSeg And CInt(rowchild("PointNumber")) >= startPoint)) Then
                     rowchild.Delete()
                 End If
             Next
