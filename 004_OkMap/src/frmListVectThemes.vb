@@ -177,6 +177,7 @@ Friend Class frmListVectThemes
                 If MessageBox.Show(My.Resources.Messages.DataModifiedContinue, Me.Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
             End If
             CaricaDati()
+            UpdateStatusbar()
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
@@ -1017,7 +1018,7 @@ Friend Class frmListVectThemes
                 ' The column is converted to String so that numeric columns can be matched with
                 ' LIKE as well. Single quotes are doubled for the filter syntax, so "it's" becomes
                 ' 'it''s'. The match is a contains-match.
-                ThemesBindingSource.Filter = "convert([" & columnName & "], 'System.String') like '*" & txtFilter1.Text.Replace("'", "''") & "*'"
+                ThemesBindingSource.Filter = "convert([" & columnName & "], 'System.String') like '*" & System.Text.RegularExpressions.Regex.Replace(txtFilter1.Text.Replace("'", "''"), "[\[\]*%]", "[$0]") & "*'"
             End If
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
