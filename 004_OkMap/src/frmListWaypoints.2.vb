@@ -225,7 +225,7 @@ Partial Friend Class frmListWaypoints
                     ' Zero is rejected. The upper bound is 10000 divided by mShortDistanceScale,
                     ' e.g. a scale of 2 allows at most 5000.
                     If (CDec(e.FormattedValue.ToString) <= 0) Or (CDec(e.FormattedValue.ToString) > 10000 / mShortDistanceScale) Then
-                        grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(10000).ToString)
+                        grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(10000 / mShortDistanceScale).ToString)
                         e.Cancel = True
                         Exit Sub
                     End If
