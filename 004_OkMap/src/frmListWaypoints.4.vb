@@ -329,8 +329,12 @@ Partial Friend Class frmListWaypoints
                 ' cPhotoExts must be lowercase and start with a dot.
                 If Not IsNothing(locFile) AndAlso locFile.Exists AndAlso App.cPhotoExts.Contains(locFile.Extension.ToLower) Then
                     CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).image = dRowWpt.Item("Image").ToString()
-                    CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.width = dRowWpt.Item("Width")
-                    CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.height = dRowWpt.Item("Height")
+                    If Not IsDBNull(dRowWpt.Item("Width")) Then
+                        CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.width = dRowWpt.Item("Width")
+                    End If
+                    If Not IsDBNull(dRowWpt.Item("Height")) Then
+                        CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.height = dRowWpt.Item("Height")
+                    End If
                     If Not IsDBNull(dRowWpt.Item("Direction")) Then
                         CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).direction = dRowWpt.Item("Direction")
                     End If
