@@ -225,6 +225,10 @@ Partial Public Class frmMap
                 End If
             Loop
 
+            For Each lWizardForm As Form In lForm
+                lWizardForm.Dispose()
+            Next
+
             ' The map is built only on Confirm. A cancelled wizard closes this window without
             ' creating a map.
             If gTmpOperation <> eOperation.Confirm Then
@@ -425,7 +429,7 @@ Partial Public Class frmMap
                         ' GDAL load settings store the extension without the dot, so ".img" is
                         ' compared as "img". The first matching entry wins. If no entry matches,
                         ' the parameters stay empty.
-                        If gGdalLoads.gdalLoadCollection(l).fileExtension = lFileExtension.Substring(1) Then
+                        If gGdalLoads.gdalLoadCollection(l).fileExtension = lFileExtension.TrimStart("."c) Then
                             lGdalParams = gGdalLoads.gdalLoadCollection(l).params
                             Exit For
                         End If
