@@ -418,14 +418,14 @@ Partial Public Class frmMap
     ''' bitmaps are not drawn here.
     ''' </summary>
     Private Sub DrawMap(ByVal lPicImage As WinForm.PictureBoxPlus)
+        If mDrawActive Then Exit Sub 'c'è già un ridisegno in atto
         Try
             'esco se il mappale non è stato caricato ed aperto oppure se non è visibile
             If mVisualization = App.eVisType.None OrElse IsNothing(mMap) OrElse Not lPicImage.Visible Then Exit Sub
             If lPicImage.Width <= 1 Or lPicImage.Height <= 1 Then Exit Sub 'è collassato
-            ' This flag is set only after the early exits above, so a call that arrives while a
-            ' redraw is running returns here. The Finally block clears the flag on every exit
-            ' path, including those early exits.
-            If mDrawActive Then Exit Sub 'c'è già un ridisegno in atto
+            ' This flag is set only after the early exits above. A call that arrives while a
+            ' redraw is running returns before the Try, so it leaves the flag set. The Finally
+            ' block clears the flag on every exit path inside the Try, including the early exits.
             mDrawActive = True
 
             'se ci sono altre form di info associate chiudo 
@@ -458,11 +458,12 @@ Partial Public Class frmMap
                             If Not IsNothing(mMap.vect.backColor) AndAlso mMap.vect.backColor.Length = 3 Then
                                 'nei metodi grafici sul buffer il backcolor deve essere trasparente per sovraimporre la bmp, ma lo voglio solo visibile 
                                 'se all'avvio o se esplicitamente richiesto!
-                                Dim lBrush As New SolidBrush(Cartography.Functions.RgbToColor(mMap.vect.backColor))
+                                Using lBrush As New SolidBrush(Cartography.Functions.RgbToColor(mMap.vect.backColor))
                                 ' The fill is limited to the part of the control that the vector
                                 ' map covers. Example: with an 800x600 control and a 500x900 map
                                 ' in pixels, the rectangle is 500x600.
                                 lPicImage.BufferedGraphics.Graphics.FillRectangle(lBrush, 0, 0, Min(lPicImage.Width, mVectMapSizePix.Width), Min(lPicImage.Height, mVectMapSizePix.Height))
+                                End Using
                             Else
                                 ' This default brush is used when backColor is missing or does not
                                 ' have exactly three components.
