@@ -58,6 +58,7 @@ Partial Public Class frmMap
             ' Selected tracks get a pen 2 px wider than the normal one. It is made once for the
             ' whole loop and disposed after it.
             Dim penGpxClone As New System.Drawing.Pen(penGpx.Color, penGpx.Width + 2)
+            Try
 
             'Scansione tracce gpx per tutte le tracce indicizzate:
             For i As Integer = 0 To gIndexedGpxs.indexedGpxCollection.Count - 1
@@ -131,7 +132,9 @@ Partial Public Class frmMap
 
             Next
 
+            Finally
             If penGpxClone IsNot Nothing Then penGpxClone.Dispose()
+            End Try
 
         Catch ex As Exception
             ' Any exception ends drawing of the rest of this layer for this pass and is reported
