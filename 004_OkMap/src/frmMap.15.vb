@@ -599,6 +599,7 @@ Partial Public Class frmMap
                 If penSelected IsNot Nothing Then penSelected.Dispose()
                 If brushFill IsNot Nothing Then brushFill.Dispose()
                 If brushTheme IsNot Nothing Then brushTheme.Dispose()
+                If fontTheme IsNot Nothing Then fontTheme.Dispose()
 
             Next th ' next theme in MAP
 
