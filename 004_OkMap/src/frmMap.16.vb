@@ -98,6 +98,7 @@ Partial Public Class frmMap
           End If
 
           DrawImage(gra, bmpInterno, pointIco, sizeIcon)
+          bmpInterno.Dispose()
 
           If ic.selected Then
             Dim rec As New Rectangle(pointIco.X - 2, pointIco.Y - 2, sizeIcon.Width + 4, sizeIcon.Height + 4)
@@ -176,7 +177,7 @@ Partial Public Class frmMap
           End If
           bruFondo = New SolidBrush(bruFon)
         Else
-          ' The caller's brush is used as is. Only p and testo are disposed below.
+          ' The caller's brush is used as is and is not disposed below.
           bruFondo = bbruCom
         End If
 
@@ -202,6 +203,10 @@ Partial Public Class frmMap
 
         If testo IsNot Nothing Then
           testo.Dispose()
+        End If
+
+        If bruFondo IsNot Nothing AndAlso bruFondo IsNot bbruCom Then
+          bruFondo.Dispose()
         End If
 
       Next
@@ -280,7 +285,7 @@ Partial Public Class frmMap
           DrawLabel(gra, o.name, fonTop, bruTop, pointPoint, pointText, Angle)
 
           Dim NameTop As String = o.name
-          Dim CoordTop As String = Cartography.FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, o.lon, o.lat, mapDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
+          Dim CoordTop As String = Cartography.FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, o.lon, o.lat, App.gGpxDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
           ' Elevation is divided by the elevation scale and rounded to the preferred decimals.
           Dim EleTop As String = If(o.peleSpecified, String.Format("{0}: {1} {2}", My.Resources.Messages.DescEle, Math.Round(o.ele / App.gElevationScale, App.gPreferences.elevation.[decimal]), App.gElevationNick), "")
           Dim DescTop As String = My.Resources.Messages.DescTop & ": " & o.name & IIf(o.type1 <> "", vbCrLf & o.type1, "") & IIf(o.type2 <> "", vbCrLf & o.type2, "") & IIf(o.type3 <> "", vbCrLf & o.type3, "") & vbCrLf & CoordTop & IIf(EleTop <> "", vbCrLf & EleTop, "")
