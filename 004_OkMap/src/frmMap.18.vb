@@ -160,6 +160,7 @@ Partial Public Class frmMap
                                                     pt = GetBitmapPosition("noimg", sz, pos)
                                                 End Try
                                                 DrawImage(gra, bmpPos, pt, sz)
+                                                If bmpPos IsNot Nothing Then bmpPos.Dispose()
                                             Else
                                                 ' Without its own image the waypoint uses the shared
                                                 ' route icon, positioned with the route preference
@@ -178,7 +179,7 @@ Partial Public Class frmMap
 
                                             ' Sets metadata
                                             Dim lab As String = wpt.name
-                                            Dim coord = GetCoordString(gPreferences.general.viewDegree, wpt.lon, wpt.lat, mapDatum, mapDatum, mapProjection,
+                                            Dim coord = GetCoordString(gPreferences.general.viewDegree, wpt.lon, wpt.lat, gGpxDatum, mapDatum, mapProjection,
                                                                        gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec,
                                                                        gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
                                             ' Math.Round rounds midpoints to even. For example,
@@ -323,7 +324,7 @@ Partial Public Class frmMap
                                 If rte.extensions.text.font IsNot Nothing AndAlso rte.extensions.text.font.size > 0 Then
                                     fonTex = GpxStyleToFont(rte.extensions.text.font)
                                 Else
-                                    fonTex = New Font(fonRou, fonWpt.Style)
+                                    fonTex = New Font(fonRou, fonRou.Style)
                                 End If
                                 ' The label sits at the last vertex in lstArr. That is the last
                                 ' in-bounds vertex and not necessarily the end of the route. By
