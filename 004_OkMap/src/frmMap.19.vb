@@ -250,6 +250,8 @@ Partial Public Class frmMap
                         Dim pointIsVisible As Boolean = False
                         Dim pointsPath() As Point = Nothing
                         Dim geoPointsDegPath() As GeoCoordRad = Nothing
+                        ' Point index of each path entry: a point whose projection fails has none.
+                        Dim pathPnt As New List(Of Integer)
 
                         For ip As Integer = 0 To seg.trkptCollection.Count - 1
 
@@ -275,12 +277,10 @@ Partial Public Class frmMap
                             ' radians, so they can be compared with the radian map bounds set at
                             ' the top.
                             AddCoord(geoPointsDegPath, geoPointRadDatum)
+                            pathPnt.Add(ip)
 
 
-                            ' Indexing by ip assumes pointsPath has exactly one entry per point up
-                            ' to here, in order. The same holds for geoPointsDegPath at the bounds
-                            ' check below and for pntColList in the coloured pass.
-                            Dim pointDevice As Point = pointsPath(ip)
+                            Dim pointDevice As Point = LDistToPix(cartMeterPoint)
                             If (IsVisiblePoint(gra, pointDevice)) Then pointIsVisible = True
                         Next
 
@@ -314,8 +314,8 @@ Partial Public Class frmMap
 
                                         If (ip > 0) Then
                                             If (IsVisiblePoint(gra, pointsPath(ip - 1))) Or (IsVisiblePoint(gra, pointsPath(ip))) Then
-                                                If (pntColList(ip).lColor.IsEmpty = False) Then
-                                                    penSelected.Color = pntColList(ip).lColor
+                                                If (pntColList(pathPnt(ip)).lColor.IsEmpty = False) Then
+                                                    penSelected.Color = pntColList(pathPnt(ip)).lColor
                                                 Else
                                                     penSelected.Color = changeColor
                                                 End If
@@ -335,19 +335,20 @@ Partial Public Class frmMap
 
 
                             ' Points of track
-                            For ip As Integer = 0 To seg.trkptCollection.Count - 1
+                            For k As Integer = 0 To pathPnt.Count - 1
 
+                                Dim ip As Integer = pathPnt(k)
                                 Dim pnt As wptType = seg.trkptCollection(ip)
 
 
                                 ' Skip points out of bounds (borders can be overlong)
-                                If (geoPointsDegPath(ip).Longitude < minLonM OrElse geoPointsDegPath(ip).Longitude > maxLonM OrElse geoPointsDegPath(ip).Latitude < minLatM OrElse geoPointsDegPath(ip).Latitude > maxLatM) Then
+                                If (geoPointsDegPath(k).Longitude < minLonM OrElse geoPointsDegPath(k).Longitude > maxLonM OrElse geoPointsDegPath(k).Latitude < minLatM OrElse geoPointsDegPath(k).Latitude > maxLatM) Then
                                     Continue For
                                 End If
 
 
                                 Dim pointDevice As Point
-                                pointDevice = pointsPath(ip)
+                                pointDevice = pointsPath(k)
 
                                 If (IsVisiblePoint(gra, pointDevice) = True) Then 'point is in image
 
@@ -391,7 +392,7 @@ Partial Public Class frmMap
                                         ' Segment and point numbers are shown 1-based, with no
                                         ' digit grouping.
                                         desc = trk.name & " " & Format(isg + 1, "########0") & " " & Format(ip + 1, "########0")
-                                        descCoord = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, pnt.lon, pnt.lat, mapDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
+                                        descCoord = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, pnt.lon, pnt.lat, App.gGpxDatum, mapDatum, mapProjection, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
                                         ' Elevation is divided by gElevationScale and then rounded
                                         ' to the preferred number of decimals. It is empty when
                                         ' the point has no elevation.
@@ -576,13 +577,15 @@ Partial Public Class frmMap
 
                                     Dim ip1 As Integer = iP - 1
                                     Dim isg1 As Integer = iSg
-                                    If (ip1 < 0) Then
-                                        ip1 = 0
+                                    Do While (ip1 < 0 AndAlso isg1 > 0)
                                         isg1 -= 1
-                                    End If
+                                        ip1 = trk.trksegCollection(isg1).trkptCollection.Count - 1
+                                    Loop
 
-                                    geoPoint0 = New GeoCoordRad(DegToRad(pnt.lon), DegToRad(pnt.lat), 0)
-                                    geoPoint1 = New GeoCoordRad(DegToRad(trk.trksegCollection(isg1).trkptCollection(ip1).lon), DegToRad(trk.trksegCollection(isg1).trkptCollection(ip1).lat), 0)
+                                    If (ip1 >= 0) Then
+                                        geoPoint0 = New GeoCoordRad(DegToRad(pnt.lon), DegToRad(pnt.lat), 0)
+                                        geoPoint1 = New GeoCoordRad(DegToRad(trk.trksegCollection(isg1).trkptCollection(ip1).lon), DegToRad(trk.trksegCollection(isg1).trkptCollection(ip1).lat), 0)
+                                    End If
                                 End If
 
 
@@ -705,6 +708,8 @@ Partial Public Class frmMap
                                         gra.ResetTransform()
 
                                     End If
+
+                                    bmpArrow?.Dispose()
 
                                 End If
 
