@@ -39,7 +39,7 @@ Partial Public Class frmMap
 
             If geoRefPoint Is Nothing Then Exit Sub
 
-            Dim pen As New Pen(Color.Black, 2)
+            Using pen As New Pen(Color.Black, 2)
 
             'Draw georef points
             Dim errDist As Double = Double.MinValue
@@ -51,6 +51,7 @@ Partial Public Class frmMap
                 ' In calibration modes the error is not computed and no annotations are added.
                 If Not (mVisualization = eVisType.CalibrateMap Or mVisualization = eVisType.CalibrateNewMap) Then
                     'Compute error
+                    errDist = Double.MinValue
                     Dim geoCoordFind As New GeoCoordRad(DegToRad(geoRefPoint(i).lon), DegToRad(geoRefPoint(i).lat))
                     ' The stored pixel is projected back to geographic coordinates. Its
                     ' orthodromic distance to the stored lon/lat is the control point error, used
@@ -137,7 +138,7 @@ Partial Public Class frmMap
                 End If
             Next
 
-            If pen IsNot Nothing Then pen.Dispose()
+            End Using
 
         Catch ex As Exception
             ' Errors are not rethrown. They go to ErrorMessage, and the overlay may be left partly
@@ -216,7 +217,7 @@ Partial Public Class frmMap
 
                     'Add annotations
                     Dim viewGeoCoord As String = GetCoordString(gPreferences.general.viewDegree, RadToDeg(geoCoordRouting(i).Longitude), RadToDeg(geoCoordRouting(i).Latitude),
-                                                                mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
+                                                                gGpxDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
                                                                 gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
                     Dim viewDescrip As String = $"{My.Resources.Messages.DescRoutingStart}{vbCrLf}{viewGeoCoord}"
 
@@ -238,7 +239,7 @@ Partial Public Class frmMap
 
                     'Add annotations
                     Dim viewGeoCoord As String = GetCoordString(gPreferences.general.viewDegree, RadToDeg(geoCoordRouting(i).Longitude), RadToDeg(geoCoordRouting(i).Latitude),
-                                                                mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
+                                                                gGpxDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
                                                                 gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
                     Dim viewDescrip As String = $"{My.Resources.Messages.DescRoutingEnd}{vbCrLf}{viewGeoCoord}"
 
@@ -259,7 +260,7 @@ Partial Public Class frmMap
 
                     'Add annotations
                     Dim viewGeoCoord As String = GetCoordString(gPreferences.general.viewDegree, RadToDeg(geoCoordRouting(i).Longitude), RadToDeg(geoCoordRouting(i).Latitude),
-                                                                mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
+                                                                gGpxDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin,
                                                                 gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
                     ' Intermediate stops are numbered by list index, so the first one is 1. Points
                     ' skipped as outside or hidden still use up their number.
@@ -515,8 +516,8 @@ Partial Public Class frmMap
             If Not IsVisiblePoint(gra, posImage) Then Exit Sub
 
             'Compute center bitmap
-            Dim centerX As Single = posImage.X + sizeImage.Width / 2
-            Dim centerY As Single = posImage.Y + sizeImage.Height / 2
+            Dim centerX As Single = posImage.X
+            Dim centerY As Single = posImage.Y
 
             'Find north (|)
             Dim northAngle As Double = GetNorthAzi(mapDatum, mapProjection)
