@@ -232,15 +232,15 @@ Partial Public Class frmMap
             Next
 
             gra.DrawLine(mGridPen,
-                         CInt(picImage.ImageSize.Width * mZoomFact),
-                         0,
-                         CInt(picImage.ImageSize.Width * mZoomFact),
-                         CInt(picImage.ImageSize.Height * mZoomFact))
+                         0 - picImage.ScrollPosition.X + CInt(picImage.ImageSize.Width * mZoomFact),
+                         0 - picImage.ScrollPosition.Y,
+                         0 - picImage.ScrollPosition.X + CInt(picImage.ImageSize.Width * mZoomFact),
+                         0 - picImage.ScrollPosition.Y + CInt(picImage.ImageSize.Height * mZoomFact))
             gra.DrawLine(mGridPen,
-                         0,
-                         CInt(picImage.ImageSize.Height * mZoomFact),
-                         CInt(picImage.ImageSize.Width * mZoomFact),
-                         CInt(picImage.ImageSize.Height * mZoomFact))
+                         0 - picImage.ScrollPosition.X,
+                         0 - picImage.ScrollPosition.Y + CInt(picImage.ImageSize.Height * mZoomFact),
+                         0 - picImage.ScrollPosition.X + CInt(picImage.ImageSize.Width * mZoomFact),
+                         0 - picImage.ScrollPosition.Y + CInt(picImage.ImageSize.Height * mZoomFact))
 
             Dim index As Integer = 0
             For lin As Integer = 0 To CInt(lblTilesNumHeight.Text) - 1
@@ -437,11 +437,12 @@ Partial Public Class frmMap
 
             If bru Is Nothing Then Exit Sub
 
-            Dim ptsPie As GraphicsPath = New GraphicsPath
-            ptsPie.AddEllipse(New Rectangle(point.X - CInt((pen.Width + cMarge) / 2), point.Y - CInt((pen.Width + cMarge) / 2), CInt(pen.Width + cMarge), CInt(pen.Width + cMarge)))
-            ' The fill comes after the outline, so it paints over the inner half of the stroke.
-            ' The other shape helpers fill in the same order.
-            gra.FillPath(bru, ptsPie)
+            Using ptsPie As GraphicsPath = New GraphicsPath
+                ptsPie.AddEllipse(New Rectangle(point.X - CInt((pen.Width + cMarge) / 2), point.Y - CInt((pen.Width + cMarge) / 2), CInt(pen.Width + cMarge), CInt(pen.Width + cMarge)))
+                ' The fill comes after the outline, so it paints over the inner half of the stroke.
+                ' The other shape helpers fill in the same order.
+                gra.FillPath(bru, ptsPie)
+            End Using
 
 
         Catch ex As Exception
@@ -458,9 +459,10 @@ Partial Public Class frmMap
 
             If bru Is Nothing Then Exit Sub
 
-            Dim ptsPie As GraphicsPath = New GraphicsPath
-            ptsPie.AddRectangle(rect)
-            gra.FillPath(bru, ptsPie)
+            Using ptsPie As GraphicsPath = New GraphicsPath
+                ptsPie.AddRectangle(rect)
+                gra.FillPath(bru, ptsPie)
+            End Using
 
         Catch ex As Exception
             Dim msg As New ErrorMessage(ex)
@@ -524,9 +526,10 @@ Partial Public Class frmMap
 
             If bru Is Nothing Then Exit Sub
 
-            Dim ptsPie As GraphicsPath = New GraphicsPath
-            ptsPie.AddEllipse(rect)
-            gra.FillPath(bru, ptsPie)
+            Using ptsPie As GraphicsPath = New GraphicsPath
+                ptsPie.AddEllipse(rect)
+                gra.FillPath(bru, ptsPie)
+            End Using
 
         Catch ex As Exception
             Dim msg As New ErrorMessage(ex)
@@ -546,9 +549,10 @@ Partial Public Class frmMap
 
             If bru Is Nothing Then Exit Sub
 
-            Dim ptsPie As GraphicsPath = New GraphicsPath
-            ptsPie.AddLines(points)
-            gra.FillPath(bru, ptsPie)
+            Using ptsPie As GraphicsPath = New GraphicsPath
+                ptsPie.AddLines(points)
+                gra.FillPath(bru, ptsPie)
+            End Using
 
         Catch ex As Exception
             Dim msg As New ErrorMessage(ex)
