@@ -39,10 +39,10 @@ Partial Public Class frmMap
 
             ' Reset all context menus
             cmnObjSelect.Enabled = False
-            ' Info is the only object submenu left enabled after the reset, because a
-            ' location-info entry is inserted into it on every opening that gets past the no-map
+            ' Info is enabled again below, where a location-info entry is inserted into it on
+            ' every opening that gets past the no-map
             ' exit.
-            cmnObjInfo.Enabled = True
+            cmnObjInfo.Enabled = False
             cmnObjModify.Enabled = False
             cmnObjDelete.Enabled = False
             cmnOtherFunctions.Enabled = False
@@ -875,6 +875,7 @@ Partial Public Class frmMap
             tsiLocInfo.BackColor = ContextMenu1.BackColor
             tsiLocInfo.ForeColor = ContextMenu1.ForeColor
             cmnObjInfo.DropDownItems.Insert(0, tsiLocInfo)
+            cmnObjInfo.Enabled = True
             AddHandler tsiLocInfo.Click, AddressOf lObjInfoLocSubItem_Click
 
             ' Check which objects are currently selected
