@@ -265,12 +265,12 @@ Partial Public Class frmMap
                                       App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
             ' The second line shows the standard-datum point, formatted with the viewDegree2
             ' preference.
-            Dim locCoord As String = GetCoordString(App.gPreferences.general.viewDegree2, RadToDeg(geo.Longitude), RadToDeg(geo.Latitude), mMapDatum, mMapDatum, mMap.projectionPreset.projection,
+            Dim locCoord As String = GetCoordString(App.gPreferences.general.viewDegree2, RadToDeg(geo.Longitude), RadToDeg(geo.Latitude), App.gStdDatum, mMapDatum, mMap.projectionPreset.projection,
                                          App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec,
                                          App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
             ' The third line uses the default datum and default projection with the viewDegree3
             ' format.
-            Dim locCoordDef As String = GetCoordString(App.gPreferences.general.viewDegree3, RadToDeg(geo.Longitude), RadToDeg(geo.Latitude), mMapDatum, App.gDefDatum, App.gDefProjection,
+            Dim locCoordDef As String = GetCoordString(App.gPreferences.general.viewDegree3, RadToDeg(geo.Longitude), RadToDeg(geo.Latitude), App.gStdDatum, App.gDefDatum, App.gDefProjection,
                                           App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec,
                                           App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, "  ")
             ' The window gets the map-datum point, not the standard-datum one.
