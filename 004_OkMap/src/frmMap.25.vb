@@ -501,9 +501,9 @@ Partial Public Class frmMap
     Private Sub cmnObjExportDataSubItem_Click(
        ByVal sender As Object, ByVal e As EventArgs
        )
+        Dim vSaveFileDialog As New SaveFileDialog
         Try
             'salvataggio su file metadati
-            Dim vSaveFileDialog As New SaveFileDialog
             mIndAnnCur = CType(
                 CType(sender, ToolStripItem).Tag, Integer
                 )
@@ -632,7 +632,8 @@ Partial Public Class frmMap
             App.FatalError(New ErrorMessage(ex))
             End
         Finally
-            SaveFileDialog1.Dispose()
+            Cursor = Cursors.Default
+            vSaveFileDialog.Dispose()
         End Try
     End Sub
 
