@@ -14,7 +14,7 @@ Partial Public Class frmMap
 
   ''' <summary>
   ''' Centers the map on the last point of the chosen route or track. For a track this is the last
-  ''' point of the last segment, not the last point overall.
+  ''' point of the last segment that holds points.
   ''' </summary>
   Private Sub cmnObjFindEndSubItem_Click(sender As Object, e As EventArgs)
     Try
@@ -26,9 +26,10 @@ Partial Public Class frmMap
       Select Case mAnnotationsCurrent(mIndAnnCur).type
         Case AnnotationType.route
           Dim route1 As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
-          ' An empty route makes this -1, so the lookup below throws and control passes to the
-          ' Catch.
+          ' An empty route makes this -1; the map then stays on whatever gGeoCoordFind already
+          ' held.
           Dim ptIndEnd As Integer = route1.rteptCollection.Count - 1
+          If ptIndEnd < 0 Then Exit Sub
 
           ' Longitude goes first and latitude second, both turned from degrees into radians. The
           ' third argument is zero.
@@ -36,7 +37,10 @@ Partial Public Class frmMap
         Case AnnotationType.track
           Dim track1 As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
           Dim trackSegInd As Integer = track1.trksegCollection.Count - 1
-          ' An empty last segment gives -1 here even when earlier segments hold points.
+          Do While trackSegInd > 0 AndAlso track1.trksegCollection(trackSegInd).trkptCollection.Count = 0
+            trackSegInd -= 1
+          Loop
+          ' Empty trailing segments are skipped above, so this is the last point that exists.
           Dim trkptInd As Integer = track1.trksegCollection(trackSegInd).trkptCollection.Count - 1
 
           App.gGeoCoordFind = New FunctionsCoord.GeoCoordRad(DegToRad(Convert.ToDouble(track1.ptrksegCollection(trackSegInd).ptrkptCollection(trkptInd).lon)), DegToRad(Convert.ToDouble(track1.ptrksegCollection(trackSegInd).ptrkptCollection(trkptInd).lat)), 0)
