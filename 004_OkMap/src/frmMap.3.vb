@@ -312,9 +312,9 @@ Partial Public Class frmMap
 
           End Select
         Next
-        ' cntWaypoint starts at -1, so the menu opens only when two or more waypoint or photo
-        ' entries were filled. With a single entry nothing is shown.
-        If cntWaypoint > 0 Then
+        ' cntWaypoint starts at -1, so the menu opens when at least one waypoint or photo
+        ' entry was filled.
+        If cntWaypoint >= 0 Then
           ContextMenu2.Show(Windows.Forms.Cursor.Position)
         End If
       End If
@@ -978,6 +978,12 @@ Partial Public Class frmMap
             Dim lastTrkseg As Integer = CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1
             CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(lastTrkseg).trkptCollection.Add(newTrkpt)
           End If
+
+          SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
+          App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
+
+          UndoRedoMemoAction()
+          frmMdi.StatusBarGpx()
 
         End If
 
