@@ -50,6 +50,8 @@ Partial Public Class frmMap
             ' ShowDialog blocks until the dialog closes, so the focus change below waits until
             ' then.
             frmAttribObjMove.ShowDialog()
+            Me.RemoveOwnedForm(frmAttribObjMove)
+            frmAttribObjMove.Dispose()
             ' Returns keyboard focus to the map image after the dialog closes.
             Me.picImage.Focus()
         Catch ex As Exception
@@ -84,6 +86,8 @@ Partial Public Class frmMap
             AddHandler frmAttribObjMove.cmdPointLeftUp.Click, AddressOf frmAttribObjMoveCmdPointLeftUp
             Me.AddOwnedForm(frmAttribObjMove)
             frmAttribObjMove.ShowDialog()
+            Me.RemoveOwnedForm(frmAttribObjMove)
+            frmAttribObjMove.Dispose()
             Me.picImage.Focus()
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
