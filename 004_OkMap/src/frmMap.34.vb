@@ -326,6 +326,7 @@ Partial Public Class frmMap : Inherits DockContent
                 App.gGpxs.gpxFileCollection.Item(k).gpxs.wptCollection.RemoveRange(0, App.gGpxs.gpxFileCollection.Item(k).gpxs.wptCollection.Count)
                 App.gGpxs.gpxFileCollection.Item(k).gpxs.rteCollection.RemoveRange(0, App.gGpxs.gpxFileCollection.Item(k).gpxs.rteCollection.Count)
                 App.gGpxs.gpxFileCollection.Item(k).gpxs.trkCollection.RemoveRange(0, App.gGpxs.gpxFileCollection.Item(k).gpxs.trkCollection.Count)
+                SetGpxBounds(App.gGpxs.gpxFileCollection.Item(k).gpxs)
                 App.gGpxs.gpxFileCollection.Item(k).flModGpx = True
             Next k
             ' gestion memoire des actions Undo/Redo
