@@ -65,7 +65,9 @@ Partial Public Class frmMap
                 ' With no argument, MakeTransparent takes the colour of the lower-left pixel as
                 ' the transparent colour.
                 bmpFile.MakeTransparent()
+                Dim imgOld As Image = .picPosBitmap.Image
                 .picPosBitmap.Image = bmpFile
+                If imgOld IsNot Nothing Then imgOld.Dispose()
             End With
 
         Catch ex As Exception
@@ -80,7 +82,9 @@ Partial Public Class frmMap
             With frmAttribWaypoint
                 ' Clearing the stored path makes the next browse start again in data\symbols.
                 .ToolTip1.SetToolTip(.picPosBitmap, Nothing)
+                Dim imgOld As Image = .picPosBitmap.Image
                 .picPosBitmap.Image = Nothing
+                If imgOld IsNot Nothing Then imgOld.Dispose()
             End With
 
         Catch ex As Exception
@@ -145,6 +149,7 @@ Partial Public Class frmMap
             ' An empty description after the symbol list closes means nothing was picked, so the
             ' current symbol is kept.
             If frmListSymbol.mSymbolDesc <> "" Then frmAttribWaypoint.txtSym.Text = frmListSymbol.mSymbolDesc
+            frmListSymbol.Dispose()
 
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
