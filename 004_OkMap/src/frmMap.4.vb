@@ -368,7 +368,7 @@ Partial Public Class frmMap
                         ' is added on this move unless freeHandMeters is negative.
                         Dim distance As Double = 0
                         If Not IsNothing(pointPrevious) Then
-                            distance = OrthodromicDistance(pointPrevious, convPoint, mMapDatum)
+                            distance = OrthodromicDistance(pointPrevious, convPoint, gGpxDatum)
                         End If
 
                         If distance > Convert.ToDouble(gPreferences.track.freeHandMeters) Then
