@@ -106,7 +106,7 @@ Partial Public Class frmMap
 
                         ' The end-position bitmap chosen in the dialog is carried as the tooltip
                         ' text of picEndPosBitmap.
-                        If IsNothing(frmAttribSelTrack.ToolTip1.GetToolTip(frmAttribSelTrack.picEndPosBitmap)) Then
+                        If String.IsNullOrEmpty(frmAttribSelTrack.ToolTip1.GetToolTip(frmAttribSelTrack.picEndPosBitmap)) Then
                             TrackO.extensions.trkoptions.endPosBitmap = Nothing
                         Else
                             TrackO.extensions.trkoptions.endPosBitmap = frmAttribSelTrack.ToolTip1.GetToolTip(frmAttribSelTrack.picEndPosBitmap)
