@@ -137,9 +137,9 @@ Partial Public Class frmMap
             For trk As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
                CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
                   .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = CBool(lTrue)
-               For seg As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection(trk).ptrksegCollection.Count - 1
+               For seg As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection(trk).trksegCollection.Count - 1
                   For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .trkCollection(trk).ptrksegCollection(seg).trkptCollection.Count - 1
+                     .trkCollection(trk).trksegCollection(seg).trkptCollection.Count - 1
                      CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
                         .trkCollection(trk).trksegCollection(seg).trkptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
                      lVectOptSelected = True
