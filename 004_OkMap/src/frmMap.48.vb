@@ -368,10 +368,14 @@ Partial Public Class frmMap
                 SetControlsMapTiling(True)
             End Try
 
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            ' Conversion errors from the tile size boxes during the checks are shown and the
+            ' map window stays open.
+            System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+
         Catch ex As Exception
-            ' Errors raised outside the inner Try end the program after FatalError instead of
-            ' returning to the map window. This includes conversion errors from the tile size
-            ' boxes during the checks.
+            ' Other errors raised outside the inner Try end the program after FatalError instead of
+            ' returning to the map window.
             FatalError(New ErrorMessage(ex))
             End
 
