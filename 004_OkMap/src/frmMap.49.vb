@@ -325,7 +325,7 @@ Partial Public Class frmMap
             mWebMapScaleFactX = (Me.mWebMapNElon - Me.mWebMapNWlon) / mMap.size.width
             mWebMapScaleFactY = (Me.mWebMapNWlat - Me.mWebMapSWlat) / mMap.size.height
 
-            Dim lBitmap As New Bitmap(Me.WebView21.ClientSize.Width, Me.WebView21.ClientSize.Height)
+            Dim lBitmap As Bitmap = Nothing
 
             Using ms As New MemoryStream()
                 ' The capture runs after the corners were read, so it matches them only if the
@@ -336,7 +336,9 @@ Partial Public Class frmMap
                 ms.Position = 0
 
                 ' Create a Bitmap from the MemoryStream
-                lBitmap = CType(Bitmap.FromStream(ms), System.Drawing.Bitmap)
+                Using lStreamImage As Image = Bitmap.FromStream(ms)
+                    lBitmap = New Bitmap(lStreamImage)
+                End Using
 
             End Using
 
