@@ -49,18 +49,18 @@ Partial Public Class frmMap
                 myImage.Dispose()
             End If
 
-            If gPrintTitleYN And gPrintTitle <> "" Then e.Graphics.DrawString(gPrintTitle, Me.Font, Brushes.Black, mPageBounds.X, mPageBounds.X - cPosImageXIncrNor)
+            If gPrintTitleYN And gPrintTitle <> "" Then e.Graphics.DrawString(gPrintTitle, Me.Font, Brushes.Black, mPageBounds.X, mPageBounds.Y - cPosImageXIncrNor)
             If gPrintDateTime Then
                 Dim sDataTime As String
                 sDataTime = Now.ToLongDateString & " " & Now.ToShortTimeString
-                e.Graphics.DrawString(sDataTime, Me.Font, Brushes.Black, mPageBounds.X, mPageBounds.X + mPageBounds.Height + 50)
+                e.Graphics.DrawString(sDataTime, Me.Font, Brushes.Black, mPageBounds.X, mPageBounds.Y + mPageBounds.Height + 50)
             End If
             If gPrintPageNumbers Then
                 Dim sPageNo As String
                 sPageNo = Messages.Page + " " & mPageNo.ToString & " / " & mPagesTot.ToString
                 ' The page number is right-aligned: x = left + width − text width. With a width of
                 ' 700 and text 80 wide, it starts at X + 620.
-                e.Graphics.DrawString(sPageNo, Me.Font, Brushes.Black, mPageBounds.X + (mPageBounds.Width - e.Graphics.MeasureString(sPageNo, Me.Font, mPageBounds.Width).Width), mPageBounds.X + mPageBounds.Height + 50)
+                e.Graphics.DrawString(sPageNo, Me.Font, Brushes.Black, mPageBounds.X + (mPageBounds.Width - e.Graphics.MeasureString(sPageNo, Me.Font, mPageBounds.Width).Width), mPageBounds.Y + mPageBounds.Height + 50)
             End If
 
             ' Fit-to-page always prints exactly one page.
