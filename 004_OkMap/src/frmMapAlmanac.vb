@@ -123,7 +123,7 @@ Public Class frmMapAlmanac
 
                 'Esegue automaticamente le conversioni di coordinate
                 cntCoordinate.PerformConversions(3)
-            ElseIf App.gPreferences.general.phomeLatSpecified And App.gPreferences.general.phomeLatSpecified Then
+            ElseIf App.gPreferences.general.phomeLatSpecified And App.gPreferences.general.phomeLonSpecified Then
                 'Coordinate geografiche
                 cntCoordinate.LatitudeRad = DegToRad(App.gPreferences.general.homeLat)
                 ' The home position is stored in degrees and converted before it is given to the
