@@ -249,6 +249,7 @@ Friend Class frmMapDemDownload
             ' switch and the path. The quotes allow paths with spaces.
             lArguments &= "x " & """" & App.gDirDem & Dataset11.Dems(mIndFile).FileName & App.cExtZip & """" & " "
             lArguments &= "-o" & """" & App.gDirDem & """" & " "
+            lArguments &= "-y "
 
             Using lproc As New Process
                 lproc.StartInfo.FileName = lFileSevenZip
@@ -827,6 +828,7 @@ Friend Class frmMapDemDownload
 
             'carico la riga selezionata
             Dim lCurrencyManager As CurrencyManager = CType(BindingContext(grdDems.DataSource, ""), CurrencyManager)
+            If lCurrencyManager.Count = 0 Then Exit Sub
             ' This is the binding's current row, which follows the current cell even though no row
             ' is selected.
             Dim lRow As DataRow = CType(lCurrencyManager.Current, DataRowView).Row
