@@ -269,6 +269,10 @@ Friend Class frmMapTrackGen
         Try
 
             Dim areaPoligonGeometry As Functions2D.PolygonGeometry = Functions2D.ComputePolygonGeometry(Me.mAreaPoints)
+            If areaPoligonGeometry.Area = 0 OrElse areaPoligonGeometry.Centroid Is Nothing Then
+                MessageBox.Show(My.Resources.Messages.PolygonZeroArea, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Exit Sub
+            End If
             ' The grid takes its local scale along the grid orientation (degrees turned to
             ' radians), so the X and Y scales match the rotated cell width and height. The lawn
             ' mower passes 0 here.
