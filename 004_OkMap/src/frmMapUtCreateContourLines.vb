@@ -163,7 +163,7 @@ Friend Class frmMapUtCreateContourLines
                     Dim lCoordGeog As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(New FunctionsCoord.CartMeters(lY, lX, 0).ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
 
                     'quota dal dem
-                    Dim lElevation As Short = FunctionsEle.GetElevation(lCoordGeog, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
+                    Dim lElevation As Short = ElevationInUnit(FunctionsEle.GetElevation(lCoordGeog, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation))
 
                     ' Samples of -32768 are skipped, so they never widen the range. Progress only
                     ' counts valid samples, so the bar need not reach its maximum.
@@ -214,10 +214,10 @@ Friend Class frmMapUtCreateContourLines
                     Dim lCartBR2 As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(lCoordBR2.ProjectionInverse(mFrmMap.mMapDatum, mFrmMap.mMap.projectionPreset.projection), lMapDatum, gStdDatum)
 
                     'quota dal dem
-                    Dim lElevationTL As Short = FunctionsEle.GetElevation(lCartTL2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
-                    Dim lElevationTR As Short = FunctionsEle.GetElevation(lCartTR2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
-                    Dim lElevationBL As Short = FunctionsEle.GetElevation(lCartBL2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
-                    Dim lElevationBR As Short = FunctionsEle.GetElevation(lCartBR2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation) / mElevationScale
+                    Dim lElevationTL As Short = ElevationInUnit(FunctionsEle.GetElevation(lCartTL2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation))
+                    Dim lElevationTR As Short = ElevationInUnit(FunctionsEle.GetElevation(lCartTR2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation))
+                    Dim lElevationBL As Short = ElevationInUnit(FunctionsEle.GetElevation(lCartBL2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation))
+                    Dim lElevationBR As Short = ElevationInUnit(FunctionsEle.GetElevation(lCartBR2, gDirDem, gDemManager, gPreferences.demAv.priority, gPreferences.demAv.interpolation))
 
                     ' A cell is used only when all four corners have data. Otherwise it adds no
                     ' lines and no progress.
@@ -312,7 +312,7 @@ Friend Class frmMapUtCreateContourLines
 ' Reached on completion, on cancel and when no data was found. Themes added before a cancel stay
 ' in the map.
 EndProcess:
-            mFrmMap.mFlModMap = lDemAvailable
+            If lDemAvailable Then mFrmMap.mFlModMap = True
             ' Bounds are recomputed after the new lines are added and before the map forms are
             ' redrawn.
             FunctionsVect.SetVectBounds(mFrmMap.mMap)
@@ -409,6 +409,11 @@ EndProcess:
             End
         End Try
     End Sub
+
+    ''' <summary>A DEM elevation in metres turned into the chosen unit; -32768 (no data) stays as it is.</summary>
+    Private Function ElevationInUnit(ByVal lElevation As Short) As Short
+        Return If(lElevation = -32768, lElevation, CShort(lElevation / mElevationScale))
+    End Function
 
     ''' <summary>
     ''' Changing the unit refills the three lists and resets each to index 1. Their item strings are
