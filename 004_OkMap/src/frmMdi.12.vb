@@ -14,6 +14,8 @@ Imports WinForm
 Partial Friend Class frmMdi
     Inherits WinForm.FormPlus
 
+    Private mProjectLoadFailed As Boolean = False
+
 #Region "Inizio"
 #End Region
 
@@ -57,7 +59,10 @@ Partial Friend Class frmMdi
                 .mDatumMet = App.gDefDatum
                 .mProjectionMet = App.gDefProjection
                 .ShowDialog(Me)
-                If .mWebMapCancel Then Exit Sub
+                If .mWebMapCancel Then
+                    .Dispose()
+                    Exit Sub
+                End If
 
                 ' Copy the dialog results into locals before Dispose so they are read while the
                 ' dialog object is still live.
@@ -226,7 +231,9 @@ Partial Friend Class frmMdi
 
             LoadProjectData(OpenFileDialog1.FileName)
 
-            AddRecentFile(App.gRecentFilesPrj, OpenFileDialog1.FileName, "")
+            If Not mProjectLoadFailed Then
+                AddRecentFile(App.gRecentFilesPrj, OpenFileDialog1.FileName, "")
+            End If
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
@@ -248,7 +255,7 @@ Partial Friend Class frmMdi
             Cursor = Cursors.WaitCursor
             LoadProjectDataSub(lFilename)
             ' gProjects holds each project path once, even when the same project is loaded again.
-            If Not App.gProjects.Contains(lFilename) Then
+            If Not mProjectLoadFailed AndAlso Not App.gProjects.Contains(lFilename) Then
                 App.gProjects.Add(lFilename)
             End If
         Catch ex As Exception
@@ -263,6 +270,7 @@ Partial Friend Class frmMdi
         Try
             'carica il progetto
             Dim lProject As XsdProject.project = Nothing
+            mProjectLoadFailed = False
             ' An unreadable project file is reported and nothing is loaded; only errors after this
             ' point are treated as fatal.
             Try
@@ -271,6 +279,7 @@ Partial Friend Class frmMdi
                 ' Undo the wait cursor set in LoadProjectData before showing the message.
                 Cursor = Cursors.Default
                 MessageBox.Show(Messages.CannotOpenProjectFile & " - " + ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                mProjectLoadFailed = True
                 Exit Sub
             End Try
             'carico le mappe
