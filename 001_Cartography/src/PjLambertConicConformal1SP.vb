@@ -99,8 +99,7 @@ Public Module PjLambertConicConformal1SP
             Dim t4 As Double = Math.Sin(centerLat)
             Dim t5 As Double = t2 / (t4 * t3 ^ t4)
             Dim t6 As Double = rMajor * t5 * (t3 ^ t4) * projection.scaleY
-            ' Atan of the quotient keeps theta between -π/2 and π/2.
-            Dim theta As Double = Math.Atan(PlanimetricX / (t6 - PlanimetricY))
+            Dim theta As Double = Math.Atan2(Math.Sign(t4) * PlanimetricX, Math.Sign(t4) * (t6 - PlanimetricY))
             Dim R As Double = (PlanimetricX ^ 2 + (t6 - PlanimetricY) ^ 2) ^ 0.5
             ' The radius takes the sign of n, so cones with a negative center latitude still give
             ' a positive base for the power below.
