@@ -133,4 +133,22 @@ Public Class CartographyTests
         Assert.Equal(8.524997, Functions.RadToDeg(back.Longitude), 0.000125)
     End Sub
 
+    <Fact>
+    Public Sub SunPosition_NoonFollowsTheEquationOfTime()
+        ' On 3 November the equation of time is about +16.4 min: at Greenwich the sun is due south
+        ' at about 11:44 UTC
+        Dim sun = FunctionsStats.CalcSunPosition(New GeoCoordRad(0, Rad(51.5), 0), New Date(2024, 11, 3, 11, 44, 0))
+        Assert.Equal(180, sun.azimuthRad, 0.5)
+    End Sub
+
+    <Fact>
+    Public Sub OrthographicCentredOnTheNorthPole_InverseGivesThePointBack()
+        Dim wgs84 As XsdDatums.datumType = Datum(6326, "WGS 84", 6378137, 298.257223563)
+        Dim proj As New XsdMap.projectionType With {.idProjection = 9840, .idUnit = 9001, .centerLon = 0, .centerLat = 90}
+        Dim geo As New GeoCoordRad(Rad(30), Rad(60), 0)
+        Dim back As GeoCoordRad = PjOrthographic.OrthographicInv(PjOrthographic.OrthographicFor(geo, wgs84, proj), wgs84, proj)
+        Assert.Equal(geo.Longitude, back.Longitude, 0.000000001)
+        Assert.Equal(geo.Latitude, back.Latitude, 0.000000001)
+    End Sub
+
 End Class
