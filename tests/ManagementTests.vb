@@ -120,6 +120,9 @@ Public Class ManagementTests
             FunctionsVectFiles.SaveMapToShp(map, dir, "")
             Dim shp As String = Path.Combine(dir, FunctionsVect.GetThemeFilename("Peaks", 0, FunctionsVect.OkMapShapeType.Point) & ".shp")
             Assert.True(File.Exists(Path.ChangeExtension(shp, ".prj")))
+            ' the .prj read back names the map's projection (Transverse Mercator), not the default
+            Cartography.App.gProjectionPresets = Load(Of XsdProjectionPresets.projectionPresets)(Path.Combine(DataFolder(), "ProjectionPresets.xml"))
+            Assert.Equal(9807, New FunctionsWkt(Path.ChangeExtension(shp, ".prj")).mProjectionPreset.projection.idProjection)
             Dim back As XsdMap.map = Utm32Map()
             Dim field As FunctionsVect.FieldAttribMapType = FunctionsVect.SetShapeFieldMapDefault()
             field.labelField = "NAME"
