@@ -110,6 +110,12 @@ Public Class MapFilesTests
         Assert.Equal(New Size(100, 80), lLoaded.lMapImage.GetSize)
         Assert.Equal(3857, lLoaded.lMap.projectionPreset.idProjectionPreset)
         AssertBounds(lLoaded.lMap, 9, 45, 10, 45.5, 6)
+        ' the same corners as a LatLonQuad, one corner a line, after a comment
+        File.WriteAllText(Path.Combine(lDir, "quad.kml"),
+            "<?xml version=""1.0"" encoding=""UTF-8""?><kml xmlns=""http://www.opengis.net/kml/2.2"" xmlns:gx=""http://www.google.com/kml/ext/2.2""><Document><GroundOverlay>" &
+            "<!-- scanned sheet --><name>quad</name><Icon><href>overlay.png</href></Icon>" &
+            "<gx:LatLonQuad><coordinates>9,45" & vbLf & "10,45" & vbLf & "10,45.5" & vbLf & "9,45.5</coordinates></gx:LatLonQuad></GroundOverlay></Document></kml>")
+        AssertBounds(FunctionsMapLoad.LoadMapTiledFromKmlKmz(Path.Combine(lDir, "quad.kml"), True, True).lMap, 9, 45, 10, 45.5, 6)
     End Sub
 
     <Fact>
