@@ -75,9 +75,11 @@ Public Class DataGridViewCustomCalendarCell
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
                     (DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentBackground Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground))
 
-        graphics.DrawImage(My.Resources.Immagini.combo, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(My.Resources.Immagini.combo.Width) - 3, CInt(cellBounds.Y) + 2))
-        ' Moves the error icon left of the drop-down icon, as in DataGridViewCustomImageComboCell.
-        graphics.TranslateTransform(0 - My.Resources.Immagini.combo.Width - 3, 0)
+        Using comboImage As Image = My.Resources.Immagini.combo
+            graphics.DrawImage(comboImage, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(comboImage.Width) - 3, CInt(cellBounds.Y) + 2))
+            ' Moves the error icon left of the drop-down icon, as in DataGridViewCustomImageComboCell.
+            graphics.TranslateTransform(0 - comboImage.Width - 3, 0)
+        End Using
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
             (DataGridViewPaintParts.ErrorIcon))
         graphics.ResetTransform()
