@@ -31,11 +31,13 @@ Public Class DataGridViewCustomImageComboCell
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
             (DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentBackground Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground))
 
-        graphics.DrawImage(My.Resources.Immagini.combo, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(My.Resources.Immagini.combo.Width) - 3, CInt(cellBounds.Y) + 2))
-        ' Shifts the drawing left by the icon width plus 3, so the base error icon lands beside
-        ' the drop-down icon instead of over it. ResetTransform clears the whole transform
-        ' afterwards.
-        graphics.TranslateTransform(0 - My.Resources.Immagini.combo.Width - 3, 0)
+        Using comboImage As Image = My.Resources.Immagini.combo
+            graphics.DrawImage(comboImage, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(comboImage.Width) - 3, CInt(cellBounds.Y) + 2))
+            ' Shifts the drawing left by the icon width plus 3, so the base error icon lands beside
+            ' the drop-down icon instead of over it. ResetTransform clears the whole transform
+            ' afterwards.
+            graphics.TranslateTransform(0 - comboImage.Width - 3, 0)
+        End Using
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
             (DataGridViewPaintParts.ErrorIcon))
         graphics.ResetTransform()
