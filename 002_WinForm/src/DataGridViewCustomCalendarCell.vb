@@ -19,7 +19,7 @@ Public Class DataGridViewCustomCalendarCell
 
         ctlDataGridViewCustomCalendarEditingControl = CType(DataGridView.EditingControl, DataGridViewCustomCalendarEditingControl)
 
-        If IsDBNull(Me.Value) Then
+        If IsDBNull(Me.Value) OrElse Me.Value Is Nothing Then
             ctlDataGridViewCustomCalendarEditingControl.txtCell.Text = String.Empty
         Else
             ' A non-DBNull value must convert to DateTime. The text uses the current culture's
@@ -42,7 +42,7 @@ Public Class DataGridViewCustomCalendarCell
             ' Both sides use the same default format, so an unchanged date is not rewritten.
             ' Non-empty text is assigned exactly as typed, and empty text becomes DBNull. Any
             ' exception in this block is caught and discarded, leaving the value unchanged.
-            If Me.Value.ToString <> ctlDataGridViewCustomCalendarEditingControl.txtCell.Text Then
+            If Convert.ToString(Me.Value) <> ctlDataGridViewCustomCalendarEditingControl.txtCell.Text Then
                 If String.IsNullOrEmpty(ctlDataGridViewCustomCalendarEditingControl.txtCell.Text) Then
                     Me.Value = DBNull.Value
                 Else
