@@ -201,4 +201,17 @@ Public Class WinFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub FormLayoutIsSavedAfterADamagedLayoutFile()
+        Using lForm As New FormPlus With {.Name = "frm" & Guid.NewGuid().ToString("N")}
+            File.WriteAllText(Path.Combine(Application.LocalUserAppDataPath, lForm.Name & ".xml"), "no layout")
+            Assert.False(lForm.LoadLayout())
+            lForm.Size = New Size(321, 234)
+            lForm.SaveLayout()
+            lForm.Size = New Size(200, 200)
+            Assert.True(lForm.LoadLayout())
+            Assert.Equal(New Size(321, 234), lForm.Size)
+        End Using
+    End Sub
+
 End Class
