@@ -185,6 +185,20 @@ Public Class GpsDataTests
     End Sub
 
     <Fact>
+    Public Sub StatisticsOfTrackWithAnEmptySegment()
+        ' two points, an empty segment, two points: the legs go on across the empty segment
+        Dim lTrk As New XsdGpx.trkType With {.name = "Gap"}
+        For s As Integer = 0 To 2
+            Dim lSeg As New XsdGpx.trksegType
+            If s <> 1 Then lSeg.trkptCollection.Add(Wpt("", 0, CDec(s * 0.01))) : lSeg.trkptCollection.Add(Wpt("", 0, CDec(s * 0.01 + 0.005)))
+            lTrk.trksegCollection.Add(lSeg)
+        Next
+        Dim lData As FunctionsGpx.TrkComputeDataType = FunctionsGpx.TrkComputeData(lTrk, False, False)
+        ' 0.025 degrees on the equator
+        Assert.Equal(2783.0, lData.lDisTotal, 0)
+    End Sub
+
+    <Fact>
     Public Sub UndoSnapshotRestoresTheFileBeforeTheChange()
         Global.App.gPreferences.general.undoRedoOnGpxChanges = True
         Global.App.gGpxs = New AppPub.gpxFiles
