@@ -30,4 +30,12 @@ Public Class WindowLayoutTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub TruncatedLayoutFileIsIgnored()
+        ' a layout file cut short, as a crash while saving leaves it: the window opens unchanged
+        Dim lForm As New DockContent With {.Name = "frmTruncatedLayout"}
+        IO.File.WriteAllText(IO.Path.Combine(Application.LocalUserAppDataPath, "frmTruncatedLayout.xml"), "<?xml version=""1.0""?><FormSettings><FormSize>")
+        Assert.Null(FunctionsFrm.LoadLayout(lForm))
+    End Sub
+
 End Class
