@@ -48,7 +48,7 @@ Friend Class frmSelectVectShapeTop
                 ' second import fails on the leftover copy.
                 System.IO.File.Copy(sourceFile, destinationFile, True)
             Catch ex As Exception
-                MessageBox.Show(My.Resources.Messages.FileErrCopy.Replace("{0}", sourceFile).Replace("{0}", destinationFile) & ": " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show(My.Resources.Messages.FileErrCopy.Replace("{0}", sourceFile).Replace("{1}", destinationFile) & ": " & ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Leaving here keeps the dialog open with empty lists; Accept then stores empty
                 ' column names.
                 Exit Sub
