@@ -341,7 +341,7 @@ Partial Module FunctionsMapLoad
                     System.IO.File.Copy(lOut, lIn, True)
                 Catch ex As Exception
                     Windows.Forms.Cursor.Current = Cursors.Default
-                    Throw New Exception(My.Resources.Messages.FileErrCopy.Replace("{0}", lOut).Replace("{0}", lIn) & ": " & ex.Message)
+                    Throw New Exception(My.Resources.Messages.FileErrCopy.Replace("{0}", lOut).Replace("{1}", lIn) & ": " & ex.Message)
                 End Try
             End If
         End If
