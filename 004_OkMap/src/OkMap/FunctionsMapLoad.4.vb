@@ -331,7 +331,7 @@ Choose:
                     File.Copy(source, dest, True)
                 Catch ex As Exception
                     Cursor.Current = Cursors.Default
-                    Throw New Exception(My.Resources.Messages.FileErrCopy.Replace("{0}", source).Replace("{0}", dest) + ": " + ex.Message)
+                    Throw New Exception(My.Resources.Messages.FileErrCopy.Replace("{0}", source).Replace("{1}", dest) + ": " + ex.Message)
                 End Try
             End If
         End If
