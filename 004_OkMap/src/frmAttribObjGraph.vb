@@ -79,7 +79,7 @@ Public Class frmAttribObjGraph
    Private Sub chkCenter_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkCenter.CheckedChanged
       If chkCenter.Checked Then
          ' Example: a 1920x1040 working area and a 400x300 form give the location (760, 370).
-         Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+         Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.X + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Y + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
          picImageCenter.Visible = True
          picImageTopLeft.Visible = False
          picImageTopRight.Visible = False
