@@ -43,9 +43,9 @@ Public Class frmAttribRoute
 
     Private Sub chkCenter_CheckedChanged(sender As Object, e As EventArgs) Handles chkCenter.CheckedChanged
         If chkCenter.Checked Then
-            ' This centres within the primary screen's working-area size. Example: (1920 - 401) /
+            ' This centres within the primary screen's working area. Example: (1920 - 401) /
             ' 2 = 759.5, and CInt rounds that to 760.
-            Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.X + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Y + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
             picImageCenter.Visible = True
             picImageTopLeft.Visible = False
             picImageTopRight.Visible = False
