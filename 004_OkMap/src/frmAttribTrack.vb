@@ -50,7 +50,7 @@ Public Class frmAttribTrack
             ' Centres within the primary screen's working area, whatever screen the form is on.
             ' For example, width 1920 and form 501 give CInt(709.5) = 710, since CInt rounds
             ' halves to even.
-            Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.X + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Y + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
             Me.picImageCenter.Visible = True
             Me.picImageTopLeft.Visible = False
             Me.picImageTopRight.Visible = False
