@@ -202,7 +202,7 @@ Public Class frmAttribObj
         ' When centred, the corner images give way to the centre one. Unchecking puts back the
         ' saved corners and position.
         If chkCenter.Checked = True Then
-            Me.Location = New Point(CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.X + CInt((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), Screen.PrimaryScreen.WorkingArea.Y + CInt((Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
             picImageCenter.Visible = True
             picImageTopLeft.Visible = False
             picImageTopRight.Visible = False
