@@ -57,7 +57,7 @@ Public Class frmAttribTrackPoint
         If chkCenter.Checked Then
             ' The / gives a Double that is rounded to Integer on assignment: a working width of
             ' 1920 and a form width of 401 give 759.5, placed at 760.
-            Location = New Point((Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2)
+            Location = New Point(Screen.PrimaryScreen.WorkingArea.X + (Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2, Screen.PrimaryScreen.WorkingArea.Y + (Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2)
             picImageCenter.Visible = True
             picImageTopLeft.Visible = False
             picImageTopRight.Visible = False
