@@ -59,9 +59,9 @@ Public Class frmAttribToponym
 
         If chkCenter.Checked Then
 
-            ' Centres on the size of the primary working area. "/" gives a Double that is rounded
+            ' Centres in the primary working area. "/" gives a Double that is rounded
             ' on conversion, e.g. (1920 - 601) / 2 = 659.5 becomes 660.
-            Location = New Point((Screen.PrimaryScreen.WorkingArea.Size.Width - Size.Width) / 2, (Screen.PrimaryScreen.WorkingArea.Size.Height - Size.Height) / 2)
+            Location = New Point(Screen.PrimaryScreen.WorkingArea.X + (Screen.PrimaryScreen.WorkingArea.Size.Width - Size.Width) / 2, Screen.PrimaryScreen.WorkingArea.Y + (Screen.PrimaryScreen.WorkingArea.Size.Height - Size.Height) / 2)
 
             ' When centred, only the centre balloon is shown and no corner image.
             picImageCenter.Visible = True
