@@ -43,10 +43,10 @@ Public Class frmAttribWaypoint
     Private Sub chkCenter_CheckedChanged(sender As Object, e As EventArgs) Handles chkCenter.CheckedChanged
 
         If chkCenter.Checked Then
-            ' Uses only the primary screen's working-area size, not its origin; for example, a
+            ' Centres within the primary screen's working area, offset by its origin; for example, a
             ' width of 1920 and a form width of 400 give x = 760.
-            Me.Location = New Point(CInt((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), _
-                                    CInt((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
+            Me.Location = New Point(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.X + CInt((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Width - Me.Size.Width) / 2), _
+                                    System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Y + CInt((System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Height - Me.Size.Height) / 2))
             picImageCenter.Visible = True
             picImageTopLeft.Visible = False
             picImageTopRight.Visible = False
