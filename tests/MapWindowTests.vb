@@ -445,4 +445,42 @@ Public Class MapWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub WaypointWithAnUnreadablePhotoLeavesTheOthersDrawn()
+        Dim lForm As frmMap = OpenMap()
+        Dim lGeo As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 100).ProjectionInverse(App.gStdDatum, lForm.mMap.projectionPreset.projection)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        Dim lPhoto As New XsdGpx.wptType With {.name = "Photo", .lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)}
+        lPhoto.extensions.wptoptions.image = "not a photo"
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(lPhoto)
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lon = lPhoto.lon, .lat = lPhoto.lat})
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            Assert.Contains(CType(Invoke(lForm, "GetAnnotationsCurrent", 20, 10, 10), List(Of frmMap.Annotation)), Function(a) a.type = frmMap.AnnotationType.waypoint)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
+    ' The GPX files list opened from a map keeps a file whose box crosses the map's box.
+    <Fact>
+    Public Sub GpxsListOfAMapKeepsAFileCrossingIt()
+        LoadDefs()
+        Dim lMap As New XsdMap.map
+        lMap.metadata.bounds.minlon = 10 : lMap.metadata.bounds.maxlon = 20
+        lMap.metadata.bounds.minlat = 40 : lMap.metadata.bounds.maxlat = 50
+        App.gIndexedGpxs = New XsdIndexedGpxs.indexedGpxs
+        With App.gIndexedGpxs.indexedGpxCollection.Add()
+            .gpxFilename = Path.Combine(Path.GetTempPath(), "cross.gpx") : .gpxFileFormat = "gpx"
+            .metadata.bounds.minlon = 5 : .metadata.bounds.maxlon = 25
+            .metadata.bounds.minlat = 44 : .metadata.bounds.maxlat = 46
+        End With
+        Using lFrm As New frmMdiGpxsList With {.mMap = lMap}
+            lFrm.CaricaDati()
+            Assert.Equal(1, lFrm.Dataset11.Gpxs.Count)
+        End Using
+    End Sub
+
 End Class
