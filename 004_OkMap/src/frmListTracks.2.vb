@@ -257,7 +257,7 @@ Partial Class frmListTracks
                                 ' The upper limit is 10000 divided by the short distance scale. A
                                 ' scale of 2 gives 5000. Zero and negative widths are refused.
                                 If CDec(e.FormattedValue.ToString) <= 0 Or Convert.ToDouble(CDec(e.FormattedValue.ToString)) > 10000 / mShortDistanceScale Then
-                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(10000).ToString)
+                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(10000 / mShortDistanceScale).ToString)
                                     e.Cancel = True
                                     Exit Sub
                                 End If
@@ -272,7 +272,7 @@ Partial Class frmListTracks
                                 ' Same rule as the proximity circle width, with 1000 as the base.
                                 ' A scale of 4 gives an upper limit of 250.
                                 If CDec(e.FormattedValue.ToString) <= 0 Or Convert.ToDouble(CDec(e.FormattedValue.ToString)) > 1000 / mShortDistanceScale Then
-                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(1000).ToString)
+                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", CDec(1000 / mShortDistanceScale).ToString)
                                     e.Cancel = True
                                     Exit Sub
                                 End If
