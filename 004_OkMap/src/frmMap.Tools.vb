@@ -375,7 +375,7 @@ Partial Public Class frmMap
             If IsNothing(mWarPresets) OrElse IsNothing(cboWarColumn.SelectedValue) Then Exit Sub
             mWarPresets.RemoveFilter()
             If txtWarFilter.Text <> "" Then
-                mWarPresets.Filter = "convert([" & cboWarColumn.SelectedValue.ToString & "], 'System.String') like '*" & txtWarFilter.Text.Replace("'", "''") & "*'"
+                mWarPresets.Filter = "convert([" & cboWarColumn.SelectedValue.ToString & "], 'System.String') like '*" & System.Text.RegularExpressions.Regex.Replace(txtWarFilter.Text.Replace("'", "''"), "[\[\]*%]", "[$0]") & "*'"
             End If
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
