@@ -92,7 +92,7 @@ Friend Class frmSelectProjectionPreset
                 ' typed text inside its quotes. The "or Name" clause keeps the own-settings row
                 ' visible whatever is typed. Example: Area and "Ital" gives convert([Area],
                 ' 'System.String') like '*Ital*' or Name = '<own-settings text>'.
-                ProjectionPresetsBindingSource.Filter = "convert([" & field & "], 'System.String') like '*" & txtFilter.Text.Replace("'", "''") & "*' or Name = '" & My.Resources.Messages.ComboUserData & "'"
+                ProjectionPresetsBindingSource.Filter = "convert([" & field & "], 'System.String') like '*" & System.Text.RegularExpressions.Regex.Replace(txtFilter.Text.Replace("'", "''"), "[\[\]*%]", "[$0]") & "*' or Name = '" & My.Resources.Messages.ComboUserData & "'"
             End If
             ' Mono leaves the combo blank when the filter rebuilds its list (.NET shows the current
             ' row), and Next or End then looked up an empty name; the current row is shown again.
