@@ -271,6 +271,33 @@ Public Class GpsFilesTests
         End Using
     End Sub
 
+    Private Shared Function TrackPoints(ByVal frm As frmListTracks) As String()
+        Return frm.Dataset11.Tracks.Rows.Cast(Of DataRow).Select(Function(t) t("Name").ToString & ": " & String.Join(" ", t.GetChildRows("Track Points", DataRowVersion.Current).Select(Function(p) p("Name").ToString))).ToArray
+    End Function
+
+    <Fact>
+    Public Sub TracksListDividesATrackAtTheCurrentPoint()
+        ' the new track took the points before the current one, and the track kept the current one on
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(Routes(True, 5)), .mChoose = False}
+            lFrm.Show()
+            lFrm.grdTrackPoints.CurrentCell = lFrm.grdTrackPoints.Rows(2).Cells(lFrm.trkpntNameDataGridViewTextBoxColumn.Index)
+            GetType(frmListTracks).GetMethod("DivideTrackToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lFrm, {lFrm, EventArgs.Empty})
+            Assert.Equal({"T0: A1 A2", "N.T0: A3 A4 A5"}, TrackPoints(lFrm))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TracksListAddsATrackNamedInLowerCaseToANewJoinTrack()
+        ' the search for JOIN ignored case and found the track "join" itself, whose points were doubled
+        Dim lGpx As XsdGpx.gpx = Routes(True, 2)
+        lGpx.trkCollection(0).name = "join"
+        Using lFrm As New frmListTracks With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            GetType(frmListTracks).GetMethod("AddToJoinTrackToolStripMenuItem_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lFrm, {lFrm, EventArgs.Empty})
+            Assert.Equal({"join: A1 A2", "JOIN: A1 A2"}, TrackPoints(lFrm))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TracksListDropsATypedPointByDeleteOrEscape()
         ' a track point gets no coordinates here, so it can only be dropped: Mono's grid entered its empty
