@@ -199,7 +199,7 @@ Partial Public Class frmMap
                 With allPhotos(i)
                     'testo dell'oggetto
                     Dim currText As String = .pho.filename
-                    Dim descrCoord As String = FunctionsCoord.GetCoordString(gPreferences.general.viewDegree, .pho.lon, .pho.lat, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
+                    Dim descrCoord As String = FunctionsCoord.GetCoordString(gPreferences.general.viewDegree, .pho.lon, .pho.lat, gGpxDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
                     ' Elevation is divided by gElevationScale and rounded to the preferred
                     ' decimals for the unit in gElevationNick.
                     Dim descrEle As String = If(.pho.peleSpecified = False, "", My.Resources.Messages.DescEle & ": " & Math.Round(.pho.ele / gElevationScale, gPreferences.elevation.decimal).ToString & " " & gElevationNick)
