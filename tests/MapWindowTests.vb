@@ -464,6 +464,39 @@ Public Class MapWindowTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TrackPointsAfterOneThatCannotBeProjectedKeepTheirPlace()
+        Dim lForm As frmMap = OpenMap()
+        ' An orthographic projection centred on image pixel (200, 150) with the UTM grid's false values:
+        ' the far side of the globe cannot be projected.
+        Dim lProj As XsdMap.projectionType = lForm.mMap.projectionPreset.projection
+        Dim lCenter As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 150).ProjectionInverse(App.gStdDatum, lProj)
+        lForm.mMap.projectionPreset.projection = New XsdMap.projectionType With {.idProjection = 9840, .idUnit = lProj.idUnit,
+            .centerLon = CDec(Functions.RadToDeg(lCenter.Longitude)), .centerLat = CDec(Functions.RadToDeg(lCenter.Latitude)),
+            .falseEasting = CDec(cEast + 200), .falseNorthing = CDec(cNorth - 150)}
+        ' A selected track: image pixel (100, 100), a point on the far side, image pixel (300, 200).
+        Dim lSeg As New XsdGpx.trksegType
+        For Each lGeo As GeoCoordRad In {New CartMeters(cEast + 100, cNorth - 100).ProjectionInverse(App.gStdDatum, lProj),
+                                         New GeoCoordRad(lCenter.Longitude + Math.PI, -lCenter.Latitude),
+                                         New CartMeters(cEast + 300, cNorth - 200).ProjectionInverse(App.gStdDatum, lProj)}
+            lSeg.trkptCollection.Add(New XsdGpx.wptType With {.lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)})
+        Next
+        Dim lTrk As New XsdGpx.trkType With {.name = "Walk"}
+        lTrk.extensions.trkoptions.selected = True
+        lTrk.trksegCollection.Add(lSeg)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        App.gGpxs.gpxFileCollection(0).gpxs.trkCollection.Add(lTrk)
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            ' The third point, at screen pixel (30, 20) at zoom 0.1.
+            Assert.Contains(CType(Invoke(lForm, "GetAnnotationsCurrent", 30, 20, 10), List(Of frmMap.Annotation)), Function(a) a.type = frmMap.AnnotationType.trackpoint AndAlso a.index3 = 2)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
     ' The GPX files list opened from a map keeps a file whose box crosses the map's box.
     <Fact>
     Public Sub GpxsListOfAMapKeepsAFileCrossingIt()
