@@ -215,7 +215,7 @@ Partial Friend Class frmMdi
                 Dim lExt As String = Path.GetExtension(lFile).ToLower
                 If lExt = cExtOkp Then
                     LoadProjectData(lFile)
-                    AddRecentFile(gRecentFilesPrj, lFile, "")
+                    If Not mProjectLoadFailed Then AddRecentFile(gRecentFilesPrj, lFile, "")
                 ElseIf lExt = cExtTop Then
                     lTopFiles.Add(lFile)
                 ElseIf lExt = cExtPho Then
