@@ -86,6 +86,7 @@ Friend Class frmShowProgressDem
             ' no space.
             arg &= "x" & " " & """" & App.gDirDem & mFileDem & cExtZip & """" & " "
             arg &= "-o""" & App.gDirDem & """ "
+            arg &= "-y "
             Using zipProcess As New Process
                 zipProcess.StartInfo.FileName = zip7
                 ' 7-Zip gets the paths with this system's separator.
