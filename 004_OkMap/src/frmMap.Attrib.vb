@@ -452,7 +452,7 @@ Partial Public Class frmMap
                 Else
                     .bearingvis = frmAttribTrack.chkBearingVis.Checked
                 End If
-                If IsNothing(frmAttribTrack.ToolTip1.GetToolTip(frmAttribTrack.picEndPosBitmap)) Then
+                If String.IsNullOrEmpty(frmAttribTrack.ToolTip1.GetToolTip(frmAttribTrack.picEndPosBitmap)) Then
                     .endPosBitmap = Nothing
                 Else
                     .endPosBitmap = frmAttribTrack.ToolTip1.GetToolTip(frmAttribTrack.picEndPosBitmap)
