@@ -119,6 +119,28 @@ Public Class MapWindowTests
         End Try
     End Sub
 
+    ' A click of the new track tool adds a point; the GPX file is marked modified (so closing asks to save it) and its bounds take the point.
+    <Fact>
+    Public Sub NewTrackClickMarksTheGpxFileModified()
+        Dim lForm As frmMap = OpenMap()
+        Dim lGpxs As AppPub.gpxFiles = App.gGpxs
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add()
+        App.gGpxs.gpxFileCollection(0).gpxs = New XsdGpx.gpx
+        Try
+            lForm.mnuToolNewTrack()
+            Invoke(lForm, "picImage_MouseDown", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 40, 30, 0))
+            Dim lGpx As XsdGpx.gpx = App.gGpxs.gpxFileCollection(0).gpxs
+            Dim lPt As XsdGpx.wptType = lGpx.trkCollection(0).trksegCollection(0).trkptCollection(0)
+            Assert.True(App.gGpxs.gpxFileCollection(0).flModGpx)
+            Assert.Equal(lPt.lat, lGpx.metadata.bounds.maxlat)
+        Finally
+            App.gGpxs = lGpxs
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RouteDialogLoadsAndWritesTheLinePattern()
         Dim lForm As frmMap = OpenMap()
