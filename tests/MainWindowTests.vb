@@ -43,4 +43,30 @@ Public Class MainWindowTests
         End Try
     End Sub
 
+    ' A project file that cannot be read is reported, and goes neither among the open projects nor into the recent ones.
+    <Fact>
+    Public Sub UnreadableProjectIsNotListedAsOpenOrRecent()
+        App.gPreferences = New XsdPreferences.preferences
+        App.SetDefaultValuePreferences()
+        App.gRecentFilesPrj = New XsdRecentFiles.recentFiles
+        Dim lFile As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & App.cExtOkp)
+        IO.File.WriteAllText(lFile, "not a project")
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                                            For Each lForm As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToArray()
+                                                                If lForm.GetType().Name = "MessageBoxForm" Then lForm.DialogResult = Windows.Forms.DialogResult.OK : lTimer.Stop()
+                                                            Next
+                                                        End Sub
+        Try
+            Using lFrmMdi As New frmMdi
+                lTimer.Start()
+                lFrmMdi.LoadFiles({lFile})
+            End Using
+            Assert.DoesNotContain(lFile, App.gProjects)
+            Assert.DoesNotContain(lFile, App.gRecentFilesPrj.recentFileCollection.Cast(Of XsdRecentFiles.recentFileType)().Select(Function(r) r.filename))
+        Finally
+            lTimer.Stop()
+        End Try
+    End Sub
+
 End Class
