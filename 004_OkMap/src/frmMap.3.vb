@@ -651,7 +651,7 @@ Partial Public Class frmMap
           pnt.x = coordMeters.X
           pnt.y = coordMeters.Y
           pnt.selected = True
-          ' Rings are kept closed, with the last point repeating the first point of part 0.
+          ' Rings are kept closed, with the last point repeating the first point of its part.
           ' Appending moves the closing point to the click and then adds a fresh closing copy. For
           ' example, A, B, A plus a click at C gives A, B, C, A.
           If currentPolygon.iPrt > -1 And currentPolygon.iPnt > -1 Then
@@ -690,10 +690,8 @@ Partial Public Class frmMap
 
               '    Si aggiunge il primo punto per chiudere il poligono
               pnt = New XsdMap.pntType
-              ' The closing copy always comes from the first point of part 0, whatever part is
-              ' being extended.
-              pnt.x = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(0).pointsCollection.Item(0).x
-              pnt.y = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(0).pointsCollection.Item(0).y
+              pnt.x = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).pointsCollection.Item(0).x
+              pnt.y = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).pointsCollection.Item(0).y
               mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).Add(pnt)
             End If
           Else
@@ -716,8 +714,8 @@ Partial Public Class frmMap
 
             '    Si aggiunge il primo punto per chiudere il poligono
             pnt = New XsdMap.pntType
-            pnt.x = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(0).pointsCollection.Item(0).x
-            pnt.y = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(0).pointsCollection.Item(0).y
+            pnt.x = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).pointsCollection.Item(0).x
+            pnt.y = mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).pointsCollection.Item(0).y
             mMap.vect.themeCollection(currentPolygon.iThm).polygonsCollection.Item(currentPolygon.iPol).partsCollection.Item(lastPart).Add(pnt)
           End If
           SetVectBounds(mMap)
