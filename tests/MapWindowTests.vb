@@ -119,6 +119,28 @@ Public Class MapWindowTests
         End Try
     End Sub
 
+    ' A click of the new track tool adds a point; the GPX file is marked modified (so closing asks to save it) and its bounds take the point.
+    <Fact>
+    Public Sub NewTrackClickMarksTheGpxFileModified()
+        Dim lForm As frmMap = OpenMap()
+        Dim lGpxs As AppPub.gpxFiles = App.gGpxs
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add()
+        App.gGpxs.gpxFileCollection(0).gpxs = New XsdGpx.gpx
+        Try
+            lForm.mnuToolNewTrack()
+            Invoke(lForm, "picImage_MouseDown", lForm.picImage, New Windows.Forms.MouseEventArgs(Windows.Forms.MouseButtons.Left, 1, 40, 30, 0))
+            Dim lGpx As XsdGpx.gpx = App.gGpxs.gpxFileCollection(0).gpxs
+            Dim lPt As XsdGpx.wptType = lGpx.trkCollection(0).trksegCollection(0).trkptCollection(0)
+            Assert.True(App.gGpxs.gpxFileCollection(0).flModGpx)
+            Assert.Equal(lPt.lat, lGpx.metadata.bounds.maxlat)
+        Finally
+            App.gGpxs = lGpxs
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub RouteDialogLoadsAndWritesTheLinePattern()
         Dim lForm As frmMap = OpenMap()
@@ -443,6 +465,77 @@ Public Class MapWindowTests
             lForm.mFlModMap = False
             lForm.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub WaypointWithAnUnreadablePhotoLeavesTheOthersDrawn()
+        Dim lForm As frmMap = OpenMap()
+        Dim lGeo As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 100).ProjectionInverse(App.gStdDatum, lForm.mMap.projectionPreset.projection)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        Dim lPhoto As New XsdGpx.wptType With {.name = "Photo", .lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)}
+        lPhoto.extensions.wptoptions.image = "not a photo"
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(lPhoto)
+        App.gGpxs.gpxFileCollection(0).gpxs.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lon = lPhoto.lon, .lat = lPhoto.lat})
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            Assert.Contains(CType(Invoke(lForm, "GetAnnotationsCurrent", 20, 10, 10), List(Of frmMap.Annotation)), Function(a) a.type = frmMap.AnnotationType.waypoint)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrackPointsAfterOneThatCannotBeProjectedKeepTheirPlace()
+        Dim lForm As frmMap = OpenMap()
+        ' An orthographic projection centred on image pixel (200, 150) with the UTM grid's false values:
+        ' the far side of the globe cannot be projected.
+        Dim lProj As XsdMap.projectionType = lForm.mMap.projectionPreset.projection
+        Dim lCenter As GeoCoordRad = New CartMeters(cEast + 200, cNorth - 150).ProjectionInverse(App.gStdDatum, lProj)
+        lForm.mMap.projectionPreset.projection = New XsdMap.projectionType With {.idProjection = 9840, .idUnit = lProj.idUnit,
+            .centerLon = CDec(Functions.RadToDeg(lCenter.Longitude)), .centerLat = CDec(Functions.RadToDeg(lCenter.Latitude)),
+            .falseEasting = CDec(cEast + 200), .falseNorthing = CDec(cNorth - 150)}
+        ' A selected track: image pixel (100, 100), a point on the far side, image pixel (300, 200).
+        Dim lSeg As New XsdGpx.trksegType
+        For Each lGeo As GeoCoordRad In {New CartMeters(cEast + 100, cNorth - 100).ProjectionInverse(App.gStdDatum, lProj),
+                                         New GeoCoordRad(lCenter.Longitude + Math.PI, -lCenter.Latitude),
+                                         New CartMeters(cEast + 300, cNorth - 200).ProjectionInverse(App.gStdDatum, lProj)}
+            lSeg.trkptCollection.Add(New XsdGpx.wptType With {.lon = Functions.RadToDeg(lGeo.Longitude), .lat = Functions.RadToDeg(lGeo.Latitude)})
+        Next
+        Dim lTrk As New XsdGpx.trkType With {.name = "Walk"}
+        lTrk.extensions.trkoptions.selected = True
+        lTrk.trksegCollection.Add(lSeg)
+        App.gGpxs = New AppPub.gpxFiles
+        App.gGpxs.gpxFileCollection.Add().gpxs = New XsdGpx.gpx
+        App.gGpxs.gpxFileCollection(0).gpxs.trkCollection.Add(lTrk)
+        Try
+            lForm.DrawLayers(lForm.picImage, False, False, False, False, True, False, False)
+            ' The third point, at screen pixel (30, 20) at zoom 0.1.
+            Assert.Contains(CType(Invoke(lForm, "GetAnnotationsCurrent", 30, 20, 10), List(Of frmMap.Annotation)), Function(a) a.type = frmMap.AnnotationType.trackpoint AndAlso a.index3 = 2)
+        Finally
+            lForm.mFlModMap = False
+            lForm.Close()
+        End Try
+    End Sub
+
+    ' The GPX files list opened from a map keeps a file whose box crosses the map's box.
+    <Fact>
+    Public Sub GpxsListOfAMapKeepsAFileCrossingIt()
+        LoadDefs()
+        Dim lMap As New XsdMap.map
+        lMap.metadata.bounds.minlon = 10 : lMap.metadata.bounds.maxlon = 20
+        lMap.metadata.bounds.minlat = 40 : lMap.metadata.bounds.maxlat = 50
+        App.gIndexedGpxs = New XsdIndexedGpxs.indexedGpxs
+        With App.gIndexedGpxs.indexedGpxCollection.Add()
+            .gpxFilename = Path.Combine(Path.GetTempPath(), "cross.gpx") : .gpxFileFormat = "gpx"
+            .metadata.bounds.minlon = 5 : .metadata.bounds.maxlon = 25
+            .metadata.bounds.minlat = 44 : .metadata.bounds.maxlat = 46
+        End With
+        Using lFrm As New frmMdiGpxsList With {.mMap = lMap}
+            lFrm.CaricaDati()
+            Assert.Equal(1, lFrm.Dataset11.Gpxs.Count)
+        End Using
     End Sub
 
 End Class

@@ -19,7 +19,7 @@ Public Class DataGridViewCustomCalendarCell
 
         ctlDataGridViewCustomCalendarEditingControl = CType(DataGridView.EditingControl, DataGridViewCustomCalendarEditingControl)
 
-        If IsDBNull(Me.Value) Then
+        If IsDBNull(Me.Value) OrElse Me.Value Is Nothing Then
             ctlDataGridViewCustomCalendarEditingControl.txtCell.Text = String.Empty
         Else
             ' A non-DBNull value must convert to DateTime. The text uses the current culture's
@@ -42,7 +42,7 @@ Public Class DataGridViewCustomCalendarCell
             ' Both sides use the same default format, so an unchanged date is not rewritten.
             ' Non-empty text is assigned exactly as typed, and empty text becomes DBNull. Any
             ' exception in this block is caught and discarded, leaving the value unchanged.
-            If Me.Value.ToString <> ctlDataGridViewCustomCalendarEditingControl.txtCell.Text Then
+            If Convert.ToString(Me.Value) <> ctlDataGridViewCustomCalendarEditingControl.txtCell.Text Then
                 If String.IsNullOrEmpty(ctlDataGridViewCustomCalendarEditingControl.txtCell.Text) Then
                     Me.Value = DBNull.Value
                 Else
@@ -75,9 +75,11 @@ Public Class DataGridViewCustomCalendarCell
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
                     (DataGridViewPaintParts.Background Or DataGridViewPaintParts.Border Or DataGridViewPaintParts.ContentBackground Or DataGridViewPaintParts.ContentForeground Or DataGridViewPaintParts.Focus Or DataGridViewPaintParts.SelectionBackground))
 
-        graphics.DrawImage(My.Resources.Immagini.combo, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(My.Resources.Immagini.combo.Width) - 3, CInt(cellBounds.Y) + 2))
-        ' Moves the error icon left of the drop-down icon, as in DataGridViewCustomImageComboCell.
-        graphics.TranslateTransform(0 - My.Resources.Immagini.combo.Width - 3, 0)
+        Using comboImage As Image = My.Resources.Immagini.combo
+            graphics.DrawImage(comboImage, New Point(CInt(cellBounds.X) + CInt(cellBounds.Width) - CInt(comboImage.Width) - 3, CInt(cellBounds.Y) + 2))
+            ' Moves the error icon left of the drop-down icon, as in DataGridViewCustomImageComboCell.
+            graphics.TranslateTransform(0 - comboImage.Width - 3, 0)
+        End Using
         MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, _
             (DataGridViewPaintParts.ErrorIcon))
         graphics.ResetTransform()

@@ -58,6 +58,7 @@ Partial Public Class frmMap
             ' Selected tracks get a pen 2 px wider than the normal one. It is made once for the
             ' whole loop and disposed after it.
             Dim penGpxClone As New System.Drawing.Pen(penGpx.Color, penGpx.Width + 2)
+            Try
 
             'Scansione tracce gpx per tutte le tracce indicizzate:
             For i As Integer = 0 To gIndexedGpxs.indexedGpxCollection.Count - 1
@@ -131,7 +132,9 @@ Partial Public Class frmMap
 
             Next
 
+            Finally
             If penGpxClone IsNot Nothing Then penGpxClone.Dispose()
+            End Try
 
         Catch ex As Exception
             ' Any exception ends drawing of the rest of this layer for this pass and is reported
@@ -179,10 +182,10 @@ Partial Public Class frmMap
                 If visible AndAlso dstePointArr IsNot Nothing AndAlso dstePointArr.Length >= 1 Then
                     Dim demName As String = demInfo.FileName
                     Dim demToolTip As String = My.Resources.Messages.DescDem & ": " & vbCr & vbLf & demInfo.FileName & vbCr & vbLf _
-                                               & "TL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(0).gx, srceXYarr(0).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                               & "TR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(1).gx, srceXYarr(1).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                               & "BR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(2).gx, srceXYarr(2).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                               & "BL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(3).gx, srceXYarr(3).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
+                                               & "TL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(0).gx, srceXYarr(0).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                               & "TR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(1).gx, srceXYarr(1).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                               & "BR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(2).gx, srceXYarr(2).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                               & "BL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(3).gx, srceXYarr(3).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
 
                     'Disegno poligono dem:
                     Dim gPathDem As New Drawing2D.GraphicsPath
@@ -268,10 +271,10 @@ Partial Public Class frmMap
                         Dim demName As String = demFilename
                         Dim demToolTip As String = My.Resources.Messages.DescDem & ": " & vbCr & vbLf & demFilename & vbCr & vbLf _
                                                    & (If(demAvailable, My.Resources.Messages.Available, My.Resources.Messages.NotAvailableLocally)).ToString & vbCr & vbLf _
-                                                   & "TL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(0).gx, srceXYarr(0).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                                   & "TR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(1).gx, srceXYarr(1).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                                   & "BR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(2).gx, srceXYarr(2).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
-                                                   & "BL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(3).gx, srceXYarr(3).gy, mapDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
+                                                   & "TL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(0).gx, srceXYarr(0).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                                   & "TR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(1).gx, srceXYarr(1).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                                   & "BR= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(2).gx, srceXYarr(2).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ") & vbCr & vbLf _
+                                                   & "BL= " & GetCoordString(gPreferences.general.viewDegree, srceXYarr(3).gx, srceXYarr(3).gy, gStdDatum, mapDatum, mapProjection, gPreferences.general.viewDecimalDeg, gPreferences.general.viewDecimalMin, gPreferences.general.viewDecimalSec, gPreferences.general.viewDecimalRad, gPreferences.general.viewDecimalMet, "  ")
 
                         'Disegno poligono dem:
                         Dim gPathDem As New Drawing2D.GraphicsPath
