@@ -632,14 +632,14 @@ Friend Class frmListDatums
             ' Converting to String lets LIKE match numeric and Boolean columns too. Single quotes
             ' are doubled to escape them, and the * on each side makes it a substring match.
             ' Example: "WGS" on Name gives convert([Name], 'System.String') like '*WGS*'.
-            If Col1 <> "" And Me.txtFilter1.Text <> "" Then Me.DatumsBindingSource.Filter = "convert([" & Col1 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter1.Text) & "*'"
+            If Col1 <> "" And Me.txtFilter1.Text <> "" Then Me.DatumsBindingSource.Filter = "convert([" & Col1 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter1.Text) & "*'"
             If Col2 <> "" And Me.txtFilter2.Text <> "" Then
                 ' A second condition is ANDed onto the first, so a row must match both boxes.
                 ' Example: ... like '*WGS*' AND convert([Ellipsoid], 'System.String') like '*84*'.
                 If Not IsNothing(Me.DatumsBindingSource.Filter) AndAlso Me.DatumsBindingSource.Filter <> "" Then
-                    Me.DatumsBindingSource.Filter &= " AND convert([" & Col2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
+                    Me.DatumsBindingSource.Filter &= " AND convert([" & Col2 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter2.Text) & "*'"
                 Else
-                    Me.DatumsBindingSource.Filter = "convert([" & Col2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
+                    Me.DatumsBindingSource.Filter = "convert([" & Col2 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter2.Text) & "*'"
                 End If
             End If
 
@@ -653,7 +653,7 @@ Friend Class frmListDatums
     ''' Makes user text literal inside a LIKE pattern: wildcard and bracket characters are wrapped
     ''' in brackets and single quotes are doubled.
     ''' </summary>
-    Private Function EscapeLike(ByVal strValue As String) As String
+    Private Function EscapeLikeValue(ByVal strValue As String) As String
         Dim sb As New System.Text.StringBuilder()
         For Each c As Char In strValue
             Select Case c

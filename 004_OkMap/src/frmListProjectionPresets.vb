@@ -675,15 +675,15 @@ Friend Class frmListProjectionPresets
             ' Quotes are doubled to keep the text inside the literal. For example, O'Brien becomes
             ' like '*O''Brien*'. convert to System.String lets the same LIKE work on numeric and
             ' text columns, and the brackets keep column names intact.
-            If colnameSource1 <> "" And txtFilter1.Text <> "" Then ProjectionPresetsBindingSource.Filter = "convert([" + colnameSource1 + "], 'System.String') like '*" & EscapeLike(txtFilter1.Text) & "*'"
+            If colnameSource1 <> "" And txtFilter1.Text <> "" Then ProjectionPresetsBindingSource.Filter = "convert([" + colnameSource1 + "], 'System.String') like '*" & EscapeLikeValue(txtFilter1.Text) & "*'"
 
             ' With both filters set, they are joined by AND, for example [Name] like '*UTM*' AND
             ' [Area] like '*Europe*'. With only the second set, it stands alone.
             If colnameSource2 <> "" And txtFilter2.Text <> "" Then
                 If Not IsNothing(ProjectionPresetsBindingSource.Filter) AndAlso ProjectionPresetsBindingSource.Filter <> "" Then
-                    ProjectionPresetsBindingSource.Filter += " AND convert([" + colnameSource2 + "], 'System.String') like '*" & EscapeLike(txtFilter2.Text) & "*'"
+                    ProjectionPresetsBindingSource.Filter += " AND convert([" + colnameSource2 + "], 'System.String') like '*" & EscapeLikeValue(txtFilter2.Text) & "*'"
                 Else
-                    ProjectionPresetsBindingSource.Filter = "convert([" + colnameSource2 + "], 'System.String') like '*" & EscapeLike(txtFilter2.Text) & "*'"
+                    ProjectionPresetsBindingSource.Filter = "convert([" + colnameSource2 + "], 'System.String') like '*" & EscapeLikeValue(txtFilter2.Text) & "*'"
                 End If
             End If
 
@@ -692,7 +692,7 @@ Friend Class frmListProjectionPresets
             End
         End Try
     End Sub
-    Private Function EscapeLike(ByVal text As String) As String
+    Private Function EscapeLikeValue(ByVal text As String) As String
         Dim sb As New System.Text.StringBuilder()
         For Each c As Char In text
             Select Case c

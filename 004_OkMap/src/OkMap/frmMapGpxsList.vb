@@ -637,13 +637,13 @@ Friend Class frmMapGpxsList
             If Column1 <> "" And Me.txtFilter1.Text <> "" Then
                 ' Single quotes are doubled to stay inside the string literal, so it's becomes
                 ' '*it''s*'. Wildcard and bracket characters are wrapped in brackets so they match literally.
-                GpxsBindingSource.Filter = "convert([" & Column1 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter1.Text) & "*'"
+                GpxsBindingSource.Filter = "convert([" & Column1 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter1.Text) & "*'"
             End If
             If Column2 <> "" And Me.txtFilter2.Text <> "" Then
                 If Not IsNothing(GpxsBindingSource.Filter) AndAlso GpxsBindingSource.Filter <> "" Then
-                    GpxsBindingSource.Filter &= " AND convert([" & Column2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
+                    GpxsBindingSource.Filter &= " AND convert([" & Column2 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter2.Text) & "*'"
                 Else
-                    GpxsBindingSource.Filter = "convert([" & Column2 & "], 'System.String') like '*" & EscapeLike(Me.txtFilter2.Text) & "*'"
+                    GpxsBindingSource.Filter = "convert([" & Column2 & "], 'System.String') like '*" & EscapeLikeValue(Me.txtFilter2.Text) & "*'"
                 End If
             End If
 
@@ -654,7 +654,7 @@ Friend Class frmMapGpxsList
         End Try
     End Sub
 
-    Private Function EscapeLike(ByVal value As String) As String
+    Private Function EscapeLikeValue(ByVal value As String) As String
         Dim sb As New System.Text.StringBuilder
         For Each c As Char In value
             Select Case c
