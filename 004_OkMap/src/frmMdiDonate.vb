@@ -47,7 +47,7 @@ Partial Friend Class frmMdiDonate
             Try
                 Process.Start(e.Link.LinkData.ToString)
             Catch ex As Exception
-                MessageBox.Show(My.Resources.Messages.CannotSendEmail.Replace("{0}", e.Link.LinkData.ToString), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(My.Resources.Messages.InvalidHref.Replace("{0}", e.Link.LinkData.ToString), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         Catch ex As Exception
             ' visualizza errore e chiude il programma
