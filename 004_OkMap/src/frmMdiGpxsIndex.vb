@@ -241,6 +241,7 @@ Partial Friend Class frmMdiGpxsIndex
             If Not IO.File.Exists(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\IndexedGpxs.xml") Then
                 App.gIndexedGpxs = New XsdIndexedGpxs.indexedGpxs
             End If
+            Dim objSavedIndex As XsdIndexedGpxs.indexedGpxs = Cartography.Functions.ObjectCopy(App.gIndexedGpxs)
             ' Replace mode always discards the loaded index, which the user confirmed above.
             If Not chkUpdateIndexFile.Checked Then
                 App.gIndexedGpxs = New XsdIndexedGpxs.indexedGpxs
@@ -282,9 +283,11 @@ Partial Friend Class frmMdiGpxsIndex
                     For Each objFile In objFiles
                         ' Cancel only sets a flag, so the scan stops here before the next file and
                         ' never mid-file. Exit Sub skips saving and cleanup of stale entries, so
-                        ' the index file on disk is left as it was, while the Finally block still
+                        ' the index file on disk is left as it was and the loaded index is put
+                        ' back to match it, while the Finally block still
                         ' re-enables the controls and shows the aborted message.
                         If mStatus = StatusType.Aborted Then
+                            App.gIndexedGpxs = objSavedIndex
                             Exit Sub
                         End If
                         Dim lngTicks As Long = Now.Ticks
