@@ -384,7 +384,17 @@ Friend Class frmMdiMapsIndex
 
                 If subDir Then option1 = SearchOption.AllDirectories
 
-                Dim arrFi As FileInfo() = dirInfo.GetFiles("*.*", option1)
+                Dim arrFi As FileInfo() = Nothing
+
+                Try
+
+                    arrFi = dirInfo.GetFiles("*.*", option1)
+
+                Catch ex As UnauthorizedAccessException
+
+                    Continue For
+
+                End Try
 
                 For i As Integer = 0 To arrFi.Length - 1
 
@@ -486,7 +496,17 @@ Friend Class frmMdiMapsIndex
 
                 If subDir Then option1 = SearchOption.AllDirectories
 
-                Dim arrFi As FileInfo() = dirInfo.GetFiles("*.*", option1)
+                Dim arrFi As FileInfo() = Nothing
+
+                Try
+
+                    arrFi = dirInfo.GetFiles("*.*", option1)
+
+                Catch ex As UnauthorizedAccessException
+
+                    Continue For
+
+                End Try
 
                 For i As Integer = 0 To arrFi.Length - 1
 
