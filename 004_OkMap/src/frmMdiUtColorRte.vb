@@ -131,6 +131,7 @@ Friend Class frmMdiUtColorRte
                             Else
                                 proStatus.Value += 1
                                 gpxs.rteCollection(j).extensions.line.color = Cartography.Functions.ColorToRgb(App.RandomRGBColor())
+                                gGpxs.gpxFileCollection(i).flModGpx = True
                             End If
                         End If
                     Next
@@ -138,8 +139,8 @@ Friend Class frmMdiUtColorRte
             Next
 
 ' Reached both on completion and on cancel. Routes coloured before cancelling keep their new
-' colours, and the modified flag, undo step and redraw still run. Only the current file gets the
-' modified flag.
+' colours, and the modified flag, undo step and redraw still run. The current file and every file
+' with a recoloured route get the modified flag.
 ErrCancel:
 
             ' Marcamos el archivo como modificado
