@@ -89,6 +89,7 @@ Friend Class frmMdiUtColorTrk
                                 If mStop Then GoTo get_out
                                 proStatus.Value += 1
                                 .trkCollection.Item(ii).extensions.line.color = Cartography.Functions.ColorToRgb(App.RandomRGBColor)
+                                App.gGpxs.gpxFileCollection.Item(i).flModGpx = True
                             End If
                         Next ii
                     End If
