@@ -115,6 +115,7 @@ Friend Class frmMdiUtConvertRteToTrk
                             ' no points gives a track with one empty segment.
                             newtrk.trksegCollection.Add(newtrkseg)
                             mygpx.trkCollection.Add(newtrk)
+                            gGpxs.gpxFileCollection.Item(intGpxFileNumber).flModGpx = True
                         End If
                     Next
                 End If
