@@ -155,6 +155,7 @@ Friend Class frmMdiUtConvertTrkToRte
 
                                 ' Add the new route to the file
                                 .rteCollection.Add(newRte)
+                                gGpxs.gpxFileCollection.Item(ff).flModGpx = True
 
                             End If
                         Next
