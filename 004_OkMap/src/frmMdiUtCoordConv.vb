@@ -317,6 +317,9 @@ Friend Class frmMdiUtCoordConv
                         Exit Do
                 End Select
             Loop
+            For Each frm As Form In winFrm
+                frm.Dispose()
+            Next
 
 
             ' Only Confirm applies the choice. Cancel or any other ending leaves this side's
@@ -381,6 +384,9 @@ Friend Class frmMdiUtCoordConv
                         Exit Do
                 End Select
             Loop
+            For Each frm As Form In winFrm
+                frm.Dispose()
+            Next
 
 
             If App.gTmpOperation = App.eOperation.Confirm Then
