@@ -280,6 +280,10 @@ Friend Class frmMdiUtDistAzimuth
                 End Select
             Loop
 
+            For Each frm As Form In frmWizard
+                frm.Dispose()
+            Next
+
             ' Only Confirm commits; any other way out of the wizard leaves the datum, projection
             ' and both boxes as they were.
             If App.gTmpOperation = App.eOperation.Confirm Then
