@@ -162,7 +162,7 @@ Friend Class frmMdiUtJnxInfo
             ' shows one day after it and 0 shows the base itself. Format "G" follows the current
             ' culture.
             str = str & "Subscription expiration: " & jnx.JnxExpiration.ToString & _
-                                                    " (" & Format(DateAdd(DateInterval.Second, jnx.JnxExpiration, #12/30/1989 12:00:00#), "G") & ")" & vbCrLf
+                                                    " (" & Format(DateAdd(DateInterval.Second, jnx.JnxExpiration, #12/31/1989 12:00:00 AM#), "G") & ")" & vbCrLf
             str = str & "Subscription product ID: " & jnx.JnxIdProduct.ToString & vbCrLf
             str = str & "CRC32 of tile coordinates: " & jnx.JnxCRCCoordinates.ToString & vbCrLf
             str = str & "Signature version: " & jnx.JnxSignatureVersion.ToString & vbCrLf
