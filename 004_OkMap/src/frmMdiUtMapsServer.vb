@@ -67,6 +67,8 @@ Public Class frmMdiUtMapsServer
 
             ' --- ORDINAMENTO -----------------------------------------------------------------------------------------------------------------------------------------
             LoadMapsBindingSource.Sort = cSortZIndex
+            AddHandler grdLoadMaps.CellValidating, AddressOf DataGridViewCellValidating
+            AddHandler grdLoadMaps.RowValidating, AddressOf DataGridViewRowValidating
             ' --- ORDINAMENTO -----------------------------------------------------------------------------------------------------------------------------------------
 
             ' --- CARICA CONFIGURAZIONE WEB MAPS -----------------------------------------------------------------------------------------------------------------------
@@ -1558,6 +1560,7 @@ Public Class frmMdiUtMapsServer
         Try
 
             If Not Validate() Then Exit Sub
+            If IsNothing(grdLoadMaps.CurrentRow) Then Exit Sub
 
             ' The grid is sorted by ZIndex, so the first grid row holds the lowest value and
             ' cannot move up.
@@ -1571,7 +1574,7 @@ Public Class frmMdiUtMapsServer
             Dim lCurRowDataRow As DataRow = lCurRow(0)
 
             ' Rileva la mappa precedente
-            Dim lDestRows() As Data.DataRow = Dataset1.LoadMaps.Select("ZIndex < " & CStr(lCurRowDataRow("ZIndex")))
+            Dim lDestRows() As Data.DataRow = Dataset1.LoadMaps.Select("ZIndex < " & CStr(lCurRowDataRow("ZIndex")), cSortZIndex)
             ' The last row with a lower ZIndex is taken as the neighbour above.
             Dim lDestDataRow As DataRow = lDestRows(lDestRows.Length - 1)
 
@@ -1603,6 +1606,7 @@ Public Class frmMdiUtMapsServer
         Try
 
             If Not Validate() Then Exit Sub
+            If IsNothing(grdLoadMaps.CurrentRow) Then Exit Sub
 
             Dim cMap As String = grdLoadMaps.CurrentRow.Cells(mapMapDataGridViewTextBoxColumn.Name).Value.ToString()
 
@@ -1614,7 +1618,7 @@ Public Class frmMdiUtMapsServer
             Dim lCurRowDataRow As DataRow = lCurRow(0)
 
             ' Rileva la mappa successiva
-            Dim lDestRows() As Data.DataRow = Dataset1.LoadMaps.Select("ZIndex > " & CStr(lCurRowDataRow("ZIndex")))
+            Dim lDestRows() As Data.DataRow = Dataset1.LoadMaps.Select("ZIndex > " & CStr(lCurRowDataRow("ZIndex")), cSortZIndex)
             ' The first row with a higher ZIndex is taken as the neighbour below; the last grid
             ' row cannot move down.
             Dim lDestDataRow As DataRow = lDestRows(0)
@@ -1947,6 +1951,7 @@ Public Class frmMdiUtMapsServer
             Catch exc As Exception
                 MessageBox.Show(My.Resources.Messages.FileErrDelete.Replace("{0}", SaveFileDialog1.FileName) & ": " & exc.Message,
                         Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                cImgFixImage.Dispose()
                 Exit Sub
             End Try
 
@@ -1954,11 +1959,13 @@ Public Class frmMdiUtMapsServer
                 If Not cImgFixImage.Save(SaveFileDialog1.FileName, App.gPreferences.maps.forceDPI, 100) Then
                     MessageBox.Show(My.Resources.Messages.UnableSaveImage.Replace("{0}", ""),
                          Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    cImgFixImage.Dispose()
                     Exit Sub
                 End If
             Catch exc As Exception
                 MessageBox.Show(My.Resources.Messages.UnableSaveImage.Replace("{0}", vbCrLf & exc.Message),
                                 Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                cImgFixImage.Dispose()
                 Exit Sub
             End Try
             cImgFixImage.Dispose()
