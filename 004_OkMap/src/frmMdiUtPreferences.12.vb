@@ -108,7 +108,7 @@ Partial Class frmMdiUtPreferences
         Try
             ' Writing back the integer-rounded value drops any fractional part. ValueChanged fires
             ' again only if the rounded value differs.
-            numObjScalePercent.Value = Convert.ToInt32(numObjScalePercent.Value)
+            numPreviewZoom.Value = Convert.ToInt32(numPreviewZoom.Value)
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
             End
