@@ -24,7 +24,7 @@ Partial Friend Class frmMdiUtPreferences
             ' Transparency is applied before scaling because resampling blends edge pixels, and
             ' blended pixels would no longer match the transparent colour exactly.
             bmp.MakeTransparent()
-            Me.picNorthBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picNorthBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtWaypointPosBitmap.Text)
@@ -32,7 +32,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picWaypointPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picWaypointPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtRouteWaypointPosBitmap.Text)
@@ -40,7 +40,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picRouteWaypointPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picRouteWaypointPosBitmap, bmp, objScalePercent)
 
 
             Try
@@ -49,7 +49,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picTrackEndPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picTrackEndPosBitmap, bmp, objScalePercent)
 
 
             Try
@@ -58,7 +58,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picPhotoPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picPhotoPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtMapIconPosBitmap.Text)
@@ -66,7 +66,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picMapIconPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picMapIconPosBitmap, bmp, objScalePercent)
 
 
             Try
@@ -75,7 +75,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picGeoRefPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picGeoRefPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtGeoRefPosBitmapWarn.Text)
@@ -83,7 +83,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picGeoRefPosBitmapWarn.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picGeoRefPosBitmapWarn, bmp, objScalePercent)
 
 
             Try
@@ -92,7 +92,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picRoutingStartPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picRoutingStartPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtRoutingInterPosBitmap.Text)
@@ -100,7 +100,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picRoutingInterPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picRoutingInterPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtRoutingEndPosBitmap.Text)
@@ -108,7 +108,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picRoutingEndPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picRoutingEndPosBitmap, bmp, objScalePercent)
 
             Try
                 bmp = New Drawing.Bitmap(txtNavPosBitmap.Text)
@@ -116,7 +116,7 @@ Partial Friend Class frmMdiUtPreferences
                 bmp = My.Resources.imgVarie.noimg
             End Try
             bmp.MakeTransparent()
-            Me.picNavPosBitmap.Image = ScaleBitmap(bmp, objScalePercent)
+            SetPreview(Me.picNavPosBitmap, bmp, objScalePercent)
 
         Catch ex As Exception
             ' Only failures outside the per-file loads reach this point, such as a failed resize.
@@ -124,6 +124,12 @@ Partial Friend Class frmMdiUtPreferences
             App.FatalError(New ErrorMessage(ex))
             End
         End Try
+    End Sub
+    Private Sub SetPreview(ByVal pic As PictureBox, ByVal bmp As Bitmap, ByVal objScalePercent As Integer)
+        Dim old As Image = pic.Image
+        pic.Image = ScaleBitmap(bmp, objScalePercent)
+        bmp.Dispose()
+        If old IsNot Nothing Then old.Dispose()
     End Sub
     ''' <summary>
     ''' Returns a new bitmap sized by percentage and leaves the input unchanged. For example, 32x20
