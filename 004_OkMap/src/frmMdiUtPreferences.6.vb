@@ -378,9 +378,9 @@ Partial Friend Class frmMdiUtPreferences
             numTrackProxCircleWidth.Value = CDbl(gPreferences.track.proxCircle.widthMeters) / gShortDistanceScale
             lblTrackBandColor.BackColor = RgbToColor(gPreferences.track.band.fill.color)
             numTrackBandFillOpacity.Value = gPreferences.track.band.fill.opacity
-            ' The band width goes into the control as stored, without the gShortDistanceScale
-            ' division used for the other widths on this tab.
-            numTrackBandWidth.Value = gPreferences.track.band.widthMeters
+            ' The band width is divided by gShortDistanceScale, like the other widths on this
+            ' tab.
+            numTrackBandWidth.Value = CDbl(gPreferences.track.band.widthMeters) / gShortDistanceScale
             lblTrackBearingColor.BackColor = RgbToColor(gPreferences.track.bearing.line.color)
             cboTrackBearingWidth.Text = gPreferences.track.bearing.line.width.ToString
             numFreeHand.Value = CDbl(gPreferences.track.freeHandMeters) / gShortDistanceScale
