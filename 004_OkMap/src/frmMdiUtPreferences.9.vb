@@ -935,7 +935,7 @@ Partial Friend Class frmMdiUtPreferences
             ' Debug files are optional. When a name is given, App.FileCanBeWritten is asked about
             ' it. Any non-empty result is taken as the error text and shown as it is, in place of
             ' a message from the resources.
-            If tab Is Nothing OrElse tab Is nmea Then
+            If tab Is Nothing OrElse tab Is gps Then
                 If txtGpsDebugFile.Text <> "" Then
                     Dim esito As String
                     esito = App.FileCanBeWritten(txtGpsDebugFile.Text)
@@ -948,6 +948,8 @@ Partial Friend Class frmMdiUtPreferences
                         Return False
                     End If
                 End If
+            End If
+            If tab Is Nothing OrElse tab Is nmea Then
                 If txtNmeaDebugFile.Text <> "" Then
                     Dim esito As String
                     esito = App.FileCanBeWritten(txtNmeaDebugFile.Text)
@@ -1290,7 +1292,7 @@ Partial Friend Class frmMdiUtPreferences
                     End If
                     ' This range starts at 1, unlike the talker and listener ports, which start at
                     ' 1025. Port 80, for example, passes here but is rejected there.
-                    If CInt(txtProxyPort.Text) < 1 Or CInt(txtProxyPort.Text) > 65535 Then
+                    If CDbl(txtProxyPort.Text) < 1 Or CDbl(txtProxyPort.Text) > 65535 Then
                         If selectTab Then
                             TabControl1.SelectTab(proxy.Name)
                         End If
