@@ -814,7 +814,10 @@ Friend Class frmMdiUtTrackAltitudesTimes
                         ' tsci counts every point including the first, which has no leg, so the
                         ' leg ending at point tsci sits at tsci - 1. Segment-start points added a
                         ' zero leg in the first pass, so both passes stay aligned.
-                        Dim time As TimeSpan = TimeSpan.FromTicks(timeTotal.Ticks * (timeSpanCollection(tsci - 1).TotalSeconds / timeTotalSecond))
+                        Dim time As TimeSpan = TimeSpan.Zero
+                        If timeTotalSecond > 0 Then
+                            time = TimeSpan.FromTicks(timeTotal.Ticks * (timeSpanCollection(tsci - 1).TotalSeconds / timeTotalSecond))
+                        End If
                         timeSpanTotal += time
 
                         trk.trksegCollection(s).trkptCollection(p).time = dtpStart.Value.ToUniversalTime() + timeSpanTotal
