@@ -93,11 +93,11 @@ Friend Class frmNavCompass
     '   Rafraichir l'affichage
     '
     Friend Sub RefreshData()
+        ' Guards against re-entry while the gauge is being updated; WaitDrawing reads the same
+        ' flag.
+        If mRefreshActive Then Return
         Try
             If Not Visible Then Return
-            ' Guards against re-entry while the gauge is being updated; WaitDrawing reads the same
-            ' flag.
-            If mRefreshActive Then Return
             mRefreshActive = True
 
             SuspendLayout()
