@@ -97,11 +97,11 @@ Friend Class frmNavNavigateTo
     ''' Closing refuse to close.
     ''' </summary>
     Friend Sub RefreshData()
+        'Si rafraichissement déja en cours, on quitte
+        If mRefreshActive Then Exit Sub
         Try
             'Si Fenêtre ouverte uniquement
             If Not Visible Then Exit Sub
-            'Si rafraichissement déja en cours, on quitte
-            If mRefreshActive Then Exit Sub
             'On passe l'activité de rafraichissement
             mRefreshActive = True
             'Choix de l'onglet actif en fonction de la navigation en cours -----------------------------------------------
@@ -236,7 +236,7 @@ Friend Class frmNavNavigateTo
                             ' length unit: metres, and km/h times 1000. Example: 15000 at 6 km/h is 2.5 h, which is 9000
                             ' s shown as 02:30:00, and the ETA is now plus 2.5 h. This runs only
                             ' when speed is above 0; otherwise ETE and ETA stay blank.
-                            txtNavWaypointEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
+                            txtNavWaypointEte = TimeSpan.FromSeconds(CInt(eTripHour * 3600)).ToString()
                             txtNavWaypointEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                         End If
                     End If
@@ -341,10 +341,10 @@ Friend Class frmNavNavigateTo
                             'Calcul de la l'eta et de l'ete
                             Dim eTripHour As Double
                             eTripHour = dWptDistance / (App.gNavigation.speed * 1000)
-                            txtNavWptEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
+                            txtNavWptEte = TimeSpan.FromSeconds(CInt(eTripHour * 3600)).ToString()
                             txtNavWptEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                             eTripHour = dNavDistance / (App.gNavigation.speed * 1000)
-                            txtNavEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
+                            txtNavEte = TimeSpan.FromSeconds(CInt(eTripHour * 3600)).ToString()
                             txtNavEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                         End If
                     End If
@@ -405,7 +405,7 @@ Friend Class frmNavNavigateTo
                         Dim navLocationConv As FunctionsCoord.GeoCoordRad = Cartography.Functions.ConvDatum(App.gNavigation.coordinate, App.gNmeDatum, App.gGpxDatum)
                         ' Segment and point are stored 0-based and shown 1-based, so segment 0,
                         ' point 4 appears as "1 / 5".
-                        Dim wpt As XsdGpx.wptType = App.gNavigationObj.navTrack.ptrksegCollection.Item(App.gNavigationObj.navTrackSeg).trkptCollection.Item(App.gNavigationObj.navTrackPnt)
+                        Dim wpt As XsdGpx.wptType = App.gNavigationObj.navTrack.trksegCollection.Item(App.gNavigationObj.navTrackSeg).trkptCollection.Item(App.gNavigationObj.navTrackPnt)
                         'Coordonnées
                         txtNavTrkSegPnt = (App.gNavigationObj.navTrackSeg + 1).ToString & " / " & (App.gNavigationObj.navTrackPnt + 1).ToString
                         txtNavTrkPntCoord = FunctionsCoord.GetCoordString(App.gPreferences.general.viewDegree, wpt.lon, wpt.lat, App.gGpxDatum, mDatumMet, mProjectionMet, App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad, App.gPreferences.general.viewDecimalMet, vbCrLf)
@@ -463,10 +463,10 @@ Friend Class frmNavNavigateTo
                             ' target point, and dNavDistance gives the time to the end of the
                             ' track.
                             eTripHour = dWptDistance / (App.gNavigation.speed * 1000)
-                            txtNavTrkPntEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
+                            txtNavTrkPntEte = TimeSpan.FromSeconds(CInt(eTripHour * 3600)).ToString()
                             txtNavTrkPntEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                             eTripHour = dNavDistance / (App.gNavigation.speed * 1000)
-                            txtNavTrkEte = Format(DateAndTime.TimeSerial(0, 0, CInt(eTripHour * 3600)), "T")
+                            txtNavTrkEte = TimeSpan.FromSeconds(CInt(eTripHour * 3600)).ToString()
                             txtNavTrkEta = Format(DateAndTime.Now.AddHours(eTripHour), "G")
                         End If
                     End If
