@@ -86,14 +86,14 @@ Friend Class frmNavNavigationData
     ''' mean "no reading", and their label is emptied rather than left with the previous reading.
     ''' </summary>
     Friend Sub RefreshData()
+        ' A hidden panel is not refreshed. GotFocus and Enter refresh it again when it becomes
+        ' active.
+        If Not Visible Then Exit Sub
+        ' Skips the call while another refresh is running, so one update cannot be nested
+        ' inside another.
+        If mRefreshActive Then Exit Sub
+        mRefreshActive = True
         Try
-            ' A hidden panel is not refreshed. GotFocus and Enter refresh it again when it becomes
-            ' active.
-            If Not Visible Then Exit Sub
-            ' Skips the call while another refresh is running, so one update cannot be nested
-            ' inside another.
-            If mRefreshActive Then Exit Sub
-            mRefreshActive = True
 
             SuspendLayout()
 
