@@ -81,11 +81,11 @@ Friend Class frmNavSatellites
         Dim satellitesSignalToNoiseRatio() As Integer
         Dim indexLabel As Integer
 
+        ' Guard against re-entry, since focus and Enter events can both call this while a
+        ' refresh is already running.
+        If mRefreshActive Then Return
         Try
             If Me.Visible = False Then Return
-            ' Guard against re-entry, since focus and Enter events can both call this while a
-            ' refresh is already running.
-            If mRefreshActive Then Return
             mRefreshActive = True
             Me.SuspendLayout()
             'Obtener estado del GPS
