@@ -56,6 +56,8 @@ Friend Class frmSelectDatum
 
             ' Selects the datum saved by an earlier visit to this step, or by an earlier step.
             cboDatum.Text = App.gTmpDatum.name
+            ' Setting the text already selected raises no event, so the details are filled here too.
+            cboDatum_SelectedValueChanged(cboDatum, EventArgs.Empty)
 
         Catch Exception As Exception
 
