@@ -294,13 +294,13 @@ Friend Class frmSelectVectShapeMap
     End Sub
     Private Sub cmdLabText_Click(sender As Object, e As EventArgs) Handles cmdLabText.Click
         Try
-            ColorDialog1.Color = lblLabText.BackColor
+            ColorDialog1.Color = lblLabText.ForeColor
             ColorDialog1.CustomColors = GetCustomColors()
             If ColorDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
                 ' The "Sample" text is the marker AcceptData checks to decide whether a label
                 ' style was chosen. While the label is empty, no text style is written.
                 lblLabText.Text = "Sample"
-                lblLabText.BackColor = ColorDialog1.Color
+                lblLabText.ForeColor = ColorDialog1.Color
             End If
             Call SaveCustomColors(ColorDialog1.CustomColors)
         Catch ex As Exception
