@@ -16,41 +16,56 @@ Module FunctionsXml
     Function LoadConversionUnits(ByVal FileName As String) As conversionUnits
         Dim ser As New System.Xml.Serialization.XmlSerializer(GetType(conversionUnits))
         Dim xr As New XmlTextReader(FileName)
-        LoadConversionUnits = CType(ser.Deserialize(xr), conversionUnits)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadConversionUnits = CType(ser.Deserialize(xr), conversionUnits)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadProjectionPresets(ByVal FileName As String) As projectionPresets
         Dim ser As New System.Xml.Serialization.XmlSerializer(GetType(projectionPresets))
         Dim xr As New XmlTextReader(FileName)
-        LoadProjectionPresets = CType(ser.Deserialize(xr), projectionPresets)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadProjectionPresets = CType(ser.Deserialize(xr), projectionPresets)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadDatums(ByVal FileName As String) As datums
         Dim ser As New System.Xml.Serialization.XmlSerializer(GetType(datums))
         Dim xr As New XmlTextReader(FileName)
-        LoadDatums = CType(ser.Deserialize(xr), datums)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadDatums = CType(ser.Deserialize(xr), datums)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadProjections(ByVal FileName As String) As projections
         Dim ser As New System.Xml.Serialization.XmlSerializer(GetType(projections))
         Dim xr As New XmlTextReader(FileName)
-        LoadProjections = CType(ser.Deserialize(xr), projections)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadProjections = CType(ser.Deserialize(xr), projections)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadPreferences(ByVal FileName As String) As XsdPreferences.preferences
         Dim ser As New System.Xml.Serialization.XmlSerializer(GetType(XsdPreferences.preferences))
         Dim xr As New XmlTextReader(FileName)
-        LoadPreferences = CType(ser.Deserialize(xr), XsdPreferences.preferences)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadPreferences = CType(ser.Deserialize(xr), XsdPreferences.preferences)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadMap(ByVal FileName As String) As map
@@ -65,9 +80,12 @@ Module FunctionsXml
         Dim xr As New XmlTextReader(FileName)
         ' With no resolver, external DTDs and entities are not fetched during deserialization.
         xr.XmlResolver = Nothing
-        LoadMap = CType(ser.Deserialize(xr), map)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadMap = CType(ser.Deserialize(xr), map)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
     Function LoadGpx(ByVal FileName As String) As gpx
@@ -82,9 +100,12 @@ Module FunctionsXml
         Dim xr As New XmlTextReader(tmpFileName)
         ' As in LoadMap, no external resources are fetched.
         xr.XmlResolver = Nothing
-        LoadGpx = CType(ser.Deserialize(xr), gpx)
-        xr.Close()
-        xr.Dispose()
+        Try
+            LoadGpx = CType(ser.Deserialize(xr), gpx)
+        Finally
+            xr.Close()
+            xr.Dispose()
+        End Try
     End Function
 
 End Module
