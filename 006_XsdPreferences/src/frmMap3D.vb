@@ -249,8 +249,10 @@ Public Class frmMap3D
 
                 ' Detener el Dispatcher si aún está activo
                 Dim disp As System.Windows.Threading.Dispatcher = viewport.Dispatcher
-                ' The check avoids a second shutdown request while one is under way.
-                If disp IsNot Nothing AndAlso Not disp.HasShutdownStarted Then
+                ' The check avoids a second shutdown request while one is under way, and leaves
+                ' the dispatcher of the calling thread running.
+                If disp IsNot Nothing AndAlso Not disp.HasShutdownStarted AndAlso
+                    disp.Thread IsNot System.Threading.Thread.CurrentThread Then
                     disp.InvokeShutdown()
                 End If
 
@@ -553,10 +555,11 @@ Public Class frmMap3D
 
         Try
 
+            ' The waypoint's degrees are in the GPX datum, as in the lists and the map's tips.
             Dim coordText As String = GetCoordString(gPreferences.general.viewDegree,
                                                 Convert.ToDouble(wpt.lon),
                                                 Convert.ToDouble(wpt.lat),
-                                                gMapDatum, gMapDatum, gMap.projectionPreset.projection,
+                                                gGpxDatum, gMapDatum, gMap.projectionPreset.projection,
                                                 gPreferences.general.viewDecimalDeg,
                                                 gPreferences.general.viewDecimalMin,
                                                 gPreferences.general.viewDecimalSec,
@@ -716,9 +719,9 @@ Public Class frmMap3D
                         cart.Y = wy
 
                         Dim geo As GeoCoordRad = cart.ProjectionInverse(gMapDatum, gMap.projectionPreset.projection)
-                        If geo Is Nothing Then Continue For ' Point not defined for this projection
-                        z = GetElevation(ConvDatum(geo, gMapDatum, gStdDatum), gDirDem, gDemManager,
-                                     gPreferences.demAv.priority, gPreferences.demAv.interpolation)
+                        ' Point not defined for this projection: treated as missing elevation
+                        z = If(geo Is Nothing, Short.MinValue, GetElevation(ConvDatum(geo, gMapDatum, gStdDatum), gDirDem, gDemManager,
+                                     gPreferences.demAv.priority, gPreferences.demAv.interpolation))
                         ' Short.MinValue marks no data; such points are counted for the message
                         ' shown after loading and drawn at 0.
                         If z = Short.MinValue Then
@@ -1763,6 +1766,7 @@ Public Class frmMap3D
             ' zoomCurrentFactor is zoomStep raised to the tick count. For zoom in, 0.97^6 ≈ 0.833
             ' is the first value at or below 0.85, so it is clamped on the sixth tick (about 96
             ' ms). For zoom out, 1.03^5 ≈ 1.159 clamps on the fifth.
+            Dim prevFactor As Double = zoomCurrentFactor
             zoomCurrentFactor *= zoomStep
 
             ' ¿Hemos llegado al objetivo?
@@ -1777,7 +1781,7 @@ Public Class frmMap3D
             ' The looked-at point stays fixed while the position slides along the look direction,
             ' as in SetCameraDirection.
             Dim pivot = cam.Position + cam.LookDirection
-            Dim newDir = cam.LookDirection * zoomCurrentFactor
+            Dim newDir = cam.LookDirection * (zoomCurrentFactor / prevFactor)
             cam.Position = pivot - newDir
             cam.LookDirection = newDir
 
