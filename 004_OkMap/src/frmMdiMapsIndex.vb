@@ -438,6 +438,8 @@ Friend Class frmMdiMapsIndex
 
             End If
 
+            Dim savedIndex As XsdIndexedMaps.indexedMaps = CType(Cartography.Functions.ObjectCopy(App.gIndexedMaps), XsdIndexedMaps.indexedMaps)
+
             If Not chkUpdateIndexFile.Checked Then
 
                 App.gIndexedMaps = New XsdIndexedMaps.indexedMaps
@@ -512,9 +514,12 @@ Friend Class frmMdiMapsIndex
 
                     ' Cancel only sets a flag, so it is checked here before each file. The file
                     ' already loading runs to the end first. Leaving here skips the save, so the
-                    ' index file on disk stays as it was, while App.gIndexedMaps keeps whatever
-                    ' was changed in memory.
-                    If mStatus = StatusType.Aborted Then Exit Sub
+                    ' index file on disk stays as it was, and App.gIndexedMaps is put back to
+                    ' match it.
+                    If mStatus = StatusType.Aborted Then
+                        App.gIndexedMaps = savedIndex
+                        Exit Sub
+                    End If
 
                     Dim utc As Long = Now.Ticks
 
