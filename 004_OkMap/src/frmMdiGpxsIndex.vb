@@ -217,7 +217,12 @@ Partial Friend Class frmMdiGpxsIndex
                     If blnIncludeSubDirectories Then
                         objOption = SearchOption.AllDirectories
                     End If
-                    Dim objFiles As FileInfo() = objDirectory.GetFiles("*.*", objOption)
+                    Dim objFiles As FileInfo()
+                    Try
+                        objFiles = objDirectory.GetFiles("*.*", objOption)
+                    Catch ex As UnauthorizedAccessException
+                        Continue For
+                    End Try
                     Dim objFile As FileInfo
                     For Each objFile In objFiles
                         ' A match needs the extension without its dot, in lower case, to be in the
@@ -278,7 +283,12 @@ Partial Friend Class frmMdiGpxsIndex
                     If blnIncludeSubDirectories Then
                         objOption = SearchOption.AllDirectories
                     End If
-                    Dim objFiles As FileInfo() = objDirectory.GetFiles("*.*", objOption)
+                    Dim objFiles As FileInfo()
+                    Try
+                        objFiles = objDirectory.GetFiles("*.*", objOption)
+                    Catch ex As UnauthorizedAccessException
+                        Continue For
+                    End Try
                     Dim objFile As FileInfo
                     For Each objFile In objFiles
                         ' Cancel only sets a flag, so the scan stops here before the next file and
