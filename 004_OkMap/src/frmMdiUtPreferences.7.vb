@@ -444,7 +444,7 @@ Partial Friend Class frmMdiUtPreferences
                     numTrackProxCircleWidth.Value = CDec(CDbl(App.cPrefDefaultTrackProxCircleWidthMeters) / App.gShortDistanceScale)
                     lblTrackBandColor.BackColor = RgbToColor(App.cPrefDefaultTrackBandFillColor)
                     numTrackBandFillOpacity.Value = App.cPrefDefaultTrackBandFillOpacity
-                    numTrackBandWidth.Value = App.cPrefDefaultTrackBandWidthMeters
+                    numTrackBandWidth.Value = CDec(CDbl(App.cPrefDefaultTrackBandWidthMeters) / App.gShortDistanceScale)
 
                     lblTrackBearingColor.BackColor = RgbToColor(App.cPrefDefaultTrackBearingLineColor)
                     cboTrackBearingWidth.Text = App.cPrefDefaultTrackBearingLineWidth.ToString()
