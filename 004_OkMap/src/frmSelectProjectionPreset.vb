@@ -66,6 +66,8 @@ Friend Class frmSelectProjectionPreset
                 cboProjectionPreset.Text = gTmpProjectionPreset.name
 
             End If
+            ' Setting the text already selected raises no event, so the details are filled here too.
+            cboProjectionPreset_SelectedValueChanged(cboProjectionPreset, EventArgs.Empty)
         Catch ex As Exception
             ' After the error is reported, End terminates the whole application. Every handler in
             ' this form does the same.
