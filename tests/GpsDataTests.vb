@@ -275,4 +275,30 @@ Public Class GpsDataTests
         Directory.Delete(lDem, True)
     End Sub
 
+    <Fact>
+    Public Sub TimesFromStartToEndOverATrackThatDoesNotMove()
+        Dim lTrk As New XsdGpx.trkType With {.name = "Still"}
+        lTrk.trksegCollection.Add(New XsdGpx.trksegType)
+        lTrk.trksegCollection(0).trkptCollection.Add(Wpt("", 45.1D, 9.5D))
+        lTrk.trksegCollection(0).trkptCollection.Add(Wpt("", 45.1D, 9.5D))
+        ' an error message is closed, so that a failure does not wait for an answer
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                    For Each lForm As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToArray()
+                                        If lForm.GetType().Name = "MessageBoxForm" Then lForm.Close()
+                                    Next
+                                End Sub
+        Using lFrm As New frmMdiUtTrackAltitudesTimes With {.mTrkInput = New List(Of XsdGpx.trkType) From {lTrk}}
+            Raise(lFrm, "frmMdiUtTrackAltitudesTimes_Load")
+            lFrm.optComputeTimes.Checked = True
+            lFrm.chkEnd.Checked = True
+            lFrm.dtpEnd.Value = lFrm.dtpStart.Value.AddHours(1)
+            lTimer.Start()
+            Raise(lFrm, "Compute_Click")
+            Dim lPts As XsdGpx.wptTypeCollection = lFrm.mTrkOutput(0).trksegCollection(0).trkptCollection
+            Assert.Equal(lPts(0).time, lPts(1).time)
+        End Using
+        lTimer.Dispose()
+    End Sub
+
 End Class

@@ -73,6 +73,25 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub ConversionOverAllFilesMarksTheOtherFileModified()
+        Dim lGpx As New XsdGpx.gpx
+        Dim lRte As New XsdGpx.rteType With {.name = "Walk"}
+        lRte.rteptCollection.Add(New XsdGpx.wptType With {.lat = 45, .lon = 9})
+        lRte.rteptCollection.Add(New XsdGpx.wptType With {.lat = 45.01D, .lon = 9})
+        lGpx.rteCollection.Add(lRte)
+        App.gGpxs = OneFile(New XsdGpx.gpx)
+        App.gGpxs.gpxFileCollection.Add()
+        App.gGpxs.gpxFileCollection(1).gpxs = lGpx
+        App.gGpxs.gpxFileCollection(1).fileNameGpx = "other.gpx"
+        Using lFrm As New frmMdiUtConvertRteToTrk
+            lFrm.optFileAll.Checked = True
+            RaiseAnswering(lFrm, "cmdConvert_Click")
+        End Using
+        Assert.Equal(1, lGpx.trkCollection.Count)
+        Assert.True(App.gGpxs.gpxFileCollection(1).flModGpx)
+    End Sub
+
+    <Fact>
     Public Sub ToponymFileSavedLoadedAndMerged()
         Dim lTop1 As New XsdToponyms.toponyms, lTop2 As New XsdToponyms.toponyms
         lTop1.toponymCollection.Add(New XsdToponyms.toponymType With {.name = "Alpha", .lat = 45.02D, .lon = 9.01D})

@@ -79,6 +79,21 @@ Public Class PreferencesTests
     End Sub
 
     <Fact>
+    Public Sub TrackBandWidthKeepsItsMetresInFeet()
+        Start()
+        App.gPreferences.shortDistance.unit = "ft"
+        App.gPreferences.shortDistance.idUnit = 9002
+        Invoke(Global.My.MyProject.Forms.frmMdi, "SetMeasureUnits")
+        App.gPreferences.track.band.widthMeters = 20
+        Directory.CreateDirectory(Global.My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\defs\")
+        Using lFrm As New frmMdiUtPreferences
+            Invoke(lFrm, "frmMdiUtPreferences_Load", lFrm, EventArgs.Empty)
+            lFrm.AcceptData()
+        End Using
+        Assert.InRange(App.gPreferences.track.band.widthMeters, 19.9D, 20.1D)
+    End Sub
+
+    <Fact>
     Public Sub UnitAndDecimalCombosConvertTheValuesShown()
         Start()
         Using lFrm As New frmMdiUtPreferences
