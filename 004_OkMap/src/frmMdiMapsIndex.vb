@@ -384,7 +384,17 @@ Friend Class frmMdiMapsIndex
 
                 If subDir Then option1 = SearchOption.AllDirectories
 
-                Dim arrFi As FileInfo() = dirInfo.GetFiles("*.*", option1)
+                Dim arrFi As FileInfo() = Nothing
+
+                Try
+
+                    arrFi = dirInfo.GetFiles("*.*", option1)
+
+                Catch ex As UnauthorizedAccessException
+
+                    Continue For
+
+                End Try
 
                 For i As Integer = 0 To arrFi.Length - 1
 
@@ -427,6 +437,8 @@ Friend Class frmMdiMapsIndex
                 App.gIndexedMaps = New XsdIndexedMaps.indexedMaps
 
             End If
+
+            Dim savedIndex As XsdIndexedMaps.indexedMaps = CType(Cartography.Functions.ObjectCopy(App.gIndexedMaps), XsdIndexedMaps.indexedMaps)
 
             If Not chkUpdateIndexFile.Checked Then
 
@@ -486,15 +498,28 @@ Friend Class frmMdiMapsIndex
 
                 If subDir Then option1 = SearchOption.AllDirectories
 
-                Dim arrFi As FileInfo() = dirInfo.GetFiles("*.*", option1)
+                Dim arrFi As FileInfo() = Nothing
+
+                Try
+
+                    arrFi = dirInfo.GetFiles("*.*", option1)
+
+                Catch ex As UnauthorizedAccessException
+
+                    Continue For
+
+                End Try
 
                 For i As Integer = 0 To arrFi.Length - 1
 
                     ' Cancel only sets a flag, so it is checked here before each file. The file
                     ' already loading runs to the end first. Leaving here skips the save, so the
-                    ' index file on disk stays as it was, while App.gIndexedMaps keeps whatever
-                    ' was changed in memory.
-                    If mStatus = StatusType.Aborted Then Exit Sub
+                    ' index file on disk stays as it was, and App.gIndexedMaps is put back to
+                    ' match it.
+                    If mStatus = StatusType.Aborted Then
+                        App.gIndexedMaps = savedIndex
+                        Exit Sub
+                    End If
 
                     Dim utc As Long = Now.Ticks
 
