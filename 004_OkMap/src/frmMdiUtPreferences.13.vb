@@ -125,6 +125,10 @@ Partial Friend Class frmMdiUtPreferences
             End
         End Try
     End Sub
+    ''' <summary>
+    ''' Shows the bitmap scaled in the picture box, then releases the bitmap (and with it its file)
+    ''' and the picture shown before.
+    ''' </summary>
     Private Sub SetPreview(ByVal pic As PictureBox, ByVal bmp As Bitmap, ByVal objScalePercent As Integer)
         Dim old As Image = pic.Image
         pic.Image = ScaleBitmap(bmp, objScalePercent)
