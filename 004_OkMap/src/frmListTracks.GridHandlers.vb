@@ -1,6 +1,6 @@
 Imports WinForm
 
-' The grid event wiring frmListTracks.2.vb calls, in the way frmListRoutes wires its grids.
+' The grid event wiring frmListTracks.FormEvents.vb calls, in the way frmListRoutes wires its grids.
 Partial Friend Class frmListTracks
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 

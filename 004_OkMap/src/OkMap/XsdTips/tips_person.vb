@@ -4,8 +4,8 @@ Option Explicit On
 Namespace OkMap.XsdTips
 
 ''' <summary>
-''' The author of a tips document: a name, an e-mail address and a link, as the metadata of
-''' BelriFen/XsdTips reads them.
+''' The author of a tips document: a name, an e-mail address and a link, as the metadata in
+''' Namespace_xsd_tips.vb reads them.
 ''' </summary>
 <Global.System.Serializable()> _
 <Global.System.Xml.Serialization.XmlTypeAttribute(TypeName:="personType", [Namespace]:="http://www.maptips.example/xsd/tips/1/1")> _
