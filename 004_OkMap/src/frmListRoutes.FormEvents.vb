@@ -204,7 +204,7 @@ Partial Friend Class frmListRoutes
 
             ' Only a cell being edited is checked (Mono does not mark the row dirty), so browsing
             ' saved rows never raises range errors.
-            If Not CType(grd, DataGridViewPlus).IsCurrentCellInEditMode Then Exit Sub
+            If Not grd.IsCurrentCellInEditMode Then Exit Sub
 
             ' A cell whose entered text equals its stored value is not checked again.
             If Not IsNothing(CType(grd, DataGridView).Rows(e.RowIndex).Cells.Item(e.ColumnIndex).Value) AndAlso e.FormattedValue.ToString = CType(grd, DataGridView).Rows(e.RowIndex).Cells.Item(e.ColumnIndex).Value.ToString Then Exit Sub
@@ -215,68 +215,68 @@ Partial Friend Class frmListRoutes
             Dim nome As String = CType(grd, Control).Name
             Select Case nome
                 Case grdRoutes.Name
-                    Dim colname As String = CType(grd, DataGridViewPlus).Columns(e.ColumnIndex).Name
+                    Dim colname As String = grd.Columns(e.ColumnIndex).Name
                     Select Case colname
                         ' Shifts must be within -100 to 100, both ends included.
                         Case rteTextShiftXDataGridViewTextBoxColumn.Name, rteTextShiftYDataGridViewTextBoxColumn.Name
                             Dim d As Double
                             If Not Double.TryParse(e.FormattedValue.ToString, d) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf CDbl(e.FormattedValue.ToString) < -100 Or CDbl(e.FormattedValue.ToString) > 100 Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", -100).Replace("{1}", 100)
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", -100).Replace("{1}", 100)
                                 e.Cancel = True
                             End If
                         ' Rotation must be within -180 to 180, both ends included.
                         Case rteTextRotationDataGridViewTextBoxColumn.Name
                             Dim d As Double
                             If Not Double.TryParse(e.FormattedValue.ToString, d) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf (CDbl(e.FormattedValue.ToString) < -180 Or CDbl(e.FormattedValue.ToString) > 180) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "-180").Replace("{1}", "180")
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "-180").Replace("{1}", "180")
                                 e.Cancel = True
                             End If
                     End Select
 
                 Case grdRouteWaypoints.Name
-                    Dim colname As String = CType(grd, DataGridViewPlus).Columns(e.ColumnIndex).Name
+                    Dim colname As String = grd.Columns(e.ColumnIndex).Name
                     Select Case colname
                         ' Opacity must be within 0 to 1, both ends included.
                         Case rtewptProxCircleOpacityDataGridViewTextBoxColumn.Name
                             Dim v As Decimal
                             If Not Decimal.TryParse(e.FormattedValue.ToString, v) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf CDec(e.FormattedValue.ToString) < 0 Or CDec(e.FormattedValue.ToString) > 1 Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "0").Replace("{1}", "1")
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "0").Replace("{1}", "1")
                                 e.Cancel = True
                             End If
                         Case rtewptProxCircleWidthDataGridViewTextBoxColumn.Name
                             Dim w As Decimal
                             If Not Decimal.TryParse(e.FormattedValue.ToString, w) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf CDec(e.FormattedValue.ToString) <= 0 Or CDec(e.FormattedValue.ToString) > 10000 / mShortDistanceScale Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", (10000 / mShortDistanceScale).ToString)
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", ">0").Replace("{1}", (10000 / mShortDistanceScale).ToString)
                                 e.Cancel = True
                             End If
                         Case rtewptTextShiftXDataGridViewTextBoxColumn.Name, rtewptTextShiftYDataGridViewTextBoxColumn.Name
                             Dim d As Double
                             If Not Double.TryParse(e.FormattedValue.ToString, d) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf CDbl(e.FormattedValue.ToString) < -100 Or CDbl(e.FormattedValue.ToString) > 100 Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", -100).Replace("{1}", 100)
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", -100).Replace("{1}", 100)
                                 e.Cancel = True
                             End If
                         Case rtewptTextRotationDataGridViewTextBoxColumn.Name
                             Dim d As Double
                             If Not Double.TryParse(e.FormattedValue.ToString, d) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                                 e.Cancel = True
                             ElseIf (CDbl(e.FormattedValue.ToString) < -180 Or CDbl(e.FormattedValue.ToString) > 180) Then
-                                CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "-180").Replace("{1}", "180")
+                                grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", "-180").Replace("{1}", "180")
                                 e.Cancel = True
                             End If
                     End Select
@@ -294,7 +294,7 @@ Partial Friend Class frmListRoutes
 
 
             If CType(grd, Control).Name = grdRoutes.Name Then
-                Dim colname As String = CType(grd, DataGridViewPlus).Columns(e.ColumnIndex).Name
+                Dim colname As String = grd.Columns(e.ColumnIndex).Name
             End If
 
         Catch ex As Exception
@@ -332,10 +332,10 @@ Partial Friend Class frmListRoutes
 
             ' A row being added is checked too (Mono's grid has ended its cell edits and marks it
             ' clean by then).
-            If Not CType(grd, DataGridViewPlus).IsCurrentRowDirty AndAlso Not CType(grd.BindingContext(grd.DataSource, grd.DataMember).Current, DataRowView).IsNew Then Exit Sub
+            If Not grd.IsCurrentRowDirty AndAlso Not CType(grd.BindingContext(grd.DataSource, grd.DataMember).Current, DataRowView).IsNew Then Exit Sub
 
             ' A row whose first cell is empty is left unchecked.
-            If IsNothing(CType(grd, DataGridViewPlus).CurrentRow.Cells.Item(0).Value) Then Exit Sub
+            If IsNothing(grd.CurrentRow.Cells.Item(0).Value) Then Exit Sub
 
             Dim nome As String = CType(grd, Control).Name
             Select Case nome
@@ -343,13 +343,13 @@ Partial Friend Class frmListRoutes
                 Case grdRouteWaypoints.Name
                     ' A waypoint needs both longitude and latitude. The check stops at the first
                     ' missing one, so only one message shows.
-                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
-                        CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
+                    If String.IsNullOrEmpty(Convert.ToString(grd.Rows(e.RowIndex).Cells.Item(rtewptLongitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
+                        grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub
                     End If
-                    If String.IsNullOrEmpty(Convert.ToString(CType(grd, DataGridViewPlus).Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
-                        CType(grd, DataGridViewPlus).Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
+                    If String.IsNullOrEmpty(Convert.ToString(grd.Rows(e.RowIndex).Cells.Item(rtewptLatitudeRadDataGridViewTextBoxColumn.Name).Value)) Then
+                        grd.Rows(e.RowIndex).ErrorText = My.Resources.Messages.FieldCoordRequired
                         e.Cancel = True
                         Exit Sub
                     End If

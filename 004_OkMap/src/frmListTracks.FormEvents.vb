@@ -288,7 +288,7 @@ Partial Class frmListTracks
                                     Exit Sub
                                 End If
                                 If CDbl(e.FormattedValue.ToString) < -100 Or CDbl(e.FormattedValue.ToString) > 100 Then
-                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", CInt(-100)).Replace("{1}", CInt(100))
+                                    dgv.Rows(e.RowIndex).ErrorText = My.Resources.Messages.RanValid.Replace("{0}", -100).Replace("{1}", 100)
                                     e.Cancel = True
                                     Exit Sub
                                 End If
