@@ -118,7 +118,7 @@ Partial Friend Class frmAttribTrackGraphs
 
     Private Sub frmAttrib_KeyPress(sender As Object, e As KeyPressEventArgs) Handles frmAttribObjGraph.KeyPress
         Try
-            If Asc(e.KeyChar) = 27 Then
+            If Asc(e.KeyChar) = Keys.Escape Then
                 CType(sender, Form).Close()
             End If
         Catch ex As Exception
