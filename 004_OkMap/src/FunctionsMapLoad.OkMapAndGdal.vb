@@ -10,7 +10,7 @@ Imports Functions = Cartography.Functions
 
 ''' <summary>
 ''' The loaders of FunctionsMapLoad that its callers (the map window, the maps index and the maps
-''' conversion) use and that the other pieces (OkMap/FunctionsMapLoad*.vb) lack: OkMap, GeoTIFF,
+''' conversion) use and that the other pieces (FunctionsMapLoad.*.vb beside it) lack: OkMap, GeoTIFF,
 ''' ECW, CompeGPS TwoNav, OruxMaps and the formats read through GDAL. Each returns the map and,
 ''' unless said otherwise, its image; Nothing for the map when the user declines or stops.
 ''' </summary>
