@@ -1,5 +1,0 @@
-Partial Public Class frmMap
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
-
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmMap
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
-
-End Class
