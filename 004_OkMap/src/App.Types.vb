@@ -12,7 +12,7 @@ Partial Module App
         WebMap
         CalibrateMap
         CalibrateNewMap
-        ' The names the grid toggles of frmMap.11 give the vector and raster views.
+        ' The names the grid toggles of frmMap.ViewLayers.vb give the vector and raster views.
         Gis = VectorialMap
         Ozf = RasterMap
     End Enum

@@ -366,7 +366,7 @@ Partial Friend Class frmAttribTrackGraphs
     End Sub
 
     ' Web services at the point: Peakfinder to NOAA take the address templates of the map's menu
-    ' (frmMap.28.vb); the first four open the named site's page for a position.
+    ' (frmMap.ExternalSelectAll.vb); the first four open the named site's page for a position.
     Private Sub cmnCooExtGoogleMapsPlace_Click(sender As Object, e As EventArgs) Handles cmnCooExtGoogleMapsPlace.Click
         ExternalServices("https://www.google.com/maps/place/@LAT@,@LON@")
     End Sub

@@ -3,9 +3,9 @@ Imports Cartography.FunctionsCoord
 Imports WinForm
 
 ' The buttons of the single-object attribute dialogs that cmnObjModifySubItem_Click
-' (OkMap/frmMap.5.vb) opens and wires: route, track, track point, place name, photo, map icon,
+' (frmMap.ObjModify.vb) opens and wires: route, track, track point, place name, photo, map icon,
 ' map comment and vector shape. Written from that caller on the pattern of the waypoint dialog
-' (frmMap.36/37) and of the selected-objects dialogs (frmMap.38-41); each Accept writes back
+' (frmMap.AttribWaypoint.vb, frmMap.AcceptWaypoint.vb) and of the selected-objects dialogs (frmMap.AttribSel*.vb); each Accept writes back
 ' the fields that the caller loads into its dialog.
 Partial Public Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent

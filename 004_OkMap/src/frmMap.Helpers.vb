@@ -7,7 +7,7 @@ Partial Public Class frmMap
 
     ''' <summary>
     ''' A point of the distance line: the clicked or sampled location, its elevation and whether
-    ''' the next stretch of line is in sight (frmMap.3.vb sets Visible on the stored entry).
+    ''' the next stretch of line is in sight (frmMap.MouseDown.vb sets Visible on the stored entry).
     ''' </summary>
     Private Class DistPoint
         Public Point As GeoCoordRad
@@ -434,7 +434,7 @@ Partial Public Class frmMap
 
 #Region "Dialog for the selected waypoints"
 
-    ' The buttons of frmAttribSelWaypoint do what those of frmAttribWaypoint do (frmMap.36.vb),
+    ' The buttons of frmAttribSelWaypoint do what those of frmAttribWaypoint do (frmMap.AttribWaypoint.vb),
     ' on the dialog that changes all selected waypoints; Ok and Apply go through AcceptSelWaypoint.
 
     Private Sub frmAttribSelWaypointCmdSelectPosBitmap(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -5,7 +5,7 @@ Imports WeifenLuo.WinFormsUI.Docking
 Imports WinForm
 
 ' The entries of the map's context menus that no file handled, written from the menus that
-' ContextMenu1_Opening (frmMap.23) and the waypoint menu of picImage_MouseDown (frmMap.3) build,
+' ContextMenu1_Opening (frmMap.ContextMenus.vb) and the waypoint menu of picImage_MouseDown (frmMap.MouseDown.vb) build,
 ' on the pattern of their siblings (select, delete, set description, the selected-objects
 ' commands) and of the coordinate box menu (FunctionsCoordMenu).
 Partial Public Class frmMap
@@ -194,7 +194,7 @@ Partial Public Class frmMap
     End Sub
 
     ''' <summary>
-    ''' A waypoint at a distance and bearing from the clicked point (AcceptGenerate, frmMap.41).
+    ''' A waypoint at a distance and bearing from the clicked point (AcceptGenerate, frmMap.AttribSelShapeGenerate.vb).
     ''' Other objects are left to the generate-track entry sharing the same menu item.
     ''' </summary>
     Private Sub cmnObjGenerateWptSubItem_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -483,7 +483,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    ''' <summary>A waypoint at a distance and bearing from the place under the mouse (AcceptCooGenWaypoint, frmMap.42).</summary>
+    ''' <summary>A waypoint at a distance and bearing from the place under the mouse (AcceptCooGenWaypoint, frmMap.AttribObjMove.vb).</summary>
     Private Sub cmnCooGenWaypoint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooGenWaypoint.Click
         Try
             If Not IsNothing(frmAttribGenerate) Then frmAttribGenerate.Close()
@@ -549,7 +549,7 @@ Partial Public Class frmMap
         End Try
     End Sub
 
-    ' Web services at the place under the mouse (ExternalServices, frmMap.28), with the addresses
+    ' Web services at the place under the mouse (ExternalServices, frmMap.ExternalSelectAll.vb), with the addresses
     ' the track graphs' menu uses.
     Private Sub cmnCooExtGoogleMapsPlace_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmnCooExtGoogleMapsPlace.Click
         ExternalServices("https://www.google.com/maps/place/@LAT@,@LON@")

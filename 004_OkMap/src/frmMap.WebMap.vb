@@ -7,7 +7,7 @@ Imports WinForm
 ' The web map of the map window, written from its callers on the pattern of the maps server
 ' utility (frmMdiUtMapsServer): an OpenLayers page built from the template in the defs folder
 ' shows the layers of mWebMapLoadMaps in WebView21; the page reports each finished view with a
-' "rendercomplete" message, which RenderComplete (frmMap.49) turns into the georeferenced map.
+' "rendercomplete" message, which RenderComplete (frmMap.AnnotationsWebView.vb) turns into the georeferenced map.
 Partial Public Class frmMap
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
