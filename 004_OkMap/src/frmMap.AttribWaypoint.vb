@@ -219,7 +219,7 @@ Partial Public Class frmMap
             If Wpt.lon <> CDec(frmAttribWaypoint.cntCoordinateWpt.LongitudeDeg) Or Wpt.lat <> CDec(frmAttribWaypoint.cntCoordinateWpt.LatitudeDeg) Then
                 Dim Ele As Short = GetElevation(New GeoCoordRad(frmAttribWaypoint.cntCoordinateWpt.LongitudeRad, frmAttribWaypoint.cntCoordinateWpt.LatitudeRad, 0), App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
                 ' -32768 is taken as no elevation available, leaving the field empty.
-                If Ele = -32768 Then
+                If Ele = FunctionsEle.NoDataElevInt16 Then
                     frmAttribWaypoint.txtEle.Text = ""
                 Else
                     ' Example: 1500 with a scale of 2 and 1 decimal shows as 750.

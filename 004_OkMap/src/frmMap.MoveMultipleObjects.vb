@@ -87,7 +87,7 @@ Partial Public Class frmMap
                                 Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
                                 ' -32768 is Int16.MinValue. That result is not stored, and the
                                 ' point keeps the cleared elevation of 0.
-                                If ele <> -32768 Then
+                                If ele <> FunctionsEle.NoDataElevInt16 Then
                                     obj.ele = CType(ele, Decimal)
                                 End If
                                 ' Marks the file as changed. This is set only when a point
@@ -134,7 +134,7 @@ Partial Public Class frmMap
                                     objpt.peleSpecified = False
                                     'get new elevation for the new coordinate
                                     Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                    If ele <> -32768 Then
+                                    If ele <> FunctionsEle.NoDataElevInt16 Then
                                         objpt.ele = CType(ele, Decimal)
                                     End If
                                     App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -181,7 +181,7 @@ Partial Public Class frmMap
                                     obj.peleSpecified = False
                                     'get new elevation for the new coordinate
                                     Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                    If ele <> -32768 Then
+                                    If ele <> FunctionsEle.NoDataElevInt16 Then
                                         obj.ele = CType(ele, Decimal)
                                     End If
                                     App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -225,7 +225,7 @@ Partial Public Class frmMap
                                         objpt.peleSpecified = False
                                         'get new elevation for the new coordinate
                                         Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                        If ele <> -32768 Then
+                                        If ele <> FunctionsEle.NoDataElevInt16 Then
                                             objpt.ele = CType(ele, Decimal)
                                         End If
                                         App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -276,7 +276,7 @@ Partial Public Class frmMap
                                         obj.peleSpecified = False
                                         'get new elevation for the new coordinate
                                         Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                        If ele <> -32768 Then
+                                        If ele <> FunctionsEle.NoDataElevInt16 Then
                                             obj.ele = CType(ele, Decimal)
                                         End If
                                         App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -318,7 +318,7 @@ Partial Public Class frmMap
                                 obj.peleSpecified = False
                                 'get new elevation for the new coordinate
                                 Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                If ele <> -32768 Then
+                                If ele <> FunctionsEle.NoDataElevInt16 Then
                                     obj.ele = CType(ele, Decimal)
                                 End If
                                 App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -346,7 +346,7 @@ Partial Public Class frmMap
                                     objpt.peleSpecified = False
                                     'get new elevation for the new coordinate
                                     Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                    If ele <> -32768 Then
+                                    If ele <> FunctionsEle.NoDataElevInt16 Then
                                         objpt.ele = CType(ele, Decimal)
                                     End If
                                     App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -376,7 +376,7 @@ Partial Public Class frmMap
                                         objpt.peleSpecified = False
                                         'get new elevation for the new coordinate
                                         Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                        If ele <> -32768 Then
+                                        If ele <> FunctionsEle.NoDataElevInt16 Then
                                             objpt.ele = CType(ele, Decimal)
                                         End If
                                         App.gGpxs.gpxFileCollection(i).flModGpx = True
@@ -418,7 +418,7 @@ Partial Public Class frmMap
                                 obj.peleSpecified = False
                                 'get new elevation for the new coordinate
                                 Dim ele As Int16 = GetElevation(newPointRad, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                If ele <> -32768 Then
+                                If ele <> FunctionsEle.NoDataElevInt16 Then
                                     obj.ele = CType(ele, Decimal)
                                 End If
 

@@ -61,7 +61,7 @@ Partial Public Class frmMap
                         annotationObject.peleSpecified = False
                         Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
                         ' -32768 (Short.MinValue) is treated as "no elevation available".
-                        If (ele <> -32768) Then
+                        If (ele <> FunctionsEle.NoDataElevInt16) Then
                             annotationObject.ele = ele
                         End If
                     End If
@@ -90,7 +90,7 @@ Partial Public Class frmMap
                             annotationOb.ele = 0
                             annotationOb.peleSpecified = False
                             Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                            If (ele <> -32768) Then
+                            If (ele <> FunctionsEle.NoDataElevInt16) Then
                                 annotationOb.ele = ele
                             End If
                         End If
@@ -113,7 +113,7 @@ Partial Public Class frmMap
                         annotationOb.ele = 0
                         annotationOb.peleSpecified = False
                         Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                        If (ele <> -32768) Then
+                        If (ele <> FunctionsEle.NoDataElevInt16) Then
                             annotationOb.ele = ele
                         End If
                     End If
@@ -138,7 +138,7 @@ Partial Public Class frmMap
                                 annotationOb.ele = 0
                                 annotationOb.peleSpecified = False
                                 Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                                If (ele <> -32768) Then
+                                If (ele <> FunctionsEle.NoDataElevInt16) Then
                                     annotationOb.ele = ele
                                 End If
                             End If
@@ -161,7 +161,7 @@ Partial Public Class frmMap
                         annotationObj.ele = 0
                         annotationObj.peleSpecified = False
                         Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                        If (ele <> -32768) Then
+                        If (ele <> FunctionsEle.NoDataElevInt16) Then
                             annotationObj.ele = ele
                         End If
                     End If
@@ -182,7 +182,7 @@ Partial Public Class frmMap
                         annotationObject.ele = 0
                         annotationObject.peleSpecified = False
                         Dim ele As Short = FunctionsEle.GetElevation(movedCoord, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
-                        If (ele <> -32768) Then
+                        If (ele <> FunctionsEle.NoDataElevInt16) Then
                             annotationObject.ele = ele
                         End If
                     End If
