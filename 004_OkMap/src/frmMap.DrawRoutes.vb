@@ -118,17 +118,17 @@ Partial Public Class frmMap
                                                     ' with the waypoint width, then both defaults. A
                                                     ' colour counts only with exactly 3 components, and
                                                     ' a width only when it is above zero.
-                                                    penPC = New Pen(CType(braPC, HatchBrush), CInt(CType(wpt.extensions.wptoptions.proxCircle.widthMeters, Double) / mScaleFact))
+                                                    penPC = New Pen(braPC, CInt(CType(wpt.extensions.wptoptions.proxCircle.widthMeters, Double) / mScaleFact))
                                                 ElseIf wpt.extensions.wptoptions.proxCircle.fill.color IsNot Nothing AndAlso
                                                wpt.extensions.wptoptions.proxCircle.fill.color.Length = 3 Then
                                                     braPC = New HatchBrush(hatSty, RgbToColor(wpt.extensions.wptoptions.proxCircle.fill.color), Color.Transparent)
-                                                    penPC = New Pen(CType(braPC, HatchBrush), CInt(CType(gPreferences.route.proxCircle.widthMeters, Double) / mScaleFact))
+                                                    penPC = New Pen(braPC, CInt(CType(gPreferences.route.proxCircle.widthMeters, Double) / mScaleFact))
                                                 ElseIf wpt.extensions.wptoptions.proxCircle.widthMeters > 0 Then
                                                     braPC = New HatchBrush(hatSty, RgbToColor(gPreferences.route.proxCircle.fill.color), Color.Transparent)
-                                                    penPC = New Pen(CType(braPC, HatchBrush), CInt(CType(wpt.extensions.wptoptions.proxCircle.widthMeters, Double) / mScaleFact))
+                                                    penPC = New Pen(braPC, CInt(CType(wpt.extensions.wptoptions.proxCircle.widthMeters, Double) / mScaleFact))
                                                 Else
                                                     braPC = New HatchBrush(hatSty, RgbToColor(gPreferences.route.proxCircle.fill.color), Color.Transparent)
-                                                    penPC = New Pen(CType(braPC, HatchBrush), CInt(CType(gPreferences.route.proxCircle.widthMeters, Double) / mScaleFact))
+                                                    penPC = New Pen(braPC, CInt(CType(gPreferences.route.proxCircle.widthMeters, Double) / mScaleFact))
                                                 End If
 
                                                 ' Draws proximity circle

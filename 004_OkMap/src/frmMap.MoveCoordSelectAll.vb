@@ -100,14 +100,14 @@ Partial Public Class frmMap
          ' handler below.
          If Not IsNothing(App.gIndexedMaps) Then
             For i As Integer = 0 To App.gIndexedMaps.indexedMapCollection.Count - 1
-               App.gIndexedMaps.indexedMapCollection(i).selected = CBool(lTrue)
+               App.gIndexedMaps.indexedMapCollection(i).selected = lTrue
                ' Indexed maps and indexed GPX files share this one flag.
                lMapSelected = True
             Next
          End If
          If Not IsNothing(App.gIndexedGpxs) Then
             For i As Integer = 0 To App.gIndexedGpxs.indexedGpxCollection.Count - 1
-               App.gIndexedGpxs.indexedGpxCollection(i).selected = CBool(lTrue)
+               App.gIndexedGpxs.indexedGpxCollection(i).selected = lTrue
                lMapSelected = True
             Next
          End If
@@ -118,13 +118,13 @@ Partial Public Class frmMap
             'Waypoint
             For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
                CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = CBool(lTrue)
+                  .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = lTrue
                lVectOptSelected = True
             Next
             'rte
             For rte As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
                CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = CBool(lTrue)
+                  .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = lTrue
                For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection(rte).rteptCollection.Count - 1
                   CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
                      .rteCollection(rte).rteptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
@@ -136,7 +136,7 @@ Partial Public Class frmMap
             'trk
             For trk As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
                CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = CBool(lTrue)
+                  .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = lTrue
                For seg As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection(trk).trksegCollection.Count - 1
                   For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
                      .trkCollection(trk).trksegCollection(seg).trkptCollection.Count - 1
@@ -150,14 +150,14 @@ Partial Public Class frmMap
 
          For files As Integer = 0 To App.gToponyms.toponymFileCollection.Count - 1
             For toponym As Integer = 0 To CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1
-               CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected = CBool(lTrue)
+               CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected = lTrue
                lToponymSelected = True
             Next
          Next
 
          For files As Integer = 0 To App.gPhotos.photoFileCollection.Count - 1
             For photo As Integer = 0 To CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection.Count - 1
-               CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected = CBool(lTrue)
+               CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected = lTrue
                lPhotoSelected = True
             Next
          Next
@@ -165,22 +165,22 @@ Partial Public Class frmMap
          ' Icons, comments and theme shapes come from this map's own vector layer and report
          ' through lVectSelected.
          For icon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.iconCollection.Count - 1
-            CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected = CBool(lTrue)
+            CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected = lTrue
             lVectSelected = True
          Next
          For comment As Integer = 0 To CType(mMap, XsdMap.mapType).vect.commentCollection.Count - 1
-            CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected = CBool(lTrue)
+            CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected = lTrue
             lVectSelected = True
          Next
          For thm As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
             'Points
             For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected = CBool(lTrue)
+               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected = lTrue
                lVectSelected = True
             Next
             'MultiPoints
             For multipoint As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected = CBool(lTrue)
+               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected = lTrue
                For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection.Count - 1
                   CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection(pt).selected = False
                   ' As with routes, a multipoint with no members does not set the flag by itself.
@@ -189,7 +189,7 @@ Partial Public Class frmMap
             Next
             'PolyLines
             For polyline As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected = CBool(lTrue)
+               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected = lTrue
                For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection.Count - 1
                   For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).Count - 1
                      CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection(pt).selected = False
@@ -199,7 +199,7 @@ Partial Public Class frmMap
             Next
             'Polygons
             For polygon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected = CBool(lTrue)
+               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected = lTrue
                For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection.Count - 1
                   For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).Count - 1
                      CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection(pt).selected = False
@@ -209,7 +209,7 @@ Partial Public Class frmMap
             Next
             'Pies
             For pies As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected = CBool(lTrue)
+               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected = lTrue
                lVectSelected = True
             Next
          Next

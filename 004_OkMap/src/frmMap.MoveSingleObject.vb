@@ -353,7 +353,7 @@ Partial Public Class frmMap
                 Case AnnotationType.routingstart, AnnotationType.routinginter, AnnotationType.routingend
                     ' For routing points, index1 indexes frmMdi.mCooRouting. The coordinate is
                     ' already in radians, and no elevation is looked up.
-                    Dim coord As FunctionsCoord.GeoCoordRad = CType(frmMdi.mCooRouting(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), FunctionsCoord.GeoCoordRad)
+                    Dim coord As FunctionsCoord.GeoCoordRad = frmMdi.mCooRouting(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1)
                     Dim movedCoord As FunctionsCoord.GeoCoordRad = Me.MoveCoordinate(coord, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                     If (Not IsNothing(movedCoord)) Then
                         frmMdi.mCooRouting(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1) = movedCoord
