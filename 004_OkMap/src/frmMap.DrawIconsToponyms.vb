@@ -246,15 +246,15 @@ Partial Public Class frmMap
           If o.pmtPixDrawSpecified AndAlso mScaleFact < o.mtPixDraw Then Continue For
           If o.pvisibleSpecified AndAlso Not o.visible Then Continue For
 
-          Dim LGeo2temp As GeoCoordRad = New GeoCoordRad(DegToRad(o.lon), DegToRad(o.lat), 0)
+          Dim topGeoRadGpx As GeoCoordRad = New GeoCoordRad(DegToRad(o.lon), DegToRad(o.lat), 0)
           ' Toponyms are stored in the GPX datum and must be converted before the map-bounds test.
-          Dim LGeo2temp2 As GeoCoordRad = ConvDatum(LGeo2temp, App.gGpxDatum, mapDatum)
+          Dim topGeoRad As GeoCoordRad = ConvDatum(topGeoRadGpx, App.gGpxDatum, mapDatum)
 
 
           ' The bounds test is inclusive at the edges.
-          If LGeo2temp2.Longitude < mminlon OrElse LGeo2temp2.Longitude > mmaxlon OrElse LGeo2temp2.Latitude < mminlat OrElse LGeo2temp2.Latitude > mmaxlat Then Continue For
+          If topGeoRad.Longitude < mminlon OrElse topGeoRad.Longitude > mmaxlon OrElse topGeoRad.Latitude < mminlat OrElse topGeoRad.Latitude > mmaxlat Then Continue For
 
-          Dim mc As CartMeters = LGeo2temp2.ProjectionForward(mapDatum, mapProjection)
+          Dim mc As CartMeters = topGeoRad.ProjectionForward(mapDatum, mapProjection)
 
           If mc Is Nothing Then Continue For
 

@@ -83,15 +83,15 @@ Partial Public Class frmMap
 
                         ' Band opacity is expressed as a hatch density rather than an alpha value.
                         ' The hatch background stays transparent.
-                        Dim TrackChangedBOpacity As HatchStyle = GetHatchStyleFromOpacity(opacityB)
+                        Dim bandHatch As HatchStyle = GetHatchStyleFromOpacity(opacityB)
 
                         Dim brushTrkB As HatchBrush
                         Dim penTrkBorder As Pen
 
                         If (trk.extensions.trkoptions.band.fill.color IsNot Nothing AndAlso trk.extensions.trkoptions.band.fill.color.Length = 3) Then
-                            brushTrkB = New HatchBrush(TrackChangedBOpacity, RgbToColor(trk.extensions.trkoptions.band.fill.color), Color.Transparent)
+                            brushTrkB = New HatchBrush(bandHatch, RgbToColor(trk.extensions.trkoptions.band.fill.color), Color.Transparent)
                         Else
-                            brushTrkB = New HatchBrush(TrackChangedBOpacity, RgbToColor(App.gPreferences.track.band.fill.color), Color.Transparent)
+                            brushTrkB = New HatchBrush(bandHatch, RgbToColor(App.gPreferences.track.band.fill.color), Color.Transparent)
                         End If
 
 
