@@ -25,7 +25,7 @@ Partial Public Class frmMap
 
     ''' <summary>
     ''' Moves the selected georeference point one pixel up, as its siblings in
-    ''' Cartography/frmMap.vb move it down, left and right.
+    ''' frmMap.GeoRefPoints.vb move it down, left and right.
     ''' </summary>
     Private Sub cmdPointUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPointUp.Click
         Try
