@@ -1,4 +1,0 @@
-Partial Class frmMdiUtPreferences
-    Inherits WeifenLuo.WinFormsUI.Docking.DockContent
-
-End Class
