@@ -5,8 +5,9 @@ Imports WinForm
 ' The GPS data commands of the main window that its menu and the File Manager call and that no
 ' other piece of frmMdi holds: save, save all, split and close of GPX files; save, merge and close
 ' of toponym and photo files; the GPX conversions, the creation of photo indexes and toponyms.
-' They follow the load and merge commands of frmMdi.13.vb; the licence checks before a save are
-' the File Manager's (frmMdiFileManager.4/5.vb).
+' They follow the load and merge commands of frmMdi.LoadData.vb; the licence checks before a save are
+' the File Manager's (frmMdiFileManager.MapsGpxMenus.vb and
+' frmMdiFileManager.ToponymsPhotosListsMenus.vb).
 Partial Friend Class frmMdi
     Inherits WinForm.FormPlus
 
@@ -121,7 +122,7 @@ Partial Friend Class frmMdi
     End Sub
 
     ''' <summary>
-    ''' Shows a utility window floating, as the recolour commands do (FrmMdi.15.vb).
+    ''' Shows a utility window floating, as the recolour commands do (frmMdi.ListsAndGpxActions.vb).
     ''' </summary>
     Private Sub ShowUtilityForm(ByVal frm As DockContent)
         Try

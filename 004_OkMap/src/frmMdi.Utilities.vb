@@ -1,5 +1,5 @@
 ' The ribbon's Utilities items that nothing handled: each opens its utility form floating in the
-' dock panel, as the other utility items do (frmMdi.16.vb); Google Earth's form is an options dialog.
+' dock panel, as the other utility items do (frmMdi.NavRecordingAndUtInfo.vb); Google Earth's form is an options dialog.
 Partial Friend Class frmMdi
 
     Private Sub mnuUtCoordConversions_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuUtCoordConversions.Click
