@@ -607,7 +607,7 @@ Partial Friend Class frmMdiUtPreferences
             App.gPreferences.vectorial.pie.totAngleDeg = CDbl(numVectPieTotAngle.Value)
             ' pie.ray is stored as a Double, unlike the Decimal distances above. The start and
             ' total angles are copied in degrees with no scaling.
-            App.gPreferences.vectorial.pie.ray = CDbl(Convert.ToDouble(numVectPieRay.Value) * mShortDistanceScale)
+            App.gPreferences.vectorial.pie.ray = Convert.ToDouble(numVectPieRay.Value) * mShortDistanceScale
             ' CInt on a Decimal also rounds halves to even, so a fractional count is rounded the
             ' same way as with Convert.ToInt32.
             App.gPreferences.vectorial.pie.circles = CInt(numVectPieCircles.Value)
