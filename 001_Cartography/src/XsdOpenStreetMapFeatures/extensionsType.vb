@@ -1,0 +1,15 @@
+Namespace XsdOpenStreetMapFeatures
+
+    '''<remarks/>
+    <System.SerializableAttribute(), _
+     System.Xml.Serialization.XmlTypeAttribute(TypeName:="extensionsType", [Namespace]:="http://www.belrifen.it/xsd/openStreetMapFeatures/1/1"), _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
+    Public Class extensionsType
+
+        '''<remarks/>
+        <System.Xml.Serialization.XmlAnyElementAttribute()> _
+        Public Any() As System.Xml.XmlElement
+
+    End Class
+
+End Namespace
