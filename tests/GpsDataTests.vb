@@ -64,7 +64,7 @@ Public Class GpsDataTests
             Dim lGpx As XsdGpx.gpx = FunctionsGpx.LoadFileGpx(lOut).gpx
             Assert.Equal({"Home", "Hut"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name).ToArray)
             Assert.Equal(120.5D, lGpx.wptCollection(0).ele)
-            Assert.Equal(-5, CType(lGpx.wptCollection(0).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftX)
+            Assert.Equal(-5, lGpx.wptCollection(0).extensions.wptoptions.textShiftX)
             Assert.Equal(1, lGpx.rteCollection.Count)
             Assert.Equal({"A", "B"}, lGpx.rteCollection(0).rteptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name).ToArray)
             Assert.Equal(1, lGpx.trkCollection.Count)
