@@ -160,15 +160,12 @@ namespace ListenerTalker
 						// 10004 is the socket error raised when StopListening interrupts the
 						// blocking accept, so a deliberate stop ends the loop without an error
 						// notification.
-						if (ex.ErrorCode != 10004)
+						if (ex.ErrorCode != (int)global::System.Net.Sockets.SocketError.Interrupted)
 						{
 							notificationsEvent = this.NotificationsEvent;
 							if (notificationsEvent != null)
 							{
-								 global::ListenerTalker.Listener.Notification notify = global::ListenerTalker.Listener.Notification.ErrorNotify;
-								string str = "ErrorCode = ";
-								int num2 = ex.ErrorCode;
-								notificationsEvent(notify, str + num2.ToString() + "\r\n" + ex.Message);
+								notificationsEvent(global::ListenerTalker.Listener.Notification.ErrorNotify, "ErrorCode = " + ex.ErrorCode.ToString() + "\r\n" + ex.Message);
 							}
 						}
 						global::Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();
