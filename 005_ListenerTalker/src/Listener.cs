@@ -131,9 +131,9 @@ namespace ListenerTalker
 						notificationsEvent(global::ListenerTalker.Listener.Notification.Listening, null);
 					}
 				}
-				 byte[] array = new byte[1025];
+				 byte[] buffer = new byte[1025];
 				string text = null;
-				int num;
+				int bytesRead;
 				while (this.mListening)
 				{
 					try
@@ -142,8 +142,8 @@ namespace ListenerTalker
 						// Only one Read is done, so a message longer than 1025 bytes, or one split
 						// across TCP segments, arrives truncated; a peer that closes without
 						// sending yields an empty string.
-						num = tcpClient.GetStream().Read(array, 0, array.Length);
-						text = global::System.Text.Encoding.ASCII.GetString(array, 0, num);
+						bytesRead = tcpClient.GetStream().Read(buffer, 0, buffer.Length);
+						text = global::System.Text.Encoding.ASCII.GetString(buffer, 0, bytesRead);
 						tcpClient.Close();
 						notificationsEvent = this.NotificationsEvent;
 						if (notificationsEvent != null)
