@@ -47,8 +47,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property northIncrement() As Integer
             Get
-                Dim retVal As Integer = Me.pnorthIncrement
-                Return retVal
+                Return Me.pnorthIncrement
             End Get
             Set(ByVal value As Integer)
                 Me.pnorthIncrement = value
@@ -63,8 +62,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property eastIncrement() As Integer
             Get
-                Dim retVal As Integer = Me.peastIncrement
-                Return retVal
+                Return Me.peastIncrement
             End Get
             Set(ByVal value As Integer)
                 Me.peastIncrement = value
@@ -207,8 +205,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property x() As Decimal
             Get
-                Dim retVal As Decimal = Me.px
-                Return retVal
+                Return Me.px
             End Get
             Set(ByVal value As Decimal)
                 Me.px = value
@@ -219,8 +216,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property y() As Decimal
             Get
-                Dim retVal As Decimal = Me.py
-                Return retVal
+                Return Me.py
             End Get
             Set(ByVal value As Decimal)
                 Me.py = value
@@ -231,8 +227,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property visible() As Boolean
             Get
-                Dim retVal As Boolean = Me.pvisible
-                Return retVal
+                Return Me.pvisible
             End Get
             Set(ByVal value As Boolean)
                 Me.pvisible = value
@@ -243,8 +238,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property selected() As Boolean
             Get
-                Dim retVal As Boolean = Me.pselected
-                Return retVal
+                Return Me.pselected
             End Get
             Set(ByVal value As Boolean)
                 Me.pselected = value
@@ -255,8 +249,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property desc() As String
             Get
-                Dim retVal As String = Me.pdesc
-                Return retVal
+                Return Me.pdesc
             End Get
             Set(ByVal value As String)
                 Me.pdesc = value
@@ -266,8 +259,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property cmt() As String
             Get
-                Dim retVal As String = Me.pcmt
-                Return retVal
+                Return Me.pcmt
             End Get
             Set(ByVal value As String)
                 Me.pcmt = value
@@ -277,8 +269,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property posBitmap() As String
             Get
-                Dim retVal As String = Me.pposBitmap
-                Return retVal
+                Return Me.pposBitmap
             End Get
             Set(ByVal value As String)
                 Me.pposBitmap = value
@@ -288,8 +279,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property file() As String
             Get
-                Dim retVal As String = Me.pfile
-                Return retVal
+                Return Me.pfile
             End Get
             Set(ByVal value As String)
                 Me.pfile = value
@@ -305,8 +295,7 @@ Namespace XsdMap
                 If (Me.plinkCollection Is Nothing) Then
                     Me.plinkCollection = New linkTypeCollection
                 End If
-                Dim retVal As linkTypeCollection = Me.plinkCollection
-                Return retVal
+                Return Me.plinkCollection
             End Get
             Set(ByVal value As linkTypeCollection)
                 Me.plinkCollection = value
@@ -316,8 +305,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property drawOrder() As Integer
             Get
-                Dim retVal As Integer = Me.pdrawOrder
-                Return retVal
+                Return Me.pdrawOrder
             End Get
             Set(ByVal value As Integer)
                 Me.pdrawOrder = value
@@ -328,8 +316,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property orientation() As Decimal
             Get
-                Dim retVal As Decimal = Me.porientation
-                Return retVal
+                Return Me.porientation
             End Get
             Set(ByVal value As Decimal)
                 Me.porientation = value
@@ -340,8 +327,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property scalable() As Boolean
             Get
-                Dim retVal As Boolean = Me.pscalable
-                Return retVal
+                Return Me.pscalable
             End Get
             Set(ByVal value As Boolean)
                 Me.pscalable = value
@@ -352,8 +338,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property widthMeters() As Decimal
             Get
-                Dim retVal As Decimal = Me.pwidthMeters
-                Return retVal
+                Return Me.pwidthMeters
             End Get
             Set(ByVal value As Decimal)
                 Me.pwidthMeters = value
@@ -364,8 +349,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property heightMeters() As Decimal
             Get
-                Dim retVal As Decimal = Me.pheightMeters
-                Return retVal
+                Return Me.pheightMeters
             End Get
             Set(ByVal value As Decimal)
                 Me.pheightMeters = value
@@ -455,8 +439,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property x() As Decimal
             Get
-                Dim retVal As Decimal = Me.px
-                Return retVal
+                Return Me.px
             End Get
             Set(ByVal value As Decimal)
                 Me.px = value
@@ -467,8 +450,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property y() As Decimal
             Get
-                Dim retVal As Decimal = Me.py
-                Return retVal
+                Return Me.py
             End Get
             Set(ByVal value As Decimal)
                 Me.py = value
@@ -479,8 +461,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property visible() As Boolean
             Get
-                Dim retVal As Boolean = Me.pvisible
-                Return retVal
+                Return Me.pvisible
             End Get
             Set(ByVal value As Boolean)
                 Me.pvisible = value
@@ -491,8 +472,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property selected() As Boolean
             Get
-                Dim retVal As Boolean = Me.pselected
-                Return retVal
+                Return Me.pselected
             End Get
             Set(ByVal value As Boolean)
                 Me.pselected = value
@@ -503,8 +483,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property desc() As String
             Get
-                Dim retVal As String = Me.pdesc
-                Return retVal
+                Return Me.pdesc
             End Get
             Set(ByVal value As String)
                 Me.pdesc = value
@@ -514,8 +493,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property cmt() As String
             Get
-                Dim retVal As String = Me.pcmt
-                Return retVal
+                Return Me.pcmt
             End Get
             Set(ByVal value As String)
                 Me.pcmt = value
@@ -531,8 +509,7 @@ Namespace XsdMap
                 If (Me.psize Is Nothing) Then
                     Me.psize = New sizeType
                 End If
-                Dim retVal As sizeType = Me.psize
-                Return retVal
+                Return Me.psize
             End Get
             Set(ByVal value As sizeType)
                 Me.psize = value
@@ -545,8 +522,7 @@ Namespace XsdMap
                 If (Me.plinkCollection Is Nothing) Then
                     Me.plinkCollection = New linkTypeCollection
                 End If
-                Dim retVal As linkTypeCollection = Me.plinkCollection
-                Return retVal
+                Return Me.plinkCollection
             End Get
             Set(ByVal value As linkTypeCollection)
                 Me.plinkCollection = value
@@ -562,8 +538,7 @@ Namespace XsdMap
                 If (Me.pline Is Nothing) Then
                     Me.pline = New Global.Cartography.XsdGpxStyle.line
                 End If
-                Dim retVal As Global.Cartography.XsdGpxStyle.line = Me.pline
-                Return retVal
+                Return Me.pline
             End Get
             Set(ByVal value As Global.Cartography.XsdGpxStyle.line)
                 Me.pline = value
@@ -578,8 +553,7 @@ Namespace XsdMap
                 If (Me.pfill Is Nothing) Then
                     Me.pfill = New Global.Cartography.XsdGpxStyle.fill
                 End If
-                Dim retVal As Global.Cartography.XsdGpxStyle.fill = Me.pfill
-                Return retVal
+                Return Me.pfill
             End Get
             Set(ByVal value As Global.Cartography.XsdGpxStyle.fill)
                 Me.pfill = value
@@ -594,8 +568,7 @@ Namespace XsdMap
                 If (Me.ptext Is Nothing) Then
                     Me.ptext = New Global.Cartography.XsdGpxStyle.text
                 End If
-                Dim retVal As Global.Cartography.XsdGpxStyle.text = Me.ptext
-                Return retVal
+                Return Me.ptext
             End Get
             Set(ByVal value As Global.Cartography.XsdGpxStyle.text)
                 Me.ptext = value
@@ -644,8 +617,7 @@ Namespace XsdMap
                 If (Me.pbounds Is Nothing) Then
                     Me.pbounds = New vboundsType
                 End If
-                Dim retVal As vboundsType = Me.pbounds
-                Return retVal
+                Return Me.pbounds
             End Get
             Set(ByVal value As vboundsType)
                 Me.pbounds = value
@@ -671,8 +643,7 @@ Namespace XsdMap
                 If (Me.piconCollection Is Nothing) Then
                     Me.piconCollection = New iconTypeCollection
                 End If
-                Dim retVal As iconTypeCollection = Me.piconCollection
-                Return retVal
+                Return Me.piconCollection
             End Get
             Set(ByVal value As iconTypeCollection)
                 Me.piconCollection = value
@@ -685,8 +656,7 @@ Namespace XsdMap
                 If (Me.pcommentCollection Is Nothing) Then
                     Me.pcommentCollection = New commentTypeCollection
                 End If
-                Dim retVal As commentTypeCollection = Me.pcommentCollection
-                Return retVal
+                Return Me.pcommentCollection
             End Get
             Set(ByVal value As commentTypeCollection)
                 Me.pcommentCollection = value
@@ -699,8 +669,7 @@ Namespace XsdMap
                 If (Me.pthemeCollection Is Nothing) Then
                     Me.pthemeCollection = New themeTypeCollection
                 End If
-                Dim retVal As themeTypeCollection = Me.pthemeCollection
-                Return retVal
+                Return Me.pthemeCollection
             End Get
             Set(ByVal value As themeTypeCollection)
                 Me.pthemeCollection = value
@@ -764,8 +733,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property x() As Decimal
             Get
-                Dim retVal As Decimal = Me.px
-                Return retVal
+                Return Me.px
             End Get
             Set(ByVal value As Decimal)
                 Me.px = value
@@ -776,8 +744,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property y() As Decimal
             Get
-                Dim retVal As Decimal = Me.py
-                Return retVal
+                Return Me.py
             End Get
             Set(ByVal value As Decimal)
                 Me.py = value
@@ -788,8 +755,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property label() As String
             Get
-                Dim retVal As String = Me.plabel
-                Return retVal
+                Return Me.plabel
             End Get
             Set(ByVal value As String)
                 Me.plabel = value
@@ -799,8 +765,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property visible() As Boolean
             Get
-                Dim retVal As Boolean = Me.pvisible
-                Return retVal
+                Return Me.pvisible
             End Get
             Set(ByVal value As Boolean)
                 Me.pvisible = value
@@ -811,8 +776,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property selected() As Boolean
             Get
-                Dim retVal As Boolean = Me.pselected
-                Return retVal
+                Return Me.pselected
             End Get
             Set(ByVal value As Boolean)
                 Me.pselected = value
@@ -866,8 +830,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property label() As String
             Get
-                Dim retVal As String = Me.plabel
-                Return retVal
+                Return Me.plabel
             End Get
             Set(ByVal value As String)
                 Me.plabel = value
@@ -877,8 +840,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property visible() As Boolean
             Get
-                Dim retVal As Boolean = Me.pvisible
-                Return retVal
+                Return Me.pvisible
             End Get
             Set(ByVal value As Boolean)
                 Me.pvisible = value
@@ -889,8 +851,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property selected() As Boolean
             Get
-                Dim retVal As Boolean = Me.pselected
-                Return retVal
+                Return Me.pselected
             End Get
             Set(ByVal value As Boolean)
                 Me.pselected = value
@@ -906,8 +867,7 @@ Namespace XsdMap
                 If (Me.pbounds Is Nothing) Then
                     Me.pbounds = New vboundsType
                 End If
-                Dim retVal As vboundsType = Me.pbounds
-                Return retVal
+                Return Me.pbounds
             End Get
             Set(ByVal value As vboundsType)
                 Me.pbounds = value
@@ -920,8 +880,7 @@ Namespace XsdMap
                 If (Me.ppointsCollection Is Nothing) Then
                     Me.ppointsCollection = New pntTypeCollection
                 End If
-                Dim retVal As pntTypeCollection = Me.ppointsCollection
-                Return retVal
+                Return Me.ppointsCollection
             End Get
             Set(ByVal value As pntTypeCollection)
                 Me.ppointsCollection = value
@@ -968,8 +927,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property x() As Decimal
             Get
-                Dim retVal As Decimal = Me.px
-                Return retVal
+                Return Me.px
             End Get
             Set(ByVal value As Decimal)
                 Me.px = value
@@ -980,8 +938,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property y() As Decimal
             Get
-                Dim retVal As Decimal = Me.py
-                Return retVal
+                Return Me.py
             End Get
             Set(ByVal value As Decimal)
                 Me.py = value
@@ -992,8 +949,7 @@ Namespace XsdMap
         <System.Xml.Serialization.XmlIgnoreAttribute()>
         Public Property selected() As Boolean
             Get
-                Dim retVal As Boolean = Me.pselected
-                Return retVal
+                Return Me.pselected
             End Get
             Set(ByVal value As Boolean)
                 Me.pselected = value

@@ -296,8 +296,7 @@ Public Class themeType   '
         Get
             ' Returns False both for a stored false and for a missing attribute. Check
             ' pshapevisSpecified to tell them apart.
-            Dim result As Boolean = Me.pshapevis
-            Return result
+            Return Me.pshapevis
         End Get
         Set(ByVal value As Boolean)
             Me.pshapevis = value
@@ -315,8 +314,7 @@ Public Class themeType   '
     Public Property labelvis As Boolean
         Get
             ' Same rule as shapevis: False may mean "not in the file". See plabelvisSpecified.
-            Dim result As Boolean = Me.plabelvis
-            Return result
+            Return Me.plabelvis
         End Get
         Set(ByVal value As Boolean)
             Me.plabelvis = value
@@ -333,8 +331,7 @@ Public Class themeType   '
     Public Property selected As Boolean
         Get
             ' A missing selected attribute also reads as False.
-            Dim result As Boolean = Me.pselected
-            Return result
+            Return Me.pselected
         End Get
         Set(ByVal value As Boolean)
             Me.pselected = value
@@ -374,8 +371,7 @@ Public Class themeType   '
     Public Property orderKey As Integer
         Get
             ' Returns 0 when orderKey was absent. See porderKeySpecified.
-            Dim result As Integer = Me.porderKey
-            Return result
+            Return Me.porderKey
         End Get
         Set(ByVal value As Integer)
             Me.porderKey = value
@@ -486,8 +482,7 @@ Public Class themeType   '
     Public Property textShiftX As Integer
         Get
             ' Returns 0 when absent. See ptextShiftXSpecified.
-            Dim result As Integer = Me.ptextShiftX
-            Return result
+            Return Me.ptextShiftX
         End Get
         Set(ByVal value As Integer)
             Me.ptextShiftX = value
@@ -504,8 +499,7 @@ Public Class themeType   '
     Public Property textShiftY As Integer
         Get
             ' Returns 0 when absent. See ptextShiftYSpecified.
-            Dim result As Integer = Me.ptextShiftY
-            Return result
+            Return Me.ptextShiftY
         End Get
         Set(ByVal value As Integer)
             Me.ptextShiftY = value

@@ -24,8 +24,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property name() As String
             Get
-                Dim ret As String = Me.pname
-                Return ret
+                Return Me.pname
             End Get
             Set(ByVal value As String)
                 Me.pname = value
@@ -39,8 +38,7 @@ Namespace XsdProjectionPresets
                 If (Me.pemail Is Nothing) Then
                     Me.pemail = New emailType
                 End If
-                Dim ret As emailType = Me.pemail
-                Return ret
+                Return Me.pemail
             End Get
             Set(ByVal value As emailType)
                 Me.pemail = value
@@ -54,8 +52,7 @@ Namespace XsdProjectionPresets
                 If (Me.plink Is Nothing) Then
                     Me.plink = New linkType
                 End If
-                Dim ret As linkType = Me.plink
-                Return ret
+                Return Me.plink
             End Get
             Set(ByVal value As linkType)
                 Me.plink = value
@@ -178,8 +175,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idProjectionPreset() As Integer
             Get
-                Dim ret As Integer = Me.pidProjectionPreset
-                Return ret
+                Return Me.pidProjectionPreset
             End Get
             Set(ByVal value As Integer)
                 Me.pidProjectionPreset = value
@@ -191,8 +187,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property name() As String
             Get
-                Dim ret As String = Me.pname
-                Return ret
+                Return Me.pname
             End Get
             Set(ByVal value As String)
                 Me.pname = value
@@ -203,8 +198,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idProjectionConv() As Integer
             Get
-                Dim ret As Integer = Me.pidProjectionConv
-                Return ret
+                Return Me.pidProjectionConv
             End Get
             Set(ByVal value As Integer)
                 Me.pidProjectionConv = value
@@ -216,8 +210,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property projectionConv() As String
             Get
-                Dim ret As String = Me.pprojectionConv
-                Return ret
+                Return Me.pprojectionConv
             End Get
             Set(ByVal value As String)
                 Me.pprojectionConv = value
@@ -228,8 +221,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idArea() As Integer
             Get
-                Dim ret As Integer = Me.pidArea
-                Return ret
+                Return Me.pidArea
             End Get
             Set(ByVal value As Integer)
                 Me.pidArea = value
@@ -241,8 +233,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property area() As String
             Get
-                Dim ret As String = Me.parea
-                Return ret
+                Return Me.parea
             End Get
             Set(ByVal value As String)
                 Me.parea = value
@@ -253,8 +244,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idDatum() As Integer
             Get
-                Dim ret As Integer = Me.pidDatum
-                Return ret
+                Return Me.pidDatum
             End Get
             Set(ByVal value As Integer)
                 Me.pidDatum = value
@@ -266,8 +256,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property datum() As String
             Get
-                Dim ret As String = Me.pdatum
-                Return ret
+                Return Me.pdatum
             End Get
             Set(ByVal value As String)
                 Me.pdatum = value
@@ -281,8 +270,7 @@ Namespace XsdProjectionPresets
                 If (Me.pprojection Is Nothing) Then
                     Me.pprojection = New projectionType
                 End If
-                Dim ret As projectionType = Me.pprojection
-                Return ret
+                Return Me.pprojection
             End Get
             Set(ByVal value As projectionType)
                 Me.pprojection = value
@@ -293,8 +281,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property deprecated() As Boolean
             Get
-                Dim ret As Boolean = Me.pdeprecated
-                Return ret
+                Return Me.pdeprecated
             End Get
             Set(ByVal value As Boolean)
                 Me.pdeprecated = value
@@ -306,8 +293,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameECW() As String
             Get
-                Dim ret As String = Me.pnameECW
-                Return ret
+                Return Me.pnameECW
             End Get
             Set(ByVal value As String)
                 Me.pnameECW = value
@@ -318,8 +304,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameOzi() As String
             Get
-                Dim ret As String = Me.pnameOzi
-                Return ret
+                Return Me.pnameOzi
             End Get
             Set(ByVal value As String)
                 Me.pnameOzi = value
@@ -330,8 +315,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameCompeGPS() As String
             Get
-                Dim ret As String = Me.pnameCompeGPS
-                Return ret
+                Return Me.pnameCompeGPS
             End Get
             Set(ByVal value As String)
                 Me.pnameCompeGPS = value
@@ -342,8 +326,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameTrackMaker() As String
             Get
-                Dim ret As String = Me.pnameTrackMaker
-                Return ret
+                Return Me.pnameTrackMaker
             End Get
             Set(ByVal value As String)
                 Me.pnameTrackMaker = value
@@ -354,8 +337,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameOruxMap() As String
             Get
-                Dim ret As String = Me.pnameOruxMap
-                Return ret
+                Return Me.pnameOruxMap
             End Get
             Set(ByVal value As String)
                 Me.pnameOruxMap = value
@@ -366,8 +348,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property nameOkMap11() As String
             Get
-                Dim ret As String = Me.pnameOkMap11
-                Return ret
+                Return Me.pnameOkMap11
             End Get
             Set(ByVal value As String)
                 Me.pnameOkMap11 = value
@@ -515,8 +496,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idProjection() As Integer
             Get
-                Dim ret As Integer = Me.pidProjection
-                Return ret
+                Return Me.pidProjection
             End Get
             Set(ByVal value As Integer)
                 Me.pidProjection = value
@@ -528,8 +508,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property name() As String
             Get
-                Dim ret As String = Me.pname
-                Return ret
+                Return Me.pname
             End Get
             Set(ByVal value As String)
                 Me.pname = value
@@ -540,8 +519,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property falseEasting() As Decimal
             Get
-                Dim ret As Decimal = Me.pfalseEasting
-                Return ret
+                Return Me.pfalseEasting
             End Get
             Set(ByVal value As Decimal)
                 Me.pfalseEasting = value
@@ -553,8 +531,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property falseNorthing() As Decimal
             Get
-                Dim ret As Decimal = Me.pfalseNorthing
-                Return ret
+                Return Me.pfalseNorthing
             End Get
             Set(ByVal value As Decimal)
                 Me.pfalseNorthing = value
@@ -566,8 +543,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property idUnit() As Integer
             Get
-                Dim ret As Integer = Me.pidUnit
-                Return ret
+                Return Me.pidUnit
             End Get
             Set(ByVal value As Integer)
                 Me.pidUnit = value
@@ -579,8 +555,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property unit() As String
             Get
-                Dim ret As String = Me.punit
-                Return ret
+                Return Me.punit
             End Get
             Set(ByVal value As String)
                 Me.punit = value
@@ -591,8 +566,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property centerLon() As Decimal
             Get
-                Dim ret As Decimal = Me.pcenterLon
-                Return ret
+                Return Me.pcenterLon
             End Get
             Set(ByVal value As Decimal)
                 Me.pcenterLon = value
@@ -604,8 +578,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property centerLat() As Decimal
             Get
-                Dim ret As Decimal = Me.pcenterLat
-                Return ret
+                Return Me.pcenterLat
             End Get
             Set(ByVal value As Decimal)
                 Me.pcenterLat = value
@@ -617,8 +590,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property scaleX() As Decimal
             Get
-                Dim ret As Decimal = Me.pscaleX
-                Return ret
+                Return Me.pscaleX
             End Get
             Set(ByVal value As Decimal)
                 Me.pscaleX = value
@@ -630,8 +602,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property scaleY() As Decimal
             Get
-                Dim ret As Decimal = Me.pscaleY
-                Return ret
+                Return Me.pscaleY
             End Get
             Set(ByVal value As Decimal)
                 Me.pscaleY = value
@@ -643,8 +614,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property centerLineAzimuth() As Decimal
             Get
-                Dim ret As Decimal = Me.pcenterLineAzimuth
-                Return ret
+                Return Me.pcenterLineAzimuth
             End Get
             Set(ByVal value As Decimal)
                 Me.pcenterLineAzimuth = value
@@ -656,8 +626,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property centerLineBearing() As Decimal
             Get
-                Dim ret As Decimal = Me.pcenterLineBearing
-                Return ret
+                Return Me.pcenterLineBearing
             End Get
             Set(ByVal value As Decimal)
                 Me.pcenterLineBearing = value
@@ -669,8 +638,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property firstStdLat() As Decimal
             Get
-                Dim ret As Decimal = Me.pfirstStdLat
-                Return ret
+                Return Me.pfirstStdLat
             End Get
             Set(ByVal value As Decimal)
                 Me.pfirstStdLat = value
@@ -682,8 +650,7 @@ Namespace XsdProjectionPresets
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property secondStdLat() As Decimal
             Get
-                Dim ret As Decimal = Me.psecondStdLat
-                Return ret
+                Return Me.psecondStdLat
             End Get
             Set(ByVal value As Decimal)
                 Me.psecondStdLat = value

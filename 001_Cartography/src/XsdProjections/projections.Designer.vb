@@ -110,8 +110,7 @@ Namespace XsdProjections
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property version() As String
             Get
-                Dim ret As String = Me.pversion
-                Return ret
+                Return Me.pversion
             End Get
             Set(ByVal value As String)
                 Me.pversion = value
@@ -122,8 +121,7 @@ Namespace XsdProjections
         <Global.System.Xml.Serialization.XmlIgnore()> _
         Public Property creator() As String
             Get
-                Dim ret As String = Me.pcreator
-                Return ret
+                Return Me.pcreator
             End Get
             Set(ByVal value As String)
                 Me.pcreator = value
@@ -137,8 +135,7 @@ Namespace XsdProjections
                 If (Me.pmetadata Is Nothing) Then
                     Me.pmetadata = New metadataType()
                 End If
-                Dim ret As metadataType = Me.pmetadata
-                Return ret
+                Return Me.pmetadata
             End Get
             Set(ByVal value As metadataType)
                 Me.pmetadata = value
@@ -152,8 +149,7 @@ Namespace XsdProjections
                 If (Me.pprojectionCollection Is Nothing) Then
                     Me.pprojectionCollection = New projectionTypeCollection()
                 End If
-                Dim ret As projectionTypeCollection = Me.pprojectionCollection
-                Return ret
+                Return Me.pprojectionCollection
             End Get
             Set(ByVal value As projectionTypeCollection)
                 Me.pprojectionCollection = value
@@ -167,8 +163,7 @@ Namespace XsdProjections
                 If (Me.pextensions Is Nothing) Then
                     Me.pextensions = New extensionsType()
                 End If
-                Dim ret As extensionsType = Me.pextensions
-                Return ret
+                Return Me.pextensions
             End Get
             Set(ByVal value As extensionsType)
                 Me.pextensions = value
