@@ -19,8 +19,7 @@ Public Class ContextMenuStripPlus
 
     <Description("Restituisce il menu in base al nome")>
     Public Function GetToolStripItemByName(ByVal name As String) As ToolStripItem
-        Dim contextMenu As ToolStripItem = GetToolStripItemByNameItem(Me, name)
-        Return contextMenu
+        Return GetToolStripItemByNameItem(Me, name)
     End Function
 
     ''' <summary>
@@ -76,8 +75,7 @@ Public Class ContextMenuStripPlus
 
     <Description("Restituisce il menu in base al testo")>
     Public Function GetToolStripItemByText(ByVal text As String) As ToolStripItem
-        Dim contextMenu As ToolStripItem = GetToolStripItemByTextItem(Me, text)
-        Return contextMenu
+        Return GetToolStripItemByTextItem(Me, text)
     End Function
 
     Private Function GetToolStripItemByTextItem(ByVal contextMenuStrip As ContextMenuStripPlus, ByVal text As String) As ToolStripItem
@@ -129,8 +127,7 @@ Public Class ContextMenuStripPlus
 
     <Description("Restituisce il menu in base all'indice dell'albero (es. 1.4.5)")>
     Public Function GetToolStripItemByIndex(ByVal indexString As String) As ToolStripItem
-        Dim contextMenu As ToolStripItem = GetToolStripItemByIndexItem(Me, indexString)
-        Return contextMenu
+        Return GetToolStripItemByIndexItem(Me, indexString)
     End Function
 
     ''' <summary>
