@@ -1215,8 +1215,7 @@ Public Module FunctionsMap
     ''' </summary>
     Private Function LatRad(ByVal lat As Double) As Double
         Dim sinValue As Double = Math.Sin(lat * Math.PI / 180)
-        Dim radX2 As Double = Math.Max(Math.Min(Math.Log((1 + sinValue) / (1 - sinValue)) / 2, Math.PI), -Math.PI) / 2
-        Return radX2
+        Return Math.Max(Math.Min(Math.Log((1 + sinValue) / (1 - sinValue)) / 2, Math.PI), -Math.PI) / 2
     End Function
 
     ''' <summary>
