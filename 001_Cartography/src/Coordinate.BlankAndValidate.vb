@@ -147,10 +147,10 @@ Partial Public Class Coordinate
         ' Values are formatted with App.gAppUSCultureInfo, not the user's culture, so the
         ' separator does not follow the user's locale. Replace is case-sensitive, and a token
         ' missing from url leaves the address unchanged.
-        webAddress = webAddress.Replace("@LAT@", CStr(Lat.ToString(App.gAppUSCultureInfo)))
-        webAddress = webAddress.Replace("@LON@", CStr(Lon.ToString(App.gAppUSCultureInfo)))
+        webAddress = webAddress.Replace("@LAT@", Lat.ToString(App.gAppUSCultureInfo))
+        webAddress = webAddress.Replace("@LON@", Lon.ToString(App.gAppUSCultureInfo))
         ' Zoom level is always 16.
-        webAddress = webAddress.Replace("@ZOOM@", CStr(16.ToString()))
+        webAddress = webAddress.Replace("@ZOOM@", 16.ToString())
 
         Dim oProcess As New Process()
         oProcess.StartInfo.FileName = webAddress
