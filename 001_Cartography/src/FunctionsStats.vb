@@ -428,7 +428,7 @@ Public Module FunctionsStats
 
         Dim pendenzaMed As Double = 1
         If distM > 0 Then pendenzaMed = 1 + upHillM / distM
-        Dim kcal As Double = 1.8 * pesoTotKg * pendenzaMed * durataS / CDbl(1046)       'Kcal estimate
+        Dim kcal As Double = 1.8 * pesoTotKg * pendenzaMed * durataS / 1046       'Kcal estimate
 
         'Calc esposizione
         Dim tempFactor As Double = 1

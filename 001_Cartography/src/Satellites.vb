@@ -162,7 +162,7 @@ Public Class Satellites
     ''' <param name="Degree"></param>
     ''' <returns></returns>
     Private Function DegToRad(ByVal Degree As Double) As Double
-        Return CDbl(Degree * PI / CDbl(180))
+        Return Degree * PI / 180
     End Function
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
