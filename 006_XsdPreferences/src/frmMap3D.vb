@@ -855,11 +855,11 @@ Public Class frmMap3D
             ' directly to push the value to the camera, brush, light and label.
             trbFOV_Scroll(trbFOV, New EventArgs())
             ' Map opacity
-            trbMapOpacity.Value = 100
+            trbMapOpacity.Value = cDefaultMapOpacity
             trbMapOpacity_Scroll(trbMapOpacity, New EventArgs())
 
             ' Z Exaggeration
-            trbZExaggeration.Value = 100
+            trbZExaggeration.Value = cDefaultZExaggeration
             trbZExaggeration_Scroll(trbZExaggeration, New EventArgs())
 
             ' Sun illumination
