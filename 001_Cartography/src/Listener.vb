@@ -78,13 +78,13 @@ Public Class Listener
           client.Close()
 
           ''enlever le 0x00 qui peut etre concatener a la fin du buffer:non affichable
-          textRead = textRead.Trim(Convert.ToChar(0))
+          textRead = textRead.Trim(ControlChars.NullChar)
           RaiseEvent Notifications(Notification.Received, textRead)
 
         Catch ex As System.Net.Sockets.SocketException
           mListening = False
-          If ex.ErrorCode <> 10004 Then 'pas interrompu par methode stoplistening()
-            RaiseEvent Notifications(Notification.ErrorNotify, "ErrorCode = " + ex.ErrorCode.ToString + Chr(13) + Chr(10) + ex.Message)
+          If ex.ErrorCode <> System.Net.Sockets.SocketError.Interrupted Then 'pas interrompu par methode stoplistening()
+            RaiseEvent Notifications(Notification.ErrorNotify, "ErrorCode = " + ex.ErrorCode.ToString + ControlChars.CrLf + ex.Message)
           End If
 
         Catch ex As System.IO.IOException
