@@ -173,10 +173,10 @@ Public Class frmMap3D
             viewport.ZoomExtents()
 
             ' Evento cuando se mueve el mouse sobre el terreno
-            AddHandler CType(viewport, UIElement).MouseMove, AddressOf Viewport_MouseMove
+            AddHandler viewport.MouseMove, AddressOf Viewport_MouseMove
 
             ' Evento para activar el tooltip de los waypoints
-            AddHandler CType(viewport, UIElement).MouseDown, AddressOf Viewport_MouseDown
+            AddHandler viewport.MouseDown, AddressOf Viewport_MouseDown
 
             ' Any camera move closes the tooltip, whose position was fixed in screen coordinates
             ' when it opened.
@@ -238,7 +238,7 @@ Public Class frmMap3D
 
             SaveLayout("")
 
-            RemoveHandler CType(viewport, FrameworkElement).Loaded, AddressOf Viewport_Loaded
+            RemoveHandler viewport.Loaded, AddressOf Viewport_Loaded
 
             ' Limpiar viewport si existe
             If viewport IsNot Nothing Then
@@ -348,7 +348,7 @@ Public Class frmMap3D
             cam.FieldOfView = 45
 
             ' evento viewport cargado
-            AddHandler CType(viewport.Viewport, FrameworkElement).Loaded, AddressOf Viewport_Loaded
+            AddHandler viewport.Viewport.Loaded, AddressOf Viewport_Loaded
 
             ' From here on the WPF control is hosted by ElementHost1.
             ElementHost1.Child = viewport
@@ -1413,7 +1413,7 @@ Public Class frmMap3D
             Dim numWatpoints As Integer = 0
             ' Counted first so progress can be shown as a percentage.
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For iwpt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection.Count - 1
+                For iwpt As Integer = 0 To gGpxs(igpx).wptCollection.Count - 1
                     numWatpoints += 1
                 Next
             Next
@@ -1423,7 +1423,7 @@ Public Class frmMap3D
 
             Dim ptsCounter As Integer = 0
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For iwpt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection.Count - 1
+                For iwpt As Integer = 0 To gGpxs(igpx).wptCollection.Count - 1
 
                     ' progress
                     ptsCounter += 1
@@ -1436,11 +1436,11 @@ Public Class frmMap3D
                     mFrmShowProgressStop.UpdateProgress(progress, My.Resources.Messages.AddWaypoints.Replace("{0}", progress.ToString))
 
                     'Get waypoint
-                    Dim wpt As wptType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).wptCollection(iwpt)
+                    Dim wpt As wptType = gGpxs(igpx).wptCollection(iwpt)
 
                     ' Point not visible
-                    If CType(wpt.extensions.wptoptions, wptoptionsType).pshapevisSpecified AndAlso
-                        CType(wpt.extensions.wptoptions, wptoptionsType).shapevis = False Then
+                    If wpt.extensions.wptoptions.pshapevisSpecified AndAlso
+                        wpt.extensions.wptoptions.shapevis = False Then
                         ' Only an explicit shapevis = False hides a waypoint; unspecified means
                         ' visible.
                         Continue For
@@ -1477,11 +1477,11 @@ Public Class frmMap3D
 
                     Dim strIconPath As String = gPreferences.waypoint.posBitmap
                     ' Icon Path
-                    If CType(wpt.extensions.wptoptions, wptoptionsType).posBitmap IsNot Nothing AndAlso _
-                        CType(wpt.extensions.wptoptions, wptoptionsType).posBitmap <> "" Then
+                    If wpt.extensions.wptoptions.posBitmap IsNot Nothing AndAlso _
+                        wpt.extensions.wptoptions.posBitmap <> "" Then
                         ' A non-empty icon path on the waypoint overrides the preference; either
                         ' one must be absolute.
-                        strIconPath = CType(wpt.extensions.wptoptions, wptoptionsType).posBitmap
+                        strIconPath = wpt.extensions.wptoptions.posBitmap
                     End If
 
                     ' Carga la imagen usando WPF
@@ -1540,7 +1540,7 @@ Public Class frmMap3D
             Dim NumTrkSeg As Integer = 0
             Dim x, y, z As Double
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For itrk As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection.Count - 1
+                For itrk As Integer = 0 To gGpxs(igpx).trkCollection.Count - 1
                     ' Counts tracks, not segments, so progress advances per track.
                     NumTrkSeg += 1
                 Next
@@ -1551,7 +1551,7 @@ Public Class frmMap3D
             Dim counterTrkSeg As Integer = 0
             ' Para cada track
             For igpx As Integer = 0 To gGpxs.Count - 1
-                For itrk As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection.Count - 1
+                For itrk As Integer = 0 To gGpxs(igpx).trkCollection.Count - 1
 
                     ' progress
                     counterTrkSeg += 1
@@ -1562,16 +1562,16 @@ Public Class frmMap3D
                     End If
                     mFrmShowProgressStop.UpdateProgress(progress, My.Resources.Messages.AddTracks.Replace("{0}", progress.ToString))
 
-                    Dim trk As trkType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk)
+                    Dim trk As trkType = gGpxs(igpx).trkCollection(itrk)
                     'Draw trk line
-                    If CType(trk.extensions.trkoptions, trkoptionsType).pshapevisSpecified = False OrElse
-                        CType(trk.extensions.trkoptions, trkoptionsType).shapevis <> False Then
+                    If trk.extensions.trkoptions.pshapevisSpecified = False OrElse
+                        trk.extensions.trkoptions.shapevis <> False Then
 
                         ' Set track segments
-                        For iseg As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection.Count - 1
+                        For iseg As Integer = 0 To gGpxs(igpx).trkCollection(itrk).trksegCollection.Count - 1
 
                             ' Set seg reference
-                            Dim trkseg As trksegType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg)
+                            Dim trkseg As trksegType = gGpxs(igpx).trkCollection(itrk).trksegCollection(iseg)
 
                             ' Check if the segment is in the map
                             Dim segInMap As Boolean = False
@@ -1579,13 +1579,13 @@ Public Class frmMap3D
                             Dim trkPts As New List(Of Point3D)
 
                             ' Set a point in every trkpt of the segment
-                            For ipt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
+                            For ipt As Integer = 0 To gGpxs(igpx).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
                                 ' Set point reference
-                                Dim wpt As wptType = CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection(ipt)
+                                Dim wpt As wptType = gGpxs(igpx).trkCollection(itrk).trksegCollection(iseg).trkptCollection(ipt)
                                 ' Hidden track points are left out, and the line joins the points
                                 ' on either side of them.
-                                If CType(wpt.extensions.wptoptions, wptoptionsType).pshapevisSpecified AndAlso
-                                    CType(wpt.extensions.wptoptions, wptoptionsType).shapevis = False Then
+                                If wpt.extensions.wptoptions.pshapevisSpecified AndAlso
+                                    wpt.extensions.wptoptions.shapevis = False Then
                                     Continue For
                                 End If
 
@@ -1623,7 +1623,7 @@ Public Class frmMap3D
 
                                 trkPts.Add(New Point3D(x, y, z))
 
-                            Next ' For ipt As Integer = 0 To CType(gGpxs(igpx), Cartography.XsdGpx.gpxType).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
+                            Next ' For ipt As Integer = 0 To gGpxs(igpx).trkCollection(itrk).trksegCollection(iseg).trkptCollection.Count - 1
 
                             ' Si el segmento no está en el mapa, no se dibuja
                             If Not segInMap Then
@@ -1635,19 +1635,19 @@ Public Class frmMap3D
                             Dim colorTrk As Color
                             colorTrk = App.RgbToMediaColor(gPreferences.track.line.color)
                             ' Color extension
-                            If CType(trk.extensions.line, lineType).color IsNot Nothing Then
+                            If trk.extensions.line.color IsNot Nothing Then
                                 ' Only a three-element color value overrides the preference color.
-                                If CType(trk.extensions.line, lineType).color.Length = 3 Then
-                                    colorTrk = App.RgbToMediaColor(CType(trk.extensions.line, lineType).color)
+                                If trk.extensions.line.color.Length = 3 Then
+                                    colorTrk = App.RgbToMediaColor(trk.extensions.line.color)
                                 End If
                             End If
 
                             ' catch trk pen
                             Dim widthTrk As Double = Convert.ToDouble(gPreferences.track.line.width)
                             ' Width extension
-                            If CType(trk.extensions.line, lineType).width > 0 Then
+                            If trk.extensions.line.width > 0 Then
                                 ' The extension width is used only when it is positive.
-                                widthTrk = Convert.ToDouble(CType(trk.extensions.line, lineType).width)
+                                widthTrk = Convert.ToDouble(trk.extensions.line.width)
                             End If
 
                             ' Create line 
@@ -2393,24 +2393,24 @@ Public Class frmMap3D
 
             ' Verifica si el viewport tiene un tamaño válido y no es una pestaña inicial
             ' Check if the viewport is visible and has a valid size
-            If CType(viewport, FrameworkElement).ActualWidth = 0 OrElse CType(viewport, FrameworkElement).ActualHeight = 0 Then
+            If viewport.ActualWidth = 0 OrElse viewport.ActualHeight = 0 Then
                 Exit Sub
             End If
 
             ' Asegúrate de que el viewport esté listo para renderizar
             ' Ensure that the viewport is ready to be rendered
-            CType(viewport, UIElement).UpdateLayout()
+            viewport.UpdateLayout()
             ' Forces a current layout at the shown size, so the capture matches the screen.
-            CType(viewport, UIElement).Measure(New Size(CType(viewport, FrameworkElement).ActualWidth, CType(viewport, FrameworkElement).ActualHeight))
-            CType(viewport, UIElement).Arrange(New Rect(New Size(CType(viewport, FrameworkElement).ActualWidth, CType(viewport, FrameworkElement).ActualHeight)))
+            viewport.Measure(New Size(viewport.ActualWidth, viewport.ActualHeight))
+            viewport.Arrange(New Rect(New Size(viewport.ActualWidth, viewport.ActualHeight)))
 
             ' Captura la visualización antes de la validación de pestaña
             ' Capture the rendering before tab validation
-            Dim imgWidth As Integer = CInt(CType(viewport, FrameworkElement).ActualWidth)
+            Dim imgWidth As Integer = CInt(viewport.ActualWidth)
             ' At 96 DPI one image pixel is one device-independent unit, so the image is
             ' ActualWidth × ActualHeight. On screens scaled above 100% it has fewer pixels than
             ' are shown. Pbgra32 is the format RenderTargetBitmap requires.
-            Dim imgHeight As Integer = CInt(CType(viewport, FrameworkElement).ActualHeight)
+            Dim imgHeight As Integer = CInt(viewport.ActualHeight)
 
             ' Crea una nueva imagen usando RenderTargetBitmap
             ' Create a new image using RenderTargetBitmap
@@ -2418,7 +2418,7 @@ Public Class frmMap3D
 
             ' Renderiza el viewport en el objeto RenderTargetBitmap
             ' Render the viewport in RenderTargetBitmap
-            renderTarget.Render(CType(viewport, Visual))
+            renderTarget.Render(viewport)
 
             ' Copia la imagen al portapapeles
             ' Copy the image to the clipboard
