@@ -131,9 +131,9 @@ namespace ListenerTalker
 						notificationsEvent(global::ListenerTalker.Listener.Notification.Listening, null);
 					}
 				}
-				 byte[] array = new byte[1025];
+				 byte[] buffer = new byte[1025];
 				string text = null;
-				int num;
+				int bytesRead;
 				while (this.mListening)
 				{
 					try
@@ -142,8 +142,8 @@ namespace ListenerTalker
 						// Only one Read is done, so a message longer than 1025 bytes, or one split
 						// across TCP segments, arrives truncated; a peer that closes without
 						// sending yields an empty string.
-						num = tcpClient.GetStream().Read(array, 0, array.Length);
-						text = global::System.Text.Encoding.ASCII.GetString(array, 0, num);
+						bytesRead = tcpClient.GetStream().Read(buffer, 0, buffer.Length);
+						text = global::System.Text.Encoding.ASCII.GetString(buffer, 0, bytesRead);
 						tcpClient.Close();
 						notificationsEvent = this.NotificationsEvent;
 						if (notificationsEvent != null)
@@ -160,15 +160,12 @@ namespace ListenerTalker
 						// 10004 is the socket error raised when StopListening interrupts the
 						// blocking accept, so a deliberate stop ends the loop without an error
 						// notification.
-						if (ex.ErrorCode != 10004)
+						if (ex.ErrorCode != (int)global::System.Net.Sockets.SocketError.Interrupted)
 						{
 							notificationsEvent = this.NotificationsEvent;
 							if (notificationsEvent != null)
 							{
-								 global::ListenerTalker.Listener.Notification notify = global::ListenerTalker.Listener.Notification.ErrorNotify;
-								string str = "ErrorCode = ";
-								int num2 = ex.ErrorCode;
-								notificationsEvent(notify, str + num2.ToString() + "\r\n" + ex.Message);
+								notificationsEvent(global::ListenerTalker.Listener.Notification.ErrorNotify, "ErrorCode = " + ex.ErrorCode.ToString() + "\r\n" + ex.Message);
 							}
 						}
 						global::Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError();

@@ -3,23 +3,6 @@ Imports System.Xml.Serialization
 Imports System.Xml.Schema
 Imports System.ComponentModel
 
-Namespace XsdGpx
-
-    '''<remarks/>
-    <System.SerializableAttribute(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="extensionsType2", [Namespace]:="http://www.topografix.com/GPX/1/1"), _
-     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-    Public Class extensionsType2
-
-        '''<remarks/>
-        <System.Xml.Serialization.XmlAnyElementAttribute()> _
-        Public Any() As System.Xml.XmlElement
-
-    End Class
-
-End Namespace
-
-
 Namespace XsdGpxBelrifen
 
     '''<remarks/>
@@ -92,57 +75,6 @@ Namespace XsdGpxBelrifen
                 Me.pfill = value
             End Set
         End Property
-    End Class
-
-End Namespace
-
-Namespace XsdGpxStyle
-
-    '''<remarks/>
-    <System.SerializableAttribute(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="extensionsType23", [Namespace]:="http://www.topografix.com/GPX/gpx_style/0/2"), _
-     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-    Public Class extensionsType23
-
-        '''<remarks/>
-        <System.Xml.Serialization.XmlAnyElementAttribute()> _
-        Public Any() As System.Xml.XmlElement
-
-    End Class
-
-End Namespace
-
-Namespace XsdMap
-    ''' <summary>
-    ''' Shares the type name extensionsType with other classes; only the XML and CLR namespaces tell
-    ''' them apart.
-    ''' </summary>
-    <System.SerializableAttribute(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="extensionsType", [Namespace]:="http://www.belrifen.it/xsd/map/1/1"), _
-     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-    Public Class extensionsType
-
-        '''<remarks/>
-        <System.Xml.Serialization.XmlAnyElementAttribute()> _
-        Public Any() As System.Xml.XmlElement
-
-    End Class
-
-End Namespace
-
-
-Namespace XsdOpenStreetMapFeatures
-
-    '''<remarks/>
-    <System.SerializableAttribute(), _
-     System.Xml.Serialization.XmlTypeAttribute(TypeName:="extensionsType", [Namespace]:="http://www.belrifen.it/xsd/openStreetMapFeatures/1/1"), _
-     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)> _
-    Public Class extensionsType
-
-        '''<remarks/>
-        <System.Xml.Serialization.XmlAnyElementAttribute()> _
-        Public Any() As System.Xml.XmlElement
-
     End Class
 
 End Namespace
