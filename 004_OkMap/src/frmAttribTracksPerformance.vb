@@ -357,14 +357,14 @@ Public Class frmAttribTracksPerformance
             ' Double.MinValue marks a value that TrkComputeData could not produce. Such fields
             ' count as 0 for scaling and for the bars, and are left out of tooltips.
             For Each lTrkData As TrkDataType In mTrkData
-                If CDbl(If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lDisTotal)) > lDisTotal Then lDisTotal = CDbl(If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lDisTotal))
-                If CDbl(If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lTimTotal)) > lTimTotal Then lTimTotal = CDbl(If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lTimTotal))
-                If CDbl(If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, lTrkData.lTrkComputeData.lSpeAverage)) > lSpeAverage Then lSpeAverage = CDbl(If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, lTrkData.lTrkComputeData.lSpeAverage))
-                If CDbl(If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotUphill)) > lAltTotUphill Then lAltTotUphill = CDbl(If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotUphill))
-                If CDbl(If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotDownhill)) > lAltTotDownhill Then lAltTotDownhill = CDbl(If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotDownhill))
-                If CDbl(If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve)) > lEstEffortAve Then lEstEffortAve = CDbl(If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve))
-                If CDbl(If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstKcal)) > lEstKcal Then lEstKcal = CDbl(If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstKcal))
-                If CDbl(If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstWeiLostKg)) > lEstWeiLostKg Then lEstWeiLostKg = CDbl(If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstWeiLostKg))
+                If If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lDisTotal) > lDisTotal Then lDisTotal = If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lDisTotal)
+                If If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lTimTotal) > lTimTotal Then lTimTotal = If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, lTrkData.lTrkComputeData.lTimTotal)
+                If If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, lTrkData.lTrkComputeData.lSpeAverage) > lSpeAverage Then lSpeAverage = If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, lTrkData.lTrkComputeData.lSpeAverage)
+                If If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotUphill) > lAltTotUphill Then lAltTotUphill = If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotUphill)
+                If If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotDownhill) > lAltTotDownhill Then lAltTotDownhill = If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, lTrkData.lTrkComputeData.lAltTotDownhill)
+                If If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve) > lEstEffortAve Then lEstEffortAve = If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve)
+                If If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstKcal) > lEstKcal Then lEstKcal = If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstKcal)
+                If If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstWeiLostKg) > lEstWeiLostKg Then lEstWeiLostKg = If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstWeiLostKg)
             Next
             ' Converts maxima to the display units before the axes are sized. Seconds become
             ' minutes. Effort is left unscaled, as the title marks it 0-1.
@@ -479,15 +479,15 @@ Public Class frmAttribTracksPerformance
                 l += 1
 
                 Select Case cboYAxes.SelectedItem.ToString
-                    Case My.Resources.Messages.TrkGraDistance : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lDisTotal / App.gDistanceScale, App.gPreferences.speed.decimal)))
+                    Case My.Resources.Messages.TrkGraDistance : lData(l).value = If(lTrkData.lTrkComputeData.lDisTotal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lDisTotal / App.gDistanceScale, App.gPreferences.speed.decimal))
                     ' Seconds become whole minutes, matching MeasureUnit.Minutes on the time axis.
-                    Case My.Resources.Messages.TrkGraTime : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lTimTotal / 60, 0)))
-                    Case My.Resources.Messages.TrkGraSpeed : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lSpeAverage / App.gSpeedScale, App.gPreferences.speed.decimal)))
-                    Case My.Resources.Messages.TrkGraAscent : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lAltTotUphill / App.gShortDistanceScale, App.gPreferences.shortDistance.decimal)))
-                    Case My.Resources.Messages.TrkGraDescent : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lAltTotDownhill / App.gShortDistanceScale, App.gPreferences.shortDistance.decimal)))
-                    Case My.Resources.Messages.TrkGraEstEffortAve : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve))
-                    Case My.Resources.Messages.TrkGraEstKcal : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lEstKcal / 1, 0)))
-                    Case My.Resources.Messages.TrkGraEstWeiLostKg : lData(l).value = CDbl(If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lEstWeiLostKg / App.gWeightScale, App.gPreferences.weight.decimal)))
+                    Case My.Resources.Messages.TrkGraTime : lData(l).value = If(lTrkData.lTrkComputeData.lTimTotal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lTimTotal / 60, 0))
+                    Case My.Resources.Messages.TrkGraSpeed : lData(l).value = If(lTrkData.lTrkComputeData.lSpeAverage = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lSpeAverage / App.gSpeedScale, App.gPreferences.speed.decimal))
+                    Case My.Resources.Messages.TrkGraAscent : lData(l).value = If(lTrkData.lTrkComputeData.lAltTotUphill = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lAltTotUphill / App.gShortDistanceScale, App.gPreferences.shortDistance.decimal))
+                    Case My.Resources.Messages.TrkGraDescent : lData(l).value = If(lTrkData.lTrkComputeData.lAltTotDownhill = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lAltTotDownhill / App.gShortDistanceScale, App.gPreferences.shortDistance.decimal))
+                    Case My.Resources.Messages.TrkGraEstEffortAve : lData(l).value = If(lTrkData.lTrkComputeData.lEstEffortAve = Double.MinValue, 0, lTrkData.lTrkComputeData.lEstEffortAve)
+                    Case My.Resources.Messages.TrkGraEstKcal : lData(l).value = If(lTrkData.lTrkComputeData.lEstKcal = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lEstKcal / 1, 0))
+                    Case My.Resources.Messages.TrkGraEstWeiLostKg : lData(l).value = If(lTrkData.lTrkComputeData.lEstWeiLostKg = Double.MinValue, 0, Math.Round(lTrkData.lTrkComputeData.lEstWeiLostKg / App.gWeightScale, App.gPreferences.weight.decimal))
                 End Select
 
                 'tooltip dati
@@ -847,7 +847,7 @@ Public Class frmAttribTracksPerformance
                 If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
                     ' GeoCoordRad takes longitude first, then latitude, both converted from
                     ' degrees to radians. Only the first point of the first segment is used.
-                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0), wptType).lon), DegToRad(CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0), wptType).lat), 0)
+                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lon), DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lat), 0)
                 End If
             End If
 
@@ -868,9 +868,9 @@ Public Class frmAttribTracksPerformance
             If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection.Count > 0 Then
                 If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
                     Dim lIdxTrkSeg As Integer = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection.Count - 1
-                    Dim lIdxTrkPt As Integer = CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg), trksegType).trkptCollection.Count - 1
+                    Dim lIdxTrkPt As Integer = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection.Count - 1
                     ' This reads the last point of the last segment.
-                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt), wptType).lon), DegToRad(CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt), wptType).lat), 0)
+                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lon), DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lat), 0)
                 End If
             End If
 
@@ -887,7 +887,7 @@ Public Class frmAttribTracksPerformance
         Try
 
             ' Only sets the flag. No map redraw is triggered here.
-            CType(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).extensions, extensionsTrkType).trkoptions.selected = True
+            CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).extensions.trkoptions.selected = True
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
