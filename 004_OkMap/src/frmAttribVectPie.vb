@@ -41,20 +41,20 @@ Public Class frmAttribVectPie
             mPicImageBottomRight = picImageBottomRight.Visible
 
             'Theme
-            picImageCenter.Image = CType(App.ThemeBalloonImage(picImageCenter.Image, App.gPreferences.general.theme), Image)
+            picImageCenter.Image = App.ThemeBalloonImage(picImageCenter.Image, App.gPreferences.general.theme)
             ' Only corners visible at show time are themed, since only those can be shown again on
             ' restore.
             If mPicImageTopLeft = True Then
-                picImageTopLeft.Image = CType(App.ThemeBalloonImage(picImageTopLeft.Image, App.gPreferences.general.theme), Image)
+                picImageTopLeft.Image = App.ThemeBalloonImage(picImageTopLeft.Image, App.gPreferences.general.theme)
             End If
             If mPicImageTopRight = True Then
-                picImageTopRight.Image = CType(App.ThemeBalloonImage(picImageTopRight.Image, App.gPreferences.general.theme), Image)
+                picImageTopRight.Image = App.ThemeBalloonImage(picImageTopRight.Image, App.gPreferences.general.theme)
             End If
             If mPicImageBottomLeft = True Then
-                picImageBottomLeft.Image = CType(App.ThemeBalloonImage(picImageBottomLeft.Image, App.gPreferences.general.theme), Image)
+                picImageBottomLeft.Image = App.ThemeBalloonImage(picImageBottomLeft.Image, App.gPreferences.general.theme)
             End If
             If mPicImageBottomRight = True Then
-                picImageBottomRight.Image = CType(App.ThemeBalloonImage(picImageBottomRight.Image, App.gPreferences.general.theme), Image)
+                picImageBottomRight.Image = App.ThemeBalloonImage(picImageBottomRight.Image, App.gPreferences.general.theme)
             End If
             chkCenter.Text = My.Resources.Messages.BtnCenter
         Catch ex As Exception
