@@ -50,23 +50,23 @@ Partial Friend Class frmMdiGpxsIndex
             For i = 0 To App.gPreferences.gpx.gpxDirCollection.Count - 1
                 Select Case i
                     Case 0
-                        txtGpxDir0.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
-                        chkGpxIncludeSubDirectories0.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
+                        txtGpxDir0.Text = App.gPreferences.gpx.gpxDirCollection(i).directory
+                        chkGpxIncludeSubDirectories0.Checked = App.gPreferences.gpx.gpxDirCollection(i).includeSubdirectories
                     Case 1
-                        txtGpxDir1.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
-                        chkGpxIncludeSubDirectories1.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
+                        txtGpxDir1.Text = App.gPreferences.gpx.gpxDirCollection(i).directory
+                        chkGpxIncludeSubDirectories1.Checked = App.gPreferences.gpx.gpxDirCollection(i).includeSubdirectories
                     Case 2
-                        txtGpxDir2.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
-                        chkGpxIncludeSubDirectories2.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
+                        txtGpxDir2.Text = App.gPreferences.gpx.gpxDirCollection(i).directory
+                        chkGpxIncludeSubDirectories2.Checked = App.gPreferences.gpx.gpxDirCollection(i).includeSubdirectories
                     Case 3
-                        txtGpxDir3.Text = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).directory
-                        chkGpxIncludeSubDirectories3.Checked = CType(App.gPreferences.gpx.gpxDirCollection(i), XsdPreferences.dirType).includeSubdirectories
+                        txtGpxDir3.Text = App.gPreferences.gpx.gpxDirCollection(i).directory
+                        chkGpxIncludeSubDirectories3.Checked = App.gPreferences.gpx.gpxDirCollection(i).includeSubdirectories
                 End Select
             Next
 
             'lista de formatos disponibles
             For i = 0 To App.gGpxLoads.gpxLoadCollection.Count - 1
-                strFormat = CType(App.gGpxLoads.gpxLoadCollection.Item(i), XsdGpxLoads.gpxLoadType).fileFormat
+                strFormat = App.gGpxLoads.gpxLoadCollection.Item(i).fileFormat
                 ' A format starts checked only if the preferences already list it.
                 lisIndexGpx.Items.Add(strFormat, App.gPreferences.gpx.fileFormatCollection.Contains(strFormat))
             Next
@@ -395,7 +395,7 @@ NextFile:
                 For j As Integer = App.gIndexedGpxs.indexedGpxCollection.Count - 1 To 0 Step -1
                     ' Only existence is checked. An entry for a file outside the chosen folders
                     ' stays as long as that file exists.
-                    If Not IO.File.Exists(CType(App.gIndexedGpxs.indexedGpxCollection(j), XsdIndexedGpxs.indexedGpxType).gpxFilename) Then
+                    If Not IO.File.Exists(App.gIndexedGpxs.indexedGpxCollection(j).gpxFilename) Then
                         App.gIndexedGpxs.indexedGpxCollection.RemoveAt(j)
                         intDeleted += 1
                     End If
