@@ -583,7 +583,7 @@ Friend Class frmMdiUtCreatePhotos
         If lSpecificMetadata.equipMake <> "" Then lPhoto.equipMake = lSpecificMetadata.equipMake
         If lSpecificMetadata.equipModel <> "" Then lPhoto.equipModel = lSpecificMetadata.equipModel
         If lSpecificMetadata.orientation <> 0 Then lPhoto.orientation = CInt(lSpecificMetadata.orientation)
-        If lSpecificMetadata.time <> Nothing Then lPhoto.time = CDate(lSpecificMetadata.time)
+        If lSpecificMetadata.time <> Nothing Then lPhoto.time = lSpecificMetadata.time
         lPhoto.lon = lSpecificMetadata.lon
         If lSpecificMetadata.lonRef = "W" Then lPhoto.lon = -lPhoto.lon
         lPhoto.lat = lSpecificMetadata.lat
@@ -633,7 +633,7 @@ Friend Class frmMdiUtCreatePhotos
         If lSpecificMetadata.lonRef = "W" Then lWpt.lon = -lWpt.lon
         lWpt.lat = lSpecificMetadata.lat
         If lSpecificMetadata.latRef = "S" Then lWpt.lat = -lWpt.lat
-        If lSpecificMetadata.time <> Nothing Then lWpt.time = CDate(lSpecificMetadata.time)
+        If lSpecificMetadata.time <> Nothing Then lWpt.time = lSpecificMetadata.time
         If lSpecificMetadata.ele <> -1 Then lWpt.ele = lSpecificMetadata.ele
         ' If only make or only model is set, the result has a leading or trailing space.
         If lSpecificMetadata.equipMake <> "" Or lSpecificMetadata.equipModel <> "" Then lWpt.src = lSpecificMetadata.equipMake & " " & lSpecificMetadata.equipModel
