@@ -731,7 +731,7 @@ Friend Class frmMdiUtTrackOptimizer
             ' targetPoints is at least 1, and a segment already at or under it is kept as it is.
             If trkseg.trkptCollection.Count <= targetPoints Then Return trkseg
             '
-            Dim tolerance As Double = CInt(trkseg.trkptCollection.Count - targetPoints) / trkseg.trkptCollection.Count * numTrackSimplifyTolerance.Value
+            Dim tolerance As Double = (trkseg.trkptCollection.Count - targetPoints) / trkseg.trkptCollection.Count * numTrackSimplifyTolerance.Value
             ' The tolerance grows with the share of points to drop. A 400-point segment aiming at
             ' 100 gives 300 / 400 = 0.75, and 0.75 times a tolerance of 0.0001 gives 0.000075, in
             ' the degree units that PerpendicularDistance returns.
@@ -848,7 +848,7 @@ Friend Class frmMdiUtTrackOptimizer
             If den = 0.0 Then
                 Return 0
             Else
-                Return CDbl(num / den)
+                Return num / den
             End If
             '
         Catch ex As Exception
