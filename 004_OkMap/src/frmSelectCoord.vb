@@ -178,7 +178,7 @@ Friend Class frmSelectCoord
             ' Search with OpenStreetMap API.
             Dim GeocodingOutput As Cartography.FunctionsGeo.GeocodingOutput = Cartography.FunctionsGeo.Geocoding(txtSearch.Text,
                                                                                                                  App.gPreferences.proxy.host,
-                                                                                                                 CInt(App.gPreferences.proxy.port),
+                                                                                                                 App.gPreferences.proxy.port,
                                                                                                                  App.gPreferences.proxy.userName,
                                                                                                                  App.gPreferences.proxy.password)
             ' Manage Error.
@@ -202,7 +202,7 @@ Friend Class frmSelectCoord
             Dim InverseGeocodingOutput As Cartography.FunctionsGeo.InverseGeocodingOutput = Cartography.FunctionsGeo.InverseGeocoding(cntCoordinate.LongitudeDeg,
                                                                                                                                       cntCoordinate.LatitudeDeg,
                                                                                                                                       App.gPreferences.proxy.host,
-                                                                                                                                      CInt(App.gPreferences.proxy.port),
+                                                                                                                                      App.gPreferences.proxy.port,
                                                                                                                                       App.gPreferences.proxy.userName,
                                                                                                                                       App.gPreferences.proxy.password)
             ' Manage Error.
@@ -255,7 +255,7 @@ Friend Class frmSelectCoord
             Dim InverseGeocodingOutput As Cartography.FunctionsGeo.InverseGeocodingOutput = Cartography.FunctionsGeo.InverseGeocoding(cntCoordinate.LongitudeDeg,
                                                                                                                                       cntCoordinate.LatitudeDeg,
                                                                                                                                       App.gPreferences.proxy.host,
-                                                                                                                                      CInt(App.gPreferences.proxy.port),
+                                                                                                                                      App.gPreferences.proxy.port,
                                                                                                                                       App.gPreferences.proxy.userName,
                                                                                                                                       App.gPreferences.proxy.password)
             ' Manage Error.
