@@ -77,7 +77,7 @@ Friend Class frmSelectDatum
 
         Try
 
-            Dim strColumn As String = CStr(DirectCast(cboColumn.SelectedItem, Data.DataRowView)("Field").ToString)
+            Dim strColumn As String = DirectCast(cboColumn.SelectedItem, Data.DataRowView)("Field").ToString
 
             ' Removed first, so an empty filter text shows every datum.
             DatumsBindingSource.RemoveFilter()
