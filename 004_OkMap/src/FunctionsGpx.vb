@@ -655,7 +655,7 @@ Friend Module FunctionsGpx
                                 lWpt.extensions.wptoptions.size.height = lImgFree.GetSize().Height
 
                                 'orientamento
-                                If CDbl(lDataRemote.ImageDirection) <> Double.MinValue Then lWpt.extensions.wptoptions.direction = lDataRemote.ImageDirection
+                                If lDataRemote.ImageDirection <> Double.MinValue Then lWpt.extensions.wptoptions.direction = lDataRemote.ImageDirection
                                 If lDataRemote.ImageDirectionRef <> "" Then lWpt.extensions.wptoptions.directionRef = lDataRemote.ImageDirectionRef
 
                                 'create a preview image 
@@ -1918,7 +1918,7 @@ Friend Module FunctionsGpx
                 End If
                 ' -1 marks a missing course or bearing, as set in TrkComputeData.
                 If lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse <> -1 Then
-                    lExtCourse = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse) / gCourseScale, CInt(gPreferences.course.decimal)) 'azimuth  'rad/gCourseScale
+                    lExtCourse = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse) / gCourseScale, gPreferences.course.decimal) 'azimuth  'rad/gCourseScale
                 End If
                 If lTrkComputeData.lSegments(lCont1).points(lCont2).extBearing <> -1 Then
                     lExtBearing = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extBearing) / gCourseScale, gPreferences.course.decimal) 'magnetic bearing 'rad/gCourseScale
