@@ -1049,7 +1049,7 @@ Friend Module FunctionsMap
         Dim lPixMaxY As Integer = CInt(Math.Ceiling(lPixLimitY.Max))
 
         Dim lPixToPaste1 As System.Drawing.Point = New System.Drawing.Point(0 - lPixMinX, 0 - lPixMinY)
-        Dim lPixToPaste2 As System.Drawing.Point = New System.Drawing.Point(CInt(lMP2TopLeftR.X - lPixMinX), CInt(lMP2TopLeftR.Y - lPixMinY))
+        Dim lPixToPaste2 As System.Drawing.Point = New System.Drawing.Point(lMP2TopLeftR.X - lPixMinX, lMP2TopLeftR.Y - lPixMinY)
 
         ' define the size of the merged map
         lMergedMap.lMap.size.width = lPixMaxX - lPixMinX + 1
@@ -1065,14 +1065,14 @@ Friend Module FunctionsMap
         ' convert images to 24 bits
         Try
             lResizedMapO1.lImage.ConvertTo24Bits()
-            lMergedMap.lImage.Paste(lResizedMapO1.lImage, CInt(lPixToPaste1.X), CInt(lPixToPaste1.Y), 255)
+            lMergedMap.lImage.Paste(lResizedMapO1.lImage, lPixToPaste1.X, lPixToPaste1.Y, 255)
         Catch
             Throw New System.Exception(My.Resources.Messages.UnableToPasteImage)
         End Try
 
         Try
             lResizedMap02.lImage.ConvertTo24Bits()
-            lMergedMap.lImage.Paste(lResizedMap02.lImage, CInt(lPixToPaste2.X), CInt(lPixToPaste2.Y), 255)
+            lMergedMap.lImage.Paste(lResizedMap02.lImage, lPixToPaste2.X, lPixToPaste2.Y, 255)
         Catch
             Throw New System.Exception(My.Resources.Messages.UnableToPasteImage)
         End Try
@@ -1090,8 +1090,8 @@ Friend Module FunctionsMap
             Dim lNewGrefPnt As Cartography.XsdMap.grefpntType
 
             lNewGrefPnt = New Cartography.XsdMap.grefpntType
-            lNewGrefPnt.x = CInt(lResizedMapO1.lMap.gref.grefpntCollection(lIdx).x + lPixToPaste1.X)
-            lNewGrefPnt.y = CInt(lResizedMapO1.lMap.gref.grefpntCollection(lIdx).y + lPixToPaste1.Y)
+            lNewGrefPnt.x = lResizedMapO1.lMap.gref.grefpntCollection(lIdx).x + lPixToPaste1.X
+            lNewGrefPnt.y = lResizedMapO1.lMap.gref.grefpntCollection(lIdx).y + lPixToPaste1.Y
             lNewGrefPnt.lon = lResizedMapO1.lMap.gref.grefpntCollection(lIdx).lon
             lNewGrefPnt.lat = lResizedMapO1.lMap.gref.grefpntCollection(lIdx).lat
             lMergedMap.lMap.gref.grefpntCollection.Add(lNewGrefPnt)
@@ -1101,8 +1101,8 @@ Friend Module FunctionsMap
             Dim lNewGrefPnt As Cartography.XsdMap.grefpntType
 
             lNewGrefPnt = New Cartography.XsdMap.grefpntType
-            lNewGrefPnt.x = CInt(lResizedMap02.lMap.gref.grefpntCollection(lIdx).x + lPixToPaste2.X)
-            lNewGrefPnt.y = CInt(lResizedMap02.lMap.gref.grefpntCollection(lIdx).y + lPixToPaste2.Y)
+            lNewGrefPnt.x = lResizedMap02.lMap.gref.grefpntCollection(lIdx).x + lPixToPaste2.X
+            lNewGrefPnt.y = lResizedMap02.lMap.gref.grefpntCollection(lIdx).y + lPixToPaste2.Y
             lNewGrefPnt.lon = lResizedMap02.lMap.gref.grefpntCollection(lIdx).lon
             lNewGrefPnt.lat = lResizedMap02.lMap.gref.grefpntCollection(lIdx).lat
             lMergedMap.lMap.gref.grefpntCollection.Add(lNewGrefPnt)
