@@ -348,8 +348,7 @@ Friend Module FunctionsGpx
                                 ' Standard error is read to its end before waiting, so the child
                                 ' cannot block on a full pipe. ReadToEnd returns only when the
                                 ' process closes the stream.
-                                Dim lError As StreamReader = myProcess.StandardError
-                                Dim lErrorS = lError.ReadToEnd()
+                                Dim lErrorS = myProcess.StandardError.ReadToEnd()
 
                                 While Not myProcess.HasExited
                                     System.Threading.Thread.Sleep(100)
@@ -407,8 +406,7 @@ Friend Module FunctionsGpx
                             myProcess.StartInfo.CreateNoWindow = True
                             myProcess.Start()
 
-                            Dim lError As StreamReader = myProcess.StandardError
-                            Dim lErrorS = lError.ReadToEnd()
+                            Dim lErrorS = myProcess.StandardError.ReadToEnd()
 
                             While Not myProcess.HasExited
                                 System.Threading.Thread.Sleep(100)
@@ -1100,8 +1098,7 @@ Friend Module FunctionsGpx
                     End If
 
                     'compute azimuth from previous point
-                    Dim lAzi As Double = TrkCalcAzi(lTrk, lCont1, lCont2)
-                    lTrkComputeData.lSegments(lCont1).points(lCont2).azimuthFromPrev = lAzi
+                    lTrkComputeData.lSegments(lCont1).points(lCont2).azimuthFromPrev = TrkCalcAzi(lTrk, lCont1, lCont2)
 
                     ' Double.MinValue marks a point without elevation. TrkGetPointForward and
                     ' TrkGetPointBackward read such a point as elevation 0.
@@ -2037,8 +2034,7 @@ Friend Module FunctionsGpx
             If lRteComputeData.lTimTotal <> Double.MinValue Then lRteComputeData.lPoints(lCont1).timeFromBegin = lRteComputeData.lTimTotal
 
             'compute azimuth from previous point
-            Dim lAzi As Double = RteCalcAzi(lRte, lCont1)
-            lRteComputeData.lPoints(lCont1).azimuthFromPrev = lAzi
+            lRteComputeData.lPoints(lCont1).azimuthFromPrev = RteCalcAzi(lRte, lCont1)
         Next
         'velocità media
         If lRteComputeData.lDisTotal <> Double.MinValue AndAlso lRteComputeData.lTimTotal <> Double.MinValue Then lRteComputeData.lSpeAverage = lRteComputeData.lDisTotal / (lRteComputeData.lTimTotal / 3600)
