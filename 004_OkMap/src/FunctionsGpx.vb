@@ -479,7 +479,7 @@ Friend Module FunctionsGpx
         lFile = Nothing
 
         ' Splitting on LF and dropping CR below accepts both LF and CRLF line endings.
-        Dim lRows As String() = lContent.Split(Chr(10))
+        Dim lRows As String() = lContent.Split(ControlChars.Lf)
         Dim lValid As Boolean = False
 
         For lCont1 As Integer = 0 To lRows.Length - 1

@@ -151,7 +151,7 @@ Friend Module FunctionsServer
     ''' </summary>
     Friend Function ReceiveRemoteData(ByVal lText As String) As List(Of RemoteDataType)
         Dim lRecords As New List(Of RemoteDataType)
-        For Each lRow As String In If(lText, "").Split(Chr(10))
+        For Each lRow As String In If(lText, "").Split(ControlChars.Lf)
             lRow = lRow.Replace(vbCr, "")
             If lRow = "" Then Continue For
             Try
