@@ -1029,7 +1029,7 @@ Public Class frmAttribTracksPerformance
         Try
 
             'se premuto esc
-            If Asc(e.KeyChar) = 27 Then
+            If Asc(e.KeyChar) = Keys.Escape Then
                 CType(sender, Form).Close()
             End If
 
