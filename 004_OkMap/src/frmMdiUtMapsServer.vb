@@ -1476,22 +1476,22 @@ Public Class frmMdiUtMapsServer
             If Not Validate() Then Exit Sub
 
             ' --- Non visualizza Error Message -----------------------------------------------------------------------------------------------------------------------
-            Dim mFhrmListMapsServers As New frmListMapsServers
+            Dim mFrmListMapsServers As New frmListMapsServers
             ' The picker works on the global server list in choose mode; mWebMapName carries the
             ' choice back.
-            mFhrmListMapsServers.mMapsServers = App.gMapsServers
-            mFhrmListMapsServers.mDatumMet = App.gDefDatum
-            mFhrmListMapsServers.mProjectionMet = App.gDefProjection
-            mFhrmListMapsServers.mChoose = True
-            mFhrmListMapsServers.mOnlyCanSave = True
-            mFhrmListMapsServers.ShowDialog()
+            mFrmListMapsServers.mMapsServers = App.gMapsServers
+            mFrmListMapsServers.mDatumMet = App.gDefDatum
+            mFrmListMapsServers.mProjectionMet = App.gDefProjection
+            mFrmListMapsServers.mChoose = True
+            mFrmListMapsServers.mOnlyCanSave = True
+            mFrmListMapsServers.ShowDialog()
             ' An empty name means nothing was chosen.
-            If mFhrmListMapsServers.mWebMapName = "" Then
+            If mFrmListMapsServers.mWebMapName = "" Then
                 Exit Sub
             End If
 
             ' Controlla se la mappa e' gia' stata caricata
-            Dim lRows() As Data.DataRow = Dataset1.LoadMaps.Select("Map='" & mFhrmListMapsServers.mWebMapName.Replace("'", "''") & "'")
+            Dim lRows() As Data.DataRow = Dataset1.LoadMaps.Select("Map='" & mFrmListMapsServers.mWebMapName.Replace("'", "''") & "'")
             ' The same map cannot be added twice; a duplicate is ignored without a message. Quotes
             ' in the name were doubled for the filter expression, e.g. O'Map becomes O''Map.
             If Not IsNothing(lRows) AndAlso lRows.Length > 0 Then Exit Sub
@@ -1508,7 +1508,7 @@ Public Class frmMdiUtMapsServer
             ' Crea il record e lo aggiunge
             Dim loadMaps As DataRow = Dataset1.LoadMaps.NewRow()
             loadMaps("Type") = App.cTypeWebMap
-            loadMaps("Map") = mFhrmListMapsServers.mWebMapName
+            loadMaps("Map") = mFrmListMapsServers.mWebMapName
             ' New layers start fully opaque.
             loadMaps("Opacity") = 1
             loadMaps("ZIndex") = cLastMaxZindex + 1
