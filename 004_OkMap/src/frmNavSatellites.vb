@@ -176,7 +176,7 @@ Friend Class frmNavSatellites
                 lblChannelTemp.Visible = True
                 lblSatelliteTemp.Visible = True
                 barSignalTemp.Visible = True
-                If lblSatelliteTemp.Text <> satellitesNum(indexLabel).ToString Then lblSatelliteTemp.Text = satellitesNum(indexLabel).ToString
+                If lblSatelliteTemp.Text <> satellitesNum(indexLabel) Then lblSatelliteTemp.Text = satellitesNum(indexLabel)
                 If barSignalTemp.Value <> satellitesSignalToNoiseRatio(indexLabel) Then
                     ' Bars have Maximum 50, so a ratio above that is drawn as a full bar instead
                     ' of raising an error.
