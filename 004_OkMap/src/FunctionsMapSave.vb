@@ -545,7 +545,7 @@ Friend Module FunctionsMapSave
         Dim lLevelScale As UInteger = 0
         UInteger.TryParse(If(lScaleJnx, "").Split(":"c).Last.Trim, lLevelScale)
         Dim lAngle As Func(Of Double, Integer) = Function(r) CInt(Functions.RadToDeg(r) / 180 * Int32.MaxValue)
-        Dim lZ As Func(Of String, Byte()) = Function(t) Encoding.UTF8.GetBytes(t & ChrW(0))
+        Dim lZ As Func(Of String, Byte()) = Function(t) Encoding.UTF8.GetBytes(t & ControlChars.NullChar)
         Using lBw As New BinaryWriter(File.Create(lFileName))
             Dim lNorth As Double = lTiles.Max(Function(t) Math.Max(t.NW.Latitude, t.NE.Latitude)), lSouth As Double = lTiles.Min(Function(t) Math.Min(t.SW.Latitude, t.SE.Latitude))
             Dim lEast As Double = lTiles.Max(Function(t) Math.Max(t.NE.Longitude, t.SE.Longitude)), lWest As Double = lTiles.Min(Function(t) Math.Min(t.NW.Longitude, t.SW.Longitude))

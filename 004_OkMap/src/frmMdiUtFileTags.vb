@@ -85,7 +85,7 @@ Friend Class frmMdiUtFileTags
                 If TypeOf tag.Value Is Array AndAlso Not TypeOf tag.Value Is String Then
                     value = String.Join(" ", CType(tag.Value, Array).Cast(Of Object).Select(Function(v) Convert.ToString(v, App.gAppUSCultureInfo)))
                 Else
-                    value = Convert.ToString(tag.Value, App.gAppUSCultureInfo).TrimEnd(ChrW(0))
+                    value = Convert.ToString(tag.Value, App.gAppUSCultureInfo).TrimEnd(ControlChars.NullChar)
                 End If
                 str.AppendLine(tag.Key & " (" & tag.ID.ToString & "): " & value)
             Next
