@@ -11,10 +11,10 @@ Friend Class frmGpsSend
 
         ' Add any initialization after the InitializeComponent() call.
         'resize (100=medium, 110=large, 125=extra large)
-        WinForm.FunctionsResolution.ResizeFormResolution(CType(Me, Form), 100)
+        WinForm.FunctionsResolution.ResizeFormResolution(Me, 100)
 
         'standard form controls
-        WinForm.FunctionsTheme.LoadTheme(CType(Me, Form), App.gPreferences.general.theme)
+        WinForm.FunctionsTheme.LoadTheme(Me, App.gPreferences.general.theme)
     End Sub
 
 #End Region
