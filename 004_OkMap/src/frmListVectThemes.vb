@@ -225,8 +225,7 @@ Friend Class frmListVectThemes
                             Exit Sub
                         End If
                     ElseIf columnName = thmTextShiftXDataGridViewTextBoxColumn.Name Or columnName = thmTextShiftYDataGridViewTextBoxColumn.Name Then
-                        Dim tempInt As Integer
-                        Dim tempDouble As Double = tempInt
+                        Dim tempDouble As Double
                         If Not Double.TryParse(e.FormattedValue.ToString, tempDouble) Then
                             .Rows(e.RowIndex).ErrorText = My.Resources.Messages.MustNumeric
                             e.Cancel = True
