@@ -416,7 +416,6 @@ Friend Class frmNavRemoteDevices
             ' Riferimento grid
             If grD.Name = grdNavRemoteDevices.Name Then
             End If
-            Dim ret As Boolean = e.Cancel
 
         Catch ex As Exception
             FatalError(New ErrorMessage(ex))
