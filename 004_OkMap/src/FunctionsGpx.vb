@@ -348,8 +348,7 @@ Friend Module FunctionsGpx
                                 ' Standard error is read to its end before waiting, so the child
                                 ' cannot block on a full pipe. ReadToEnd returns only when the
                                 ' process closes the stream.
-                                Dim lError As StreamReader = myProcess.StandardError
-                                Dim lErrorS = lError.ReadToEnd()
+                                Dim lErrorS = myProcess.StandardError.ReadToEnd()
 
                                 While Not myProcess.HasExited
                                     System.Threading.Thread.Sleep(100)
@@ -407,8 +406,7 @@ Friend Module FunctionsGpx
                             myProcess.StartInfo.CreateNoWindow = True
                             myProcess.Start()
 
-                            Dim lError As StreamReader = myProcess.StandardError
-                            Dim lErrorS = lError.ReadToEnd()
+                            Dim lErrorS = myProcess.StandardError.ReadToEnd()
 
                             While Not myProcess.HasExited
                                 System.Threading.Thread.Sleep(100)
@@ -481,7 +479,7 @@ Friend Module FunctionsGpx
         lFile = Nothing
 
         ' Splitting on LF and dropping CR below accepts both LF and CRLF line endings.
-        Dim lRows As String() = lContent.Split(Chr(10))
+        Dim lRows As String() = lContent.Split(ControlChars.Lf)
         Dim lValid As Boolean = False
 
         For lCont1 As Integer = 0 To lRows.Length - 1
@@ -655,7 +653,7 @@ Friend Module FunctionsGpx
                                 lWpt.extensions.wptoptions.size.height = lImgFree.GetSize().Height
 
                                 'orientamento
-                                If CDbl(lDataRemote.ImageDirection) <> Double.MinValue Then lWpt.extensions.wptoptions.direction = lDataRemote.ImageDirection
+                                If lDataRemote.ImageDirection <> Double.MinValue Then lWpt.extensions.wptoptions.direction = lDataRemote.ImageDirection
                                 If lDataRemote.ImageDirectionRef <> "" Then lWpt.extensions.wptoptions.directionRef = lDataRemote.ImageDirectionRef
 
                                 'create a preview image 
@@ -1100,8 +1098,7 @@ Friend Module FunctionsGpx
                     End If
 
                     'compute azimuth from previous point
-                    Dim lAzi As Double = TrkCalcAzi(lTrk, lCont1, lCont2)
-                    lTrkComputeData.lSegments(lCont1).points(lCont2).azimuthFromPrev = lAzi
+                    lTrkComputeData.lSegments(lCont1).points(lCont2).azimuthFromPrev = TrkCalcAzi(lTrk, lCont1, lCont2)
 
                     ' Double.MinValue marks a point without elevation. TrkGetPointForward and
                     ' TrkGetPointBackward read such a point as elevation 0.
@@ -1918,7 +1915,7 @@ Friend Module FunctionsGpx
                 End If
                 ' -1 marks a missing course or bearing, as set in TrkComputeData.
                 If lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse <> -1 Then
-                    lExtCourse = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse) / gCourseScale, CInt(gPreferences.course.decimal)) 'azimuth  'rad/gCourseScale
+                    lExtCourse = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extCourse) / gCourseScale, gPreferences.course.decimal) 'azimuth  'rad/gCourseScale
                 End If
                 If lTrkComputeData.lSegments(lCont1).points(lCont2).extBearing <> -1 Then
                     lExtBearing = Math.Round(DegToRad(lTrkComputeData.lSegments(lCont1).points(lCont2).extBearing) / gCourseScale, gPreferences.course.decimal) 'magnetic bearing 'rad/gCourseScale
@@ -2037,8 +2034,7 @@ Friend Module FunctionsGpx
             If lRteComputeData.lTimTotal <> Double.MinValue Then lRteComputeData.lPoints(lCont1).timeFromBegin = lRteComputeData.lTimTotal
 
             'compute azimuth from previous point
-            Dim lAzi As Double = RteCalcAzi(lRte, lCont1)
-            lRteComputeData.lPoints(lCont1).azimuthFromPrev = lAzi
+            lRteComputeData.lPoints(lCont1).azimuthFromPrev = RteCalcAzi(lRte, lCont1)
         Next
         'velocità media
         If lRteComputeData.lDisTotal <> Double.MinValue AndAlso lRteComputeData.lTimTotal <> Double.MinValue Then lRteComputeData.lSpeAverage = lRteComputeData.lDisTotal / (lRteComputeData.lTimTotal / 3600)
