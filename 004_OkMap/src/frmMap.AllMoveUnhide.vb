@@ -106,14 +106,14 @@ Partial Public Class frmMap
                 ' gpxs is cast to XsdGpx.gpxType, so each loaded file must hold that type. Each
                 ' waypoint must have extensions.wptoptions, or the cast or access fails and ends
                 ' the program.
-                For j = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
+                For j = 0 To gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
                     ' An item counts as hidden only when pshapevisSpecified is True and shapevis
                     ' is False; items with the flag already clear are skipped and leave the file
                     ' unmodified.
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis = False Then
+                    If gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.shapevis = False Then
                         ' Visibility is restored by clearing pshapevisSpecified, not by setting
                         ' shapevis; shapevis itself keeps the value False.
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified = False
+                        gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.pshapevisSpecified = False
                         ' The modified flag is set per file, and only for files where at least one
                         ' waypoint changed.
                         gGpxs.gpxFileCollection(i).flModGpx = True
@@ -143,9 +143,9 @@ Partial Public Class frmMap
         Try
             Cursor = Cursors.WaitCursor
             For i = 0 To gGpxs.gpxFileCollection.Count - 1
-                For j = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).shapevis = False Then
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).pshapevisSpecified = False
+                For j = 0 To gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
+                    If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.shapevis = False Then
+                        gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.pshapevisSpecified = False
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
                 Next
@@ -169,9 +169,9 @@ Partial Public Class frmMap
         Try
             Cursor = Cursors.WaitCursor
             For i = 0 To gGpxs.gpxFileCollection.Count - 1
-                For j = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).shapevis = False Then
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pshapevisSpecified = False
+                For j = 0 To gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
+                    If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.shapevis = False Then
+                        gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.pshapevisSpecified = False
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
                 Next
@@ -199,21 +199,21 @@ Partial Public Class frmMap
 
                 ' An empty collection skips its loop, so a file with no waypoints still has its
                 ' routes and tracks checked.
-                For j As Integer = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis = False Then
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified = False
+                For j As Integer = 0 To gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
+                    If gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.shapevis = False Then
+                        gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.pshapevisSpecified = False
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
                 Next
-                For j As Integer = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).shapevis = False Then
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).pshapevisSpecified = False
+                For j As Integer = 0 To gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
+                    If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.shapevis = False Then
+                        gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.pshapevisSpecified = False
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
                 Next
-                For j As Integer = 0 To CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                    If CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pshapevisSpecified = True AndAlso CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).shapevis = False Then
-                        CType(CType(gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pshapevisSpecified = False
+                For j As Integer = 0 To gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
+                    If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.pshapevisSpecified = True AndAlso gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.shapevis = False Then
+                        gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.pshapevisSpecified = False
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
                 Next
@@ -239,11 +239,11 @@ Partial Public Class frmMap
         Try
             Cursor = Cursors.WaitCursor
             For i = 0 To gToponyms.toponymFileCollection.Count - 1
-                For j = 0 To CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1
+                For j = 0 To gToponyms.toponymFileCollection(i).toponyms.toponymCollection.Count - 1
                     ' Place names use pvisibleSpecified and visible instead of the shape flags of
                     ' GPX items.
-                    If CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).pvisibleSpecified = True AndAlso CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).visible = False Then
-                        CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).pvisibleSpecified = False
+                    If gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).pvisibleSpecified = True AndAlso gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).visible = False Then
+                        gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).pvisibleSpecified = False
                         gToponyms.toponymFileCollection(i).flModTop = True
                     End If
                 Next
@@ -268,11 +268,11 @@ Partial Public Class frmMap
         Try
             Cursor = Cursors.WaitCursor
             For i = 0 To gPhotos.photoFileCollection.Count - 1
-                For j = 0 To CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.Count - 1
+                For j = 0 To gPhotos.photoFileCollection(i).photos.photoCollection.Count - 1
                     ' Photos follow the same rule as place names: clear pvisibleSpecified only
                     ' where visible is False.
-                    If CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).pvisibleSpecified = True AndAlso CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).visible = False Then
-                        CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).pvisibleSpecified = False
+                    If gPhotos.photoFileCollection(i).photos.photoCollection(j).pvisibleSpecified = True AndAlso gPhotos.photoFileCollection(i).photos.photoCollection(j).visible = False Then
+                        gPhotos.photoFileCollection(i).photos.photoCollection(j).pvisibleSpecified = False
                         gPhotos.photoFileCollection(i).flModPho = True
                     End If
                 Next

@@ -34,7 +34,7 @@ Partial Public Class frmMap
             mZoomFact = 1
          End If
          Dim cartMet As FunctionsCoord.CartMeters = Functions.ConvDatum(geoCoordRad, datum, mMapDatum) _
-                                             .ProjectionForward(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)
+                                             .ProjectionForward(mMapDatum, mMap.projectionPreset.projection)
          ' The pixel is an integer Point, so any sub-pixel part of the position is dropped here.
          ' Even a zero offset can return a coordinate slightly different from the input.
          Dim pp As Point = LDistToPix(cartMet)
@@ -44,7 +44,7 @@ Partial Public Class frmMap
          ' from the map datum back to the caller's datum, the reverse of the first one.
          MoveCoordinate = Functions.ConvDatum(New FunctionsCoord.CartMeters(LPixToDist(pp).X,
                                                                                            LPixToDist(pp).Y, 0).ProjectionInverse(mMapDatum,
-                                                     CType(mMap, XsdMap.mapType).projectionPreset.projection),
+                                                     mMap.projectionPreset.projection),
                                                      mMapDatum, datum)
       Catch ex As Exception
          Return MoveCoordinate
@@ -116,32 +116,32 @@ Partial Public Class frmMap
          ' with their segments and points. All of them report through lVectOptSelected.
          For files As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
             'Waypoint
-            For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
-               CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = lTrue
+            For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.wptCollection.Count - 1
+               App.gGpxs.gpxFileCollection(files).gpxs _
+                  .wptCollection(pt).extensions.wptoptions.selected = lTrue
                lVectOptSelected = True
             Next
             'rte
-            For rte As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-               CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = lTrue
-               For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection(rte).rteptCollection.Count - 1
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .rteCollection(rte).rteptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+            For rte As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.rteCollection.Count - 1
+               App.gGpxs.gpxFileCollection(files).gpxs _
+                  .rteCollection(rte).extensions.rteoptions.selected = lTrue
+               For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.rteCollection(rte).rteptCollection.Count - 1
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .rteCollection(rte).rteptCollection(pt).extensions.wptoptions.selected = False
                   ' Here the flag is set only inside the route point loop, so a route with no
                   ' points does not set it by itself.
                   lVectOptSelected = True
                Next
             Next
             'trk
-            For trk As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-               CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = lTrue
-               For seg As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection(trk).trksegCollection.Count - 1
-                  For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
+            For trk As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.trkCollection.Count - 1
+               App.gGpxs.gpxFileCollection(files).gpxs _
+                  .trkCollection(trk).extensions.trkoptions.selected = lTrue
+               For seg As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.trkCollection(trk).trksegCollection.Count - 1
+                  For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs _
                      .trkCollection(trk).trksegCollection(seg).trkptCollection.Count - 1
-                     CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                        .trkCollection(trk).trksegCollection(seg).trkptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+                     App.gGpxs.gpxFileCollection(files).gpxs _
+                        .trkCollection(trk).trksegCollection(seg).trkptCollection(pt).extensions.wptoptions.selected = False
                      lVectOptSelected = True
                   Next
                Next
@@ -149,67 +149,67 @@ Partial Public Class frmMap
          Next
 
          For files As Integer = 0 To App.gToponyms.toponymFileCollection.Count - 1
-            For toponym As Integer = 0 To CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1
-               CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected = lTrue
+            For toponym As Integer = 0 To App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection.Count - 1
+               App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection(toponym).selected = lTrue
                lToponymSelected = True
             Next
          Next
 
          For files As Integer = 0 To App.gPhotos.photoFileCollection.Count - 1
-            For photo As Integer = 0 To CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection.Count - 1
-               CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected = lTrue
+            For photo As Integer = 0 To App.gPhotos.photoFileCollection(files).photos.photoCollection.Count - 1
+               App.gPhotos.photoFileCollection(files).photos.photoCollection(photo).selected = lTrue
                lPhotoSelected = True
             Next
          Next
 
          ' Icons, comments and theme shapes come from this map's own vector layer and report
          ' through lVectSelected.
-         For icon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.iconCollection.Count - 1
-            CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected = lTrue
+         For icon As Integer = 0 To mMap.vect.iconCollection.Count - 1
+            mMap.vect.iconCollection(icon).selected = lTrue
             lVectSelected = True
          Next
-         For comment As Integer = 0 To CType(mMap, XsdMap.mapType).vect.commentCollection.Count - 1
-            CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected = lTrue
+         For comment As Integer = 0 To mMap.vect.commentCollection.Count - 1
+            mMap.vect.commentCollection(comment).selected = lTrue
             lVectSelected = True
          Next
-         For thm As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+         For thm As Integer = 0 To mMap.vect.themeCollection.Count - 1
             'Points
-            For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected = lTrue
+            For pt As Integer = 0 To mMap.vect.themeCollection(thm).pointsCollection.Count - 1
+               mMap.vect.themeCollection(thm).pointsCollection(pt).selected = lTrue
                lVectSelected = True
             Next
             'MultiPoints
-            For multipoint As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected = lTrue
-               For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection.Count - 1
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection(pt).selected = False
+            For multipoint As Integer = 0 To mMap.vect.themeCollection(thm).multiPointsCollection.Count - 1
+               mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).selected = lTrue
+               For pt As Integer = 0 To mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection.Count - 1
+                  mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection(pt).selected = False
                   ' As with routes, a multipoint with no members does not set the flag by itself.
                   lVectSelected = True
                Next
             Next
             'PolyLines
-            For polyline As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected = lTrue
-               For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection.Count - 1
-                  For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).Count - 1
-                     CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection(pt).selected = False
+            For polyline As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection.Count - 1
+               mMap.vect.themeCollection(thm).polyLinesCollection(polyline).selected = lTrue
+               For parts As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection.Count - 1
+                  For pt As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).Count - 1
+                     mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection(pt).selected = False
                      lVectSelected = True
                   Next
                Next
             Next
             'Polygons
-            For polygon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected = lTrue
-               For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection.Count - 1
-                  For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).Count - 1
-                     CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection(pt).selected = False
+            For polygon As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection.Count - 1
+               mMap.vect.themeCollection(thm).polygonsCollection(polygon).selected = lTrue
+               For parts As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection.Count - 1
+                  For pt As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).Count - 1
+                     mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection(pt).selected = False
                      lVectSelected = True
                   Next
                Next
             Next
             'Pies
-            For pies As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection.Count - 1
-               CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected = lTrue
+            For pies As Integer = 0 To mMap.vect.themeCollection(thm).piesCollection.Count - 1
+               mMap.vect.themeCollection(thm).piesCollection(pies).selected = lTrue
                lVectSelected = True
             Next
          Next
@@ -261,61 +261,61 @@ Partial Public Class frmMap
 
          For files As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
             'Waypoint
-            For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
+            For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.wptCollection.Count - 1
                ' A selected value that is Nothing falls to the Else branch, so it counts as
                ' unselected and becomes True. The same rule holds for every object toggled below.
-               If Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+               If Not IsNothing(App.gGpxs.gpxFileCollection(files).gpxs _
+                  .wptCollection(pt).extensions.wptoptions.selected) AndAlso
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                  .wptCollection(pt).extensions.wptoptions.selected Then
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .wptCollection(pt).extensions.wptoptions.selected = False
                Else
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .wptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .wptCollection(pt).extensions.wptoptions.selected = True
                End If
                lVectOptSelected = True
             Next
             'rte
-            For rte As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-               If Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) AndAlso
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected Then
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = False
+            For rte As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.rteCollection.Count - 1
+               If Not IsNothing(App.gGpxs.gpxFileCollection(files).gpxs _
+                  .rteCollection(rte).extensions.rteoptions.selected) AndAlso
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                  .rteCollection(rte).extensions.rteoptions.selected Then
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .rteCollection(rte).extensions.rteoptions.selected = False
                Else
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .rteCollection(rte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = True
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .rteCollection(rte).extensions.rteoptions.selected = True
                End If
                ' The child points are cleared after the route's own flag is toggled, whatever that
                ' flag became.
-               For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).rteCollection(rte).rteptCollection.Count - 1
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .rteCollection(rte).rteptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+               For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.rteCollection(rte).rteptCollection.Count - 1
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .rteCollection(rte).rteptCollection(pt).extensions.wptoptions.selected = False
                Next
                ' Here the flag is set once per route, so a route with no points still sets it.
                lVectOptSelected = True
             Next
             'trk
-            For trk As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-               If Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) AndAlso
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                  .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected Then
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = False
+            For trk As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.trkCollection.Count - 1
+               If Not IsNothing(App.gGpxs.gpxFileCollection(files).gpxs _
+                  .trkCollection(trk).extensions.trkoptions.selected) AndAlso
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                  .trkCollection(trk).extensions.trkoptions.selected Then
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .trkCollection(trk).extensions.trkoptions.selected = False
                Else
-                  CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                     .trkCollection(trk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
+                  App.gGpxs.gpxFileCollection(files).gpxs _
+                     .trkCollection(trk).extensions.trkoptions.selected = True
                End If
                ' Track points are cleared just like route points, so a track's selection lives
                ' only in its own options.
-               For seg As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType).trkCollection(trk).trksegCollection.Count - 1
-                  For pt As Integer = 0 To CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
+               For seg As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs.trkCollection(trk).trksegCollection.Count - 1
+                  For pt As Integer = 0 To App.gGpxs.gpxFileCollection(files).gpxs _
                      .trkCollection(trk).trksegCollection(seg).trkptCollection.Count - 1
-                     CType(CType(App.gGpxs.gpxFileCollection(files).gpxs, XsdGpx.gpxType) _
-                        .trkCollection(trk).trksegCollection(seg).trkptCollection(pt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+                     App.gGpxs.gpxFileCollection(files).gpxs _
+                        .trkCollection(trk).trksegCollection(seg).trkptCollection(pt).extensions.wptoptions.selected = False
                   Next
                Next
                lVectOptSelected = True
@@ -323,110 +323,110 @@ Partial Public Class frmMap
          Next
 
          For files As Integer = 0 To App.gToponyms.toponymFileCollection.Count - 1
-            For toponym As Integer = 0 To CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1
-               If Not IsNothing(CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected) AndAlso
-                  CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected Then
-                  CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected = False
+            For toponym As Integer = 0 To App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection.Count - 1
+               If Not IsNothing(App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection(toponym).selected) AndAlso
+                  App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection(toponym).selected Then
+                  App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection(toponym).selected = False
                Else
-                  CType(App.gToponyms.toponymFileCollection(files).toponyms, XsdToponyms.toponymsType).toponymCollection(toponym).selected = True
+                  App.gToponyms.toponymFileCollection(files).toponyms.toponymCollection(toponym).selected = True
                End If
                lToponymSelected = True
             Next
          Next
 
          For files As Integer = 0 To App.gPhotos.photoFileCollection.Count - 1
-            For photo As Integer = 0 To CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection.Count - 1
-               If Not IsNothing(CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected) AndAlso
-                  CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected Then
-                  CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected = False
+            For photo As Integer = 0 To App.gPhotos.photoFileCollection(files).photos.photoCollection.Count - 1
+               If Not IsNothing(App.gPhotos.photoFileCollection(files).photos.photoCollection(photo).selected) AndAlso
+                  App.gPhotos.photoFileCollection(files).photos.photoCollection(photo).selected Then
+                  App.gPhotos.photoFileCollection(files).photos.photoCollection(photo).selected = False
                Else
-                  CType(App.gPhotos.photoFileCollection(files).photos, XsdPhotos.photosType).photoCollection(photo).selected = True
+                  App.gPhotos.photoFileCollection(files).photos.photoCollection(photo).selected = True
                End If
                lPhotoSelected = True
             Next
          Next
 
-         For icon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.iconCollection.Count - 1
-            If Not IsNothing(CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected) AndAlso
-                CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected Then
-               CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected = False
+         For icon As Integer = 0 To mMap.vect.iconCollection.Count - 1
+            If Not IsNothing(mMap.vect.iconCollection(icon).selected) AndAlso
+                mMap.vect.iconCollection(icon).selected Then
+               mMap.vect.iconCollection(icon).selected = False
             Else
-               CType(mMap, XsdMap.mapType).vect.iconCollection(icon).selected = True
+               mMap.vect.iconCollection(icon).selected = True
             End If
             lVectSelected = True
          Next
-         For comment As Integer = 0 To CType(mMap, XsdMap.mapType).vect.commentCollection.Count - 1
-            If Not IsNothing(CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected) AndAlso
-               CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected Then
-               CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected = False
+         For comment As Integer = 0 To mMap.vect.commentCollection.Count - 1
+            If Not IsNothing(mMap.vect.commentCollection(comment).selected) AndAlso
+               mMap.vect.commentCollection(comment).selected Then
+               mMap.vect.commentCollection(comment).selected = False
             Else
-               CType(mMap, XsdMap.mapType).vect.commentCollection(comment).selected = True
+               mMap.vect.commentCollection(comment).selected = True
             End If
             lVectSelected = True
          Next
-         For thm As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+         For thm As Integer = 0 To mMap.vect.themeCollection.Count - 1
             'Points
-            For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection.Count - 1
-               If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected) AndAlso
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected Then
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected = False
+            For pt As Integer = 0 To mMap.vect.themeCollection(thm).pointsCollection.Count - 1
+               If Not IsNothing(mMap.vect.themeCollection(thm).pointsCollection(pt).selected) AndAlso
+                  mMap.vect.themeCollection(thm).pointsCollection(pt).selected Then
+                  mMap.vect.themeCollection(thm).pointsCollection(pt).selected = False
                Else
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).pointsCollection(pt).selected = True
+                  mMap.vect.themeCollection(thm).pointsCollection(pt).selected = True
                End If
                lVectSelected = True
             Next
             'MultiPoints
-            For multipoint As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection.Count - 1
-               If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected) AndAlso
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected Then
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected = False
+            For multipoint As Integer = 0 To mMap.vect.themeCollection(thm).multiPointsCollection.Count - 1
+               If Not IsNothing(mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).selected) AndAlso
+                  mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).selected Then
+                  mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).selected = False
                Else
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).selected = True
+                  mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).selected = True
                End If
                ' Member points are cleared after the multipoint's own flag is toggled, so only the
                ' whole shape can stay selected.
-               For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection.Count - 1
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection(pt).selected = False
+               For pt As Integer = 0 To mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection.Count - 1
+                  mMap.vect.themeCollection(thm).multiPointsCollection(multipoint).pointsCollection(pt).selected = False
                Next
                lVectSelected = True
             Next
             'PolyLines
-            For polyline As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection.Count - 1
-               If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected) AndAlso
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected Then
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected = False
+            For polyline As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection.Count - 1
+               If Not IsNothing(mMap.vect.themeCollection(thm).polyLinesCollection(polyline).selected) AndAlso
+                  mMap.vect.themeCollection(thm).polyLinesCollection(polyline).selected Then
+                  mMap.vect.themeCollection(thm).polyLinesCollection(polyline).selected = False
                Else
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).selected = True
+                  mMap.vect.themeCollection(thm).polyLinesCollection(polyline).selected = True
                End If
-               For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection.Count - 1
-                  For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection.Count - 1
-                     CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection(pt).selected = False
+               For parts As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection.Count - 1
+                  For pt As Integer = 0 To mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection.Count - 1
+                     mMap.vect.themeCollection(thm).polyLinesCollection(polyline).partsCollection(parts).pointsCollection(pt).selected = False
                   Next
                Next
                lVectSelected = True
             Next
             'Polygons
-            For polygon As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection.Count - 1
-               If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected) AndAlso
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected Then
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected = False
+            For polygon As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection.Count - 1
+               If Not IsNothing(mMap.vect.themeCollection(thm).polygonsCollection(polygon).selected) AndAlso
+                  mMap.vect.themeCollection(thm).polygonsCollection(polygon).selected Then
+                  mMap.vect.themeCollection(thm).polygonsCollection(polygon).selected = False
                Else
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).selected = True
+                  mMap.vect.themeCollection(thm).polygonsCollection(polygon).selected = True
                End If
-               For parts As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection.Count - 1
-                  For pt As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection.Count - 1
-                     CType(mMap, XsdMap.mapType).vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection(pt).selected = False
+               For parts As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection.Count - 1
+                  For pt As Integer = 0 To mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection.Count - 1
+                     mMap.vect.themeCollection(thm).polygonsCollection(polygon).partsCollection(parts).pointsCollection(pt).selected = False
                   Next
                Next
                lVectSelected = True
             Next
             'Pies
-            For pies As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection.Count - 1
-               If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected) AndAlso
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected Then
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected = False
+            For pies As Integer = 0 To mMap.vect.themeCollection(thm).piesCollection.Count - 1
+               If Not IsNothing(mMap.vect.themeCollection(thm).piesCollection(pies).selected) AndAlso
+                  mMap.vect.themeCollection(thm).piesCollection(pies).selected Then
+                  mMap.vect.themeCollection(thm).piesCollection(pies).selected = False
                Else
-                  CType(mMap, XsdMap.mapType).vect.themeCollection(thm).piesCollection(pies).selected = True
+                  mMap.vect.themeCollection(thm).piesCollection(pies).selected = True
                End If
                lVectSelected = True
             Next

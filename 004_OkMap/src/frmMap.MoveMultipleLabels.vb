@@ -41,13 +41,13 @@ Partial Public Class frmMap
                     ' Every loaded GPX file is scanned. With no files loaded, nothing is shifted
                     ' and both flags stay False.
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
-                        For Wpt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1
-                            If Wpt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                        For Wpt = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection, System.Collections.ArrayList).Count - 1
+                            If Wpt > CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
                             ' The For bound is computed once, so this guard leaves the loop if the
                             ' list has become shorter than that bound, instead of indexing past
                             ' its end. An unset selected value counts as not selected.
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
-                                With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt)
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
+                                With gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt)
                                     ' The delta is added first and the sum is then clamped, so
                                     ' repeated moves stop at the limit. Example: a shift of -80
                                     ' with a delta of -30 gives -110, which is stored as -100. X
@@ -73,10 +73,10 @@ Partial Public Class frmMap
                 Case "cmnSelMoveLabRte", "cmnAllMoveLabRte"
 
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
-                        For Rte = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1
-                            If Rte > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
-                                With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte)
+                        For Rte = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1
+                            If Rte > CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
+                                With gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte)
                                     .extensions.rteoptions.textShiftX += plngDeltaX
                                     If .extensions.rteoptions.textShiftX < -100 Then .extensions.rteoptions.textShiftX = -100
                                     If .extensions.rteoptions.textShiftX > cStepMapMove Then .extensions.rteoptions.textShiftX = cStepMapMove
@@ -93,14 +93,14 @@ Partial Public Class frmMap
                 Case "cmnSelMoveLabRteWpt", "cmnAllMoveLabRteWpt"
 
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
-                        For Rte = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1
-                            If Rte > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                        For Rte = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1
+                            If Rte > CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
                             ' Route points carry waypoint options, so their selection and offsets
                             ' come from wptoptions, not from the route's rteoptions.
-                            For RtePt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
-                                If RtePt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
-                                    With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt)
+                            For RtePt = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
+                                If RtePt > CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
+                                    With gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
                                         If .extensions.wptoptions.textShiftX > cStepMapMove Then .extensions.wptoptions.textShiftX = cStepMapMove
@@ -118,11 +118,11 @@ Partial Public Class frmMap
                 Case "cmnSelMoveLabTrk", "cmnAllMoveLabTrk"
 
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
-                        For Trk = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1
-                            If Trk > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                        For Trk = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection, System.Collections.ArrayList).Count - 1
+                            If Trk > CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
                             ' Tracks keep their selection and offsets in trkoptions.
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
-                                With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk)
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
+                                With gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk)
                                     .extensions.trkoptions.textShiftX += plngDeltaX
                                     If .extensions.trkoptions.textShiftX < -100 Then .extensions.trkoptions.textShiftX = -100
                                     If .extensions.trkoptions.textShiftX > cStepMapMove Then .extensions.trkoptions.textShiftX = cStepMapMove
@@ -141,10 +141,10 @@ Partial Public Class frmMap
                 Case "cmnSelMoveLabGpx", "cmnAllMoveLabGpx"
 
                     For x = 0 To gGpxs.gpxFileCollection.Count - 1
-                        For Wpt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1
-                            If Wpt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
-                                    With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).wptCollection.Item(Wpt)
+                        For Wpt = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection, System.Collections.ArrayList).Count - 1
+                            If Wpt > CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
+                                    With gGpxs.gpxFileCollection.Item(x).gpxs.wptCollection.Item(Wpt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
                                         If .extensions.wptoptions.textShiftX > cStepMapMove Then .extensions.wptoptions.textShiftX = cStepMapMove
@@ -156,10 +156,10 @@ Partial Public Class frmMap
                                     lsModGpx = True
                                 End If
                         Next
-                        For Rte = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1
-                            If Rte > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
-                                With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte)
+                        For Rte = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1
+                            If Rte > CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).extensions, XsdGpx.extensionsRteType).rteoptions.selected) Then
+                                With gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte)
                                     .extensions.rteoptions.textShiftX += plngDeltaX
                                     If .extensions.rteoptions.textShiftX < -100 Then .extensions.rteoptions.textShiftX = -100
                                     If .extensions.rteoptions.textShiftX > cStepMapMove Then .extensions.rteoptions.textShiftX = cStepMapMove
@@ -173,10 +173,10 @@ Partial Public Class frmMap
                             ' Route points are visited whether or not their route was selected,
                             ' and each point is tested on its own selected flag. Moving a selected
                             ' route therefore does not move its points' labels.
-                            For RtePt = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
-                                If RtePt > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
-                                    With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).rteCollection.Item(Rte).rteptCollection.Item(RtePt)
+                            For RtePt = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1
+                                If RtePt > CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                                If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt).extensions, XsdGpx.extensionsWptType).wptoptions.selected) Then
+                                    With gGpxs.gpxFileCollection.Item(x).gpxs.rteCollection.Item(Rte).rteptCollection.Item(RtePt)
                                         .extensions.wptoptions.textShiftX += plngDeltaX
                                         If .extensions.wptoptions.textShiftX < -100 Then .extensions.wptoptions.textShiftX = -100
                                         If .extensions.wptoptions.textShiftX > cStepMapMove Then .extensions.wptoptions.textShiftX = cStepMapMove
@@ -190,10 +190,10 @@ Partial Public Class frmMap
                             Next
                         Next
 
-                        For Trk = 0 To CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1
-                            If Trk > CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
-                                    With CType(gGpxs.gpxFileCollection.Item(x).gpxs, XsdGpx.gpxType).trkCollection.Item(Trk)
+                        For Trk = 0 To CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection, System.Collections.ArrayList).Count - 1
+                            If Trk > CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) AndAlso CType(gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk).extensions, XsdGpx.extensionsTrkType).trkoptions.selected) Then
+                                    With gGpxs.gpxFileCollection.Item(x).gpxs.trkCollection.Item(Trk)
                                         .extensions.trkoptions.textShiftX += plngDeltaX
                                         If .extensions.trkoptions.textShiftX < -100 Then .extensions.trkoptions.textShiftX = -100
                                         If .extensions.trkoptions.textShiftX > cStepMapMove Then .extensions.trkoptions.textShiftX = cStepMapMove
@@ -211,12 +211,12 @@ Partial Public Class frmMap
 
                     ' Every loaded toponym file is scanned in the same way as the GPX files.
                     For x = 0 To gToponyms.toponymFileCollection.Count - 1
-                        For Toponym = 0 To CType(CType(gToponyms.toponymFileCollection.Item(x).toponyms, XsdToponyms.toponymsType).toponymCollection, System.Collections.ArrayList).Count - 1
-                            If Toponym > CType(CType(gToponyms.toponymFileCollection.Item(x).toponyms, XsdToponyms.toponymsType).toponymCollection, System.Collections.ArrayList).Count - 1 Then Exit For
+                        For Toponym = 0 To CType(gToponyms.toponymFileCollection.Item(x).toponyms.toponymCollection, System.Collections.ArrayList).Count - 1
+                            If Toponym > CType(gToponyms.toponymFileCollection.Item(x).toponyms.toponymCollection, System.Collections.ArrayList).Count - 1 Then Exit For
                             ' Toponyms keep selected and the offsets directly on the item rather
                             ' than in extensions.
-                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(CType(gToponyms.toponymFileCollection.Item(x).toponyms, XsdToponyms.toponymsType).toponymCollection.Item(Toponym).selected) AndAlso CType(gToponyms.toponymFileCollection.Item(x).toponyms, XsdToponyms.toponymsType).toponymCollection.Item(Toponym).selected) Then
-                                With CType(gToponyms.toponymFileCollection.Item(x).toponyms, XsdToponyms.toponymsType).toponymCollection.Item(Toponym)
+                            If (strTxt.StartsWith("cmnAll")) Or (Not IsNothing(gToponyms.toponymFileCollection.Item(x).toponyms.toponymCollection.Item(Toponym).selected) AndAlso gToponyms.toponymFileCollection.Item(x).toponyms.toponymCollection.Item(Toponym).selected) Then
+                                With gToponyms.toponymFileCollection.Item(x).toponyms.toponymCollection.Item(Toponym)
                                     .textShiftX += plngDeltaX
                                     If .textShiftX < -100 Then .textShiftX = -100
                                     If .textShiftX > cStepMapMove Then .textShiftX = cStepMapMove

@@ -54,18 +54,18 @@ Partial Public Class frmMap
                 'selected waypoint directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected waypoint(s) in GPX's waypoint catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
                         ' A For bound is evaluated only once, when the loop starts. This re-reads
                         ' Count on each pass, so the index never runs past the current end of the
                         ' collection.
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1 Then
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1 Then
                             Exit For
                         End If
                         ' With a "cmnAll" command every waypoint moves. With "cmnSel" only
                         ' waypoints whose selected flag is set move, and a flag left unset counts
                         ' as not selected.
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) Then
-                            Dim obj As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected) Then
+                            Dim obj As XsdGpx.wptType = App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j)
                             ' GPX stores degrees as Decimal, while the move works on radians as
                             ' Double. Longitude comes first and height is 0. For example, a
                             ' longitude of 45 degrees becomes about 0.7854 rad.
@@ -113,12 +113,12 @@ Partial Public Class frmMap
                 'selected route directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected route(s) in GPX's route catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) Then
-                            Dim obj As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) Then
+                            Dim obj As XsdGpx.rteType = App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j)
                             ' A selected route moves as a whole: every route point gets the same
                             ' offset, whether or not the point itself is flagged.
                             For k As Integer = 0 To obj.rteptCollection.Count - 1
@@ -158,19 +158,19 @@ Partial Public Class frmMap
                 'selected route point directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected route point(s) in GPX's route catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 Then
                             Exit For
                         End If
-                        For k As Integer = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).rteptCollection.Count - 1
-                            If k > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).rteptCollection.Count - 1 Then
+                        For k As Integer = 0 To App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection.Count - 1
+                            If k > App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection.Count - 1 Then
                                 Exit For
                             End If
                             ' Here the flag belongs to the route point, in its wptoptions
                             ' extension, not to the route. There is no "cmnAll" form of this
                             ' command.
-                            If Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).rteptCollection(k).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).rteptCollection(k).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                                Dim obj As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).rteptCollection(k)
+                            If Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection(k).extensions.wptoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection(k).extensions.wptoptions.selected Then
+                                Dim obj As XsdGpx.wptType = App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection(k)
                                 Dim pointRad As New FunctionsCoord.GeoCoordRad(DegToRad(CType(obj.lon, Double)), DegToRad(CType(obj.lat, Double)), 0.0)
                                 Dim newPointRad As FunctionsCoord.GeoCoordRad = MoveCoordinate(pointRad, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                                 If Not IsNothing(newPointRad) Then
@@ -204,12 +204,12 @@ Partial Public Class frmMap
                 'selected track directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected track(s) in GPX's track catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) Then
-                            Dim obj As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) Then
+                            Dim obj As XsdGpx.trkType = App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j)
                             ' A selected track moves as a whole: every point of every segment gets
                             ' the same offset.
                             For k As Integer = 0 To obj.trksegCollection.Count - 1
@@ -250,22 +250,22 @@ Partial Public Class frmMap
                 'selected trackpoint directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected trackpoint(s) in GPX's track catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 Then
                             Exit For
                         End If
-                        For k As Integer = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).ptrksegCollection.Count - 1
-                            If k > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).trksegCollection.Count - 1 Then
+                        For k As Integer = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection.Count - 1
+                            If k > App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).trksegCollection.Count - 1 Then
                                 Exit For
                             End If
-                            For l As Integer = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1
-                                If l > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1 Then
+                            For l As Integer = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1
+                                If l > App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1 Then
                                     Exit For
                                 End If
                                 ' Only points whose own flag is set move. A selected track alone
                                 ' does not move its points here.
-                                If Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                                    Dim obj As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).trksegCollection(k).trkptCollection(l)
+                                If Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions.selected Then
+                                    Dim obj As XsdGpx.wptType = App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).trksegCollection(k).trkptCollection(l)
                                     Dim pointRad As New FunctionsCoord.GeoCoordRad(DegToRad(CType(obj.lon, Double)), DegToRad(CType(obj.lat, Double)), 0.0)
                                     Dim newPointRad As FunctionsCoord.GeoCoordRad = MoveCoordinate(pointRad, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                                     If Not IsNothing(newPointRad) Then
@@ -302,12 +302,12 @@ Partial Public Class frmMap
                 'selected points directly or selected from an operation
                 For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     'manage selected waypoint(s) in GPX's waypoint catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) Then
-                            Dim obj As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).wptCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected) Then
+                            Dim obj As XsdGpx.wptType = App.gGpxs.gpxFileCollection(i).gpxs.wptCollection(j)
                             Dim pointRad As New FunctionsCoord.GeoCoordRad(DegToRad(CType(obj.lon, Double)), DegToRad(CType(obj.lat, Double)), 0.0)
                             Dim newPointRad As FunctionsCoord.GeoCoordRad = MoveCoordinate(pointRad, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                             If Not IsNothing(newPointRad) Then
@@ -328,12 +328,12 @@ Partial Public Class frmMap
                     Next
 
                     'manage selected route(s) in GPX's route catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) Then
-                            Dim obj As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).rteCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) Then
+                            Dim obj As XsdGpx.rteType = App.gGpxs.gpxFileCollection(i).gpxs.rteCollection(j)
                             For k As Integer = 0 To obj.rteptCollection.Count - 1
                                 Dim objpt As XsdGpx.wptType = obj.rteptCollection(k)
                                 Dim pointRad As New FunctionsCoord.GeoCoordRad(DegToRad(CType(objpt.lon, Double)), DegToRad(CType(objpt.lat, Double)), 0.0)
@@ -357,12 +357,12 @@ Partial Public Class frmMap
                     Next
 
                     'manage selected track(s) in GPX's track catalog
-                    For j = 0 To CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                        If j > CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection.Count - 1 Then
+                    For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
+                        If j > App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) AndAlso CType(CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) Then
-                            Dim obj As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(i).gpxs, XsdGpx.gpxType).trkCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) AndAlso App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) Then
+                            Dim obj As XsdGpx.trkType = App.gGpxs.gpxFileCollection(i).gpxs.trkCollection(j)
                             For k As Integer = 0 To obj.trksegCollection.Count - 1
                                 For l As Integer = 0 To obj.trksegCollection(k).trkptCollection.Count - 1
                                     Dim objpt As XsdGpx.wptType = obj.trksegCollection(k).trkptCollection(l)
@@ -400,13 +400,13 @@ Partial Public Class frmMap
 
                 'selected toponyms directly or selected from an operation
                 For i = 0 To App.gToponyms.toponymFileCollection.Count - 1
-                    For j = 0 To CType(App.gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1
-                        If j > CType(App.gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1 Then
+                    For j = 0 To App.gToponyms.toponymFileCollection(i).toponyms.toponymCollection.Count - 1
+                        If j > App.gToponyms.toponymFileCollection(i).toponyms.toponymCollection.Count - 1 Then
                             Exit For
                         End If
                         ' manage selected entities
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(App.gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected) AndAlso CType(App.gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected) Then
-                            Dim obj As XsdToponyms.toponymType = CType(App.gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(App.gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).selected) AndAlso App.gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).selected) Then
+                            Dim obj As XsdToponyms.toponymType = App.gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j)
                             Dim pointRad As New FunctionsCoord.GeoCoordRad(DegToRad(CType(obj.lon, Double)), DegToRad(CType(obj.lat, Double)), 0.0)
                             Dim newPointRad As FunctionsCoord.GeoCoordRad = MoveCoordinate(pointRad, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                             If Not IsNothing(newPointRad) Then
@@ -441,12 +441,12 @@ Partial Public Class frmMap
             Case "cmnSelMoveMapIco", "cmnAllMoveMapIco"
 
                 'selected icon directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.iconCollection.Count - 1
+                For i = 0 To mMap.vect.iconCollection.Count - 1
                     ' Same single-evaluation guard as for GPX collections, so the index never runs
                     ' past the current end.
-                    If i > CType(mMap, XsdMap.mapType).vect.iconCollection.Count - 1 Then Exit For
-                    If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.iconCollection(i).selected) AndAlso CType(mMap, XsdMap.mapType).vect.iconCollection(i).selected) Then
-                        Dim obj As XsdMap.iconType = CType(mMap, XsdMap.mapType).vect.iconCollection(i)
+                    If i > mMap.vect.iconCollection.Count - 1 Then Exit For
+                    If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.iconCollection(i).selected) AndAlso mMap.vect.iconCollection(i).selected) Then
+                        Dim obj As XsdMap.iconType = mMap.vect.iconCollection(i)
                         ' Icons and comments store x and y directly on the object. Theme shapes
                         ' store them on their points.
                         Dim pointCart As New FunctionsCoord.CartMeters(obj.x, obj.y, 0.0)
@@ -456,7 +456,7 @@ Partial Public Class frmMap
                         ' geographic coordinate in the map datum and projection. Otherwise the
                         ' icon keeps its old x and y, and neither the map flag nor the redraw flag
                         ' is set.
-                        If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                        If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                             obj.x = CType(newPointCart.X, Decimal)
                             obj.y = CType(newPointCart.Y, Decimal)
                             ' Marks the map as changed. It is set only when at least one object
@@ -475,15 +475,15 @@ Partial Public Class frmMap
             Case "cmnSelMoveMapCom", "cmnAllMoveMapCom"
 
                 'selected comment directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.commentCollection.Count - 1
-                    If i > CType(mMap, XsdMap.mapType).vect.commentCollection.Count - 1 Then Exit For
-                    If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.commentCollection(i).selected) AndAlso CType(mMap, XsdMap.mapType).vect.commentCollection(i).selected) Then
-                        Dim obj As XsdMap.commentType = CType(mMap, XsdMap.mapType).vect.commentCollection(i)
+                For i = 0 To mMap.vect.commentCollection.Count - 1
+                    If i > mMap.vect.commentCollection.Count - 1 Then Exit For
+                    If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.commentCollection(i).selected) AndAlso mMap.vect.commentCollection(i).selected) Then
+                        Dim obj As XsdMap.commentType = mMap.vect.commentCollection(i)
                         Dim pointCart As New FunctionsCoord.CartMeters(obj.x, obj.y, 0.0)
                         Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
                         ' Same check as for icons: a comment moves only if its new position maps
                         ' back to a geographic coordinate.
-                        If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                        If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                             obj.x = CType(newPointCart.X, Decimal)
                             obj.y = CType(newPointCart.Y, Decimal)
                             mFlModMap = True
@@ -498,18 +498,18 @@ Partial Public Class frmMap
             Case "cmnSelMovePnt", "cmnAllMovePnt"
 
                 'selected point directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).pointsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).pointsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j).selected) Then
-                            Dim pntThm As XsdMap.pointType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).pointsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).pointsCollection(j).selected) Then
+                            Dim pntThm As XsdMap.pointType = mMap.vect.themeCollection(i).pointsCollection(j)
                             Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntThm.x), CDbl(pntThm.y), 0.0)
                             Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
                             ' A point whose new position cannot be inverted through the projection
                             ' keeps its old coordinates.
-                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                 pntThm.x = CType(newPointCart.X, Decimal)
                                 pntThm.y = CType(newPointCart.Y, Decimal)
                                 mFlModMap = True
@@ -526,19 +526,19 @@ Partial Public Class frmMap
             Case "cmnSelMoveMpnt", "cmnAllMoveMpnt"
 
                 'selected multi-point directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).multiPointsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).multiPointsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).selected) Then
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).multiPointsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).multiPointsCollection(j).selected) Then
                             ' The points of a selected multi-point are not checked for their own
                             ' flag.
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
-                                Dim pntThm As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
+                                Dim pntThm As XsdMap.pntType = mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
                                 Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntThm.x), CDbl(pntThm.y), 0.0)
                                 Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                     pntThm.x = CType(newPointCart.X, Decimal)
                                     pntThm.y = CType(newPointCart.Y, Decimal)
                                     mFlModMap = True
@@ -556,22 +556,22 @@ Partial Public Class frmMap
             Case "cmnSelMoveMpntPnt"
 
                 'selected multi-point point directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).multiPointsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).multiPointsCollection.Count - 1 Then
                             Exit For
                         End If
-                        For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
-                            If k > CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1 Then
+                        For k As Integer = 0 To mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
+                            If k > mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1 Then
                                 Exit For
                             End If
                             ' The flag read here belongs to the point, not to the multi-point that
                             ' holds it.
-                            If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected Then
-                                Dim pntThm As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
+                            If Not IsNothing(mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected) AndAlso mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected Then
+                                Dim pntThm As XsdMap.pntType = mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
                                 Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntThm.x), CDbl(pntThm.y), 0.0)
                                 Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                     pntThm.x = CType(newPointCart.X, Decimal)
                                     pntThm.y = CType(newPointCart.Y, Decimal)
                                     mFlModMap = True
@@ -589,18 +589,18 @@ Partial Public Class frmMap
             Case "cmnSelMovePli", "cmnAllMovePli"
 
                 'selected polyline directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).polyLinesCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polyLinesCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).selected) Then
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
-                                For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                    Dim pntPli As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).polyLinesCollection(j).selected) AndAlso mMap.vect.themeCollection(i).polyLinesCollection(j).selected) Then
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
+                                For L As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                    Dim pntPli As XsdMap.pntType = mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntPli.x), CDbl(pntPli.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         pntPli.x = CType(newPointCart.X, Decimal)
                                         pntPli.y = CType(newPointCart.Y, Decimal)
                                         mFlModMap = True
@@ -619,26 +619,26 @@ Partial Public Class frmMap
             Case "cmnSelMovePliPnt"
 
                 'selected polyline point directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).polyLinesCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polyLinesCollection.Count - 1 Then
                             Exit For
                         End If
-                        For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
-                            If k > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1 Then
+                        For k As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
+                            If k > mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1 Then
                                 Exit For
                             End If
-                            For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                If L > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1 Then
+                            For L As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                If L > mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1 Then
                                     Exit For
                                 End If
                                 ' Only the vertex's own flag counts. A selected polyline does not
                                 ' move its vertices in this command.
-                                If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L).selected Then
-                                    Dim pntPli As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
+                                If Not IsNothing(mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L).selected) AndAlso mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L).selected Then
+                                    Dim pntPli As XsdMap.pntType = mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntPli.x), CDbl(pntPli.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         pntPli.x = CType(newPointCart.X, Decimal)
                                         pntPli.y = CType(newPointCart.Y, Decimal)
                                         mFlModMap = True
@@ -657,18 +657,18 @@ Partial Public Class frmMap
             Case "cmnSelMovePgo", "cmnAllMovePgo"
 
                 'selected polygon directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).polygonsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polygonsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).selected) Then
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
-                                For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                    Dim pntPgo As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).polygonsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).polygonsCollection(j).selected) Then
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
+                                For L As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                    Dim pntPgo As XsdMap.pntType = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntPgo.x), CDbl(pntPgo.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         pntPgo.x = CType(newPointCart.X, Decimal)
                                         pntPgo.y = CType(newPointCart.Y, Decimal)
                                         mFlModMap = True
@@ -687,36 +687,36 @@ Partial Public Class frmMap
             Case "cmnSelMovePgoPnt"
 
                 'selected polygon point directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).polygonsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polygonsCollection.Count - 1 Then
                             Exit For
                         End If
-                        For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
-                            If k > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1 Then
+                        For k As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
+                            If k > mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1 Then
                                 Exit For
                             End If
-                            For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                If L > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1 Then
+                            For L As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                If L > mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1 Then
                                     Exit For
                                 End If
                                 ' Only the vertex's own flag counts here, not the selection of its
                                 ' polygon.
-                                If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L).selected Then
-                                    Dim pntPgo As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
+                                If Not IsNothing(mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L).selected) AndAlso mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L).selected Then
+                                    Dim pntPgo As XsdMap.pntType = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(pntPgo.x), CDbl(pntPgo.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         pntPgo.x = CType(newPointCart.X, Decimal)
                                         pntPgo.y = CType(newPointCart.Y, Decimal)
                                         ' manage the last point of the polygon if it is the first one
-                                        If Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).selected Then
+                                        If Not IsNothing(mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).selected) AndAlso mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).selected Then
                                             ' m is the index of the closing point. For a part of 5
                                             ' stored points (4 corners plus the repeated first
                                             ' one), m is 4.
-                                            Dim m As Integer = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                            CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(m).x = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).x
-                                            CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(m).y = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).y
+                                            Dim m As Integer = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                            mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(m).x = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).x
+                                            mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(m).y = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(0).y
                                         End If
                                         mFlModMap = True
                                         needInvalMap = True
@@ -733,18 +733,18 @@ Partial Public Class frmMap
             Case "cmnSelMovePie", "cmnAllMovePie"
 
                 'selected pie directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection.Count - 1 Then
+                For i = 0 To mMap.vect.themeCollection.Count - 1
+                    For j = 0 To mMap.vect.themeCollection(i).piesCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).piesCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j).selected) Then
-                            Dim objPie As XsdMap.pieType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).piesCollection(j).selected) AndAlso mMap.vect.themeCollection(i).piesCollection(j).selected) Then
+                            Dim objPie As XsdMap.pieType = mMap.vect.themeCollection(i).piesCollection(j)
                             ' The centre comes from objPie.point. A pie with no centre point set
                             ' would fail here.
                             Dim pointCart As New FunctionsCoord.CartMeters(CDbl(objPie.point.x), CDbl(objPie.point.y), 0.0)
                             Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                 objPie.point.x = CType(newPointCart.X, Decimal)
                                 objPie.point.y = CType(newPointCart.Y, Decimal)
                                 mFlModMap = True
@@ -761,17 +761,17 @@ Partial Public Class frmMap
             Case "cmnSelMoveVct", "cmnAllMoveVct"
 
                 'selected vector directly or selected from an operation
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+                For i = 0 To mMap.vect.themeCollection.Count - 1
                     ' manage selected points in a theme
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection.Count - 1 Then
+                    For j = 0 To mMap.vect.themeCollection(i).pointsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).pointsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j).selected) Then
-                            Dim obj As XsdMap.pointType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).pointsCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).pointsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).pointsCollection(j).selected) Then
+                            Dim obj As XsdMap.pointType = mMap.vect.themeCollection(i).pointsCollection(j)
                             Dim pointCart As New FunctionsCoord.CartMeters(CDbl(obj.x), CDbl(obj.y), 0.0)
                             Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                 obj.x = CType(newPointCart.X, Decimal)
                                 obj.y = CType(newPointCart.Y, Decimal)
                                 mFlModMap = True
@@ -782,18 +782,18 @@ Partial Public Class frmMap
                 Next
 
                 ' Second pass: multi-points move as a whole by their own selection flag.
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+                For i = 0 To mMap.vect.themeCollection.Count - 1
                     ' manage selected multi-points in a theme
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection.Count - 1 Then
+                    For j = 0 To mMap.vect.themeCollection(i).multiPointsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).multiPointsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).selected) Then
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
-                                Dim obj As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).multiPointsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).multiPointsCollection(j).selected) Then
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1
+                                Dim obj As XsdMap.pntType = mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k)
                                 Dim pointCart As New FunctionsCoord.CartMeters(CDbl(obj.x), CDbl(obj.y), 0.0)
                                 Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                     obj.x = CType(newPointCart.X, Decimal)
                                     obj.y = CType(newPointCart.Y, Decimal)
                                     mFlModMap = True
@@ -805,19 +805,19 @@ Partial Public Class frmMap
                 Next
 
                 ' Third pass: polylines move as a whole, with all parts and points.
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+                For i = 0 To mMap.vect.themeCollection.Count - 1
                     ' manage selected polyline in a theme
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection.Count - 1 Then
+                    For j = 0 To mMap.vect.themeCollection(i).polyLinesCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polyLinesCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).selected) Then
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
-                                For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                    Dim obj As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).polyLinesCollection(j).selected) AndAlso mMap.vect.themeCollection(i).polyLinesCollection(j).selected) Then
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection.Count - 1
+                                For L As Integer = 0 To mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                    Dim obj As XsdMap.pntType = mMap.vect.themeCollection(i).polyLinesCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(obj.x), CDbl(obj.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         obj.x = CType(newPointCart.X, Decimal)
                                         obj.y = CType(newPointCart.Y, Decimal)
                                         mFlModMap = True
@@ -831,19 +831,19 @@ Partial Public Class frmMap
 
                 ' Fourth pass: polygons move as a whole. Closing points get the same offset as
                 ' first points, so rings stay closed.
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+                For i = 0 To mMap.vect.themeCollection.Count - 1
                     ' manage selected polygons in a theme
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection.Count - 1 Then
+                    For j = 0 To mMap.vect.themeCollection(i).polygonsCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).polygonsCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).selected) Then
-                            For k As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
-                                For L As Integer = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
-                                    Dim obj As XsdMap.pntType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).polygonsCollection(j).selected) AndAlso mMap.vect.themeCollection(i).polygonsCollection(j).selected) Then
+                            For k As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection.Count - 1
+                                For L As Integer = 0 To mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection.Count - 1
+                                    Dim obj As XsdMap.pntType = mMap.vect.themeCollection(i).polygonsCollection(j).partsCollection(k).pointsCollection(L)
                                     Dim pointCart As New FunctionsCoord.CartMeters(CDbl(obj.x), CDbl(obj.y), 0.0)
                                     Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                                    If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                         obj.x = CType(newPointCart.X, Decimal)
                                         obj.y = CType(newPointCart.Y, Decimal)
                                         mFlModMap = True
@@ -856,17 +856,17 @@ Partial Public Class frmMap
                 Next
 
                 ' Fifth pass: pies move by their centre point.
-                For i = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection.Count - 1
+                For i = 0 To mMap.vect.themeCollection.Count - 1
                     ' manage selected pies in a theme
-                    For j = 0 To CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection.Count - 1
-                        If j > CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection.Count - 1 Then
+                    For j = 0 To mMap.vect.themeCollection(i).piesCollection.Count - 1
+                        If j > mMap.vect.themeCollection(i).piesCollection.Count - 1 Then
                             Exit For
                         End If
-                        If objType.StartsWith("cmnAll") Or (Not IsNothing(CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j).selected) AndAlso CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j).selected) Then
-                            Dim obj As XsdMap.pieType = CType(mMap, XsdMap.mapType).vect.themeCollection(i).piesCollection(j)
+                        If objType.StartsWith("cmnAll") Or (Not IsNothing(mMap.vect.themeCollection(i).piesCollection(j).selected) AndAlso mMap.vect.themeCollection(i).piesCollection(j).selected) Then
+                            Dim obj As XsdMap.pieType = mMap.vect.themeCollection(i).piesCollection(j)
                             Dim pointCart As New FunctionsCoord.CartMeters(CDbl(obj.point.x), CDbl(obj.point.y), 0.0)
                             Dim newPointCart As FunctionsCoord.CartMeters = MoveCartMeters(pointCart, deltaX, deltaY, atZoomFact)
-                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, CType(mMap, XsdMap.mapType).projectionPreset.projection)) Then
+                            If Not IsNothing(newPointCart.ProjectionInverse(mMapDatum, mMap.projectionPreset.projection)) Then
                                 obj.point.x = CType(newPointCart.X, Decimal)
                                 obj.point.y = CType(newPointCart.Y, Decimal)
                                 mFlModMap = True

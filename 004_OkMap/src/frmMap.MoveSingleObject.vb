@@ -42,7 +42,7 @@ Partial Public Class frmMap
             ' file, and what they mean depends on the annotation type.
             Select Case Me.mAnnotationsCurrent(Me.mIndAnnCur).type
                 Case AnnotationType.waypoint
-                    Dim annotationObject As XsdGpx.wptType = CType(CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).wptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.wptType)
+                    Dim annotationObject As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs.wptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.wptType)
                     ' GPX items store latitude and longitude as Decimal degrees, and the move
                     ' works in radians. Height is passed as 0 because elevation is looked up again
                     ' afterwards.
@@ -76,7 +76,7 @@ Partial Public Class frmMap
                     moved(2) = True
 
                 Case AnnotationType.route
-                    Dim annotationObj As XsdGpx.rteType = CType(CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.rteType)
+                    Dim annotationObj As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs.rteCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.rteType)
                     ' Each route point is moved and checked on its own. A point whose
                     ' MoveCoordinate returns Nothing stays where it was while the other points
                     ' move.
@@ -104,7 +104,7 @@ Partial Public Class frmMap
                 Case AnnotationType.routewaypoint
                     ' index1 is the route and index2 the point within it. Only that one point
                     ' moves.
-                    Dim annotationOb As XsdGpx.wptType = CType(CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).rteptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdGpx.wptType)
+                    Dim annotationOb As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs.rteCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).rteptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdGpx.wptType)
                     Dim coord As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(annotationOb.lon)), Functions.DegToRad(CDbl(annotationOb.lat)), 0.0R)
                     Dim movedCoord As FunctionsCoord.GeoCoordRad = Me.MoveCoordinate(coord, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                     If (Not IsNothing(movedCoord)) Then
@@ -124,7 +124,7 @@ Partial Public Class frmMap
                     moved(2) = True
 
                 Case AnnotationType.track
-                    Dim annotationObj As XsdGpx.trkType = CType(CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.trkType)
+                    Dim annotationObj As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs.trkCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdGpx.trkType)
                     ' Every point of every segment moves, and each point is checked on its own as
                     ' for routes.
                     For IndSegm As Integer = 0 To annotationObj.trksegCollection.Count - 1
@@ -152,7 +152,7 @@ Partial Public Class frmMap
 
                 Case AnnotationType.trackpoint
                     ' index1 is the track, index2 the segment and index3 the point.
-                    Dim annotationObj As XsdGpx.wptType = CType(CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).trksegCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).trkptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3), XsdGpx.wptType)
+                    Dim annotationObj As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).gpxs.trkCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).trksegCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).trkptCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3), XsdGpx.wptType)
                     Dim coord As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(annotationObj.lon)), Functions.DegToRad(CDbl(annotationObj.lat)), 0.0R)
                     Dim movedCoord As FunctionsCoord.GeoCoordRad = Me.MoveCoordinate(coord, App.gGpxDatum, deltaX, deltaY, atZoomFact)
                     If (Not IsNothing(movedCoord)) Then
@@ -172,7 +172,7 @@ Partial Public Class frmMap
                     moved(2) = True
 
                 Case AnnotationType.toponym
-                    Dim annotationObject As XsdToponyms.toponymType = CType(CType(App.gToponyms.toponymFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).toponyms, XsdToponyms.toponymsType).toponymCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdToponyms.toponymType)
+                    Dim annotationObject As XsdToponyms.toponymType = CType(App.gToponyms.toponymFileCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).indexF).toponyms.toponymCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdToponyms.toponymType)
                     Dim coord As New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(annotationObject.lon)), Functions.DegToRad(CDbl(annotationObject.lat)), 0.0R)
                     ' Place names also use the GPX datum.
                     Dim movedCoord As FunctionsCoord.GeoCoordRad = Me.MoveCoordinate(coord, App.gGpxDatum, deltaX, deltaY, atZoomFact)
@@ -196,13 +196,13 @@ Partial Public Class frmMap
                 Case AnnotationType.icon
                     ' Map vector objects live in mMap and store projected X/Y in meters, not
                     ' degrees. Only index1 is used here.
-                    Dim annotationObject As XsdMap.iconType = CType(CType(Me.mMap, XsdMap.mapType).vect.iconCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdMap.iconType)
+                    Dim annotationObject As XsdMap.iconType = CType(Me.mMap.vect.iconCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdMap.iconType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
                     ' The inverse projection result serves only as a test that the new position
                     ' maps back to a geographic point in mMapDatum. The stored values remain the
                     ' projected X/Y.
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                     End If
@@ -214,10 +214,10 @@ Partial Public Class frmMap
                     moved(0) = True
 
                 Case AnnotationType.comment
-                    Dim annotationObject As XsdMap.commentType = CType(CType(Me.mMap, XsdMap.mapType).vect.commentCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdMap.commentType)
+                    Dim annotationObject As XsdMap.commentType = CType(Me.mMap.vect.commentCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1), XsdMap.commentType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                     End If
@@ -227,10 +227,10 @@ Partial Public Class frmMap
 
                 Case AnnotationType.point
                     ' index1 is the theme and index2 the point within it.
-                    Dim annotationObject As XsdMap.pointType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdMap.pointType)
+                    Dim annotationObject As XsdMap.pointType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdMap.pointType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                     End If
@@ -242,11 +242,11 @@ Partial Public Class frmMap
                     ' The loop bound is evaluated once. Each point of the multipoint is tested on
                     ' its own, so a point that fails the inverse projection keeps its old
                     ' position.
-                    For Ind As Integer = 0 To CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection.Count - 1
-                        Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection(Ind), XsdMap.pntType)
+                    For Ind As Integer = 0 To Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection.Count - 1
+                        Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection(Ind), XsdMap.pntType)
                         Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                         Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                        If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                        If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                             annotationObject.x = CType(movedCoord.X, Decimal)
                             annotationObject.y = CType(movedCoord.Y, Decimal)
                         End If
@@ -257,10 +257,10 @@ Partial Public Class frmMap
 
                 Case AnnotationType.multipointpoint
                     ' index3 selects a single point of the multipoint, and only that point moves.
-                    Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3), XsdMap.pntType)
+                    Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).multiPointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3), XsdMap.pntType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                     End If
@@ -270,12 +270,12 @@ Partial Public Class frmMap
 
                 Case AnnotationType.polyline
                     ' Every point of every part moves by the same screen offset.
-                    For IndPart As Integer = 0 To CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection.Count - 1
-                        For IndPoint As Integer = 0 To CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection.Count - 1
-                            Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection(IndPoint), XsdMap.pntType)
+                    For IndPart As Integer = 0 To Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection.Count - 1
+                        For IndPoint As Integer = 0 To Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection.Count - 1
+                            Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection(IndPoint), XsdMap.pntType)
                             Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                             Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                            If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                            If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                                 annotationObject.x = CType(movedCoord.X, Decimal)
                                 annotationObject.y = CType(movedCoord.Y, Decimal)
                             End If
@@ -287,10 +287,10 @@ Partial Public Class frmMap
 
                 Case AnnotationType.polylinepoint
                     ' index3 is the part and index4 the point within it.
-                    Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index4), XsdMap.pntType)
+                    Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polyLinesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index4), XsdMap.pntType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                     End If
@@ -301,12 +301,12 @@ Partial Public Class frmMap
                 Case AnnotationType.polygon
                     ' All points of every ring move, including the closing point. That point
                     ' equals the first point, so the ring stays closed.
-                    For IndPart As Integer = 0 To CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection.Count - 1
-                        For IndPoint As Integer = 0 To CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection.Count - 1
-                            Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection(IndPoint), XsdMap.pntType)
+                    For IndPart As Integer = 0 To Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection.Count - 1
+                        For IndPoint As Integer = 0 To Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection.Count - 1
+                            Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(IndPart).pointsCollection(IndPoint), XsdMap.pntType)
                             Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                             Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                            If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                            If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                                 annotationObject.x = CType(movedCoord.X, Decimal)
                                 annotationObject.y = CType(movedCoord.Y, Decimal)
                             End If
@@ -318,19 +318,19 @@ Partial Public Class frmMap
 
                 Case AnnotationType.polygonpoint
                     ' index3 is the ring and index4 the point within it.
-                    Dim annotationObject As XsdMap.pntType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index4), XsdMap.pntType)
+                    Dim annotationObject As XsdMap.pntType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index4), XsdMap.pntType)
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.x), CDbl(annotationObject.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.x = CType(movedCoord.X, Decimal)
                         annotationObject.y = CType(movedCoord.Y, Decimal)
                         ' Polygon rings repeat their first point as their last point. Moving the
                         ' first point therefore copies the new X/Y to the last one as well, which
                         ' keeps the ring closed. This happens only when the move was accepted.
                         If (Me.mAnnotationsCurrent(Me.mIndAnnCur).index4 = 0) Then
-                            Dim IndPoint As Integer = CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection.Count - 1
-                            CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(IndPoint).x = CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(0).x
-                            CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(IndPoint).y = CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(0).y
+                            Dim IndPoint As Integer = Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection.Count - 1
+                            Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(IndPoint).x = Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(0).x
+                            Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(IndPoint).y = Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).polygonsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2).partsCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index3).pointsCollection(0).y
                         End If
                     End If
                     FunctionsVect.SetVectBounds(Me.mMap)
@@ -338,11 +338,11 @@ Partial Public Class frmMap
                     moved(0) = True
 
                 Case AnnotationType.pie
-                    Dim annotationObject As XsdMap.pieType = CType(CType(Me.mMap, XsdMap.mapType).vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).piesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdMap.pieType)
+                    Dim annotationObject As XsdMap.pieType = CType(Me.mMap.vect.themeCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index1).piesCollection(Me.mAnnotationsCurrent(Me.mIndAnnCur).index2), XsdMap.pieType)
                     ' Only the centre point of the pie moves.
                     Dim coord As New FunctionsCoord.CartMeters(CDbl(annotationObject.point.x), CDbl(annotationObject.point.y), 0.0R)
                     Dim movedCoord As FunctionsCoord.CartMeters = Me.MoveCartMeters(coord, deltaX, deltaY, atZoomFact)
-                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, CType(Me.mMap, XsdMap.mapType).projectionPreset.projection))) Then
+                    If (Not IsNothing(movedCoord.ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection))) Then
                         annotationObject.point.x = CType(movedCoord.X, Decimal)
                         annotationObject.point.y = CType(movedCoord.Y, Decimal)
                     End If
