@@ -44,9 +44,9 @@ Partial Public Class frmMap
             ' load form values
             For r As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
-                For i As Integer = 0 To CType(App.gGpxs.gpxFileCollection(r).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
+                For i As Integer = 0 To App.gGpxs.gpxFileCollection(r).gpxs.rteCollection.Count - 1
 
-                    Dim Rte As Cartography.XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(r).gpxs, Cartography.XsdGpx.gpxType).rteCollection(i)
+                    Dim Rte As Cartography.XsdGpx.rteType = App.gGpxs.gpxFileCollection(r).gpxs.rteCollection(i)
 
                     ' Routes whose selected flag is Nothing are treated as not selected and left
                     ' unchanged.

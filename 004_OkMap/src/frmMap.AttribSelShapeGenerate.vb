@@ -47,8 +47,8 @@ Partial Public Class frmMap
     Private Function AcceptSelPhoto() As Boolean
         Try
             For i = 0 To App.gPhotos.photoFileCollection.Count - 1
-                For j = 0 To CType(CType(App.gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection, ArrayList).Count - 1
-                    Dim pho As XsdPhotos.photoType = CType(App.gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.Item(j)
+                For j = 0 To CType(App.gPhotos.photoFileCollection(i).photos.photoCollection, ArrayList).Count - 1
+                    Dim pho As XsdPhotos.photoType = App.gPhotos.photoFileCollection(i).photos.photoCollection.Item(j)
                     If Not IsNothing(pho.selected) Then
                         If pho.selected = True Then
                             ' An indeterminate check box means the selected photos had mixed
@@ -376,7 +376,7 @@ Partial Public Class frmMap
             ' type adds nothing, but still falls through to the bookkeeping below.
             Select Case mAnnotationsCurrent(mIndAnnCur).type
                 Case AnnotationType.waypoint
-                    Dim wpt As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).wptCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim wpt As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.wptCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     ' GeoCoordRad is built with longitude first and a height of 0, so the
                     ' elevation of the source point plays no part in the computation.
                     Dim coordDest As GeoCoordRad = ComputeDestination(New GeoCoordRad(DegToRad(wpt.lon), DegToRad(wpt.lat), 0), Azimuth, Distance, App.gGpxDatum)
@@ -393,10 +393,10 @@ Partial Public Class frmMap
                         ' result leaves ele unset, so no value is written for it.
                         Dim ele As Short = GetElevation(coordDest, App.gDirDem, App.gDemManager, App.gPreferences.demAv.priority, App.gPreferences.demAv.interpolation)
                         If ele <> NoDataElevInt16 Then wptNew.ele = CDec(ele)
-                        CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).wptCollection.Add(wptNew)
+                        App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.wptCollection.Add(wptNew)
                     End If
                 Case AnnotationType.routewaypoint
-                    Dim wpt As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection(mAnnotationsCurrent(mIndAnnCur).index2)
+                    Dim wpt As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection(mAnnotationsCurrent(mIndAnnCur).index2)
                     Dim coordDest As GeoCoordRad = ComputeDestination(New GeoCoordRad(DegToRad(wpt.lon), DegToRad(wpt.lat), 0), Azimuth, Distance, App.gGpxDatum)
                     If Not IsNothing(coordDest) Then
                         Dim wptNew As New XsdGpx.wptType
@@ -408,11 +408,11 @@ Partial Public Class frmMap
                         ' The new point is inserted just after the source route point, so the
                         ' route passes through it next. The name is numbered the same way as a
                         ' waypoint.
-                        CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection.Insert(mAnnotationsCurrent(mIndAnnCur).index2 + 1, wptNew)
+                        App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection.Insert(mAnnotationsCurrent(mIndAnnCur).index2 + 1, wptNew)
                     End If
                 ' Track points get no name, only a position and, when available, an elevation.
                 Case AnnotationType.trackpoint
-                    Dim wpt As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection(mAnnotationsCurrent(mIndAnnCur).index3)
+                    Dim wpt As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection(mAnnotationsCurrent(mIndAnnCur).index3)
                     Dim coordDest As GeoCoordRad = ComputeDestination(New GeoCoordRad(DegToRad(wpt.lon), DegToRad(wpt.lat), 0), Azimuth, Distance, App.gGpxDatum)
                     If Not IsNothing(coordDest) Then
                         Dim wptNew As New XsdGpx.wptType
@@ -422,7 +422,7 @@ Partial Public Class frmMap
                         If ele <> NoDataElevInt16 Then wptNew.ele = CDec(ele)
                         ' Inserting at index3 + 1 keeps the new point in sequence right after the
                         ' source point within the same segment.
-                        CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection.Insert(mAnnotationsCurrent(mIndAnnCur).index3 + 1, wptNew)
+                        App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection.Insert(mAnnotationsCurrent(mIndAnnCur).index3 + 1, wptNew)
                     End If
             End Select
             With App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF)

@@ -18,13 +18,13 @@ Partial Public Class frmMap
 
                     For ipos1 As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
-                        For ipos2 As Integer = 0 To DirectCast(DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs, Cartography.XsdGpx.gpxType).wptCollection, ArrayList).Count - 1
+                        For ipos2 As Integer = 0 To DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs.wptCollection, ArrayList).Count - 1
 
-                            Dim wptData As Cartography.XsdGpx.wptType = DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs, Cartography.XsdGpx.gpxType).wptCollection(ipos2)
+                            Dim wptData As Cartography.XsdGpx.wptType = gGpxs.gpxFileCollection(ipos1).gpxs.wptCollection(ipos2)
                             ' Points whose selected flag is Nothing or False are skipped, so only
                             ' the points picked on the map are changed.
-                            If Not IsNothing(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected) Then
-                                If CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = True Then
+                            If Not IsNothing(wptData.extensions.wptoptions.selected) Then
+                                If wptData.extensions.wptoptions.selected = True Then
                                     '* Attributes *
                                     'Common
                                     If frmAttribSelWaypoint.chkShapeVis.CheckState = CheckState.Indeterminate Then
@@ -32,22 +32,22 @@ Partial Public Class frmMap
                                         ' Specified flag, so the attribute is dropped from the
                                         ' point rather than saved as an explicit False. It does
                                         ' not keep the point's earlier value.
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis = False
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pshapevisSpecified = False
+                                        wptData.extensions.wptoptions.shapevis = False
+                                        wptData.extensions.wptoptions.pshapevisSpecified = False
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis = frmAttribSelWaypoint.chkShapeVis.Checked
+                                        wptData.extensions.wptoptions.shapevis = frmAttribSelWaypoint.chkShapeVis.Checked
                                     End If
                                     If frmAttribSelWaypoint.chkLabelVis.CheckState = CheckState.Indeterminate Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis = False
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).plabelvisSpecified = False
+                                        wptData.extensions.wptoptions.labelvis = False
+                                        wptData.extensions.wptoptions.plabelvisSpecified = False
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis = frmAttribSelWaypoint.chkLabelVis.Checked
+                                        wptData.extensions.wptoptions.labelvis = frmAttribSelWaypoint.chkLabelVis.Checked
                                     End If
                                     If frmAttribSelWaypoint.chkProxCircleVis.CheckState = CheckState.Indeterminate Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis = False
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified = False
+                                        wptData.extensions.wptoptions.proxcirclevis = False
+                                        wptData.extensions.wptoptions.pproxcirclevisSpecified = False
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis = frmAttribSelWaypoint.chkProxCircleVis.Checked
+                                        wptData.extensions.wptoptions.proxcirclevis = frmAttribSelWaypoint.chkProxCircleVis.Checked
                                     End If
                                     'Symbol style
                                     If frmAttribSelWaypoint.txtSym.Text = "" Then
@@ -61,35 +61,35 @@ Partial Public Class frmMap
                                     ' picPosBitmap, so that tooltip is where the dialog keeps the
                                     ' value, not just a hint.
                                     If IsNothing(frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)) Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = Nothing
+                                        wptData.extensions.wptoptions.posBitmap = Nothing
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
+                                        wptData.extensions.wptoptions.posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
                                     End If
                                     'Label style
                                     If Not CBool(frmAttribSelWaypoint.lblFont.Tag) Then
                                         wptData.extensions.text = Nothing
                                     Else
-                                        CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
-                                        CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
+                                        wptData.extensions.text.font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
+                                        wptData.extensions.text.color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
                                     End If
                                     ' A color label not set means no proximity circle color is set.
                                     ' Only the fill color is cleared here; opacity and width are
                                     ' handled below.
                                     If Not CBool(frmAttribSelWaypoint.lblProxCircleColor.Tag) Then
-                                        CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Nothing
+                                        wptData.extensions.wptoptions.proxCircle.fill.color = Nothing
                                     Else
-                                        CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
+                                        wptData.extensions.wptoptions.proxCircle.fill.color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
                                     End If
                                     'Proximity circle
                                     If frmAttribSelWaypoint.numProxCircleFillOpacity.Text = "" Then
-                                        CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity = 0
-                                        CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).popacitySpecified = False
+                                        wptData.extensions.wptoptions.proxCircle.fill.opacity = 0
+                                        wptData.extensions.wptoptions.proxCircle.fill.popacitySpecified = False
                                     Else
-                                        CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity = CDec(frmAttribSelWaypoint.numProxCircleFillOpacity.Text)
+                                        wptData.extensions.wptoptions.proxCircle.fill.opacity = CDec(frmAttribSelWaypoint.numProxCircleFillOpacity.Text)
                                     End If
                                     If frmAttribSelWaypoint.numProxCircleWidthMeters.Text = "" Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters = 0
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified = False
+                                        wptData.extensions.wptoptions.proxCircle.widthMeters = 0
+                                        wptData.extensions.wptoptions.proxCircle.pwidthMetersSpecified = False
                                     Else
                                         ' The value typed in the dialog is in the current
                                         ' short-distance display unit, and multiplying by
@@ -97,28 +97,28 @@ Partial Public Class frmMap
                                         ' example, 50 typed with a scale of 2 stores 100. Both the
                                         ' waypoint and route point blocks must apply the same
                                         ' conversion.
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters = CDec(frmAttribSelWaypoint.numProxCircleWidthMeters.Text) * CDec(gShortDistanceScale)
+                                        wptData.extensions.wptoptions.proxCircle.widthMeters = CDec(frmAttribSelWaypoint.numProxCircleWidthMeters.Text) * CDec(gShortDistanceScale)
                                     End If
                                     'Label options
                                     If frmAttribSelWaypoint.numShiftX.Value = 0 Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX = 0
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified = False
+                                        wptData.extensions.wptoptions.textShiftX = 0
+                                        wptData.extensions.wptoptions.ptextShiftXSpecified = False
                                     Else
                                         ' CInt rounds the Decimal to even: 2.5 becomes 2 and 3.5
                                         ' becomes 4.
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX = CInt(frmAttribSelWaypoint.numShiftX.Value)
+                                        wptData.extensions.wptoptions.textShiftX = CInt(frmAttribSelWaypoint.numShiftX.Value)
                                     End If
                                     If frmAttribSelWaypoint.numShiftY.Value = 0 Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY = 0
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified = False
+                                        wptData.extensions.wptoptions.textShiftY = 0
+                                        wptData.extensions.wptoptions.ptextShiftYSpecified = False
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY = CInt(frmAttribSelWaypoint.numShiftY.Value)
+                                        wptData.extensions.wptoptions.textShiftY = CInt(frmAttribSelWaypoint.numShiftY.Value)
                                     End If
                                     If frmAttribSelWaypoint.numRotation.Value = 0 Then
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation = 0
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextRotationSpecified = False
+                                        wptData.extensions.wptoptions.textRotation = 0
+                                        wptData.extensions.wptoptions.ptextRotationSpecified = False
                                     Else
-                                        CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation = frmAttribSelWaypoint.numRotation.Value
+                                        wptData.extensions.wptoptions.textRotation = frmAttribSelWaypoint.numRotation.Value
                                     End If
 
                                     ' Only files that contain at least one changed point are
@@ -147,32 +147,32 @@ Partial Public Class frmMap
                     For ipos1 As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
                         'Routes
-                        For ipos2 As Integer = 0 To DirectCast(DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs, Cartography.XsdGpx.gpxType).rteCollection, ArrayList).Count - 1
+                        For ipos2 As Integer = 0 To DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs.rteCollection, ArrayList).Count - 1
 
-                            For ipos3 As Integer = 0 To DirectCast(DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs, Cartography.XsdGpx.gpxType).rteCollection(ipos2).rteptCollection, ArrayList).Count - 1
+                            For ipos3 As Integer = 0 To DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs.rteCollection(ipos2).rteptCollection, ArrayList).Count - 1
 
-                                Dim wptData As Cartography.XsdGpx.wptType = DirectCast(gGpxs.gpxFileCollection(ipos1).gpxs, Cartography.XsdGpx.gpxType).rteCollection(ipos2).rteptCollection(ipos3)
-                                If Not IsNothing(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected) Then
-                                    If CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = True Then
+                                Dim wptData As Cartography.XsdGpx.wptType = gGpxs.gpxFileCollection(ipos1).gpxs.rteCollection(ipos2).rteptCollection(ipos3)
+                                If Not IsNothing(wptData.extensions.wptoptions.selected) Then
+                                    If wptData.extensions.wptoptions.selected = True Then
                                         '* Attributes *
                                         'Common
                                         If frmAttribSelWaypoint.chkShapeVis.CheckState = CheckState.Indeterminate Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis = False
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pshapevisSpecified = False
+                                            wptData.extensions.wptoptions.shapevis = False
+                                            wptData.extensions.wptoptions.pshapevisSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis = frmAttribSelWaypoint.chkShapeVis.Checked
+                                            wptData.extensions.wptoptions.shapevis = frmAttribSelWaypoint.chkShapeVis.Checked
                                         End If
                                         If frmAttribSelWaypoint.chkLabelVis.CheckState = CheckState.Indeterminate Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis = False
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).plabelvisSpecified = False
+                                            wptData.extensions.wptoptions.labelvis = False
+                                            wptData.extensions.wptoptions.plabelvisSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis = frmAttribSelWaypoint.chkLabelVis.Checked
+                                            wptData.extensions.wptoptions.labelvis = frmAttribSelWaypoint.chkLabelVis.Checked
                                         End If
                                         If frmAttribSelWaypoint.chkProxCircleVis.CheckState = CheckState.Indeterminate Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis = False
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified = False
+                                            wptData.extensions.wptoptions.proxcirclevis = False
+                                            wptData.extensions.wptoptions.pproxcirclevisSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis = frmAttribSelWaypoint.chkProxCircleVis.Checked
+                                            wptData.extensions.wptoptions.proxcirclevis = frmAttribSelWaypoint.chkProxCircleVis.Checked
                                         End If
                                         'Symbol style
                                         If frmAttribSelWaypoint.txtSym.Text = "" Then
@@ -181,53 +181,53 @@ Partial Public Class frmMap
                                             wptData.sym = frmAttribSelWaypoint.txtSym.Text
                                         End If
                                         If IsNothing(frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)) Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = Nothing
+                                            wptData.extensions.wptoptions.posBitmap = Nothing
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
+                                            wptData.extensions.wptoptions.posBitmap = frmAttribSelWaypoint.ToolTip1.GetToolTip(frmAttribSelWaypoint.picPosBitmap)
                                         End If
                                         'Label style
                                         If Not CBool(frmAttribSelWaypoint.lblFont.Tag) Then
                                             wptData.extensions.text = Nothing
                                         Else
-                                            CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
-                                            CType(wptData.extensions.text, Cartography.XsdGpxStyle.textType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
+                                            wptData.extensions.text.font = Cartography.Functions.FontToGpxStyle(frmAttribSelWaypoint.lblFont.Font)
+                                            wptData.extensions.text.color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblFont.ForeColor)
                                         End If
                                         If Not CBool(frmAttribSelWaypoint.lblProxCircleColor.Tag) Then
-                                            CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Nothing
+                                            wptData.extensions.wptoptions.proxCircle.fill.color = Nothing
                                         Else
-                                            CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
+                                            wptData.extensions.wptoptions.proxCircle.fill.color = Cartography.Functions.ColorToRgb(frmAttribSelWaypoint.lblProxCircleColor.BackColor)
                                         End If
                                         'Proximity circle
                                         If frmAttribSelWaypoint.numProxCircleFillOpacity.Text = "" Then
-                                            CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity = 0
-                                            CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).popacitySpecified = False
+                                            wptData.extensions.wptoptions.proxCircle.fill.opacity = 0
+                                            wptData.extensions.wptoptions.proxCircle.fill.popacitySpecified = False
                                         Else
-                                            CType(CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity = CDec(frmAttribSelWaypoint.numProxCircleFillOpacity.Text)
+                                            wptData.extensions.wptoptions.proxCircle.fill.opacity = CDec(frmAttribSelWaypoint.numProxCircleFillOpacity.Text)
                                         End If
                                         If frmAttribSelWaypoint.numProxCircleWidthMeters.Text = "" Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters = 0
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified = False
+                                            wptData.extensions.wptoptions.proxCircle.widthMeters = 0
+                                            wptData.extensions.wptoptions.proxCircle.pwidthMetersSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters = CDec(frmAttribSelWaypoint.numProxCircleWidthMeters.Text) * CDec(gShortDistanceScale)
+                                            wptData.extensions.wptoptions.proxCircle.widthMeters = CDec(frmAttribSelWaypoint.numProxCircleWidthMeters.Text) * CDec(gShortDistanceScale)
                                         End If
                                         'Label options
                                         If frmAttribSelWaypoint.numShiftX.Value = 0 Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX = 0
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified = False
+                                            wptData.extensions.wptoptions.textShiftX = 0
+                                            wptData.extensions.wptoptions.ptextShiftXSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX = CInt(frmAttribSelWaypoint.numShiftX.Value)
+                                            wptData.extensions.wptoptions.textShiftX = CInt(frmAttribSelWaypoint.numShiftX.Value)
                                         End If
                                         If frmAttribSelWaypoint.numShiftY.Value = 0 Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY = 0
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified = False
+                                            wptData.extensions.wptoptions.textShiftY = 0
+                                            wptData.extensions.wptoptions.ptextShiftYSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY = CInt(frmAttribSelWaypoint.numShiftY.Value)
+                                            wptData.extensions.wptoptions.textShiftY = CInt(frmAttribSelWaypoint.numShiftY.Value)
                                         End If
                                         If frmAttribSelWaypoint.numRotation.Value = 0 Then
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation = 0
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextRotationSpecified = False
+                                            wptData.extensions.wptoptions.textRotation = 0
+                                            wptData.extensions.wptoptions.ptextRotationSpecified = False
                                         Else
-                                            CType(wptData.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation = frmAttribSelWaypoint.numRotation.Value
+                                            wptData.extensions.wptoptions.textRotation = frmAttribSelWaypoint.numRotation.Value
                                         End If
 
                                         gGpxs.gpxFileCollection(ipos1).flModGpx = True

@@ -57,9 +57,9 @@ Partial Public Class frmMap
             'controllo tutti gli items
             Dim allPhotos As New List(Of DrawPhoto)
             For iFile As Integer = 0 To photos.photoFileCollection.Count - 1
-                For iPho As Integer = 0 To CType(photos.photoFileCollection(iFile).photos, XsdPhotos.photosType).photoCollection.Count - 1
+                For iPho As Integer = 0 To photos.photoFileCollection(iFile).photos.photoCollection.Count - 1
                     'add elemento da disegnare
-                    With CType(photos.photoFileCollection(iFile).photos, XsdPhotos.photosType).photoCollection(iPho)
+                    With photos.photoFileCollection(iFile).photos.photoCollection(iPho)
                         ' A photo is hidden only when visibility is specified and false.
                         ' Unspecified counts as visible.
                         If .pvisibleSpecified AndAlso .visible = False Then Continue For 'non visibile
@@ -111,7 +111,7 @@ Partial Public Class frmMap
                         End If
 
                         'add fotografia
-                        allPhotos.Add(New DrawPhoto(CType(photos.photoFileCollection(iFile).photos, XsdPhotos.photosType).photoCollection(iPho), iFile, iPho, pntPix, currBmpPho, currRectBmpPho))
+                        allPhotos.Add(New DrawPhoto(photos.photoFileCollection(iFile).photos.photoCollection(iPho), iFile, iPho, pntPix, currBmpPho, currRectBmpPho))
                     End With
                 Next
             Next
@@ -157,7 +157,7 @@ Partial Public Class frmMap
                         If allPhotos(i).cluster = k Then
                             nPho += 1
                             'elemento selezionato
-                            If CType(gPhotos.photoFileCollection(allPhotos(i).iFil).photos, XsdPhotos.photosType).photoCollection(allPhotos(i).iPho).pselectedSpecified AndAlso CType(gPhotos.photoFileCollection(allPhotos(i).iFil).photos, XsdPhotos.photosType).photoCollection(allPhotos(i).iPho).selected Then nPhoSel += 1
+                            If gPhotos.photoFileCollection(allPhotos(i).iFil).photos.photoCollection(allPhotos(i).iPho).pselectedSpecified AndAlso gPhotos.photoFileCollection(allPhotos(i).iFil).photos.photoCollection(allPhotos(i).iPho).selected Then nPhoSel += 1
                             'conteggio
                             sumX += allPhotos(i).pnt.X
                             sumY += allPhotos(i).pnt.Y

@@ -59,11 +59,11 @@ Partial Public Class frmMap
 
                 ' Line colour, width and dash pattern each fall back separately to penVct when the
                 ' theme leaves them unset. A width of 0 counts as unset.
-                Dim thPenColor As Color = If(CType(thData.line, XsdGpxStyle.lineType).color IsNot Nothing, RgbToColor(CType(thData.line, XsdGpxStyle.lineType).color), penVct.Color)
-                Dim thPenWidth As Single = If(CType(thData.line, XsdGpxStyle.lineType).width > 0, CSng(CType(thData.line, XsdGpxStyle.lineType).width), penVct.Width)
+                Dim thPenColor As Color = If(thData.line.color IsNot Nothing, RgbToColor(thData.line.color), penVct.Color)
+                Dim thPenWidth As Single = If(thData.line.width > 0, CSng(thData.line.width), penVct.Width)
                 Dim penTheme As New Drawing.Pen(thPenColor, thPenWidth)
 
-                penTheme.DashStyle = If(CType(thData.line, XsdGpxStyle.lineType).pattern IsNot Nothing, PatternToDashStyle(CType(thData.line, XsdGpxStyle.lineType).pattern), penVct.DashStyle)
+                penTheme.DashStyle = If(thData.line.pattern IsNot Nothing, PatternToDashStyle(thData.line.pattern), penVct.DashStyle)
                 ' Selected items are drawn 2 px wider than the theme width.
                 Dim penWidthSelected As Single = penTheme.Width + 2
                 Dim penSelected As New Drawing.Pen(Color.Black, 2)
@@ -71,26 +71,26 @@ Partial Public Class frmMap
                 ' Opacity is a 0..1 fraction scaled to an alpha of 0..255. For example, 0.5 gives
                 ' 127.5, stored as 128. The theme value wins over the preferences value. If
                 ' neither is specified, alpha is 0 and the fill is fully transparent.
-                Dim thOpacity As Integer = If(CType(thData.fill, XsdGpxStyle.fillType).popacitySpecified, CType(thData.fill, XsdGpxStyle.fillType).opacity * 255, If(CType(gPreferences.vectorial.fill, XsdGpxStyle.fillType).popacitySpecified, CType(gPreferences.vectorial.fill, XsdGpxStyle.fillType).opacity * 255, 0))
+                Dim thOpacity As Integer = If(thData.fill.popacitySpecified, thData.fill.opacity * 255, If(gPreferences.vectorial.fill.popacitySpecified, gPreferences.vectorial.fill.opacity * 255, 0))
 
                 Dim brushFill As SolidBrush = Nothing
                 ' The fill colour falls back from theme to preferences and then to no brush. It is
                 ' chosen independently of the opacity above, so a theme colour can be paired with
                 ' the preferences opacity.
-                If CType(thData.fill, XsdGpxStyle.fillType).color IsNot Nothing Then
-                    brushFill = New SolidBrush(Color.FromArgb(thOpacity, RgbToColor(CType(thData.fill, XsdGpxStyle.fillType).color)))
+                If thData.fill.color IsNot Nothing Then
+                    brushFill = New SolidBrush(Color.FromArgb(thOpacity, RgbToColor(thData.fill.color)))
 
-                ElseIf CType(gPreferences.vectorial.fill, XsdGpxStyle.fillType).color IsNot Nothing Then
-                    brushFill = New SolidBrush(Color.FromArgb(thOpacity, RgbToColor(CType(gPreferences.vectorial.fill, XsdGpxStyle.fillType).color)))
+                ElseIf gPreferences.vectorial.fill.color IsNot Nothing Then
+                    brushFill = New SolidBrush(Color.FromArgb(thOpacity, RgbToColor(gPreferences.vectorial.fill.color)))
 
                 End If
 
                 ' A font is used only if it has a size above 0. Otherwise a copy of fonVct is made
                 ' for this theme.
-                Dim fontTheme As Drawing.Font = If(CType(thData.text, XsdGpxStyle.textType).font IsNot Nothing AndAlso CType(thData.text, XsdGpxStyle.textType).font.size > 0, GpxStyleToFont(CType(thData.text, XsdGpxStyle.textType).font), New Drawing.Font(fonVct, fonVct.Style))
+                Dim fontTheme As Drawing.Font = If(thData.text.font IsNot Nothing AndAlso thData.text.font.size > 0, GpxStyleToFont(thData.text.font), New Drawing.Font(fonVct, fonVct.Style))
                 ' The theme text colour is used only when it has exactly three components.
                 ' Otherwise bruVct's colour applies.
-                Dim brushTheme As New SolidBrush(If(CType(thData.text, XsdGpxStyle.textType).color IsNot Nothing AndAlso CType(thData.text, XsdGpxStyle.textType).color.Length = 3, RgbToColor(CType(thData.text, XsdGpxStyle.textType).color), bruVct.Color))
+                Dim brushTheme As New SolidBrush(If(thData.text.color IsNot Nothing AndAlso thData.text.color.Length = 3, RgbToColor(thData.text.color), bruVct.Color))
                 ' Label rotation falls back from theme to preferences and then to 0.
                 Dim thTextAngle As Integer = If(thData.ptextRotationSpecified, CInt(thData.textRotation), If(gPreferences.vectorial.ptextRotationSpecified, CInt(gPreferences.vectorial.textRotation), 0))
 

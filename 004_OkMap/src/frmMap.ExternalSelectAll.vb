@@ -97,7 +97,7 @@ Partial Public Class frmMap
 
       ' Pixel to map meters, then the inverse of the map's own projection and datum. A click
       ' outside the map gives Nothing.
-      mPct = (New Cartography.FunctionsCoord.CartMeters(LPixToDist(mCurrentMouse).X, LPixToDist(mCurrentMouse).Y, 0)).ProjectionInverse(Me.mMapDatum, CType(Me.mMap, Cartography.XsdMap.mapType).projectionPreset.projection)
+      mPct = (New Cartography.FunctionsCoord.CartMeters(LPixToDist(mCurrentMouse).X, LPixToDist(mCurrentMouse).Y, 0)).ProjectionInverse(Me.mMapDatum, Me.mMap.projectionPreset.projection)
       ' Leaving here still runs Finally, so the wait cursor is reset and no browser opens.
       If IsNothing(mPct) = True Then Exit Sub 'exit si out of map
       ' Coordinates are converted from the map datum to the application's standard datum before
@@ -152,10 +152,10 @@ Partial Public Class frmMap
       ' An empty file list or an empty waypoint list makes the loop run zero times, and the map is
       ' still redrawn.
       For f = 0 To gGpxs.gpxFileCollection.Count - 1
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).wptCollection, ArrayList).Count - 1
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.wptCollection, ArrayList).Count - 1
           ' Every waypoint must carry wptoptions extensions; a missing one raises an exception,
           ' which ends the application.
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).wptCollection(i).extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = True
+          gGpxs.gpxFileCollection(f).gpxs.wptCollection(i).extensions.wptoptions.selected = True
         Next
       Next
       ' Only this argument position is True. The route, track and all-GPX commands use the same
@@ -174,8 +174,8 @@ Partial Public Class frmMap
     Try
       Me.Cursor = Cursors.WaitCursor
       For f = 0 To gGpxs.gpxFileCollection.Count - 1
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).rteCollection, ArrayList).Count - 1
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).rteCollection(i).extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected = True
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.rteCollection, ArrayList).Count - 1
+          gGpxs.gpxFileCollection(f).gpxs.rteCollection(i).extensions.rteoptions.selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing)
@@ -192,8 +192,8 @@ Partial Public Class frmMap
     Try
       Me.Cursor = Cursors.WaitCursor
       For f = 0 To gGpxs.gpxFileCollection.Count - 1
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).trkCollection, ArrayList).Count - 1
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).extensions.trkoptions, Cartography.XsdGpxOkmap.trkoptionsType).selected = True
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.trkCollection, ArrayList).Count - 1
+          gGpxs.gpxFileCollection(f).gpxs.trkCollection(i).extensions.trkoptions.selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing)
@@ -212,14 +212,14 @@ Partial Public Class frmMap
       ' Waypoints, routes and tracks of each file are selected in one pass, with a single redraw
       ' at the end.
       For f = 0 To gGpxs.gpxFileCollection.Count - 1
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).wptCollection, ArrayList).Count - 1
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).wptCollection(i).extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = True
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.wptCollection, ArrayList).Count - 1
+          gGpxs.gpxFileCollection(f).gpxs.wptCollection(i).extensions.wptoptions.selected = True
         Next
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).rteCollection, ArrayList).Count - 1
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).rteCollection(i).extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected = True
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.rteCollection, ArrayList).Count - 1
+          gGpxs.gpxFileCollection(f).gpxs.rteCollection(i).extensions.rteoptions.selected = True
         Next
-        For i = 0 To CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).trkCollection, ArrayList).Count - 1
-          CType(CType(gGpxs.gpxFileCollection(f).gpxs, Cartography.XsdGpx.gpxType).trkCollection(i).extensions.trkoptions, Cartography.XsdGpxOkmap.trkoptionsType).selected = True
+        For i = 0 To CType(gGpxs.gpxFileCollection(f).gpxs.trkCollection, ArrayList).Count - 1
+          gGpxs.gpxFileCollection(f).gpxs.trkCollection(i).extensions.trkoptions.selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, Nothing, Nothing, Nothing, True, Nothing, Nothing)
@@ -237,8 +237,8 @@ Partial Public Class frmMap
       Me.Cursor = Cursors.WaitCursor
       ' Place names keep the selected flag on the item itself, not in an extensions block.
       For f = 0 To gToponyms.toponymFileCollection.Count - 1
-        For i = 0 To CType(CType(gToponyms.toponymFileCollection(f).toponyms, Cartography.XsdToponyms.toponymsType).toponymCollection, ArrayList).Count - 1
-          CType(gToponyms.toponymFileCollection(f).toponyms, Cartography.XsdToponyms.toponymsType).toponymCollection(i).selected = True
+        For i = 0 To CType(gToponyms.toponymFileCollection(f).toponyms.toponymCollection, ArrayList).Count - 1
+          gToponyms.toponymFileCollection(f).toponyms.toponymCollection(i).selected = True
         Next
       Next
       ' The True here is in the fourth position, unlike the GPX commands.
@@ -256,8 +256,8 @@ Partial Public Class frmMap
     Try
       Me.Cursor = Cursors.WaitCursor
       For f = 0 To gPhotos.photoFileCollection.Count - 1
-        For i = 0 To CType(CType(gPhotos.photoFileCollection(f).photos, Cartography.XsdPhotos.photosType).photoCollection, ArrayList).Count - 1
-          CType(gPhotos.photoFileCollection(f).photos, Cartography.XsdPhotos.photosType).photoCollection(i).selected = True
+        For i = 0 To CType(gPhotos.photoFileCollection(f).photos.photoCollection, ArrayList).Count - 1
+          gPhotos.photoFileCollection(f).photos.photoCollection(i).selected = True
         Next
       Next
       ' Photos use the fifth position.
@@ -275,8 +275,8 @@ Partial Public Class frmMap
     Try
       Me.Cursor = Cursors.WaitCursor
       ' Icons and comments belong to this map only, not to loaded files.
-      For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.iconCollection, ArrayList).Count - 1
-        CType(Me.mMap, Cartography.XsdMap.mapType).vect.iconCollection(i).selected = True
+      For i = 0 To CType(Me.mMap.vect.iconCollection, ArrayList).Count - 1
+        Me.mMap.vect.iconCollection(i).selected = True
       Next
       ' All vector map commands pass True in the third position.
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -292,8 +292,8 @@ Partial Public Class frmMap
   Private Sub cmnAllSelectMapCom_Click(sender As Object, e As EventArgs) Handles cmnAllSelectMapCom.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.commentCollection, ArrayList).Count - 1
-        CType(Me.mMap, Cartography.XsdMap.mapType).vect.commentCollection(i).selected = True
+      For i = 0 To CType(Me.mMap.vect.commentCollection, ArrayList).Count - 1
+        Me.mMap.vect.commentCollection(i).selected = True
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
       frmMdi.SetMenuMdi(True)
@@ -309,9 +309,9 @@ Partial Public Class frmMap
     Try
       Me.Cursor = Cursors.WaitCursor
       ' Points are held per theme, so every theme of the map is walked.
-      For ii = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
-        For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).pointsCollection, ArrayList).Count - 1
-          CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).pointsCollection(i).selected = True
+      For ii = 0 To CType(Me.mMap.vect.themeCollection, ArrayList).Count - 1
+        For i = 0 To CType(Me.mMap.vect.themeCollection(ii).pointsCollection, ArrayList).Count - 1
+          Me.mMap.vect.themeCollection(ii).pointsCollection(i).selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -327,9 +327,9 @@ Partial Public Class frmMap
   Private Sub cmnAllSelectMpnt_Click(sender As Object, e As EventArgs) Handles cmnAllSelectMpnt.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      For ii = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
-        For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).multiPointsCollection, ArrayList).Count - 1
-          CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).multiPointsCollection(i).selected = True
+      For ii = 0 To CType(Me.mMap.vect.themeCollection, ArrayList).Count - 1
+        For i = 0 To CType(Me.mMap.vect.themeCollection(ii).multiPointsCollection, ArrayList).Count - 1
+          Me.mMap.vect.themeCollection(ii).multiPointsCollection(i).selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -345,9 +345,9 @@ Partial Public Class frmMap
   Private Sub cmnAllSelectPli_Click(sender As Object, e As EventArgs) Handles cmnAllSelectPli.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      For ii = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
-        For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).polyLinesCollection, ArrayList).Count - 1
-          CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).polyLinesCollection(i).selected = True
+      For ii = 0 To CType(Me.mMap.vect.themeCollection, ArrayList).Count - 1
+        For i = 0 To CType(Me.mMap.vect.themeCollection(ii).polyLinesCollection, ArrayList).Count - 1
+          Me.mMap.vect.themeCollection(ii).polyLinesCollection(i).selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -363,9 +363,9 @@ Partial Public Class frmMap
   Private Sub cmnAllSelectPgo_Click(sender As Object, e As EventArgs) Handles cmnAllSelectPgo.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      For ii = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
-        For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).polygonsCollection, ArrayList).Count - 1
-          CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).polygonsCollection(i).selected = True
+      For ii = 0 To CType(Me.mMap.vect.themeCollection, ArrayList).Count - 1
+        For i = 0 To CType(Me.mMap.vect.themeCollection(ii).polygonsCollection, ArrayList).Count - 1
+          Me.mMap.vect.themeCollection(ii).polygonsCollection(i).selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)
@@ -381,9 +381,9 @@ Partial Public Class frmMap
   Private Sub cmnAllSelectPie_Click(sender As Object, e As EventArgs) Handles cmnAllSelectPie.Click
     Try
       Me.Cursor = Cursors.WaitCursor
-      For ii = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
-        For i = 0 To CType(CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).piesCollection, ArrayList).Count - 1
-          CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection(ii).piesCollection(i).selected = True
+      For ii = 0 To CType(Me.mMap.vect.themeCollection, ArrayList).Count - 1
+        For i = 0 To CType(Me.mMap.vect.themeCollection(ii).piesCollection, ArrayList).Count - 1
+          Me.mMap.vect.themeCollection(ii).piesCollection(i).selected = True
         Next
       Next
       DrawLayers(Me.picImage, Nothing, True, Nothing, Nothing, Nothing, Nothing, Nothing)

@@ -413,7 +413,7 @@ Partial Public Class frmMap
     Private Sub cmnAllSelectVct_Click(sender As Object, e As EventArgs) Handles cmnAllSelectVct.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            For Each lTheme In CType(Me.mMap, Cartography.XsdMap.mapType).vect.themeCollection
+            For Each lTheme In Me.mMap.vect.themeCollection
                 For Each lItem In lTheme.pointsCollection : lItem.selected = True : Next
                 For Each lItem In lTheme.multiPointsCollection : lItem.selected = True : Next
                 For Each lItem In lTheme.polyLinesCollection : lItem.selected = True : Next

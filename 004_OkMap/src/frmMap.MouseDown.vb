@@ -790,7 +790,7 @@ Partial Public Class frmMap
             newTop.ele = fAltit
           End If
 
-          CType(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Add(newTop)
+          App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms.toponymCollection.Add(newTop)
           App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).flModTop = True
 
           ' The undo snapshot is taken after the change.
@@ -830,7 +830,7 @@ Partial Public Class frmMap
             newWpt.ele = fAltit
           End If
 
-          CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).wptCollection.Add(newWpt)
+          App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Add(newWpt)
           SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
           App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
 
@@ -861,12 +861,12 @@ Partial Public Class frmMap
 
           ' A new selected route is added when there is none or none is selected. Or evaluates
           ' both sides, so the lookup runs even on an empty list.
-          If CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection.Count = 0 _
+          If App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection.Count = 0 _
                         Or GetSelectedRouteNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).iRte = -1 Then
             Dim newRte As New XsdGpx.rteType
             newRte.name = GetNewRouteNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
-            CType(newRte.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = True
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection.Add(newRte)
+            newRte.extensions.rteoptions.selected = True
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection.Add(newRte)
           End If
 
 
@@ -884,19 +884,19 @@ Partial Public Class frmMap
             newRtept.ele = fAltit
           End If
 
-          CType(newRtept.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+          newRtept.extensions.wptoptions.selected = True
           ' The new route point goes after the selected one, or at the end when the selected one
           ' is last. It then replaces it as the selected point.
           If selectedRoute.iWpt > -1 Then
-            CType(CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection(selectedRoute.iRte).rteptCollection(selectedRoute.iWpt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
-            If selectedRoute.iWpt <> CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection(selectedRoute.iRte).rteptCollection.Count - 1 Then
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection(selectedRoute.iRte).rteptCollection(selectedRoute.iWpt).extensions.wptoptions.selected = False
+            If selectedRoute.iWpt <> App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection(selectedRoute.iRte).rteptCollection.Count - 1 Then
               selectedRoute.iWpt += 1
-              CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection(selectedRoute.iRte).rteptCollection.Insert(selectedRoute.iWpt, newRtept)
+              App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection(selectedRoute.iRte).rteptCollection.Insert(selectedRoute.iWpt, newRtept)
             Else
-              CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection(selectedRoute.iRte).rteptCollection.Add(newRtept)
+              App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection(selectedRoute.iRte).rteptCollection.Add(newRtept)
             End If
           Else
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection(selectedRoute.iRte).rteptCollection.Add(newRtept)
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.rteCollection(selectedRoute.iRte).rteptCollection.Add(newRtept)
           End If
 
           SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
@@ -927,12 +927,12 @@ Partial Public Class frmMap
             App.gGpxs.currentGpx = 0
           End If
 
-          If CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Count = 0 _
+          If App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Count = 0 _
                         Or GetSelectedTrackNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).iTrk = -1 Then
             Dim newTrk As New XsdGpx.trkType
             newTrk.name = GetNewTrackNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
-            CType(newTrk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Add(newTrk)
+            newTrk.extensions.trkoptions.selected = True
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Add(newTrk)
           End If
 
 
@@ -940,9 +940,9 @@ Partial Public Class frmMap
           Dim selectedTrack As SelectedTrack = GetSelectedTrackNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
 
           '    Controlla se esiste almeno un trkseg o lo aggiunge alla selectedTrack
-          If CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Count = 0 Then
+          If App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection.Count = 0 Then
             Dim newTrkseg As New XsdGpx.trksegType
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Add(newTrkseg)
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection.Add(newTrkseg)
             selectedTrack.iSeg = 0
           End If
 
@@ -956,25 +956,25 @@ Partial Public Class frmMap
           End If
 
 
-          CType(newTrkpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+          newTrkpt.extensions.wptoptions.selected = True
           ' The new track point goes after the selected point unless that point ends the last
           ' segment. In that case, and when nothing is selected, it goes at the end of the last
           ' segment.
           If selectedTrack.iSeg > -1 AndAlso selectedTrack.iPnt > -1 Then
-            CType(CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(selectedTrack.iSeg).trkptCollection(selectedTrack.iPnt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
-            If selectedTrack.iSeg <> CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1 _
-                        OrElse selectedTrack.iPnt <> CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection(selectedTrack.iSeg).trkptCollection(selectedTrack.iPnt).extensions.wptoptions.selected = False
+            If selectedTrack.iSeg <> App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1 _
+                        OrElse selectedTrack.iPnt <> App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection(
                         selectedTrack.iSeg).trkptCollection.Count - 1 Then
               selectedTrack.iPnt += 1
-              CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(selectedTrack.iSeg).trkptCollection.Insert(
+              App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection(selectedTrack.iSeg).trkptCollection.Insert(
                         selectedTrack.iPnt, newTrkpt)
             Else
-              Dim lastTrkseg As Integer = CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1
-              CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(lastTrkseg).trkptCollection.Add(newTrkpt)
+              Dim lastTrkseg As Integer = App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1
+              App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection(lastTrkseg).trkptCollection.Add(newTrkpt)
             End If
           Else
-            Dim lastTrkseg As Integer = CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection(selectedTrack.iTrk).trksegCollection(lastTrkseg).trkptCollection.Add(newTrkpt)
+            Dim lastTrkseg As Integer = App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection.Count - 1
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection(selectedTrack.iTrk).trksegCollection(lastTrkseg).trkptCollection.Add(newTrkpt)
           End If
 
           SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)

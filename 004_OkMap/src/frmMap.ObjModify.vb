@@ -117,18 +117,18 @@ Partial Class frmMap
                     End If
 
                     ' OkMap options
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified Then
-                        frmAttribWaypoint.chkShapeVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.pshapevisSpecified Then
+                        frmAttribWaypoint.chkShapeVis.CheckState = IIf(lwptType.extensions.wptoptions.shapevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkShapeVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).plabelvisSpecified Then
-                        frmAttribWaypoint.chkLabelVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).labelvis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.plabelvisSpecified Then
+                        frmAttribWaypoint.chkLabelVis.CheckState = IIf(lwptType.extensions.wptoptions.labelvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkLabelVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified Then
-                        frmAttribWaypoint.chkProxCircleVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxcirclevis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.pproxcirclevisSpecified Then
+                        frmAttribWaypoint.chkProxCircleVis.CheckState = IIf(lwptType.extensions.wptoptions.proxcirclevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkProxCircleVis.CheckState = CheckState.Indeterminate
                     End If
@@ -136,13 +136,13 @@ Partial Class frmMap
                     ' The picture is loaded only for a non-empty path. If loading fails because
                     ' the file is missing or is not an image, the built-in placeholder is used
                     ' instead, and the tooltip still shows the stored path.
-                    If Not IsNothing(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap) AndAlso
-                        CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap <> "" Then
+                    If Not IsNothing(lwptType.extensions.wptoptions.posBitmap) AndAlso
+                        lwptType.extensions.wptoptions.posBitmap <> "" Then
                         Dim xBit As Bitmap = Nothing
                         Try
                             ' A Bitmap built from a file path keeps that file open for as long as
                             ' the bitmap is alive.
-                            xBit = New Bitmap(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap)
+                            xBit = New Bitmap(lwptType.extensions.wptoptions.posBitmap)
                         Catch ex As Exception
                             xBit = My.Resources.Immagini.noimg
                         End Try
@@ -150,39 +150,39 @@ Partial Class frmMap
                         ' included.
                         xBit.MakeTransparent()
                         frmAttribWaypoint.picPosBitmap.Image = xBit
-                        frmAttribWaypoint.ToolTip1.SetToolTip(frmAttribWaypoint.picPosBitmap, CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap)
+                        frmAttribWaypoint.ToolTip1.SetToolTip(frmAttribWaypoint.picPosBitmap, lwptType.extensions.wptoptions.posBitmap)
                     End If
 
                     ' A font is shown only when it exists and has a positive size. Otherwise the
                     ' sample label stays hidden, as not set.
-                    If Not IsNothing(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    If Not IsNothing(lwptType.extensions.text.font) AndAlso lwptType.extensions.text.font.size > 0 Then
                         frmAttribWaypoint.lblFont.Text = "Abc123"
                         ShowAttribLabels(True, frmAttribWaypoint.lblFont)
-                        frmAttribWaypoint.lblFont.Font = GpxStyleToFont(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font)
-                        frmAttribWaypoint.lblFont.ForeColor = RgbToColor(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).color)
+                        frmAttribWaypoint.lblFont.Font = GpxStyleToFont(lwptType.extensions.text.font)
+                        frmAttribWaypoint.lblFont.ForeColor = RgbToColor(lwptType.extensions.text.color)
                     End If
 
                     ' Only a colour with length 3 is applied. Any other value leaves the label
                     ' hidden, as not set.
-                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
-                        frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                    If Not IsNothing(lwptType.extensions.wptoptions.proxCircle.fill.color) AndAlso lwptType.extensions.wptoptions.proxCircle.fill.color.Length = 3 Then
+                        frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(lwptType.extensions.wptoptions.proxCircle.fill.color)
                         ShowAttribLabels(True, frmAttribWaypoint.lblProxCircleColor)
                     End If
                     ' Opacity is written as stored, without scaling. Unspecified opacity leaves
                     ' the box empty.
-                    If CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
-                        frmAttribWaypoint.numProxCircleFillOpacity.Text = CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
+                    If lwptType.extensions.wptoptions.proxCircle.fill.popacitySpecified Then
+                        frmAttribWaypoint.numProxCircleFillOpacity.Text = lwptType.extensions.wptoptions.proxCircle.fill.opacity
                     Else
                         frmAttribWaypoint.numProxCircleFillOpacity.Text = ""
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified Then
+                    If lwptType.extensions.wptoptions.proxCircle.pwidthMetersSpecified Then
                         ' The spinner range was opened to the whole Decimal span before anything
                         ' was loaded. The width written here as text is therefore not clamped to
                         ' the designer range when Value is read further down. The stored metres
                         ' are divided by gShortDistanceScale to show the user's short distance
                         ' unit. For example, 500 m with a scale of 1 shows 500, and with a scale
                         ' of 2 shows 250.
-                        frmAttribWaypoint.numProxCircleWidthMeters.Text = Convert.ToDouble(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters) / gShortDistanceScale
+                        frmAttribWaypoint.numProxCircleWidthMeters.Text = Convert.ToDouble(lwptType.extensions.wptoptions.proxCircle.widthMeters) / gShortDistanceScale
                     Else
                         frmAttribWaypoint.numProxCircleWidthMeters.Text = ""
                     End If
@@ -247,34 +247,34 @@ Partial Class frmMap
                     frmAttribRoute.txtType.Text = lrteType.type
 
                     ' OkMap options
-                    If CType(lrteType.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).pshapevisSpecified Then
-                        frmAttribRoute.chkShapeVis.CheckState = IIf(CType(lrteType.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).shapevis, CheckState.Checked, CheckState.Unchecked)
+                    If lrteType.extensions.rteoptions.pshapevisSpecified Then
+                        frmAttribRoute.chkShapeVis.CheckState = IIf(lrteType.extensions.rteoptions.shapevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribRoute.chkShapeVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(lrteType.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).plabelvisSpecified Then
-                        frmAttribRoute.chkLabelVis.CheckState = IIf(CType(lrteType.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).labelvis, CheckState.Checked, CheckState.Unchecked)
+                    If lrteType.extensions.rteoptions.plabelvisSpecified Then
+                        frmAttribRoute.chkLabelVis.CheckState = IIf(lrteType.extensions.rteoptions.labelvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribRoute.chkLabelVis.CheckState = CheckState.Indeterminate
                     End If
                     ' Only a line colour with length 3 is applied, as with the waypoint colours.
-                    If Not IsNothing(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(lrteType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
-                        frmAttribRoute.lblShapeColor.BackColor = RgbToColor(CType(lrteType.extensions.line, XsdGpxStyle.lineType).color)
+                    If Not IsNothing(lrteType.extensions.line.color) AndAlso lrteType.extensions.line.color.Length = 3 Then
+                        frmAttribRoute.lblShapeColor.BackColor = RgbToColor(lrteType.extensions.line.color)
                         ShowAttribLabels(True, frmAttribRoute.lblShapeColor)
                     End If
                     ' The width is written as text so that it selects the matching list entry. An
                     ' unspecified width selects the blank entry.
-                    If CType(lrteType.extensions.line, XsdGpxStyle.lineType).pwidthSpecified Then
-                        frmAttribRoute.cboLineWidth.Text = CType(lrteType.extensions.line, XsdGpxStyle.lineType).width
+                    If lrteType.extensions.line.pwidthSpecified Then
+                        frmAttribRoute.cboLineWidth.Text = lrteType.extensions.line.width
                     Else
                         frmAttribRoute.cboLineWidth.Text = ""
                     End If
-                    frmAttribRoute.cboLinePattern.Text = If(CType(lrteType.extensions.line, XsdGpxStyle.lineType).pattern, "")
-                    If Not IsNothing(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    frmAttribRoute.cboLinePattern.Text = If(lrteType.extensions.line.pattern, "")
+                    If Not IsNothing(lrteType.extensions.text.font) AndAlso lrteType.extensions.text.font.size > 0 Then
                         frmAttribRoute.lblFont.Text = "Abc123"
                         ShowAttribLabels(True, frmAttribRoute.lblFont)
-                        frmAttribRoute.lblFont.Font = GpxStyleToFont(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).font)
-                        frmAttribRoute.lblFont.ForeColor = RgbToColor(CType(lrteType.extensions.text, Cartography.XsdGpxStyle.textType).color)
+                        frmAttribRoute.lblFont.Font = GpxStyleToFont(lrteType.extensions.text.font)
+                        frmAttribRoute.lblFont.ForeColor = RgbToColor(lrteType.extensions.text.color)
                     End If
                     AddOwnedForm(frmAttribRoute)
                     frmAttribRoute.ShowDialog()
@@ -357,56 +357,56 @@ Partial Class frmMap
                     End If
 
                     ' OkMap options
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified Then
-                        frmAttribWaypoint.chkShapeVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.pshapevisSpecified Then
+                        frmAttribWaypoint.chkShapeVis.CheckState = IIf(lwptType.extensions.wptoptions.shapevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkShapeVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).plabelvisSpecified Then
-                        frmAttribWaypoint.chkLabelVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).labelvis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.plabelvisSpecified Then
+                        frmAttribWaypoint.chkLabelVis.CheckState = IIf(lwptType.extensions.wptoptions.labelvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkLabelVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified Then
-                        frmAttribWaypoint.chkProxCircleVis.CheckState = IIf(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxcirclevis, CheckState.Checked, CheckState.Unchecked)
+                    If lwptType.extensions.wptoptions.pproxcirclevisSpecified Then
+                        frmAttribWaypoint.chkProxCircleVis.CheckState = IIf(lwptType.extensions.wptoptions.proxcirclevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribWaypoint.chkProxCircleVis.CheckState = CheckState.Indeterminate
                     End If
                     ' A failed picture load falls back to the placeholder, as in the waypoint
                     ' case.
-                    If Not IsNothing(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap) AndAlso
-                        CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap <> "" Then
+                    If Not IsNothing(lwptType.extensions.wptoptions.posBitmap) AndAlso
+                        lwptType.extensions.wptoptions.posBitmap <> "" Then
                         Dim xBit As Bitmap = Nothing
                         Try
-                            xBit = New Bitmap(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap)
+                            xBit = New Bitmap(lwptType.extensions.wptoptions.posBitmap)
                         Catch ex As Exception
                             xBit = My.Resources.Immagini.noimg
                         End Try
                         xBit.MakeTransparent()
                         frmAttribWaypoint.picPosBitmap.Image = xBit
-                        frmAttribWaypoint.ToolTip1.SetToolTip(frmAttribWaypoint.picPosBitmap, CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap)
+                        frmAttribWaypoint.ToolTip1.SetToolTip(frmAttribWaypoint.picPosBitmap, lwptType.extensions.wptoptions.posBitmap)
                     End If
 
-                    If Not IsNothing(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    If Not IsNothing(lwptType.extensions.text.font) AndAlso lwptType.extensions.text.font.size > 0 Then
                         frmAttribWaypoint.lblFont.Text = "Abc123"
                         ShowAttribLabels(True, frmAttribWaypoint.lblFont)
-                        frmAttribWaypoint.lblFont.Font = GpxStyleToFont(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).font)
-                        frmAttribWaypoint.lblFont.ForeColor = RgbToColor(CType(lwptType.extensions.text, Cartography.XsdGpxStyle.textType).color)
+                        frmAttribWaypoint.lblFont.Font = GpxStyleToFont(lwptType.extensions.text.font)
+                        frmAttribWaypoint.lblFont.ForeColor = RgbToColor(lwptType.extensions.text.color)
                     End If
 
-                    If Not IsNothing(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
-                        frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                    If Not IsNothing(lwptType.extensions.wptoptions.proxCircle.fill.color) AndAlso lwptType.extensions.wptoptions.proxCircle.fill.color.Length = 3 Then
+                        frmAttribWaypoint.lblProxCircleColor.BackColor = RgbToColor(lwptType.extensions.wptoptions.proxCircle.fill.color)
                         ShowAttribLabels(True, frmAttribWaypoint.lblProxCircleColor)
                     End If
-                    If CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
-                        frmAttribWaypoint.numProxCircleFillOpacity.Text = CType(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
+                    If lwptType.extensions.wptoptions.proxCircle.fill.popacitySpecified Then
+                        frmAttribWaypoint.numProxCircleFillOpacity.Text = lwptType.extensions.wptoptions.proxCircle.fill.opacity
                     Else
                         frmAttribWaypoint.numProxCircleFillOpacity.Text = ""
                     End If
-                    If CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified Then
+                    If lwptType.extensions.wptoptions.proxCircle.pwidthMetersSpecified Then
                         ' The wide range set earlier keeps this width from being clamped while it
                         ' loads.
-                        frmAttribWaypoint.numProxCircleWidthMeters.Text = Convert.ToDouble(CType(lwptType.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters) / gShortDistanceScale
+                        frmAttribWaypoint.numProxCircleWidthMeters.Text = Convert.ToDouble(lwptType.extensions.wptoptions.proxCircle.widthMeters) / gShortDistanceScale
                     Else
                         frmAttribWaypoint.numProxCircleWidthMeters.Text = ""
                     End If
@@ -488,113 +488,113 @@ Partial Class frmMap
                     frmAttribTrack.txtType.Text = ltrkType.type
 
                     ' OkMap options
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pshapevisSpecified Then
-                        frmAttribTrack.chkShapeVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).shapevis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.pshapevisSpecified Then
+                        frmAttribTrack.chkShapeVis.CheckState = IIf(ltrkType.extensions.trkoptions.shapevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkShapeVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).plabelvisSpecified Then
-                        frmAttribTrack.chkLabelVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).labelvis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.plabelvisSpecified Then
+                        frmAttribTrack.chkLabelVis.CheckState = IIf(ltrkType.extensions.trkoptions.labelvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkLabelVis.CheckState = CheckState.Indeterminate
                     End If
                     ' Each visibility flag maps to a tri-state box, with Indeterminate meaning not
                     ' specified in the file.
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ppositionvisSpecified Then
-                        frmAttribTrack.chkPositionVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).positionvis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.ppositionvisSpecified Then
+                        frmAttribTrack.chkPositionVis.CheckState = IIf(ltrkType.extensions.trkoptions.positionvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkPositionVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pproxcirclevisSpecified Then
-                        frmAttribTrack.chkProxCircleVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxcirclevis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.pproxcirclevisSpecified Then
+                        frmAttribTrack.chkProxCircleVis.CheckState = IIf(ltrkType.extensions.trkoptions.proxcirclevis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkProxCircleVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pbandvisSpecified Then
-                        frmAttribTrack.chkBandVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bandvis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.pbandvisSpecified Then
+                        frmAttribTrack.chkBandVis.CheckState = IIf(ltrkType.extensions.trkoptions.bandvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkBandVis.CheckState = CheckState.Indeterminate
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).pbearingvisSpecified Then
-                        frmAttribTrack.chkBearingVis.CheckState = IIf(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearingvis, CheckState.Checked, CheckState.Unchecked)
+                    If ltrkType.extensions.trkoptions.pbearingvisSpecified Then
+                        frmAttribTrack.chkBearingVis.CheckState = IIf(ltrkType.extensions.trkoptions.bearingvis, CheckState.Checked, CheckState.Unchecked)
                     Else
                         frmAttribTrack.chkBearingVis.CheckState = CheckState.Indeterminate
                     End If
-                    If Not IsNothing(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color) AndAlso CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color.Length = 3 Then
-                        frmAttribTrack.lblShapeColor.BackColor = RgbToColor(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).color)
+                    If Not IsNothing(ltrkType.extensions.line.color) AndAlso ltrkType.extensions.line.color.Length = 3 Then
+                        frmAttribTrack.lblShapeColor.BackColor = RgbToColor(ltrkType.extensions.line.color)
                         ShowAttribLabels(True, frmAttribTrack.lblShapeColor)
                     End If
-                    If CType(ltrkType.extensions.line, XsdGpxStyle.lineType).pwidthSpecified Then
-                        frmAttribTrack.cboLineWidth.Text = CType(ltrkType.extensions.line, XsdGpxStyle.lineType).width
+                    If ltrkType.extensions.line.pwidthSpecified Then
+                        frmAttribTrack.cboLineWidth.Text = ltrkType.extensions.line.width
                     Else
                         frmAttribTrack.cboLineWidth.Text = ""
                     End If
-                    frmAttribTrack.cboLinePattern.Text = If(CType(ltrkType.extensions.line, XsdGpxStyle.lineType).pattern, "")
+                    frmAttribTrack.cboLinePattern.Text = If(ltrkType.extensions.line.pattern, "")
                     ' The end point picture follows the same rule as the waypoint picture: load it
                     ' when a path is present and fall back to the placeholder on failure.
-                    If Not IsNothing(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).endPosBitmap) AndAlso
-                      CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).endPosBitmap <> "" Then
+                    If Not IsNothing(ltrkType.extensions.trkoptions.endPosBitmap) AndAlso
+                      ltrkType.extensions.trkoptions.endPosBitmap <> "" Then
                         Dim xBit As Bitmap = Nothing
                         Try
-                            xBit = New Bitmap(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).endPosBitmap)
+                            xBit = New Bitmap(ltrkType.extensions.trkoptions.endPosBitmap)
                         Catch ex As Exception
                             xBit = My.Resources.Immagini.noimg
                         End Try
                         xBit.MakeTransparent()
                         frmAttribTrack.picEndPosBitmap.Image = xBit
-                        frmAttribTrack.ToolTip1.SetToolTip(frmAttribTrack.picEndPosBitmap, CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).endPosBitmap)
+                        frmAttribTrack.ToolTip1.SetToolTip(frmAttribTrack.picEndPosBitmap, ltrkType.extensions.trkoptions.endPosBitmap)
                     End If
 
 
                     ' The proximity circle and band colours each need length 3 to be applied.
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
-                        frmAttribTrack.lblProxCircleColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color)
+                    If Not IsNothing(ltrkType.extensions.trkoptions.proxCircle.fill.color) AndAlso ltrkType.extensions.trkoptions.proxCircle.fill.color.Length = 3 Then
+                        frmAttribTrack.lblProxCircleColor.BackColor = RgbToColor(ltrkType.extensions.trkoptions.proxCircle.fill.color)
                         ShowAttribLabels(True, frmAttribTrack.lblProxCircleColor)
                     End If
-                    If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
-                        frmAttribTrack.numProxCircleFillOpacity.Text = CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
+                    If ltrkType.extensions.trkoptions.proxCircle.fill.popacitySpecified Then
+                        frmAttribTrack.numProxCircleFillOpacity.Text = ltrkType.extensions.trkoptions.proxCircle.fill.opacity
                     Else
                         frmAttribTrack.numProxCircleFillOpacity.Text = ""
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.pwidthMetersSpecified Then
+                    If ltrkType.extensions.trkoptions.proxCircle.pwidthMetersSpecified Then
                         ' Converted to display units as for waypoints, and not clamped because of
                         ' the wide range set earlier.
-                        frmAttribTrack.numProxCircleWidthMeters.Text = Convert.ToDouble(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).proxCircle.widthMeters) / gShortDistanceScale
+                        frmAttribTrack.numProxCircleWidthMeters.Text = Convert.ToDouble(ltrkType.extensions.trkoptions.proxCircle.widthMeters) / gShortDistanceScale
                     Else
                         frmAttribTrack.numProxCircleWidthMeters.Text = ""
                     End If
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color.Length = 3 Then
-                        frmAttribTrack.lblBandColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).color)
+                    If Not IsNothing(ltrkType.extensions.trkoptions.band.fill.color) AndAlso ltrkType.extensions.trkoptions.band.fill.color.Length = 3 Then
+                        frmAttribTrack.lblBandColor.BackColor = RgbToColor(ltrkType.extensions.trkoptions.band.fill.color)
                         ShowAttribLabels(True, frmAttribTrack.lblBandColor)
                     End If
-                    If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).popacitySpecified Then
-                        frmAttribTrack.numBandFillOpacity.Text = CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.fill, XsdGpxStyle.fillType).opacity
+                    If ltrkType.extensions.trkoptions.band.fill.popacitySpecified Then
+                        frmAttribTrack.numBandFillOpacity.Text = ltrkType.extensions.trkoptions.band.fill.opacity
                     Else
                         frmAttribTrack.numBandFillOpacity.Text = ""
                     End If
-                    If CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.pwidthMetersSpecified Then
+                    If ltrkType.extensions.trkoptions.band.pwidthMetersSpecified Then
                         ' The band width is converted the same way.
-                        frmAttribTrack.numBandWidthMeters.Text = Convert.ToDouble(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).band.widthMeters) / gShortDistanceScale
+                        frmAttribTrack.numBandWidthMeters.Text = Convert.ToDouble(ltrkType.extensions.trkoptions.band.widthMeters) / gShortDistanceScale
                     Else
                         frmAttribTrack.numBandWidthMeters.Text = ""
                     End If
 
-                    If Not IsNothing(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color) AndAlso CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color.Length = 3 Then
-                        frmAttribTrack.lblBearingColor.BackColor = RgbToColor(CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).color)
+                    If Not IsNothing(ltrkType.extensions.trkoptions.bearing.line.color) AndAlso ltrkType.extensions.trkoptions.bearing.line.color.Length = 3 Then
+                        frmAttribTrack.lblBearingColor.BackColor = RgbToColor(ltrkType.extensions.trkoptions.bearing.line.color)
                         ShowAttribLabels(True, frmAttribTrack.lblBearingColor)
                     End If
                     ' An unspecified bearing width selects the blank list entry.
-                    If CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).pwidthSpecified Then
-                        frmAttribTrack.cboBearingLineWidth.Text = CType(CType(ltrkType.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).bearing.line, XsdGpxStyle.lineType).width
+                    If ltrkType.extensions.trkoptions.bearing.line.pwidthSpecified Then
+                        frmAttribTrack.cboBearingLineWidth.Text = ltrkType.extensions.trkoptions.bearing.line.width
                     Else
                         frmAttribTrack.cboBearingLineWidth.Text = ""
                     End If
 
-                    If Not IsNothing(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font) AndAlso CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
+                    If Not IsNothing(ltrkType.extensions.text.font) AndAlso ltrkType.extensions.text.font.size > 0 Then
                         frmAttribTrack.lblFont.Text = "Abc123"
                         ShowAttribLabels(True, frmAttribTrack.lblFont)
-                        frmAttribTrack.lblFont.Font = GpxStyleToFont(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).font)
-                        frmAttribTrack.lblFont.ForeColor = RgbToColor(CType(ltrkType.extensions.text, Cartography.XsdGpxStyle.textType).color)
+                        frmAttribTrack.lblFont.Font = GpxStyleToFont(ltrkType.extensions.text.font)
+                        frmAttribTrack.lblFont.ForeColor = RgbToColor(ltrkType.extensions.text.color)
                     End If
                     ' Range spinners
                     frmAttribTrack.numProxCircleWidthMeters.Minimum = Math.Min(CDec(1 / gShortDistanceScale), frmAttribTrack.numProxCircleWidthMeters.Value)

@@ -47,62 +47,62 @@ Partial Public Class frmMap
                     If gpxV.selected Then gpxV.selected = False Else gpxV.selected = True
                     DrawLayers(picImage, True, False, False, False, False, False, False)
                 Case AnnotationType.waypoint
-                    Dim waypoint As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).wptCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim waypoint As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.wptCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     ' A selected value of Nothing counts as not selected, so the first click on an
                     ' object that was never toggled selects it. Every case below follows this
                     ' rule.
-                    If Not IsNothing(CType(waypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(waypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                        CType(waypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+                    If Not IsNothing(waypoint.extensions.wptoptions.selected) AndAlso waypoint.extensions.wptoptions.selected Then
+                        waypoint.extensions.wptoptions.selected = False
                     Else
-                        CType(waypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+                        waypoint.extensions.wptoptions.selected = True
                     End If
                     DrawLayers(picImage, False, False, False, False, True, False, False)
                 Case AnnotationType.route
-                    Dim route As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
-                    If Not IsNothing(CType(route.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) AndAlso CType(route.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected Then
-                        CType(route.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = False
+                    Dim route As XsdGpx.rteType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    If Not IsNothing(route.extensions.rteoptions.selected) AndAlso route.extensions.rteoptions.selected Then
+                        route.extensions.rteoptions.selected = False
                     Else
-                        CType(route.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = True
+                        route.extensions.rteoptions.selected = True
                     End If
                     DrawLayers(picImage, False, False, False, False, True, False, False)
                 Case AnnotationType.routewaypoint
-                    Dim route As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim route As XsdGpx.rteType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     ' index1 picks the route and index2 picks the point within it.
-                    Dim routewaypoint As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection(mAnnotationsCurrent(mIndAnnCur).index2)
-                    If Not IsNothing(CType(routewaypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(routewaypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                        CType(routewaypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+                    Dim routewaypoint As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection(mAnnotationsCurrent(mIndAnnCur).index2)
+                    If Not IsNothing(routewaypoint.extensions.wptoptions.selected) AndAlso routewaypoint.extensions.wptoptions.selected Then
+                        routewaypoint.extensions.wptoptions.selected = False
                     Else
                         ' Selecting a route point also selects its parent route. Deselecting the
                         ' point leaves the route selected, so the two flags can disagree
                         ' afterwards.
-                        CType(route.extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected = True
-                        CType(routewaypoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+                        route.extensions.rteoptions.selected = True
+                        routewaypoint.extensions.wptoptions.selected = True
                     End If
                     DrawLayers(picImage, False, False, False, False, True, False, False)
                 Case AnnotationType.track
-                    Dim track As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
-                    If Not IsNothing(CType(track.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) AndAlso CType(track.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected Then
-                        CType(track.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = False
+                    Dim track As XsdGpx.trkType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    If Not IsNothing(track.extensions.trkoptions.selected) AndAlso track.extensions.trkoptions.selected Then
+                        track.extensions.trkoptions.selected = False
                     Else
-                        CType(track.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
+                        track.extensions.trkoptions.selected = True
                     End If
                     DrawLayers(picImage, False, False, False, False, True, False, False)
                 Case AnnotationType.trackpoint
-                    Dim track As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim track As XsdGpx.trkType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     ' index1 picks the track, index2 the segment and index3 the point. The
                     ' annotation must carry all three.
-                    Dim trackpoint As XsdGpx.wptType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection(mAnnotationsCurrent(mIndAnnCur).index3)
-                    If Not IsNothing(CType(trackpoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) AndAlso CType(trackpoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                        CType(trackpoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = False
+                    Dim trackpoint As XsdGpx.wptType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).trksegCollection(mAnnotationsCurrent(mIndAnnCur).index2).trkptCollection(mAnnotationsCurrent(mIndAnnCur).index3)
+                    If Not IsNothing(trackpoint.extensions.wptoptions.selected) AndAlso trackpoint.extensions.wptoptions.selected Then
+                        trackpoint.extensions.wptoptions.selected = False
                     Else
                         ' Selecting a track point also selects its track. Deselecting the point
                         ' does not clear the track.
-                        CType(track.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
-                        CType(trackpoint.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = True
+                        track.extensions.trkoptions.selected = True
+                        trackpoint.extensions.wptoptions.selected = True
                     End If
                     DrawLayers(picImage, False, False, False, False, True, False, False)
                 Case AnnotationType.toponym
-                    Dim toponym As XsdToponyms.toponymType = CType(App.gToponyms.toponymFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).toponyms, XsdToponyms.toponymsType).toponymCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim toponym As XsdToponyms.toponymType = App.gToponyms.toponymFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).toponyms.toponymCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     If Not IsNothing(toponym.selected) AndAlso toponym.selected Then
                         toponym.selected = False
                     Else
@@ -110,7 +110,7 @@ Partial Public Class frmMap
                     End If
                     DrawLayers(picImage, False, False, True, False, False, False, False)
                 Case AnnotationType.photo
-                    Dim photo As XsdPhotos.photoType = CType(App.gPhotos.photoFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).photos, XsdPhotos.photosType).photoCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+                    Dim photo As XsdPhotos.photoType = App.gPhotos.photoFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).photos.photoCollection(mAnnotationsCurrent(mIndAnnCur).index1)
                     If Not IsNothing(photo.selected) AndAlso photo.selected Then
                         photo.selected = False
                     Else

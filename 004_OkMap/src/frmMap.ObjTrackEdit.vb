@@ -25,7 +25,7 @@ Partial Public Class frmMap
 
       Select Case mAnnotationsCurrent(mIndAnnCur).type
         Case AnnotationType.route
-          Dim route1 As XsdGpx.rteType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+          Dim route1 As XsdGpx.rteType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1)
           ' An empty route makes this -1; the map then stays on whatever gGeoCoordFind already
           ' held.
           Dim ptIndEnd As Integer = route1.rteptCollection.Count - 1
@@ -35,7 +35,7 @@ Partial Public Class frmMap
           ' third argument is zero.
           App.gGeoCoordFind = New FunctionsCoord.GeoCoordRad(DegToRad(Convert.ToDouble(route1.prteptCollection(ptIndEnd).lon)), DegToRad(Convert.ToDouble(route1.prteptCollection(ptIndEnd).lat)), 0)
         Case AnnotationType.track
-          Dim track1 As XsdGpx.trkType = CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
+          Dim track1 As XsdGpx.trkType = App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1)
           Dim trackSegInd As Integer = track1.trksegCollection.Count - 1
           Do While trackSegInd > 0 AndAlso track1.trksegCollection(trackSegInd).trkptCollection.Count = 0
             trackSegInd -= 1
@@ -74,7 +74,7 @@ Partial Public Class frmMap
           Dim mdiUtTrackAltitudesTimes As New frmMdiUtTrackAltitudesTimes With {
             .mTrkInput = New List(Of XsdGpx.trkType)
           }
-          mdiUtTrackAltitudesTimes.mTrkInput.Add(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          mdiUtTrackAltitudesTimes.mTrkInput.Add(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
           mdiUtTrackAltitudesTimes.ShowDialog()
           ' Exit Sub still runs the Finally block, so the status bar, menu, map and file manager
           ' refresh even when the dialog returns no result.
@@ -82,7 +82,7 @@ Partial Public Class frmMap
 
           ' The result goes into the current file (currentGpx), which need not be the file the
           ' source track came from (indexF).
-          CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Add(mdiUtTrackAltitudesTimes.mTrkOutput(0))
+          App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Add(mdiUtTrackAltitudesTimes.mTrkOutput(0))
 
           ' Bounds are recomputed because the added track may extend past the previous extent.
           SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
@@ -115,12 +115,12 @@ Partial Public Class frmMap
           Dim mdiUtTrackOptimizer As New frmMdiUtTrackOptimizer With {
             .mTrkInput = New List(Of XsdGpx.trkType)
           }
-          mdiUtTrackOptimizer.mTrkInput.Add(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          mdiUtTrackOptimizer.mTrkInput.Add(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
           mdiUtTrackOptimizer.ShowDialog()
           ' No output means the dialog ended without a result, so nothing is added.
           If IsNothing(mdiUtTrackOptimizer.mTrkOutput) Then Exit Sub
 
-          CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Add(mdiUtTrackOptimizer.mTrkOutput(0))
+          App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Add(mdiUtTrackOptimizer.mTrkOutput(0))
 
           SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
 
@@ -150,19 +150,19 @@ Partial Public Class frmMap
 
       Select Case mAnnotationsCurrent(mIndAnnCur).type
         Case AnnotationType.route
-          Dim rte1 As XsdGpx.rteType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          Dim rte1 As XsdGpx.rteType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
           ' The prefix counts toward nameMaxLen, so a name already at the limit loses characters
           ' to make room for it.
-          rte1.name = TruncateTrim("C." & CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.route.nameMaxLen)
-          CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection.Add(rte1)
+          rte1.name = TruncateTrim("C." & App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.route.nameMaxLen)
+          App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection.Add(rte1)
           SetGpxBounds(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs)
           App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).flModGpx = True
 
           UndoRedoMemoAction()
         Case AnnotationType.track
-          Dim trk1 As XsdGpx.trkType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
-          trk1.name = TruncateTrim("C." & CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
-          CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection.Add(trk1)
+          Dim trk1 As XsdGpx.trkType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          trk1.name = TruncateTrim("C." & App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
+          App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection.Add(trk1)
           SetGpxBounds(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs)
           App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).flModGpx = True
           UndoRedoMemoAction()
@@ -191,8 +191,8 @@ Partial Public Class frmMap
 
       Select Case mAnnotationsCurrent(mIndAnnCur).type
         Case AnnotationType.route
-          Dim rte1 As XsdGpx.rteType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
-          rte1.name = TruncateTrim("I." & CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.route.nameMaxLen)
+          Dim rte1 As XsdGpx.rteType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          rte1.name = TruncateTrim("I." & App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.route.nameMaxLen)
           ' The points are rebuilt from the source entry, not from rte1, so clearing here loses
           ' nothing.
           rte1.rteptCollection.Clear()
@@ -207,13 +207,13 @@ Partial Public Class frmMap
             rte1.rteptCollection.Add(newWayPoint)
           Next
 
-          CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection.Add(rte1)
+          App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection.Add(rte1)
           SetGpxBounds(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs)
           App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).flModGpx = True
           UndoRedoMemoAction()
         Case AnnotationType.track
-          Dim trk1 As XsdGpx.trkType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
-          trk1.name = TruncateTrim("I." & CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
+          Dim trk1 As XsdGpx.trkType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          trk1.name = TruncateTrim("I." & App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
           trk1.trksegCollection.Clear()
           ' Both segment order and point order are reversed. Segments A(1,2) and B(3,4) become
           ' B(4,3) then A(2,1).
@@ -234,7 +234,7 @@ Partial Public Class frmMap
 
             trk1.trksegCollection.Add(trackSeg1)
           Next
-          CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection.Add(trk1)
+          App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection.Add(trk1)
           SetGpxBounds(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs)
           App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).flModGpx = True
           UndoRedoMemoAction()
@@ -263,8 +263,8 @@ Partial Public Class frmMap
 
       Select Case mAnnotationsCurrent(mIndAnnCur).type
         Case AnnotationType.track
-          Dim trk1 As XsdGpx.trkType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
-          trk1.name = TruncateTrim("U." & CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
+          Dim trk1 As XsdGpx.trkType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+          trk1.name = TruncateTrim("U." & App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(mAnnotationsCurrent(mIndAnnCur).index1).name, App.gPreferences.track.nameMaxLen)
           ' The copied segments are dropped and replaced by the single merged segment built below.
           trk1.trksegCollection.Clear()
 
@@ -283,7 +283,7 @@ Partial Public Class frmMap
           Next
 
           trk1.trksegCollection.Add(trackSeg1)
-          CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection.Add(trk1)
+          App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection.Add(trk1)
           SetGpxBounds(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs)
           App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).flModGpx = True
 
@@ -318,9 +318,9 @@ Partial Public Class frmMap
           ' -1 means no JOIN route exists yet. The whole route is then copied and renamed, and
           ' later calls append points to it.
           If rteInd = -1 Then
-            Dim rte1 As XsdGpx.rteType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
+            Dim rte1 As XsdGpx.rteType = ObjectCopy(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(mAnnotationsCurrent(mIndAnnCur).index1))
             rte1.name = "JOIN"
-            CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection.Add(rte1)
+            App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection.Add(rte1)
           Else
             rteInd = GetRouteNum(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, "JOIN", App.gPreferences.route.nameMaxLen)
 
@@ -333,7 +333,7 @@ Partial Public Class frmMap
                 XsdGpx.gpxType).rteCollection(mAnnotationsCurrent(mIndAnnCur).index1).rteptCollection(jj))
               ' Points are appended after the existing JOIN points, so the order follows the order
               ' of the calls.
-              CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).rteCollection(rteInd).rteptCollection.Add(newWayPoint)
+              App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.rteCollection(rteInd).rteptCollection.Add(newWayPoint)
             Next
 
           End If
@@ -349,7 +349,7 @@ Partial Public Class frmMap
             Dim trk1 As XsdGpx.trkType = ObjectCopy(CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs,
               XsdGpx.gpxType).trkCollection(mAnnotationsCurrent(mIndAnnCur).index1))
             trk1.name = "JOIN"
-            CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection.Add(trk1)
+            App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection.Add(trk1)
           Else
 
             trkInd = GetTrackNum(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, "JOIN", App.gPreferences.track.nameMaxLen)
@@ -370,7 +370,7 @@ Partial Public Class frmMap
 
               ' The segment is added only once it is filled, and an empty source segment still
               ' adds an empty one.
-              CType(App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs, XsdGpx.gpxType).trkCollection(trkInd).trksegCollection.Add(trackSeg1)
+              App.gGpxs.gpxFileCollection(mAnnotationsCurrent(mIndAnnCur).indexF).gpxs.trkCollection(trkInd).trksegCollection.Add(trackSeg1)
             Next
 
           End If

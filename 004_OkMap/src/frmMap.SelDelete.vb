@@ -45,13 +45,13 @@ Partial Public Class frmMap
 
                 ' The index runs backwards so that RemoveAt(j) only shifts entries already
                 ' visited; counting upwards would skip the item that follows each removal.
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 To 0 Step -1
 
                     ' A route whose selected flag is Nothing is kept, the same as one that is
                     ' explicitly unselected.
-                    If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).extensions.rteoptions, rteoptionsType).selected) Then
-                        If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).extensions.rteoptions, rteoptionsType).selected Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.RemoveAt(j)
+                    If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) Then
+                        If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected Then
+                            gGpxs.gpxFileCollection(i).gpxs.rteCollection.RemoveAt(j)
                             ' Only files that actually lost a route are marked as changed.
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
@@ -100,15 +100,15 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 To 0 Step -1
 
                     ' Points are removed before their route is tested, so a route emptied by this
                     ' pass is caught by the count check below.
-                    For k As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).rteptCollection.Count - 1 To 0 Step -1
+                    For k As Integer = gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection.Count - 1 To 0 Step -1
 
-                        If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).rteptCollection(k).extensions.wptoptions, wptoptionsType).selected) Then
-                            If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).rteptCollection(k).extensions.wptoptions, wptoptionsType).selected Then
-                                CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).rteptCollection.RemoveAt(k)
+                        If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection(k).extensions.wptoptions.selected) Then
+                            If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection(k).extensions.wptoptions.selected Then
+                                gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection.RemoveAt(k)
                                 gGpxs.gpxFileCollection(i).flModGpx = True
                             End If
                         End If
@@ -118,8 +118,8 @@ Partial Public Class frmMap
                     ' A route with no points is removed even if it had none before the command,
                     ' and that also marks the file as changed. Because j runs backwards, this
                     ' removal does not disturb the routes still to be visited.
-                    If CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).rteptCollection.Count = 0 Then
-                        CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.RemoveAt(j)
+                    If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).rteptCollection.Count = 0 Then
+                        gGpxs.gpxFileCollection(i).gpxs.rteCollection.RemoveAt(j)
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
 
@@ -160,11 +160,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).extensions.trkoptions, trkoptionsType).selected) Then
-                        If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).extensions.trkoptions, trkoptionsType).selected Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.RemoveAt(j)
+                    If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) Then
+                        If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected Then
+                            gGpxs.gpxFileCollection(i).gpxs.trkCollection.RemoveAt(j)
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
                     End If
@@ -206,17 +206,17 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 To 0 Step -1
 
-                    For k As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection.Count - 1 To 0 Step -1
+                    For k As Integer = gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection.Count - 1 To 0 Step -1
 
                         ' Points are the innermost level and are removed first, so the segment
                         ' count check below sees the result of this pass.
-                        For l As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1 To 0 Step -1
+                        For l As Integer = gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count - 1 To 0 Step -1
 
-                            If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions, wptoptionsType).selected) Then
-                                If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions, wptoptionsType).selected Then
-                                    CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection.RemoveAt(l)
+                            If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions.selected) Then
+                                If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection(l).extensions.wptoptions.selected Then
+                                    gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection.RemoveAt(l)
                                     gGpxs.gpxFileCollection(i).flModGpx = True
                                 End If
                             End If
@@ -225,8 +225,8 @@ Partial Public Class frmMap
 
                         ' A segment with no points is dropped even if it was already empty. With k
                         ' running backwards, the remaining segments keep valid indices.
-                        If CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count = 0 Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection.RemoveAt(k)
+                        If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection(k).ptrkptCollection.Count = 0 Then
+                            gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection.RemoveAt(k)
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
 
@@ -234,8 +234,8 @@ Partial Public Class frmMap
 
                     ' This check runs only after all segments of the track have been pruned, so a
                     ' track emptied in this pass is removed in the same pass.
-                    If CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).ptrksegCollection.Count = 0 Then
-                        CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.RemoveAt(j)
+                    If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).ptrksegCollection.Count = 0 Then
+                        gGpxs.gpxFileCollection(i).gpxs.trkCollection.RemoveAt(j)
                         gGpxs.gpxFileCollection(i).flModGpx = True
                     End If
 
@@ -276,11 +276,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gGpxs.gpxFileCollection.Count - 1
 
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).wptCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).wptCollection(j).extensions.wptoptions, wptoptionsType).selected) Then
-                        If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).wptCollection(j).extensions.wptoptions, wptoptionsType).selected Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).wptCollection.RemoveAt(j)
+                    If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected) Then
+                        If gGpxs.gpxFileCollection(i).gpxs.wptCollection(j).extensions.wptoptions.selected Then
+                            gGpxs.gpxFileCollection(i).gpxs.wptCollection.RemoveAt(j)
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
                     End If
@@ -289,22 +289,22 @@ Partial Public Class frmMap
 
                 ' Routes are removed whole, as in cmnSelDeleteRte; their selected points are not
                 ' examined here.
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).extensions.rteoptions, rteoptionsType).selected) Then
-                        If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection(j).extensions.rteoptions, rteoptionsType).selected Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).rteCollection.RemoveAt(j)
+                    If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected) Then
+                        If gGpxs.gpxFileCollection(i).gpxs.rteCollection(j).extensions.rteoptions.selected Then
+                            gGpxs.gpxFileCollection(i).gpxs.rteCollection.RemoveAt(j)
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
                     End If
 
                 Next
 
-                For j As Integer = CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.Count - 1 To 0 Step -1
+                For j As Integer = gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).extensions.trkoptions, trkoptionsType).selected) Then
-                        If CType(CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection(j).extensions.trkoptions, trkoptionsType).selected Then
-                            CType(gGpxs.gpxFileCollection(i).gpxs, gpxType).trkCollection.RemoveAt(j)
+                    If Not IsNothing(gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected) Then
+                        If gGpxs.gpxFileCollection(i).gpxs.trkCollection(j).extensions.trkoptions.selected Then
+                            gGpxs.gpxFileCollection(i).gpxs.trkCollection.RemoveAt(j)
                             gGpxs.gpxFileCollection(i).flModGpx = True
                         End If
                     End If
@@ -347,11 +347,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gToponyms.toponymFileCollection.Count - 1
 
-                For j As Integer = CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.Count - 1 To 0 Step -1
+                For j As Integer = gToponyms.toponymFileCollection(i).toponyms.toponymCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected) Then
-                        If CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection(j).selected Then
-                            CType(gToponyms.toponymFileCollection(i).toponyms, XsdToponyms.toponymsType).toponymCollection.RemoveAt(j)
+                    If Not IsNothing(gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).selected) Then
+                        If gToponyms.toponymFileCollection(i).toponyms.toponymCollection(j).selected Then
+                            gToponyms.toponymFileCollection(i).toponyms.toponymCollection.RemoveAt(j)
                             ' Only files that actually lost a place name are marked as changed.
                             gToponyms.toponymFileCollection(i).flModTop = True
                         End If
@@ -393,11 +393,11 @@ Partial Public Class frmMap
 
             For i As Integer = 0 To gPhotos.photoFileCollection.Count - 1
 
-                For j As Integer = CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.Count - 1 To 0 Step -1
+                For j As Integer = gPhotos.photoFileCollection(i).photos.photoCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).selected) Then
-                        If CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection(j).selected Then
-                            CType(gPhotos.photoFileCollection(i).photos, XsdPhotos.photosType).photoCollection.RemoveAt(j)
+                    If Not IsNothing(gPhotos.photoFileCollection(i).photos.photoCollection(j).selected) Then
+                        If gPhotos.photoFileCollection(i).photos.photoCollection(j).selected Then
+                            gPhotos.photoFileCollection(i).photos.photoCollection.RemoveAt(j)
                             gPhotos.photoFileCollection(i).flModPho = True
                         End If
                     End If
@@ -438,11 +438,11 @@ Partial Public Class frmMap
 
             ' Backwards for the same reason as the other loops: RemoveAt shifts only entries
             ' already checked.
-            For j As Integer = CType(mMap, mapType).vect.iconCollection.Count - 1 To 0 Step -1
+            For j As Integer = mMap.vect.iconCollection.Count - 1 To 0 Step -1
 
-                If Not IsNothing(CType(mMap, mapType).vect.iconCollection(j).selected) Then
-                    If CType(mMap, mapType).vect.iconCollection(j).selected Then
-                        CType(mMap, mapType).vect.iconCollection.RemoveAt(j)
+                If Not IsNothing(mMap.vect.iconCollection(j).selected) Then
+                    If mMap.vect.iconCollection(j).selected Then
+                        mMap.vect.iconCollection.RemoveAt(j)
                         mFlModMap = True
                     End If
                 End If
@@ -477,11 +477,11 @@ Partial Public Class frmMap
 
             Me.Cursor = Cursors.WaitCursor
 
-            For j As Integer = CType(mMap, mapType).vect.commentCollection.Count - 1 To 0 Step -1
+            For j As Integer = mMap.vect.commentCollection.Count - 1 To 0 Step -1
 
-                If Not IsNothing(CType(mMap, mapType).vect.commentCollection(j).selected) Then
-                    If CType(mMap, mapType).vect.commentCollection(j).selected Then
-                        CType(mMap, mapType).vect.commentCollection.RemoveAt(j)
+                If Not IsNothing(mMap.vect.commentCollection(j).selected) Then
+                    If mMap.vect.commentCollection(j).selected Then
+                        mMap.vect.commentCollection.RemoveAt(j)
                         mFlModMap = True
                     End If
                 End If
@@ -518,13 +518,13 @@ Partial Public Class frmMap
 
             Me.Cursor = Cursors.WaitCursor
 
-            For i As Integer = 0 To CType(mMap, mapType).vect.themeCollection.Count - 1
+            For i As Integer = 0 To mMap.vect.themeCollection.Count - 1
 
-                For j As Integer = CType(mMap, mapType).vect.themeCollection(i).pointsCollection.Count - 1 To 0 Step -1
+                For j As Integer = mMap.vect.themeCollection(i).pointsCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(mMap, mapType).vect.themeCollection(i).pointsCollection(j).selected) Then
-                        If CType(mMap, mapType).vect.themeCollection(i).pointsCollection(j).selected Then
-                            CType(mMap, mapType).vect.themeCollection(i).pointsCollection.RemoveAt(j)
+                    If Not IsNothing(mMap.vect.themeCollection(i).pointsCollection(j).selected) Then
+                        If mMap.vect.themeCollection(i).pointsCollection(j).selected Then
+                            mMap.vect.themeCollection(i).pointsCollection.RemoveAt(j)
                             mFlModMap = True
                         End If
                     End If
@@ -562,13 +562,13 @@ Partial Public Class frmMap
 
             Me.Cursor = Cursors.WaitCursor
 
-            For i As Integer = 0 To CType(mMap, mapType).vect.themeCollection.Count - 1
+            For i As Integer = 0 To mMap.vect.themeCollection.Count - 1
 
-                For j As Integer = CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection.Count - 1 To 0 Step -1
+                For j As Integer = mMap.vect.themeCollection(i).multiPointsCollection.Count - 1 To 0 Step -1
 
-                    If Not IsNothing(CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).selected) Then
-                        If CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).selected Then
-                            CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection.RemoveAt(j)
+                    If Not IsNothing(mMap.vect.themeCollection(i).multiPointsCollection(j).selected) Then
+                        If mMap.vect.themeCollection(i).multiPointsCollection(j).selected Then
+                            mMap.vect.themeCollection(i).multiPointsCollection.RemoveAt(j)
                             mFlModMap = True
                         End If
                     End If
@@ -605,17 +605,17 @@ Partial Public Class frmMap
 
             Me.Cursor = Cursors.WaitCursor
 
-            For i As Integer = 0 To CType(mMap, mapType).vect.themeCollection.Count - 1
+            For i As Integer = 0 To mMap.vect.themeCollection.Count - 1
 
-                For j As Integer = CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection.Count - 1 To 0 Step -1
+                For j As Integer = mMap.vect.themeCollection(i).multiPointsCollection.Count - 1 To 0 Step -1
 
                     ' Member points are removed first, so the count check below sees the result of
                     ' this pass.
-                    For k As Integer = CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1 To 0 Step -1
+                    For k As Integer = mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count - 1 To 0 Step -1
 
-                        If Not IsNothing(CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected) Then
-                            If CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected Then
-                                CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.RemoveAt(k)
+                        If Not IsNothing(mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected) Then
+                            If mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection(k).selected Then
+                                mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.RemoveAt(k)
                                 mFlModMap = True
                             End If
                         End If
@@ -624,8 +624,8 @@ Partial Public Class frmMap
 
                     ' A multipoint with no points is removed even if it was already empty before
                     ' the command.
-                    If CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count = 0 Then
-                        CType(mMap, mapType).vect.themeCollection(i).multiPointsCollection.RemoveAt(j)
+                    If mMap.vect.themeCollection(i).multiPointsCollection(j).pointsCollection.Count = 0 Then
+                        mMap.vect.themeCollection(i).multiPointsCollection.RemoveAt(j)
                         mFlModMap = True
                     End If
 
