@@ -493,45 +493,45 @@ Friend Class frmListProjectionPresets
                 Dim oDataRow As DataRow
                 ' An empty collection adds no rows. If App.gProjectionPresets is Nothing, the
                 ' table is simply left empty.
-                For index = 0 To DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Count - 1
+                For index = 0 To App.gProjectionPresets.projectionPresetCollection.Count - 1
                     'aggiunge una nuova riga
                     oDataRow = Dataset11.ProjectionPresets.NewRow
 
                     'assegna al datarow i valori dei campi
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).pidProjectionPresetSpecified Then oDataRow.Item("IdProjectionPreset") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).idProjectionPreset
-                    oDataRow.Item("Name") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).name
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).pidProjectionConvSpecified Then oDataRow.Item("IdProjectionConv") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).idProjectionConv
-                    oDataRow.Item("ProjectionConv") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projectionConv
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).pidAreaSpecified Then oDataRow.Item("IdArea") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).idArea
-                    oDataRow.Item("Area") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).area
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).pidDatumSpecified Then oDataRow.Item("IdDatum") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).idDatum
-                    oDataRow.Item("Datum") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).datum
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).projection.pidProjectionSpecified Then oDataRow.Item("IdProjection") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.idProjection
-                    oDataRow.Item("ProjectionName") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.name
-                    oDataRow.Item("FalseEasting") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.falseEasting
-                    oDataRow.Item("FalseNorthing") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.falseNorthing
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).pidProjectionPresetSpecified Then oDataRow.Item("IdProjectionPreset") = App.gProjectionPresets.projectionPresetCollection(index).idProjectionPreset
+                    oDataRow.Item("Name") = App.gProjectionPresets.projectionPresetCollection(index).name
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).pidProjectionConvSpecified Then oDataRow.Item("IdProjectionConv") = App.gProjectionPresets.projectionPresetCollection(index).idProjectionConv
+                    oDataRow.Item("ProjectionConv") = App.gProjectionPresets.projectionPresetCollection(index).projectionConv
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).pidAreaSpecified Then oDataRow.Item("IdArea") = App.gProjectionPresets.projectionPresetCollection(index).idArea
+                    oDataRow.Item("Area") = App.gProjectionPresets.projectionPresetCollection(index).area
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).pidDatumSpecified Then oDataRow.Item("IdDatum") = App.gProjectionPresets.projectionPresetCollection(index).idDatum
+                    oDataRow.Item("Datum") = App.gProjectionPresets.projectionPresetCollection(index).datum
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).projection.pidProjectionSpecified Then oDataRow.Item("IdProjection") = App.gProjectionPresets.projectionPresetCollection(index).projection.idProjection
+                    oDataRow.Item("ProjectionName") = App.gProjectionPresets.projectionPresetCollection(index).projection.name
+                    oDataRow.Item("FalseEasting") = App.gProjectionPresets.projectionPresetCollection(index).projection.falseEasting
+                    oDataRow.Item("FalseNorthing") = App.gProjectionPresets.projectionPresetCollection(index).projection.falseNorthing
                     ' IdUnit, unlike the other ids, is copied without a Specified check.
-                    oDataRow.Item("IdUnit") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.idUnit
-                    oDataRow.Item("Unit") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.unit
+                    oDataRow.Item("IdUnit") = App.gProjectionPresets.projectionPresetCollection(index).projection.idUnit
+                    oDataRow.Item("Unit") = App.gProjectionPresets.projectionPresetCollection(index).projection.unit
                     ' Angles are stored as text formatted with the degree and decimal preferences
                     ' in effect at load time. These columns therefore sort and filter as strings,
                     ' not as numbers.
-                    oDataRow.Item("CenterLon") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.centerLon), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    oDataRow.Item("CenterLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.centerLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    oDataRow.Item("ScaleX") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.scaleX
-                    oDataRow.Item("ScaleY") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.scaleY
+                    oDataRow.Item("CenterLon") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.centerLon), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    oDataRow.Item("CenterLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.centerLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    oDataRow.Item("ScaleX") = App.gProjectionPresets.projectionPresetCollection(index).projection.scaleX
+                    oDataRow.Item("ScaleY") = App.gProjectionPresets.projectionPresetCollection(index).projection.scaleY
                     ' The optional angles stay DBNull when not specified, so they are blank rather
                     ' than a formatted zero.
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).projection.pcenterLineAzimuthSpecified Then oDataRow.Item("CenterLineAzimuth") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.centerLineAzimuth), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).projection.pcenterLineBearingSpecified Then oDataRow.Item("CenterLineBearing") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.centerLineBearing), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).projection.pfirstStdLatSpecified Then oDataRow.Item("FirstStdLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.firstStdLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    If DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection.Item(index).projection.psecondStdLatSpecified Then oDataRow.Item("SecondStdLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).projection.secondStdLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
-                    oDataRow.Item("Deprecated") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).deprecated
-                    oDataRow.Item("NameECW") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).nameECW
-                    oDataRow.Item("NameOzi") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).nameOzi
-                    oDataRow.Item("NameCompeGPS") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).nameCompeGPS
-                    oDataRow.Item("NameTrackMaker") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).nameTrackMaker
-                    oDataRow.Item("NameOruxMap") = DirectCast(App.gProjectionPresets, XsdProjectionPresets.projectionPresetsType).projectionPresetCollection(index).nameOruxMap
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).projection.pcenterLineAzimuthSpecified Then oDataRow.Item("CenterLineAzimuth") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.centerLineAzimuth), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).projection.pcenterLineBearingSpecified Then oDataRow.Item("CenterLineBearing") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.centerLineBearing), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).projection.pfirstStdLatSpecified Then oDataRow.Item("FirstStdLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.firstStdLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    If App.gProjectionPresets.projectionPresetCollection.Item(index).projection.psecondStdLatSpecified Then oDataRow.Item("SecondStdLat") = FunctionsCoord.GetCoordString1(App.gPreferences.general.viewDegree, CDbl(App.gProjectionPresets.projectionPresetCollection(index).projection.secondStdLat), App.gPreferences.general.viewDecimalDeg, App.gPreferences.general.viewDecimalMin, App.gPreferences.general.viewDecimalSec, App.gPreferences.general.viewDecimalRad)
+                    oDataRow.Item("Deprecated") = App.gProjectionPresets.projectionPresetCollection(index).deprecated
+                    oDataRow.Item("NameECW") = App.gProjectionPresets.projectionPresetCollection(index).nameECW
+                    oDataRow.Item("NameOzi") = App.gProjectionPresets.projectionPresetCollection(index).nameOzi
+                    oDataRow.Item("NameCompeGPS") = App.gProjectionPresets.projectionPresetCollection(index).nameCompeGPS
+                    oDataRow.Item("NameTrackMaker") = App.gProjectionPresets.projectionPresetCollection(index).nameTrackMaker
+                    oDataRow.Item("NameOruxMap") = App.gProjectionPresets.projectionPresetCollection(index).nameOruxMap
 
                     'aggiunge la nuova riga in collezione
                     Dataset11.ProjectionPresets.Rows.Add(oDataRow)

@@ -60,14 +60,14 @@ Partial Friend Class frmListRoutes
             If mChoose Then
                 For iFil = 0 To mGpxs.gpxFileCollection.Count - 1
                     ' The cast throws if gpxs is not a gpxType, and that ends in App.FatalError.
-                    For iRte = 0 To CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
-                        Dim Rte As Cartography.XsdGpx.rteType = CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte)
+                    For iRte = 0 To mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Count - 1
+                        Dim Rte As Cartography.XsdGpx.rteType = mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Item(iRte)
                         'Add rte to routes Data table
                         CaricaRte(Rte, iFil, iRte)
 
                         'Add rteWptrtes to routesWptsrtes Data table
-                        For iWptRte = 0 To CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Count - 1
-                            Dim WptRte As Cartography.XsdGpx.wptType = CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
+                        For iWptRte = 0 To mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Item(iRte).rteptCollection.Count - 1
+                            Dim WptRte As Cartography.XsdGpx.wptType = mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
                             'Add rteWpt to Data table
                             CaricaRteWpt(WptRte, iFil, iRte, iWptRte)
                         Next iWptRte
@@ -78,14 +78,14 @@ Partial Friend Class frmListRoutes
 
 
             Else
-                For iRte = 0 To CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
-                    Dim Rte As Cartography.XsdGpx.rteType = CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte)
+                For iRte = 0 To mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.rteCollection.Count - 1
+                    Dim Rte As Cartography.XsdGpx.rteType = mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.rteCollection.Item(iRte)
                     'Add route to routes Data table
                     CaricaRte(Rte, -1, iRte)
 
                     'Add rteWptrtes to routesWptsrtes Data table
-                    For iWptRte = 0 To CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Count - 1
-                        Dim WptRte As Cartography.XsdGpx.wptType = CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
+                    For iWptRte = 0 To mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.rteCollection.Item(iRte).rteptCollection.Count - 1
+                        Dim WptRte As Cartography.XsdGpx.wptType = mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.rteCollection.Item(iRte).rteptCollection.Item(iWptRte)
                         'Add rteWpt to Data table
                         CaricaRteWpt(WptRte, -1, iRte, iWptRte)
                     Next iWptRte
@@ -182,33 +182,33 @@ Partial Friend Class frmListRoutes
 
             ' A value-type field counts only when its Specified flag is set. Otherwise the column
             ' stays DBNull rather than taking the type's default.
-            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).pshapevisSpecified Then
-                drRte("ShapeVis") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).shapevis
+            If lRte.extensions.rteoptions.pshapevisSpecified Then
+                drRte("ShapeVis") = lRte.extensions.rteoptions.shapevis
             End If
-            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).plabelvisSpecified Then
-                drRte("LabelVis") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).labelvis
+            If lRte.extensions.rteoptions.plabelvisSpecified Then
+                drRte("LabelVis") = lRte.extensions.rteoptions.labelvis
             End If
-            If Not IsNothing(CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected) Then
-                drRte("Selected") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected
+            If Not IsNothing(lRte.extensions.rteoptions.selected) Then
+                drRte("Selected") = lRte.extensions.rteoptions.selected
             End If
-            If Not IsNothing(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color) Then
+            If Not IsNothing(lRte.extensions.line.color) Then
                 ' Only a colour with exactly three elements is converted. Any other length leaves
                 ' Color null.
-                If CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color.Length = 3 Then
-                    drRte("Color") = Cartography.Functions.RgbToColor(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).color).ToArgb
+                If lRte.extensions.line.color.Length = 3 Then
+                    drRte("Color") = Cartography.Functions.RgbToColor(lRte.extensions.line.color).ToArgb
                 End If
             End If
-            If CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pwidthSpecified Then
-                drRte("LWidth") = CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).width
+            If lRte.extensions.line.pwidthSpecified Then
+                drRte("LWidth") = lRte.extensions.line.width
             End If
-            If Not IsNothing(CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pattern) Then
-                drRte("LPattern") = CType(lRte.extensions.line, Cartography.XsdGpxStyle.lineType).pattern
+            If Not IsNothing(lRte.extensions.line.pattern) Then
+                drRte("LPattern") = lRte.extensions.line.pattern
             End If
 
-            If Not IsNothing(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font) Then
+            If Not IsNothing(lRte.extensions.text.font) Then
                 ' A font with size 0 or less is ignored and all four Font columns stay null.
-                If CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
-                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).font)
+                If lRte.extensions.text.font.size > 0 Then
+                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(lRte.extensions.text.font)
                     drRte("FontFamily") = lFont.FontFamily.Name
                     drRte("FontSize") = lFont.Size
                     drRte("FontBold") = lFont.Bold
@@ -216,18 +216,18 @@ Partial Friend Class frmListRoutes
                     lFont.Dispose()
                 End If
             End If
-            If Not IsNothing(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
-                drRte("FontColor") = Cartography.Functions.RgbToColor(CType(lRte.extensions.text, Cartography.XsdGpxStyle.textType).color).ToArgb
+            If Not IsNothing(lRte.extensions.text.color) Then
+                drRte("FontColor") = Cartography.Functions.RgbToColor(lRte.extensions.text.color).ToArgb
             End If
 
-            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextShiftXSpecified Then
-                drRte("TextShiftX") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textShiftX
+            If lRte.extensions.rteoptions.ptextShiftXSpecified Then
+                drRte("TextShiftX") = lRte.extensions.rteoptions.textShiftX
             End If
-            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextShiftYSpecified Then
-                drRte("TextShiftY") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textShiftY
+            If lRte.extensions.rteoptions.ptextShiftYSpecified Then
+                drRte("TextShiftY") = lRte.extensions.rteoptions.textShiftY
             End If
-            If CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).ptextRotationSpecified Then
-                drRte("TextRotation") = CType(lRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).textRotation
+            If lRte.extensions.rteoptions.ptextRotationSpecified Then
+                drRte("TextRotation") = lRte.extensions.rteoptions.textRotation
             End If
 
             ' This count is taken from rteptCollection, the same collection CaricaDati loops over
@@ -284,30 +284,30 @@ Partial Friend Class frmListRoutes
             If lRteWpt.ppdopSpecified Then drRteWpt("PDop") = lRteWpt.pdop
             If lRteWpt.pageofdgpsdataSpecified Then drRteWpt("AgeofDgpsData") = lRteWpt.ageofdgpsdata
             If Not IsNothing(lRteWpt.dgpsid) Then drRteWpt("DgpsId") = lRteWpt.dgpsid
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pshapevisSpecified Then
-                drRteWpt("ShapeVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).shapevis
+            If lRteWpt.extensions.wptoptions.pshapevisSpecified Then
+                drRteWpt("ShapeVis") = lRteWpt.extensions.wptoptions.shapevis
             End If
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).plabelvisSpecified Then
-                drRteWpt("LabelVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).labelvis
+            If lRteWpt.extensions.wptoptions.plabelvisSpecified Then
+                drRteWpt("LabelVis") = lRteWpt.extensions.wptoptions.labelvis
             End If
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified Then
-                drRteWpt("ProxCircleVis") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxcirclevis
+            If lRteWpt.extensions.wptoptions.pproxcirclevisSpecified Then
+                drRteWpt("ProxCircleVis") = lRteWpt.extensions.wptoptions.proxcirclevis
             End If
-            If Not IsNothing(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap) Then
+            If Not IsNothing(lRteWpt.extensions.wptoptions.posBitmap) Then
                 ' An empty name is skipped. A name for which no image path is found also leaves
                 ' PosBitmap null.
-                If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap <> "" Then
-                    Dim lImage As String = App.GetWaypointImagePath(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).posBitmap)
+                If lRteWpt.extensions.wptoptions.posBitmap <> "" Then
+                    Dim lImage As String = App.GetWaypointImagePath(lRteWpt.extensions.wptoptions.posBitmap)
                     If Not lImage Is Nothing Then drRteWpt("PosBitmap") = lImage
                 End If
             End If
-            If Not IsNothing(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected) Then
-                drRteWpt("Selected") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected
+            If Not IsNothing(lRteWpt.extensions.wptoptions.selected) Then
+                drRteWpt("Selected") = lRteWpt.extensions.wptoptions.selected
             End If
 
-            If Not IsNothing(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font) Then
-                If CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font.size > 0 Then
-                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).font)
+            If Not IsNothing(lRteWpt.extensions.text.font) Then
+                If lRteWpt.extensions.text.font.size > 0 Then
+                    Dim lFont As System.Drawing.Font = Cartography.Functions.GpxStyleToFont(lRteWpt.extensions.text.font)
                     drRteWpt("FontFamily") = lFont.FontFamily.Name
                     drRteWpt("FontSize") = lFont.Size
                     drRteWpt("FontBold") = lFont.Bold
@@ -315,34 +315,34 @@ Partial Friend Class frmListRoutes
                     lFont.Dispose()
                 End If
             End If
-            If Not IsNothing(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).color) Then
-                drRteWpt("FontColor") = Cartography.Functions.RgbToColor(CType(lRteWpt.extensions.text, Cartography.XsdGpxStyle.textType).color).ToArgb
+            If Not IsNothing(lRteWpt.extensions.text.color) Then
+                drRteWpt("FontColor") = Cartography.Functions.RgbToColor(lRteWpt.extensions.text.color).ToArgb
             End If
 
-            If Not IsNothing(CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color) Then
+            If Not IsNothing(lRteWpt.extensions.wptoptions.proxCircle.fill.color) Then
                 ' As with the route colour, only a three-element value is converted.
-                If CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color.Length = 3 Then
-                    drRteWpt("ProxCircleColor") = Cartography.Functions.RgbToColor(CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).color).ToArgb
+                If lRteWpt.extensions.wptoptions.proxCircle.fill.color.Length = 3 Then
+                    drRteWpt("ProxCircleColor") = Cartography.Functions.RgbToColor(lRteWpt.extensions.wptoptions.proxCircle.fill.color).ToArgb
                 End If
             End If
-            If CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).popacitySpecified Then
-                drRteWpt("ProxCircleOpacity") = CType(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.fill, Cartography.XsdGpxStyle.fillType).opacity
+            If lRteWpt.extensions.wptoptions.proxCircle.fill.popacitySpecified Then
+                drRteWpt("ProxCircleOpacity") = lRteWpt.extensions.wptoptions.proxCircle.fill.opacity
             End If
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified Then
+            If lRteWpt.extensions.wptoptions.proxCircle.pwidthMetersSpecified Then
                 ' Widths in metres are divided by mShortDistanceScale, so that field needs a
                 ' nonzero value before loading. For example, 150 m with a scale of 1000 and 3
                 ' decimals gives 0.15.
-                drRteWpt("ProxCircleWidthMeters") = Math.Round(CDbl(CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters) / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
+                drRteWpt("ProxCircleWidthMeters") = Math.Round(CDbl(lRteWpt.extensions.wptoptions.proxCircle.widthMeters) / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
             End If
 
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified Then
-                drRteWpt("TextShiftX") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftX
+            If lRteWpt.extensions.wptoptions.ptextShiftXSpecified Then
+                drRteWpt("TextShiftX") = lRteWpt.extensions.wptoptions.textShiftX
             End If
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified Then
-                drRteWpt("TextShiftY") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textShiftY
+            If lRteWpt.extensions.wptoptions.ptextShiftYSpecified Then
+                drRteWpt("TextShiftY") = lRteWpt.extensions.wptoptions.textShiftY
             End If
-            If CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).ptextRotationSpecified Then
-                drRteWpt("TextRotation") = CType(lRteWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).textRotation
+            If lRteWpt.extensions.wptoptions.ptextRotationSpecified Then
+                drRteWpt("TextRotation") = lRteWpt.extensions.wptoptions.textRotation
             End If
 
             Dataset11.RoutesWaypoints.Rows.Add(drRteWpt)

@@ -26,7 +26,7 @@ Partial Friend Class frmListTracks
                 App.gGpxs.currentGpx = 0
             End If
             'Cancella tutte le tracce
-            CType(CType(mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection, ArrayList).RemoveRange(0, CType(CType(mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection, ArrayList).Count)
+            CType(mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs.trkCollection, ArrayList).RemoveRange(0, CType(mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs.trkCollection, ArrayList).Count)
             Dim drs() As DataRow
             'Scorre tutte le tracce
             drs = Dataset11.Tracks.Select()
@@ -48,64 +48,64 @@ Partial Friend Class frmListTracks
                 If Not IsDBNull(drr!Number) Then trk.number = drr!Number
                 'Proprieta' del formato ampliato
                 'Visibilita'
-                If Not IsDBNull(drr!ShapeVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ShapeVis = drr!ShapeVis
-                If Not IsDBNull(drr!LabelVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).LabelVis = drr!LabelVis
-                If Not IsDBNull(drr!PositionVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).PositionVis = drr!PositionVis
-                If Not IsDBNull(drr!ProxCircleVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ProxCircleVis = drr!ProxCircleVis
-                If Not IsDBNull(drr!BandVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).BandVis = drr!BandVis
-                If Not IsDBNull(drr!BearingLineVis) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).BearingVis = drr!BearingLineVis
+                If Not IsDBNull(drr!ShapeVis) Then trk.extensions.trkoptions.ShapeVis = drr!ShapeVis
+                If Not IsDBNull(drr!LabelVis) Then trk.extensions.trkoptions.LabelVis = drr!LabelVis
+                If Not IsDBNull(drr!PositionVis) Then trk.extensions.trkoptions.PositionVis = drr!PositionVis
+                If Not IsDBNull(drr!ProxCircleVis) Then trk.extensions.trkoptions.ProxCircleVis = drr!ProxCircleVis
+                If Not IsDBNull(drr!BandVis) Then trk.extensions.trkoptions.BandVis = drr!BandVis
+                If Not IsDBNull(drr!BearingLineVis) Then trk.extensions.trkoptions.BearingVis = drr!BearingLineVis
                 'Activity
-                If Not IsDBNull(drr!Activity) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Activity = drr!Activity
+                If Not IsDBNull(drr!Activity) Then trk.extensions.trkoptions.Activity = drr!Activity
                 'ColoringAccordingTo
-                If Not IsDBNull(drr!ColoringAccordingTo) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ColoringAccordingTo = drr!ColoringAccordingTo
-                If Not IsDBNull(drr!Selected) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Selected = drr!Selected
+                If Not IsDBNull(drr!ColoringAccordingTo) Then trk.extensions.trkoptions.ColoringAccordingTo = drr!ColoringAccordingTo
+                If Not IsDBNull(drr!Selected) Then trk.extensions.trkoptions.Selected = drr!Selected
 
                 'Colore
                 If Not IsDBNull(drr!Color) AndAlso CStr(drr!Color) <> "" Then
                     ' The colour columns hold an ARGB integer, which is converted to the GPX style
                     ' RGB form. An empty string is treated the same as a null.
-                    CType(trk.extensions.line, XsdGpxStyle.lineType).color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!Color)))
+                    trk.extensions.line.color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!Color)))
                 End If
                 'LWidth
-                If Not IsDBNull(drr!LWidth) AndAlso CStr(drr!LWidth) <> "" Then CType(trk.extensions.line, XsdGpxStyle.lineType).width = drr!LWidth
+                If Not IsDBNull(drr!LWidth) AndAlso CStr(drr!LWidth) <> "" Then trk.extensions.line.width = drr!LWidth
                 'Pattern
-                If Not IsDBNull(drr!LPattern) AndAlso CStr(drr!LPattern) <> "" Then CType(trk.extensions.line, XsdGpxStyle.lineType).pattern = drr!LPattern
+                If Not IsDBNull(drr!LPattern) AndAlso CStr(drr!LPattern) <> "" Then trk.extensions.line.pattern = drr!LPattern
 
                 'Prox Circle Color
                 If Not IsDBNull(drr!ProxCircleColor) AndAlso CStr(drr!ProxCircleColor) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ProxCircle.fill, XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!ProxCircleColor)))
+                    trk.extensions.trkoptions.ProxCircle.fill.color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!ProxCircleColor)))
                 End If
                 'Prox Circle Opacity
                 If Not IsDBNull(drr!ProxCircleOpacity) AndAlso CStr(drr!ProxCircleOpacity) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ProxCircle.fill, XsdGpxStyle.fillType).opacity = drr!ProxCircleOpacity
+                    trk.extensions.trkoptions.ProxCircle.fill.opacity = drr!ProxCircleOpacity
                 End If
                 'Prox Circle Metri Fascia 
                 If Not IsDBNull(drr!ProxCircleWidthMeters) AndAlso CStr(drr!ProxCircleWidthMeters) <> "" Then
                     ' Widths are scaled by mShortDistanceScale before being written. For example,
                     ' 2 with a scale of 1000 becomes 2000.
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ProxCircle.widthMeters = CDec(drr!ProxCircleWidthMeters) * CDec(mShortDistanceScale)
+                    trk.extensions.trkoptions.ProxCircle.widthMeters = CDec(drr!ProxCircleWidthMeters) * CDec(mShortDistanceScale)
                 End If
                 'Band Color
                 If Not IsDBNull(drr!BandColor) AndAlso CStr(drr!BandColor) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Band.fill, XsdGpxStyle.fillType).color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!BandColor)))
+                    trk.extensions.trkoptions.Band.fill.color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!BandColor)))
                 End If
                 'Band Opacita'
                 If Not IsDBNull(drr!BandOpacity) AndAlso CStr(drr!BandOpacity) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Band.fill, XsdGpxStyle.fillType).opacity = drr!BandOpacity
+                    trk.extensions.trkoptions.Band.fill.opacity = drr!BandOpacity
                 End If
                 'Band Larghezza in metri
                 If Not IsDBNull(drr!BandWidthMeters) AndAlso CStr(drr!BandWidthMeters) <> "" Then
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Band.widthMeters = CDec(drr!BandWidthMeters) * CDec(mShortDistanceScale)
+                    trk.extensions.trkoptions.Band.widthMeters = CDec(drr!BandWidthMeters) * CDec(mShortDistanceScale)
                 End If
                 'Bearing Color
                 If Not IsDBNull(drr!BearingLineColor) AndAlso CStr(drr!BearingLineColor) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Bearing.line, XsdGpxStyle.lineType).color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!BearingLineColor)))
+                    trk.extensions.trkoptions.Bearing.line.color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!BearingLineColor)))
                 End If
                 'Bearing Width
                 If Not IsDBNull(drr!BearingLineWidth) AndAlso CStr(drr!BearingLineWidth) <> "" Then
-                    CType(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).Bearing.line, XsdGpxStyle.lineType).width = drr!BearingLineWidth
+                    trk.extensions.trkoptions.Bearing.line.width = drr!BearingLineWidth
                 End If
-                If Not IsDBNull(drr!EndPosBitmap) Then CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).EndPosBitmap = drr!EndPosBitmap
+                If Not IsDBNull(drr!EndPosBitmap) Then trk.extensions.trkoptions.EndPosBitmap = drr!EndPosBitmap
 
 
                 'Font
@@ -115,36 +115,36 @@ Partial Friend Class frmListTracks
                     ' true gives Bold Or Italic.
                     Dim ff As New Font(CStr(drr!FontFamily), CSng(drr!FontSize), CType(CType(IIf(drr!FontBold, FontStyle.Bold, FontStyle.Regular), Integer) Or
                                                                      CType(IIf(drr!FontItalic, FontStyle.Italic, FontStyle.Regular), Integer), FontStyle))
-                    CType(trk.extensions.text, XsdGpxStyle.textType).font = Cartography.Functions.FontToGpxStyle(ff)
+                    trk.extensions.text.font = Cartography.Functions.FontToGpxStyle(ff)
                 End If
 
                 'Font Color
                 If Not IsDBNull(drr!FontColor) AndAlso CStr(drr!FontColor) <> "" Then
-                    CType(trk.extensions.text, XsdGpxStyle.textType).color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!FontColor)))
+                    trk.extensions.text.color = Cartography.Functions.ColorToRgb(Color.FromArgb(CInt(drr!FontColor)))
                 End If
 
                 'Spostamento
                 If IsDBNull(drr!TextShiftX) OrElse CStr(drr!TextShiftX) = "" Then
                     ' An empty shift also clears the Specified flag, so the value is left out
                     ' instead of being written as a real 0.
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).TextShiftX = 0
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ptextShiftXSpecified = False
+                    trk.extensions.trkoptions.TextShiftX = 0
+                    trk.extensions.trkoptions.ptextShiftXSpecified = False
                 Else
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).TextShiftX = CInt(drr!TextShiftX)
+                    trk.extensions.trkoptions.TextShiftX = CInt(drr!TextShiftX)
                 End If
                 If IsDBNull(drr!textShiftY) OrElse CStr(drr!textShiftY) = "" Then
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).textShiftY = 0
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ptextShiftYSpecified = False
+                    trk.extensions.trkoptions.textShiftY = 0
+                    trk.extensions.trkoptions.ptextShiftYSpecified = False
                 Else
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).textShiftY = CInt(drr!textShiftY)
+                    trk.extensions.trkoptions.textShiftY = CInt(drr!textShiftY)
                 End If
 
                 'Rotazione
                 If IsDBNull(drr!TextRotation) OrElse CStr(drr!TextRotation) = "" Then
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).TextRotation = 0
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).ptextRotationSpecified = False
+                    trk.extensions.trkoptions.TextRotation = 0
+                    trk.extensions.trkoptions.ptextRotationSpecified = False
                 Else
-                    CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).TextRotation = CDec(drr!TextRotation)
+                    trk.extensions.trkoptions.TextRotation = CDec(drr!TextRotation)
                 End If
                 'Carica i punti
                 Dim lastSegmentNumber As Integer = -1
@@ -188,21 +188,21 @@ Partial Friend Class frmListTracks
                     If Not IsDBNull(drrP!PDop) Then trkpt.pdop = (drrP!PDop)
                     If Not IsDBNull(drrP!AgeofDgpsData) Then trkpt.ageofdgpsdata = (drrP!AgeofDgpsData)
                     If Not IsDBNull(drrP!DgpsId) Then trkpt.dgpsid = drrP!DgpsId
-                    If Not IsDBNull(drrP!Selected) Then CType(trkpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).Selected = drrP!Selected
+                    If Not IsDBNull(drrP!Selected) Then trkpt.extensions.wptoptions.Selected = drrP!Selected
                     ' The offset is subtracted before scaling, and the order matters. For example,
                     ' 30 with an offset of 10 and a scale of 2 gives 40, not 50.
-                    If Not IsDBNull(drrP!ATemp) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).atemp = (CDbl(drrP!ATemp) - App.gTemperatureOffset) * App.gTemperatureScale
-                    If Not IsDBNull(drrP!WTemp) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).wtemp = (CDbl(drrP!WTemp) - App.gTemperatureOffset) * App.gTemperatureScale
-                    If Not IsDBNull(drrP!Depth) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).depth = CDbl(drrP!Depth) * App.gElevationScale
-                    If Not IsDBNull(drrP!HR) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).hr = drrP!HR
-                    If Not IsDBNull(drrP!Cad) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).cad = drrP!Cad
+                    If Not IsDBNull(drrP!ATemp) Then trkpt.extensions.TrackPointExtension.atemp = (CDbl(drrP!ATemp) - App.gTemperatureOffset) * App.gTemperatureScale
+                    If Not IsDBNull(drrP!WTemp) Then trkpt.extensions.TrackPointExtension.wtemp = (CDbl(drrP!WTemp) - App.gTemperatureOffset) * App.gTemperatureScale
+                    If Not IsDBNull(drrP!Depth) Then trkpt.extensions.TrackPointExtension.depth = CDbl(drrP!Depth) * App.gElevationScale
+                    If Not IsDBNull(drrP!HR) Then trkpt.extensions.TrackPointExtension.hr = drrP!HR
+                    If Not IsDBNull(drrP!Cad) Then trkpt.extensions.TrackPointExtension.cad = drrP!Cad
                     ' Speed is scaled and then divided by 3600, turning a per-hour figure into a
                     ' per-second one. For example, 36 with a scale of 1000 gives 10.
-                    If Not IsDBNull(drrP!Speed) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).speed = (CDbl(drrP!Speed) * App.gSpeedScale / 3600)
+                    If Not IsDBNull(drrP!Speed) Then trkpt.extensions.TrackPointExtension.speed = (CDbl(drrP!Speed) * App.gSpeedScale / 3600)
                     ' Course and bearing are scaled first and then converted from radians to
                     ' degrees.
-                    If Not IsDBNull(drrP!Course) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).course = Cartography.Functions.RadToDeg(CType(drrP!Course, Decimal) * App.gCourseScale)
-                    If Not IsDBNull(drrP!Bearing) Then CType(trkpt.extensions.TrackPointExtension, XsdTrackPointExtension.TrackPointExtension_t).bearing = Cartography.Functions.RadToDeg(CType(drrP!Bearing, Decimal) * App.gCourseScale)
+                    If Not IsDBNull(drrP!Course) Then trkpt.extensions.TrackPointExtension.course = Cartography.Functions.RadToDeg(CType(drrP!Course, Decimal) * App.gCourseScale)
+                    If Not IsDBNull(drrP!Bearing) Then trkpt.extensions.TrackPointExtension.bearing = Cartography.Functions.RadToDeg(CType(drrP!Bearing, Decimal) * App.gCourseScale)
 
                     ' lastSegment is never Nothing here, because the first point of every track
                     ' opens a segment.
@@ -211,7 +211,7 @@ Partial Friend Class frmListTracks
 
                 ' Tracks are appended in the order returned by Tracks.Select(), and that order
                 ' becomes the order in the document.
-                CType(mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Add(trk)
+                mGpxs.gpxFileCollection(mGpxs.currentGpx).gpxs.trkCollection.Add(trk)
             Next
             ' Bounds must be recomputed after the loop, once every track and point is in the
             ' document.

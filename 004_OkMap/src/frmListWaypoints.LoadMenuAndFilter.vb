@@ -50,13 +50,13 @@ Partial Friend Class frmListWaypoints
 
             If mChoose Then
                 For iFil As Integer = 0 To mGpxs.gpxFileCollection.Count - 1
-                    For iWpt As Integer = 0 To CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, gpxType).wptCollection.Count - 1
-                        CaricaWpt(CType(mGpxs.gpxFileCollection.Item(iFil).gpxs, gpxType).wptCollection.Item(iWpt), iFil, iWpt)
+                    For iWpt As Integer = 0 To mGpxs.gpxFileCollection.Item(iFil).gpxs.wptCollection.Count - 1
+                        CaricaWpt(mGpxs.gpxFileCollection.Item(iFil).gpxs.wptCollection.Item(iWpt), iFil, iWpt)
                     Next
                 Next
             ElseIf Not IsNothing(mGpxs.gpxFileCollection) AndAlso mGpxs.gpxFileCollection.Count > 0 Then
-                For iWpt As Integer = 0 To CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, gpxType).wptCollection.Count - 1
-                    CaricaWpt(CType(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs, gpxType).wptCollection.Item(iWpt), -1, iWpt)
+                For iWpt As Integer = 0 To mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.wptCollection.Count - 1
+                    CaricaWpt(mGpxs.gpxFileCollection.Item(mGpxs.currentGpx).gpxs.wptCollection.Item(iWpt), -1, iWpt)
                 Next
             End If
 

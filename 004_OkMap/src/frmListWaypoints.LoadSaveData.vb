@@ -74,68 +74,68 @@ Partial Friend Class frmListWaypoints
             If Not IsNothing(lWpt.dgpsid) Then
                 dRowWpt.Item("DgpsId") = lWpt.dgpsid
             End If
-            dRowWpt.Item("Image") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).image
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.pwidthSpecified Then
-                dRowWpt.Item("Width") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.width
+            dRowWpt.Item("Image") = lWpt.extensions.wptoptions.image
+            If lWpt.extensions.wptoptions.size.pwidthSpecified Then
+                dRowWpt.Item("Width") = lWpt.extensions.wptoptions.size.width
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.pheightSpecified Then
-                dRowWpt.Item("Height") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.height
+            If lWpt.extensions.wptoptions.size.pheightSpecified Then
+                dRowWpt.Item("Height") = lWpt.extensions.wptoptions.size.height
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pdirectionSpecified Then
-                dRowWpt.Item("Direction") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).direction
+            If lWpt.extensions.wptoptions.pdirectionSpecified Then
+                dRowWpt.Item("Direction") = lWpt.extensions.wptoptions.direction
             End If
-            dRowWpt.Item("DirectionRef") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).directionRef
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pshapevisSpecified Then
-                dRowWpt.Item("ShapeVis") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis
+            dRowWpt.Item("DirectionRef") = lWpt.extensions.wptoptions.directionRef
+            If lWpt.extensions.wptoptions.pshapevisSpecified Then
+                dRowWpt.Item("ShapeVis") = lWpt.extensions.wptoptions.shapevis
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).plabelvisSpecified Then
-                dRowWpt.Item("LabelVis") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).labelvis
+            If lWpt.extensions.wptoptions.plabelvisSpecified Then
+                dRowWpt.Item("LabelVis") = lWpt.extensions.wptoptions.labelvis
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).pproxcirclevisSpecified Then
-                dRowWpt.Item("ProxCircleVis") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxcirclevis
+            If lWpt.extensions.wptoptions.pproxcirclevisSpecified Then
+                dRowWpt.Item("ProxCircleVis") = lWpt.extensions.wptoptions.proxcirclevis
             End If
             ' Only a resolved image path is stored; when GetWaypointImagePath returns Nothing the
             ' column stays DBNull.
-            If Not IsNothing(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap) AndAlso CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap <> "" Then
-                Dim iconXFile As String = App.GetWaypointImagePath(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap)
+            If Not IsNothing(lWpt.extensions.wptoptions.posBitmap) AndAlso lWpt.extensions.wptoptions.posBitmap <> "" Then
+                Dim iconXFile As String = App.GetWaypointImagePath(lWpt.extensions.wptoptions.posBitmap)
                 If Not IsNothing(iconXFile) Then
                     dRowWpt.Item("PosBitmap") = iconXFile
                 End If
             End If
-            If Not IsNothing(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) Then
-                dRowWpt.Item("Selected") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected
+            If Not IsNothing(lWpt.extensions.wptoptions.selected) Then
+                dRowWpt.Item("Selected") = lWpt.extensions.wptoptions.selected
             End If
             ' A font of size 0 counts as absent and leaves all four font columns DBNull together.
-            If Not IsNothing(CType(lWpt.extensions.text, XsdGpxStyle.textType).font) AndAlso CType(lWpt.extensions.text, XsdGpxStyle.textType).font.size > 0 Then
-                Dim Font As Font = Functions.GpxStyleToFont(CType(lWpt.extensions.text, XsdGpxStyle.textType).font)
+            If Not IsNothing(lWpt.extensions.text.font) AndAlso lWpt.extensions.text.font.size > 0 Then
+                Dim Font As Font = Functions.GpxStyleToFont(lWpt.extensions.text.font)
                 dRowWpt.Item("FontFamily") = Font.FontFamily.Name
                 dRowWpt.Item("FontSize") = Font.Size
                 dRowWpt.Item("FontBold") = Font.Bold
                 dRowWpt.Item("FontItalic") = Font.Italic
             End If
-            If Not IsNothing(CType(lWpt.extensions.text, XsdGpxStyle.textType).color) Then
-                dRowWpt.Item("FontColor") = Functions.RgbToColor(CType(lWpt.extensions.text, XsdGpxStyle.textType).color).ToArgb
+            If Not IsNothing(lWpt.extensions.text.color) Then
+                dRowWpt.Item("FontColor") = Functions.RgbToColor(lWpt.extensions.text.color).ToArgb
             End If
             ' Only a three-component color is converted; any other length leaves the column
             ' DBNull.
-            If Not IsNothing(CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color) AndAlso CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color.Length = 3 Then
-                dRowWpt.Item("ProxCircleColor") = Functions.RgbToColor(CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color).ToArgb
+            If Not IsNothing(lWpt.extensions.wptoptions.proxCircle.fill.color) AndAlso lWpt.extensions.wptoptions.proxCircle.fill.color.Length = 3 Then
+                dRowWpt.Item("ProxCircleColor") = Functions.RgbToColor(lWpt.extensions.wptoptions.proxCircle.fill.color).ToArgb
             End If
-            If CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).popacitySpecified Then
-                dRowWpt.Item("ProxCircleOpacity") = CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity
+            If lWpt.extensions.wptoptions.proxCircle.fill.popacitySpecified Then
+                dRowWpt.Item("ProxCircleOpacity") = lWpt.extensions.wptoptions.proxCircle.fill.opacity
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.pwidthMetersSpecified Then
+            If lWpt.extensions.wptoptions.proxCircle.pwidthMetersSpecified Then
                 ' Shown in the short-distance unit, rounded to its decimals preference.
-                dRowWpt.Item("ProxCircleWidthMeters") = Math.Round(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
+                dRowWpt.Item("ProxCircleWidthMeters") = Math.Round(lWpt.extensions.wptoptions.proxCircle.widthMeters / mShortDistanceScale, App.gPreferences.shortDistance.decimal)
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified Then
-                dRowWpt.Item("TextShiftX") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftX
+            If lWpt.extensions.wptoptions.ptextShiftXSpecified Then
+                dRowWpt.Item("TextShiftX") = lWpt.extensions.wptoptions.textShiftX
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified Then
-                dRowWpt.Item("TextShiftY") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftY
+            If lWpt.extensions.wptoptions.ptextShiftYSpecified Then
+                dRowWpt.Item("TextShiftY") = lWpt.extensions.wptoptions.textShiftY
             End If
-            If CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextRotationSpecified Then
-                dRowWpt.Item("TextRotation") = CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textRotation
+            If lWpt.extensions.wptoptions.ptextRotationSpecified Then
+                dRowWpt.Item("TextRotation") = lWpt.extensions.wptoptions.textRotation
             End If
             Dataset11.Waypoints.Rows.Add(dRowWpt)
         Catch ex As Exception
@@ -256,61 +256,61 @@ Partial Friend Class frmListWaypoints
                 lWpt.dgpsid = dRowWpt.Item("DgpsId")
             End If
             If Not IsDBNull(dRowWpt.Item("ShapeVis")) Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).shapevis = dRowWpt.Item("ShapeVis")
+                lWpt.extensions.wptoptions.shapevis = dRowWpt.Item("ShapeVis")
             End If
             If Not IsDBNull(dRowWpt.Item("LabelVis")) Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).labelvis = dRowWpt.Item("LabelVis")
+                lWpt.extensions.wptoptions.labelvis = dRowWpt.Item("LabelVis")
             End If
             If Not IsDBNull(dRowWpt.Item("ProxCircleVis")) Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxcirclevis = dRowWpt.Item("ProxCircleVis")
+                lWpt.extensions.wptoptions.proxcirclevis = dRowWpt.Item("ProxCircleVis")
             End If
             If Not IsDBNull(dRowWpt.Item("PosBitmap")) Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).posBitmap = dRowWpt.Item("PosBitmap")
+                lWpt.extensions.wptoptions.posBitmap = dRowWpt.Item("PosBitmap")
             End If
             If Not IsDBNull(dRowWpt.Item("Selected")) Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected = dRowWpt.Item("Selected")
+                lWpt.extensions.wptoptions.selected = dRowWpt.Item("Selected")
             End If
             If Not IsDBNull(dRowWpt.Item("FontFamily")) Then
                 ' FontFamily being set is taken to mean FontSize, FontBold and FontItalic are set
                 ' too, because CaricaWpt fills all four together. Bold and Italic are combined
                 ' with Or.
                 Dim Font As New Font(CType(dRowWpt.Item("FontFamily"), String), CType(dRowWpt.Item("FontSize"), Single), CType(IIf(CType(dRowWpt.Item("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CType(dRowWpt.Item("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular), FontStyle))
-                CType(lWpt.extensions.text, XsdGpxStyle.textType).font = Functions.FontToGpxStyle(Font)
+                lWpt.extensions.text.font = Functions.FontToGpxStyle(Font)
             End If
             ' AndAlso tests DBNull first, so the string conversion runs only on a real value.
             If Not IsDBNull(dRowWpt.Item("FontColor")) AndAlso CType(dRowWpt.Item("FontColor"), String) <> "" Then
-                CType(lWpt.extensions.text, XsdGpxStyle.textType).color = Functions.ColorToRgb(Drawing.Color.FromArgb(CInt(dRowWpt.Item("FontColor"))))
+                lWpt.extensions.text.color = Functions.ColorToRgb(Drawing.Color.FromArgb(CInt(dRowWpt.Item("FontColor"))))
             End If
             If Not IsDBNull(dRowWpt.Item("ProxCircleColor")) AndAlso CType(dRowWpt.Item("ProxCircleColor"), String) <> "" Then
-                CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).color = Functions.ColorToRgb(Drawing.Color.FromArgb(CInt(dRowWpt.Item("ProxCircleColor"))))
+                lWpt.extensions.wptoptions.proxCircle.fill.color = Functions.ColorToRgb(Drawing.Color.FromArgb(CInt(dRowWpt.Item("ProxCircleColor"))))
             End If
             If Not IsDBNull(dRowWpt.Item("ProxCircleOpacity")) AndAlso CType(dRowWpt.Item("ProxCircleOpacity"), String) <> "" Then
-                CType(CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.fill, XsdGpxStyle.fillType).opacity = dRowWpt.Item("ProxCircleOpacity")
+                lWpt.extensions.wptoptions.proxCircle.fill.opacity = dRowWpt.Item("ProxCircleOpacity")
             End If
             If Not IsDBNull(dRowWpt.Item("ProxCircleWidthMeters")) AndAlso CType(dRowWpt.Item("ProxCircleWidthMeters"), String) <> "" Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).proxCircle.widthMeters = CDec(dRowWpt.Item("ProxCircleWidthMeters")) * CDec(mShortDistanceScale)
+                lWpt.extensions.wptoptions.proxCircle.widthMeters = CDec(dRowWpt.Item("ProxCircleWidthMeters")) * CDec(mShortDistanceScale)
             End If
             ' An empty cell resets both the value and its Specified flag, so the shift is written
             ' as unspecified.
             If IsDBNull(dRowWpt.Item("TextShiftX")) OrElse CType(dRowWpt.Item("TextShiftX"), String) = "" Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftX = 0
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextShiftXSpecified = False
+                lWpt.extensions.wptoptions.textShiftX = 0
+                lWpt.extensions.wptoptions.ptextShiftXSpecified = False
             Else
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftX = CType(dRowWpt.Item("TextShiftX"), Integer)
+                lWpt.extensions.wptoptions.textShiftX = CType(dRowWpt.Item("TextShiftX"), Integer)
             End If
             ' DataColumnCollection falls back to a case-insensitive name match, so "textShiftY"
             ' reaches the TextShiftY column.
             If IsDBNull(dRowWpt.Item("textShiftY")) OrElse CType(dRowWpt.Item("textShiftY"), String) = "" Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftY = 0
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextShiftYSpecified = False
+                lWpt.extensions.wptoptions.textShiftY = 0
+                lWpt.extensions.wptoptions.ptextShiftYSpecified = False
             Else
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textShiftY = CType(dRowWpt.Item("textShiftY"), Integer)
+                lWpt.extensions.wptoptions.textShiftY = CType(dRowWpt.Item("textShiftY"), Integer)
             End If
             If IsDBNull(dRowWpt.Item("TextRotation")) OrElse CType(dRowWpt.Item("TextRotation"), String) = "" Then
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textRotation = 0
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).ptextRotationSpecified = False
+                lWpt.extensions.wptoptions.textRotation = 0
+                lWpt.extensions.wptoptions.ptextRotationSpecified = False
             Else
-                CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).textRotation = dRowWpt.Item("TextRotation")
+                lWpt.extensions.wptoptions.textRotation = dRowWpt.Item("TextRotation")
             End If
             ' Image data is kept only when the first link points to an existing local photo file;
             ' otherwise image, size and direction keep their defaults.
@@ -328,17 +328,17 @@ Partial Friend Class frmListWaypoints
                 ' Extension includes the leading dot and is lowercased here, so the entries in
                 ' cPhotoExts must be lowercase and start with a dot.
                 If Not IsNothing(locFile) AndAlso locFile.Exists AndAlso App.cPhotoExts.Contains(locFile.Extension.ToLower) Then
-                    CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).image = dRowWpt.Item("Image").ToString()
+                    lWpt.extensions.wptoptions.image = dRowWpt.Item("Image").ToString()
                     If Not IsDBNull(dRowWpt.Item("Width")) Then
-                        CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.width = dRowWpt.Item("Width")
+                        lWpt.extensions.wptoptions.size.width = dRowWpt.Item("Width")
                     End If
                     If Not IsDBNull(dRowWpt.Item("Height")) Then
-                        CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).size.height = dRowWpt.Item("Height")
+                        lWpt.extensions.wptoptions.size.height = dRowWpt.Item("Height")
                     End If
                     If Not IsDBNull(dRowWpt.Item("Direction")) Then
-                        CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).direction = dRowWpt.Item("Direction")
+                        lWpt.extensions.wptoptions.direction = dRowWpt.Item("Direction")
                     End If
-                    CType(lWpt.extensions.wptoptions, XsdGpxOkmap.wptoptionsType).directionRef = dRowWpt.Item("DirectionRef").ToString()
+                    lWpt.extensions.wptoptions.directionRef = dRowWpt.Item("DirectionRef").ToString()
                 End If
             End If
             Return lWpt
