@@ -244,7 +244,7 @@ Partial Friend Class frmMdi
                 With App.gGpxs.gpxFileCollection(iFilGpx)
                     ' Every file's gpxs is cast to gpxType. A different type would end in the
                     ' fatal error handler.
-                    For iTrk As Integer = 0 To CType(.gpxs, XsdGpx.gpxType).trkCollection.Count - 1
+                    For iTrk As Integer = 0 To .gpxs.trkCollection.Count - 1
                         count += 1
                     Next
                 End With
@@ -259,8 +259,8 @@ Partial Friend Class frmMdi
                 ' pass, so every slot is filled exactly once.
                 For iFilGpx As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
                     With App.gGpxs.gpxFileCollection(iFilGpx)
-                        For iTrk As Integer = 0 To CType(.gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                            Dim mTrk As XsdGpx.trkType = CType(.gpxs, XsdGpx.gpxType).trkCollection(iTrk)
+                        For iTrk As Integer = 0 To .gpxs.trkCollection.Count - 1
+                            Dim mTrk As XsdGpx.trkType = .gpxs.trkCollection(iTrk)
                             frm.mTrks(count) = mTrk
                             count += 1
                         Next
@@ -405,14 +405,14 @@ Partial Friend Class frmMdi
 
                 With App.gGpxs.gpxFileCollection(igpxFileCollection)
 
-                    For iWpt As Integer = 0 To CType(.gpxs, XsdGpx.gpxType).wptCollection.Count - 1
-                        If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, Cartography.XsdGpx.gpxType).wptCollection(iWpt).extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected Then
-                            Dim mWpt As XsdGpx.wptType = CType(Functions.ObjectCopy(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).wptCollection(iWpt)), XsdGpx.wptType)
+                    For iWpt As Integer = 0 To .gpxs.wptCollection.Count - 1
+                        If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection(iWpt).extensions.wptoptions.selected Then
+                            Dim mWpt As XsdGpx.wptType = CType(Functions.ObjectCopy(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection(iWpt)), XsdGpx.wptType)
                             ' The flag is cleared on the object returned by ObjectCopy, so the new
                             ' item is not selected in the target. The move command needs the
                             ' source items to still be selected when GpxDeleteSelectedGps runs.
-                            DirectCast(mWpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).selected = False
-                            DirectCast(App.gGpxs.gpxFileCollection(iFilGpx).gpxs, XsdGpx.gpxType).wptCollection.Add(mWpt)
+                            mWpt.extensions.wptoptions.selected = False
+                            App.gGpxs.gpxFileCollection(iFilGpx).gpxs.wptCollection.Add(mWpt)
                             iCount += 1
                         End If
                     Next
@@ -427,12 +427,12 @@ Partial Friend Class frmMdi
 
                 With App.gGpxs.gpxFileCollection(igpxFileCollection)
 
-                    For iRte As Integer = 0 To CType(.gpxs, XsdGpx.gpxType).rteCollection.Count - 1
+                    For iRte As Integer = 0 To .gpxs.rteCollection.Count - 1
 
-                        If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, Cartography.XsdGpx.gpxType).rteCollection(iRte).extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected Then
-                            Dim mRte As XsdGpx.rteType = CType(Functions.ObjectCopy(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).rteCollection(iRte)), XsdGpx.rteType)
-                            DirectCast(mRte.extensions.rteoptions, Cartography.XsdGpxOkmap.rteoptionsType).selected = False
-                            DirectCast(App.gGpxs.gpxFileCollection(iFilGpx).gpxs, XsdGpx.gpxType).rteCollection.Add(mRte)
+                        If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection(iRte).extensions.rteoptions.selected Then
+                            Dim mRte As XsdGpx.rteType = CType(Functions.ObjectCopy(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection(iRte)), XsdGpx.rteType)
+                            mRte.extensions.rteoptions.selected = False
+                            App.gGpxs.gpxFileCollection(iFilGpx).gpxs.rteCollection.Add(mRte)
                             iCount += 1
                         End If
 
@@ -448,11 +448,11 @@ Partial Friend Class frmMdi
 
                 With App.gGpxs.gpxFileCollection(igpxFileCollection)
 
-                    For iTrk As Integer = 0 To CType(.gpxs, XsdGpx.gpxType).trkCollection.Count - 1
-                        If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, Cartography.XsdGpx.gpxType).trkCollection(iTrk).extensions.trkoptions, Cartography.XsdGpxOkmap.trkoptionsType).selected Then
-                            Dim mTrk As XsdGpx.trkType = CType(Functions.ObjectCopy(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).trkCollection(iTrk)), XsdGpx.trkType)
-                            DirectCast(mTrk.extensions.trkoptions, Cartography.XsdGpxOkmap.trkoptionsType).selected = False
-                            DirectCast(App.gGpxs.gpxFileCollection(iFilGpx).gpxs, XsdGpx.gpxType).trkCollection.Add(mTrk)
+                    For iTrk As Integer = 0 To .gpxs.trkCollection.Count - 1
+                        If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection(iTrk).extensions.trkoptions.selected Then
+                            Dim mTrk As XsdGpx.trkType = CType(Functions.ObjectCopy(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection(iTrk)), XsdGpx.trkType)
+                            mTrk.extensions.trkoptions.selected = False
+                            App.gGpxs.gpxFileCollection(iFilGpx).gpxs.trkCollection.Add(mTrk)
                             iCount += 1
                         End If
                     Next
@@ -490,28 +490,28 @@ Partial Friend Class frmMdi
                     ' The loop runs from the end of the list backwards because RemoveAt shifts
                     ' later items down. With items 0 to 4 and item 1 removed, items 2 to 4 have
                     ' already been visited.
-                    For iWpt As Integer = DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).wptCollection.Count - 1 To 0 Step -1
-                        If Not IsNothing(DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).wptCollection(iWpt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected) Then
-                            If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).wptCollection(iWpt).extensions.wptoptions, XsdGpxOkmap.wptoptionsType).selected Then
-                                DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).wptCollection.RemoveAt(iWpt)
+                    For iWpt As Integer = App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection.Count - 1 To 0 Step -1
+                        If Not IsNothing(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection(iWpt).extensions.wptoptions.selected) Then
+                            If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection(iWpt).extensions.wptoptions.selected Then
+                                App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.wptCollection.RemoveAt(iWpt)
                                 App.gGpxs.gpxFileCollection(igpxFileCollection).flModGpx = True
                             End If
                         End If
                     Next
 
-                    For iRte As Integer = DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).rteCollection.Count - 1 To 0 Step -1
-                        If Not IsNothing(DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).rteCollection(iRte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected) Then
-                            If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).rteCollection(iRte).extensions.rteoptions, XsdGpxOkmap.rteoptionsType).selected Then
-                                DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).rteCollection.RemoveAt(iRte)
+                    For iRte As Integer = App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection.Count - 1 To 0 Step -1
+                        If Not IsNothing(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection(iRte).extensions.rteoptions.selected) Then
+                            If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection(iRte).extensions.rteoptions.selected Then
+                                App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.rteCollection.RemoveAt(iRte)
                                 App.gGpxs.gpxFileCollection(igpxFileCollection).flModGpx = True
                             End If
                         End If
                     Next
 
-                    For iTrk As Integer = DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).trkCollection.Count - 1 To 0 Step -1
-                        If Not IsNothing(DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).trkCollection(iTrk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected) Then
-                            If DirectCast(DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).trkCollection(iTrk).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected Then
-                                DirectCast(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs, XsdGpx.gpxType).trkCollection.RemoveAt(iTrk)
+                    For iTrk As Integer = App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection.Count - 1 To 0 Step -1
+                        If Not IsNothing(App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection(iTrk).extensions.trkoptions.selected) Then
+                            If App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection(iTrk).extensions.trkoptions.selected Then
+                                App.gGpxs.gpxFileCollection(igpxFileCollection).gpxs.trkCollection.RemoveAt(iTrk)
                                 App.gGpxs.gpxFileCollection(igpxFileCollection).flModGpx = True
                             End If
                         End If

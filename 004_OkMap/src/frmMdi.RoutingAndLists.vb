@@ -144,7 +144,7 @@ Partial Friend Class frmMdi
                 trk.src = autoroutingRes.metadata.attribution
                 ' The activity is stored in the track options, so later statistics use the same
                 ' speed model used here.
-                CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).activity = activity
+                trk.extensions.trkoptions.activity = activity
                 Dim trkseg As New XsdGpx.trksegType
                 trk.trksegCollection.Add(trkseg)
 

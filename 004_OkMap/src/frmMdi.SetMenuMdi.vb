@@ -103,7 +103,7 @@ Partial Friend Class frmMdi
             ' is only indexed when at least one photo file is open, and currentPho must then be a
             ' valid index.
             mQuickListPhotos.Enabled = Not IsNothing(gPhotos.photoFileCollection) AndAlso gPhotos.photoFileCollection.Count > 0 _
-                AndAlso CType(gPhotos.photoFileCollection.Item(gPhotos.currentPho).photos, XsdPhotos.photosType).photoCollection.Count > 0
+                AndAlso gPhotos.photoFileCollection.Item(gPhotos.currentPho).photos.photoCollection.Count > 0
             mQuickUtPreferences.Enabled = True
 
             ' show Load buttons
@@ -125,10 +125,10 @@ Partial Friend Class frmMdi
 
             ' show Split buttons
             mnuSplitGpx.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso ((Not IsNothing(CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection) _
-                        AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection.Count > 0) _
-                    OrElse (Not IsNothing(CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection) _
-                        AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Count > 0))
+                AndAlso ((Not IsNothing(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.rteCollection) _
+                        AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.rteCollection.Count > 0) _
+                    OrElse (Not IsNothing(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.trkCollection) _
+                        AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.trkCollection.Count > 0))
 
             ' show Save buttons
             mnuSaveProject.Enabled = Not Me.GetProjectObjects = ""
@@ -153,7 +153,7 @@ Partial Friend Class frmMdi
             mnuListTracks.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0
             mnuListToponyms.Enabled = Not IsNothing(gToponyms.toponymFileCollection) AndAlso gToponyms.toponymFileCollection.Count > 0
             mnuListPhotos.Enabled = Not IsNothing(gPhotos.photoFileCollection) AndAlso gPhotos.photoFileCollection.Count > 0 _
-                AndAlso CType(gPhotos.photoFileCollection.Item(gPhotos.currentPho).photos, XsdPhotos.photosType).photoCollection.Count > 0
+                AndAlso gPhotos.photoFileCollection.Item(gPhotos.currentPho).photos.photoCollection.Count > 0
 
             ' show gpx menus
             mnuGpxTracksStatistics.Enabled = hasTrks
@@ -167,9 +167,9 @@ Partial Friend Class frmMdi
                 And (hasGpxs Or hasSelRte Or hasSelWptInRte Or hasSelWptInTrk Or hasSelTrkPoint)
 
             mnuGpxAllColorRte.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection.Count > 0
+                AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.rteCollection.Count > 0
             mnuGpxAllColorTrk.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Count > 0
+                AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.trkCollection.Count > 0
 
             ' Undo is off at gRedoMin and Redo is off at gRedoMax. With the preference off, both
             ' are disabled.
@@ -179,13 +179,13 @@ Partial Friend Class frmMdi
             ' The route/track and waypoint/toponym conversions check only the current file of the
             ' source type.
             mnuGpxConvertRteToTrk.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).rteCollection.Count > 0
+                AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.rteCollection.Count > 0
             mnuGpxConvertTrkToRte.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).trkCollection.Count > 0
+                AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.trkCollection.Count > 0
             mnuGpxConvertTopToWpt.Enabled = Not IsNothing(gToponyms.toponymFileCollection) AndAlso gToponyms.toponymFileCollection.Count > 0 _
-                AndAlso CType(gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Count > 0
+                AndAlso gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms.toponymCollection.Count > 0
             mnuGpxConvertWptToTop.Enabled = Not IsNothing(gGpxs.gpxFileCollection) AndAlso gGpxs.gpxFileCollection.Count > 0 _
-                AndAlso CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, XsdGpx.gpxType).wptCollection.Count > 0
+                AndAlso gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.wptCollection.Count > 0
 
             ' show Gps menus
             Dim gps As XsdGpss.gpsType = FunctionsXml.GetGps(gGpss, gPreferences.gpsSerial.maker)

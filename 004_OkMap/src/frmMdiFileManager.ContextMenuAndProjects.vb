@@ -277,7 +277,7 @@ Partial Public Class frmMdiFileManager
                     ' child nodes must stay in the same order as the collection. Listing is
                     ' enabled only when that file holds at least one photo. Both casts throw if
                     ' the objects are not photosType and ArrayList.
-                    mnuListPhotos.Enabled = CType(CType(gPhotos.photoFileCollection(mSelectedNode.Index).photos, XsdPhotos.photosType).photoCollection, ArrayList).Count > 0
+                    mnuListPhotos.Enabled = CType(gPhotos.photoFileCollection(mSelectedNode.Index).photos.photoCollection, ArrayList).Count > 0
                     mnuSelectPhotos.Enabled = True
                     mnuSavePhotos.Enabled = True
                     mnuClosePhotos.Enabled = True

@@ -377,17 +377,17 @@ Partial Public Class frmMdiFileManager
             Dim formMap As frmMap = DirectCast(mSelectedNode.Tag, frmMap)
             ' The loop runs over the map's theme count but indexes the sibling nodes. Theme nodes
             ' must therefore be in the same order as themeCollection and be at least as many.
-            For i = 0 To CType(CType(formMap.mMap, Cartography.XsdMap.mapType).vect.themeCollection, ArrayList).Count - 1
+            For i = 0 To CType(formMap.mMap.vect.themeCollection, ArrayList).Count - 1
                 Dim NodeTheme As TreeNode = mSelectedNode.Parent.Nodes(i)
                 ' Only the clicked theme is marked selected in the map data, and all others are
                 ' cleared.
                 If mSelectedNode.Index = i Then
                     NodeTheme.ForeColor = lblSelectedItem.BackColor
-                    CType(formMap.mMap, Cartography.XsdMap.mapType).vect.themeCollection(i).selected = True
+                    formMap.mMap.vect.themeCollection(i).selected = True
                 Else
                     ' Color.Empty lets the node fall back to the tree's colour.
                     NodeTheme.ForeColor = Color.Empty
-                    CType(formMap.mMap, Cartography.XsdMap.mapType).vect.themeCollection(i).selected = False
+                    formMap.mMap.vect.themeCollection(i).selected = False
                 End If
             Next
             frmMdi.SetMenuMdi(True)

@@ -130,7 +130,7 @@ Partial Public Class frmMdiFileManager
                     lMapItem.Tag = lFrmMap
                     If lFrmMap Is gFrmMap Then lMapItem.ForeColor = lblSelectedItem.BackColor
                     If lFrmMap.mVisualization = App.eVisType.VectorialMap Then
-                        Dim lThemes As ArrayList = CType(lFrmMap.mMap, Cartography.XsdMap.mapType).vect.themeCollection
+                        Dim lThemes As ArrayList = lFrmMap.mMap.vect.themeCollection
                         For i As Integer = 0 To lThemes.Count - 1
                             Dim lTheme As Cartography.XsdMap.themeType = CType(lThemes(i), Cartography.XsdMap.themeType)
                             Dim lThemeItem As TreeNode = NewNode(lMapItem.Nodes, cKeyMapThemeItem, lTheme.desc, "")

@@ -60,12 +60,12 @@ Friend Class frmMdiUtConvertTopToWpt
                 Dim mTop As Cartography.XsdToponyms.toponyms = App.gToponyms.toponymFileCollection(mFile).toponyms
                 'Se sono nel file corrente o se devo convertire tutti.
                 If Not optFileSelected.Checked Or mFile = App.gToponyms.currentTop Then
-                    For mTopList As Integer = 0 To CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection.Count - 1
+                    For mTopList As Integer = 0 To mTop.toponymCollection.Count - 1
                         ' An entry whose selected value is Nothing counts as not selected.
                         If Not optSelected.Checked Or
                             (optSelected.Checked AndAlso
-                            Not IsNothing(CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).selected) AndAlso
-                            CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).selected) Then
+                            Not IsNothing(mTop.toponymCollection(mTopList).selected) AndAlso
+                            mTop.toponymCollection(mTopList).selected) Then
                             mElements = mElements + 1
                         End If
                     Next
@@ -109,11 +109,11 @@ Friend Class frmMdiUtConvertTopToWpt
                 Dim mTop As Cartography.XsdToponyms.toponyms = App.gToponyms.toponymFileCollection(mFile).toponyms
                 'Se sono nel file corrente o se devo convertire tutti.
                 If Not optFileSelected.Checked Or mFile = App.gToponyms.currentTop Then
-                    For mTopList As Integer = 0 To CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection.Count - 1
+                    For mTopList As Integer = 0 To mTop.toponymCollection.Count - 1
                         If Not optSelected.Checked Or
                             (optSelected.Checked AndAlso
-                            Not IsNothing(CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).selected) AndAlso
-                            CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).selected) Then
+                            Not IsNothing(mTop.toponymCollection(mTopList).selected) AndAlso
+                            mTop.toponymCollection(mTopList).selected) Then
                             ' Lets the Cancel click run; the check below then stops before the
                             ' next waypoint is added.
                             System.Windows.Forms.Application.DoEvents()
@@ -127,20 +127,20 @@ Friend Class frmMdiUtConvertTopToWpt
                             'Creo un nuovo punto nel Gpx.
                             Dim mWpt As New Cartography.XsdGpx.wptType
                             ' The name is cut to the preference length; desc keeps the full name.
-                            mWpt.name = Cartography.Functions.TruncateTrim(CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).name, App.gPreferences.waypoint.nameMaxLen)
-                            mWpt.desc = CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).name
+                            mWpt.name = Cartography.Functions.TruncateTrim(mTop.toponymCollection(mTopList).name, App.gPreferences.waypoint.nameMaxLen)
+                            mWpt.desc = mTop.toponymCollection(mTopList).name
                             ' An empty type1 leaves the waypoint type unset.
-                            If CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).type1 <> "" Then
-                                mWpt.type = CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).type1
+                            If mTop.toponymCollection(mTopList).type1 <> "" Then
+                                mWpt.type = mTop.toponymCollection(mTopList).type1
                             End If
-                            mWpt.lon = CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).lon
-                            mWpt.lat = CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).lat
+                            mWpt.lon = mTop.toponymCollection(mTopList).lon
+                            mWpt.lat = mTop.toponymCollection(mTopList).lat
                             ' Elevation is copied only when the entry flags it as specified.
-                            If CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).peleSpecified Then
-                                mWpt.ele = CType(mTop, Cartography.XsdToponyms.toponymsType).toponymCollection(mTopList).ele
+                            If mTop.toponymCollection(mTopList).peleSpecified Then
+                                mWpt.ele = mTop.toponymCollection(mTopList).ele
                             End If
                             'Aggiungo al Gpx.
-                            CType(mGpx, Cartography.XsdGpx.gpxType).wptCollection.Add(mWpt)
+                            mGpx.wptCollection.Add(mWpt)
                         End If
                     Next
                 End If

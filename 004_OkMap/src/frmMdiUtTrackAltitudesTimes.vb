@@ -86,8 +86,8 @@ Friend Class frmMdiUtTrackAltitudesTimes
             ' A single track's own activity overrides the preference, but only for "bike" and
             ' "car".
             If mTrkInput.Count() = 1 Then
-                If Not IsNothing(DirectCast(mTrkInput(0).extensions.trkoptions, trkoptionsType).activity) Then
-                    Select Case DirectCast(mTrkInput(0).extensions.trkoptions, trkoptionsType).activity
+                If Not IsNothing(mTrkInput(0).extensions.trkoptions.activity) Then
+                    Select Case mTrkInput(0).extensions.trkoptions.activity
                         Case "bike"
                             optBike.Checked = True
                         Case "car"
@@ -358,17 +358,17 @@ Friend Class frmMdiUtTrackAltitudesTimes
                 ' -1 is opaque white and serves as "keep the track's own colour", so choosing pure
                 ' white in the dialog also leaves the colour unchanged.
                 If lblTrackLineColor.BackColor.ToArgb() <> -1 Then
-                    DirectCast(tt.extensions.line, lineType).color = ColorToRgb(lblTrackLineColor.BackColor)
+                    tt.extensions.line.color = ColorToRgb(lblTrackLineColor.BackColor)
                 End If
 
                 ' The activity is written into the track only in the modes that compute times.
                 If optComputeAltitudesTimes.Checked = True OrElse optComputeTimes.Checked = True Then
                     If optTrekking.Checked = True Then
-                        DirectCast(tt.extensions.trkoptions, trkoptionsType).activity = "trekking"
+                        tt.extensions.trkoptions.activity = "trekking"
                     ElseIf optBike.Checked = True Then
-                        DirectCast(tt.extensions.trkoptions, trkoptionsType).activity = "bike"
+                        tt.extensions.trkoptions.activity = "bike"
                     ElseIf optCar.Checked = True Then
-                        DirectCast(tt.extensions.trkoptions, trkoptionsType).activity = "car"
+                        tt.extensions.trkoptions.activity = "car"
                     End If
                 End If
 

@@ -221,7 +221,7 @@ Friend Class frmMdiUtTrackOptimizer
                 '
                 newTrack.name = TruncateTrim(txtTrackNamePrefix.Text & newTrack.name, gPreferences.track.nameMaxLen)
                 If lblTrackLineColor.BackColor.ToArgb <> -1 Then
-                    CType(newTrack.extensions.line, lineType).color = ColorToRgb(lblTrackLineColor.BackColor)
+                    newTrack.extensions.line.color = ColorToRgb(lblTrackLineColor.BackColor)
                 End If
                 '
                 Dim filenumpoints = GetTrackNumPoints(newTrack)
