@@ -236,7 +236,7 @@ Partial Friend Class frmAttribTrackGraphs
     ''' </summary>
     Private Sub cmnSelectTrack_Click(sender As Object, e As EventArgs) Handles cmnSelectTrack.Click
         Try
-            CType(mTrk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
+            mTrk.extensions.trkoptions.selected = True
             frmMdi.SetMenuMdi(True)
             frmMdi.DrawMapForms(False, False, False, False, True, False, False, Nothing)
         Catch ex As Exception
@@ -288,7 +288,7 @@ Partial Friend Class frmAttribTrackGraphs
             wpt.lon = lPnt.lon
             If lPnt.peleSpecified Then wpt.ele = lPnt.ele
             wpt.name = Cartography.FunctionsGpx.GetNewWaypointNum(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs).ToString
-            CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, gpxType).wptCollection.Add(wpt)
+            App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Add(wpt)
             Cartography.FunctionsGpx.SetGpxBounds(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs)
             App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).flModGpx = True
             FunctionsGpx.UndoRedoMemoAction()

@@ -75,7 +75,7 @@ Friend Class frmAttribTrackStats
                 ' track.
                 Dim objTmp As XsdGpx.gpx = LoadGpx(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "demo.gpx"))
                 ReDim mTrks(0)
-                mTrks(0) = CType(objTmp, XsdGpx.gpxType).trkCollection(0)
+                mTrks(0) = objTmp.trkCollection(0)
             End If
 
             'imposta controlli
@@ -507,8 +507,8 @@ Friend Class frmAttribTrackStats
                     ' The activity from the preferences is the default; the track's own activity
                     ' replaces it when present.
                     sTrkActivity = App.gPreferences.statistic.activity
-                    If Not IsNothing(CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).activity) Then
-                        sTrkActivity = CType(trk.extensions.trkoptions, XsdGpxOkmap.trkoptionsType).activity
+                    If Not IsNothing(trk.extensions.trkoptions.activity) Then
+                        sTrkActivity = trk.extensions.trkoptions.activity
                     End If
 
                     'empty
@@ -1454,7 +1454,7 @@ Friend Class frmAttribTrackStats
             Dim iRow As Integer = CType(CType(Me.BindingContext(grdTrackStatistics.DataSource, ""), CurrencyManager).Current, System.Data.DataRowView).Row.Item(cSortStatisticsHorizontal)
 
             ' Only sets the track's selected flag; nothing is redrawn or refreshed here.
-            CType(mTrks(iRow).extensions.trkoptions, XsdGpxOkmap.trkoptionsType).selected = True
+            mTrks(iRow).extensions.trkoptions.selected = True
 
         Catch Ex As Exception
             FatalError(New ErrorMessage(Ex))

@@ -843,11 +843,11 @@ Public Class frmAttribTracksPerformance
 
             ' mFil and mTrk were taken from positions in mGpxs during RefreshData (the demo track in
             ' the trial), and index the same list here.
-            If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection.Count > 0 Then
-                If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
+            If Not IsNothing(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection) AndAlso mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection.Count > 0 Then
+                If Not IsNothing(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
                     ' GeoCoordRad takes longitude first, then latitude, both converted from
                     ' degrees to radians. Only the first point of the first segment is used.
-                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lon), DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lat), 0)
+                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lon), DegToRad(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection(0).lat), 0)
                 End If
             End If
 
@@ -865,12 +865,12 @@ Public Class frmAttribTracksPerformance
     Private Sub FindEndOnMapsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FindEndOnMapsToolStripMenuItem.Click
         Try
 
-            If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection.Count > 0 Then
-                If Not IsNothing(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
-                    Dim lIdxTrkSeg As Integer = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection.Count - 1
-                    Dim lIdxTrkPt As Integer = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection.Count - 1
+            If Not IsNothing(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection) AndAlso mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection.Count > 0 Then
+                If Not IsNothing(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection) AndAlso mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(0).trkptCollection.Count > 0 Then
+                    Dim lIdxTrkSeg As Integer = mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection.Count - 1
+                    Dim lIdxTrkPt As Integer = mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection.Count - 1
                     ' This reads the last point of the last segment.
-                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lon), DegToRad(CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lat), 0)
+                    App.gGeoCoordFind = New GeoCoordRad(DegToRad(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lon), DegToRad(mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).trksegCollection(lIdxTrkSeg).trkptCollection(lIdxTrkPt).lat), 0)
                 End If
             End If
 
@@ -887,7 +887,7 @@ Public Class frmAttribTracksPerformance
         Try
 
             ' Only sets the flag. No map redraw is triggered here.
-            CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk).extensions.trkoptions.selected = True
+            mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk).extensions.trkoptions.selected = True
 
         Catch ex As Exception
             App.FatalError(New ErrorMessage(ex))
@@ -901,7 +901,7 @@ Public Class frmAttribTracksPerformance
             Dim lFrm As New frmAttribTrackStats
             ' The statistics form takes an array of tracks, and here it gets a single one.
             ReDim lFrm.mTrks(0)
-            lFrm.mTrks(0) = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk)
+            lFrm.mTrks(0) = mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk)
             FunctionsFrm.VisualizzaForm(lFrm, frmMdi.DockPanel1, DockState.Float, frmMdi, False)
 
         Catch ex As Exception
@@ -914,7 +914,7 @@ Public Class frmAttribTracksPerformance
         Try
 
             Dim lFrm As New frmAttribTrackGraphs
-            lFrm.mTrk = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk)
+            lFrm.mTrk = mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk)
             FunctionsFrm.VisualizzaForm(lFrm, frmMdi.DockPanel1, DockState.Float, frmMdi, False)
 
         Catch ex As Exception
@@ -926,7 +926,7 @@ Public Class frmAttribTracksPerformance
     Private Sub ExportDataToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportDataToolStripMenuItem.Click
         Try
 
-            Dim lTrk As trkType = CType(mGpxs.gpxFileCollection(mFil).gpxs, gpxType).trkCollection(mTrk)
+            Dim lTrk As trkType = mGpxs.gpxFileCollection(mFil).gpxs.trkCollection(mTrk)
 
             Dim lSaveFileDlg As New System.Windows.Forms.SaveFileDialog
             lSaveFileDlg.Title = Text

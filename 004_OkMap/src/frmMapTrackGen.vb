@@ -247,7 +247,7 @@ Friend Class frmMapTrackGen
                 mTrack.trksegCollection.Add(mSeg)
 
                 ' carica traccia nella struttura dati
-                CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, xsdGpx.gpxType).trkCollection.Add(mTrack)
+                App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Add(mTrack)
             End If
 
             ' setto il flag di modifica a true in quanto ho modificato la lista dei waypoints
@@ -348,7 +348,7 @@ Friend Class frmMapTrackGen
                     End If
 
                     ' carica waypoint
-                    CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, xsdGpx.gpxType).wptCollection.Add(wptCenter)
+                    App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Add(wptCenter)
 
                     Dim cellVertices() As Cartography.FunctionsCoord.CartMeters = cell.ClippedVertices
 
@@ -380,7 +380,7 @@ Friend Class frmMapTrackGen
                 Next
 
                 ' carica traccia nella struttura dati
-                CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, xsdGpx.gpxType).trkCollection.Add(mTrack)
+                App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.trkCollection.Add(mTrack)
 
             End If
 

@@ -46,8 +46,8 @@ Friend Class frmMapUtCreateContourLines
 
             cboElevationUnit.BeginUpdate()
             ' Only the length units with idUnit 9001 or 9002 are offered.
-            For i As Integer = 0 To CType(gConversionUnits, XsdConversionUnits.conversionUnitsType).conversionUnitCollection.Count - 1
-                If CType(gConversionUnits, XsdConversionUnits.conversionUnitsType).conversionUnitCollection(i).type = "length" AndAlso (CType(gConversionUnits, XsdConversionUnits.conversionUnitsType).conversionUnitCollection(i).idUnit = 9001 Or CType(gConversionUnits, XsdConversionUnits.conversionUnitsType).conversionUnitCollection(i).idUnit = 9002) Then cboElevationUnit.Items.Add(CType(gConversionUnits, XsdConversionUnits.conversionUnitsType).conversionUnitCollection(i).nick)
+            For i As Integer = 0 To gConversionUnits.conversionUnitCollection.Count - 1
+                If gConversionUnits.conversionUnitCollection(i).type = "length" AndAlso (gConversionUnits.conversionUnitCollection(i).idUnit = 9001 Or gConversionUnits.conversionUnitCollection(i).idUnit = 9002) Then cboElevationUnit.Items.Add(gConversionUnits.conversionUnitCollection(i).nick)
             Next
             cboElevationUnit.EndUpdate()
             ' Setting the index raises SelectedIndexChanged, which sets mElevationScale and fills

@@ -199,7 +199,7 @@ Friend Class frmNavNavigateTo
                 ' The waypoint is shown only if one of the loaded GPX files still contains it.
                 ' Otherwise every label on this tab is cleared while navWaypoint stays set.
                 For i As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
-                    wptIndex = CType(App.gGpxs.gpxFileCollection.Item(i).gpxs, XsdGpx.gpxType).wptCollection.IndexOf(App.gNavigationObj.navWaypoint)
+                    wptIndex = App.gGpxs.gpxFileCollection.Item(i).gpxs.wptCollection.IndexOf(App.gNavigationObj.navWaypoint)
                     If wptIndex <> -1 Then
                         Exit For
                     End If
@@ -609,7 +609,7 @@ Friend Class frmNavNavigateTo
             'Si aucune sélection
             If frmTemp.mIndexFil = -1 Then Exit Sub
             '--> Nouvelle navigation sur le waypoint sélectionné
-            App.gNavigationObj.navWaypoint = CType(App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs, XsdGpx.gpxType).wptCollection.Item(frmTemp.mIndexWpt)
+            App.gNavigationObj.navWaypoint = App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs.wptCollection.Item(frmTemp.mIndexWpt)
             'Rafraichi 
             Call RefreshData()
         Catch ex As Exception
@@ -645,7 +645,7 @@ Friend Class frmNavNavigateTo
             'Si aucune sélection
             If frmTemp.mIndexFil = -1 Then Exit Sub
             '--> Nouvelle navigation sur la route sélectionnée
-            App.gNavigationObj.navRoute = CType(App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs, XsdGpx.gpxType).rteCollection.Item(frmTemp.mIndexRte)
+            App.gNavigationObj.navRoute = App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs.rteCollection.Item(frmTemp.mIndexRte)
             ' While navRouteWpt stays at -1, RefreshDataRte shows only the route name and computes
             ' nothing.
             App.gNavigationObj.navRouteWpt = -1
@@ -693,7 +693,7 @@ Friend Class frmNavNavigateTo
             'Si aucune sélection
             If frmTemp.mIndexFil = -1 Then Exit Sub
             '--> Nouvelle navigation sur le track sélectionné
-            App.gNavigationObj.navTrack = CType(App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs, XsdGpx.gpxType).trkCollection.Item(frmTemp.mIndexTrk)
+            App.gNavigationObj.navTrack = App.gGpxs.gpxFileCollection.Item(frmTemp.mIndexFil).gpxs.trkCollection.Item(frmTemp.mIndexTrk)
             ' Both values start at -1, and RefreshDataTrk needs both set before it computes
             ' anything.
             App.gNavigationObj.navTrackSeg = -1

@@ -772,7 +772,7 @@ Friend Class frmNavRemoteDevices
                 wayp.ele = CType(ele, Int32)
             End If
             ' Aggiunge wpt
-            CType(gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs, gpxType).wptCollection.Add(wayp)
+            gGpxs.gpxFileCollection.Item(gGpxs.currentGpx).gpxs.wptCollection.Add(wayp)
             ' Aggiorna bound
             With gGpxs.gpxFileCollection.Item(gGpxs.currentGpx)
                 ' Bounds are recomputed after the add, so they include the new waypoint.
@@ -847,7 +847,7 @@ Friend Class frmNavRemoteDevices
                 toponym.ele = CType(ele, Int32)
             End If
             ' Aggiunge toponimo
-            CType(gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Add(toponym)
+            gToponyms.toponymFileCollection.Item(gToponyms.currentTop).toponyms.toponymCollection.Add(toponym)
             ' Segnala che il file è cambiato
             gToponyms.toponymFileCollection.Item(gToponyms.currentTop).flModTop = True
 

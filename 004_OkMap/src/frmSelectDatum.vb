@@ -310,42 +310,42 @@ Friend Class frmSelectDatum
 
                 Dim drDatum As DataRow
 
-                For intD = 0 To CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection.Count - 1
+                For intD = 0 To Cartography.App.gDatums.datumCollection.Count - 1
 
                     ' Column names must match the schema of the Datums table in Dataset1.
                     drDatum = Me.Dataset1.Datums.NewRow
 
-                    drDatum("IdDatum") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idDatum
-                    drDatum("Name") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).name
-                    drDatum("IdCRS") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idCRS
-                    drDatum("CRS") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).CRS
-                    drDatum("IdArea") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idArea
-                    drDatum("Area") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).area
-                    drDatum("IdPrimeMeridian") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idPrimeMeridian
-                    drDatum("PrimeMeridian") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).primeMeridian
-                    drDatum("GreenwichLon") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).greenwichLon
-                    drDatum("IdEllipsoid") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idEllipsoid
-                    drDatum("Ellipsoid") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).ellipsoid
-                    drDatum("RMajor") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).rMajor
-                    drDatum("RMinor") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).rMinor
-                    drDatum("IdUnit") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).idUnit
-                    drDatum("Unit") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).unit
-                    drDatum("InvFlattening") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).invFlattening
-                    drDatum("Flattening") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).flattening
-                    drDatum("Eccentricity") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).eccentricity
-                    drDatum("EccentricitySec") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).eccentricitySec
-                    drDatum("CenterX") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).centerX
-                    drDatum("CenterY") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).centerY
-                    drDatum("CenterZ") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).centerZ
-                    drDatum("RotationX") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).rotationX
-                    drDatum("RotationY") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).rotationY
-                    drDatum("RotationZ") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).rotationZ
-                    drDatum("Scaling") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).scaling
-                    drDatum("Deprecated") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).deprecated
-                    drDatum("NameECW") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).nameECW
-                    drDatum("NameOzi") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).nameOzi
-                    drDatum("NameCompeGPS") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).nameCompeGPS
-                    drDatum("NameTrackMaker") = CType(Cartography.App.gDatums, Cartography.XsdDatums.datumsType).datumCollection(intD).nameTrackMaker
+                    drDatum("IdDatum") = Cartography.App.gDatums.datumCollection(intD).idDatum
+                    drDatum("Name") = Cartography.App.gDatums.datumCollection(intD).name
+                    drDatum("IdCRS") = Cartography.App.gDatums.datumCollection(intD).idCRS
+                    drDatum("CRS") = Cartography.App.gDatums.datumCollection(intD).CRS
+                    drDatum("IdArea") = Cartography.App.gDatums.datumCollection(intD).idArea
+                    drDatum("Area") = Cartography.App.gDatums.datumCollection(intD).area
+                    drDatum("IdPrimeMeridian") = Cartography.App.gDatums.datumCollection(intD).idPrimeMeridian
+                    drDatum("PrimeMeridian") = Cartography.App.gDatums.datumCollection(intD).primeMeridian
+                    drDatum("GreenwichLon") = Cartography.App.gDatums.datumCollection(intD).greenwichLon
+                    drDatum("IdEllipsoid") = Cartography.App.gDatums.datumCollection(intD).idEllipsoid
+                    drDatum("Ellipsoid") = Cartography.App.gDatums.datumCollection(intD).ellipsoid
+                    drDatum("RMajor") = Cartography.App.gDatums.datumCollection(intD).rMajor
+                    drDatum("RMinor") = Cartography.App.gDatums.datumCollection(intD).rMinor
+                    drDatum("IdUnit") = Cartography.App.gDatums.datumCollection(intD).idUnit
+                    drDatum("Unit") = Cartography.App.gDatums.datumCollection(intD).unit
+                    drDatum("InvFlattening") = Cartography.App.gDatums.datumCollection(intD).invFlattening
+                    drDatum("Flattening") = Cartography.App.gDatums.datumCollection(intD).flattening
+                    drDatum("Eccentricity") = Cartography.App.gDatums.datumCollection(intD).eccentricity
+                    drDatum("EccentricitySec") = Cartography.App.gDatums.datumCollection(intD).eccentricitySec
+                    drDatum("CenterX") = Cartography.App.gDatums.datumCollection(intD).centerX
+                    drDatum("CenterY") = Cartography.App.gDatums.datumCollection(intD).centerY
+                    drDatum("CenterZ") = Cartography.App.gDatums.datumCollection(intD).centerZ
+                    drDatum("RotationX") = Cartography.App.gDatums.datumCollection(intD).rotationX
+                    drDatum("RotationY") = Cartography.App.gDatums.datumCollection(intD).rotationY
+                    drDatum("RotationZ") = Cartography.App.gDatums.datumCollection(intD).rotationZ
+                    drDatum("Scaling") = Cartography.App.gDatums.datumCollection(intD).scaling
+                    drDatum("Deprecated") = Cartography.App.gDatums.datumCollection(intD).deprecated
+                    drDatum("NameECW") = Cartography.App.gDatums.datumCollection(intD).nameECW
+                    drDatum("NameOzi") = Cartography.App.gDatums.datumCollection(intD).nameOzi
+                    drDatum("NameCompeGPS") = Cartography.App.gDatums.datumCollection(intD).nameCompeGPS
+                    drDatum("NameTrackMaker") = Cartography.App.gDatums.datumCollection(intD).nameTrackMaker
 
                     Me.Dataset1.Datums.Rows.Add(drDatum)
                 Next

@@ -141,10 +141,10 @@ Friend Class frmSelectMapCharacteristics
                     For i As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
                         ' Valori estremi bounds
-                        If CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.minlon < mBounds.minlon Then mBounds.minlon = CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.minlon
-                        If CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.maxlon > mBounds.maxlon Then mBounds.maxlon = CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.maxlon
-                        If CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.minlat < mBounds.minlat Then mBounds.minlat = CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.minlat
-                        If CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.maxlat > mBounds.maxlat Then mBounds.maxlat = CType(App.gGpxs.gpxFileCollection(i).gpxs, gpxType).metadata.bounds.maxlat
+                        If App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.minlon < mBounds.minlon Then mBounds.minlon = App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.minlon
+                        If App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.maxlon > mBounds.maxlon Then mBounds.maxlon = App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.maxlon
+                        If App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.minlat < mBounds.minlat Then mBounds.minlat = App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.minlat
+                        If App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.maxlat > mBounds.maxlat Then mBounds.maxlat = App.gGpxs.gpxFileCollection(i).gpxs.metadata.bounds.maxlat
 
                     Next
 
