@@ -70,7 +70,7 @@ Module FunctionsCoordMenu
           ' the collection.
           If Not IsNothing(App.gGpxs.gpxFileCollection) AndAlso App.gGpxs.gpxFileCollection.Count > 0 Then
             If Not IsNothing(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs) Then
-              If CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, gpxType).wptCollection.Count > 0 Then
+              If App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Count > 0 Then
                 If Not CBool(toill.Tag) Then
                   toill.Enabled = True
                 End If
@@ -83,7 +83,7 @@ Module FunctionsCoordMenu
         If toill.Name = "SelToponymToolStripMenuItem" Then
           If Not IsNothing(App.gToponyms.toponymFileCollection) AndAlso App.gToponyms.toponymFileCollection.Count > 0 Then
             If Not IsNothing(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms) Then
-              If CType(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Count > 0 Then
+              If App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms.toponymCollection.Count > 0 Then
                 If Not CBool(toill.Tag) Then
                   toill.Enabled = True
                 End If
@@ -140,7 +140,7 @@ Module FunctionsCoordMenu
         ' These repeat the checks made when the menu opened. If any fails, the click does nothing.
         If IsNothing(App.gGpxs.gpxFileCollection) OrElse App.gGpxs.gpxFileCollection.Count = 0 Then Exit Sub
         If IsNothing(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs) Then Exit Sub
-        If CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, gpxType).wptCollection.Count = 0 Then Exit Sub
+        If App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Count = 0 Then Exit Sub
 
         Dim frmListWpt As New frmListWaypoints
         frmListWpt.mChoose = True
@@ -153,8 +153,8 @@ Module FunctionsCoordMenu
         If frmListWpt.mIndexFil = -1 Then Exit Sub
         Dim intGpx As Integer = frmListWpt.mIndexWpt
         ' Conversion from GPX file datum to reference datum
-        Dim geoCoord As GeoCoordRad = ConvDatum(New GeoCoordRad(DegToRad(Convert.ToDouble(CType(App.gGpxs.gpxFileCollection(frmListWpt.mIndexFil).gpxs, gpxType).wptCollection(frmListWpt.mIndexWpt).lon)),
-                                                                DegToRad(Convert.ToDouble(CType(App.gGpxs.gpxFileCollection(frmListWpt.mIndexFil).gpxs, gpxType).wptCollection(frmListWpt.mIndexWpt).lat)), 0), App.gGpxDatum, coordinate.DatumRif)
+        Dim geoCoord As GeoCoordRad = ConvDatum(New GeoCoordRad(DegToRad(Convert.ToDouble(App.gGpxs.gpxFileCollection(frmListWpt.mIndexFil).gpxs.wptCollection(frmListWpt.mIndexWpt).lon)),
+                                                                DegToRad(Convert.ToDouble(App.gGpxs.gpxFileCollection(frmListWpt.mIndexFil).gpxs.wptCollection(frmListWpt.mIndexWpt).lat)), 0), App.gGpxDatum, coordinate.DatumRif)
         coordinate.LongitudeRad = geoCoord.Longitude
         coordinate.LatitudeRad = geoCoord.Latitude
         coordinate.PerformConversions(3)
@@ -166,7 +166,7 @@ Module FunctionsCoordMenu
 
         If IsNothing(App.gToponyms.toponymFileCollection) OrElse App.gToponyms.toponymFileCollection.Count = 0 Then Exit Sub
         If IsNothing(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms) Then Exit Sub
-        If CType(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Count = 0 Then Exit Sub
+        If App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms.toponymCollection.Count = 0 Then Exit Sub
 
         Dim frmListTop As New frmListToponyms
         frmListTop.mChoose = True
@@ -176,8 +176,8 @@ Module FunctionsCoordMenu
         frmListTop.ShowDialog()
         If frmListTop.mIndexFil = -1 Then Exit Sub
         ' Conversion from toponym file datum to reference datum
-        Dim geoCoord As GeoCoordRad = ConvDatum(New GeoCoordRad(DegToRad(Convert.ToDouble(CType(App.gToponyms.toponymFileCollection(frmListTop.mIndexFil).toponyms, XsdToponyms.toponymsType).toponymCollection(frmListTop.mIndexTop).lon)),
-                                                                DegToRad(Convert.ToDouble(CType(App.gToponyms.toponymFileCollection(frmListTop.mIndexFil).toponyms, XsdToponyms.toponymsType).toponymCollection(frmListTop.mIndexTop).lat)), 0), App.gGpxDatum, coordinate.DatumRif)
+        Dim geoCoord As GeoCoordRad = ConvDatum(New GeoCoordRad(DegToRad(Convert.ToDouble(App.gToponyms.toponymFileCollection(frmListTop.mIndexFil).toponyms.toponymCollection(frmListTop.mIndexTop).lon)),
+                                                                DegToRad(Convert.ToDouble(App.gToponyms.toponymFileCollection(frmListTop.mIndexFil).toponyms.toponymCollection(frmListTop.mIndexTop).lat)), 0), App.gGpxDatum, coordinate.DatumRif)
         coordinate.LongitudeRad = geoCoord.Longitude
         coordinate.LatitudeRad = geoCoord.Latitude
         coordinate.PerformConversions(3)
@@ -214,7 +214,7 @@ Module FunctionsCoordMenu
         If eleNum <> Short.MinValue Then wpt.ele = CDec(eleNum)
 
         ' Inserting the new line in collection of waypoints
-        CType(App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs, gpxType).wptCollection.Add(wpt)
+        App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx).gpxs.wptCollection.Add(wpt)
 
         ' Evaluation of bounds for the file
         With App.gGpxs.gpxFileCollection(App.gGpxs.currentGpx)
@@ -269,7 +269,7 @@ Module FunctionsCoordMenu
         If eleNum <> Short.MinValue Then top.ele = CDec(eleNum)
 
         ' Inserting the new line in collection of toponyms
-        CType(App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms, XsdToponyms.toponymsType).toponymCollection.Add(top)
+        App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).toponyms.toponymCollection.Add(top)
 
         ' Set modified file
         App.gToponyms.toponymFileCollection(App.gToponyms.currentTop).flModTop = True

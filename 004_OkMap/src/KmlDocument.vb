@@ -125,9 +125,9 @@ Friend Class KmlDocument
 
         For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
-            For j = 0 To DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).wptCollection.Count - 1
+            For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
 
-                Dim wpt As Cartography.XsdGpx.wptType = DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).wptCollection.Item(j)
+                Dim wpt As Cartography.XsdGpx.wptType = App.gGpxs.gpxFileCollection(i).gpxs.wptCollection.Item(j)
 
                 Dim waypointNode As System.Xml.XmlElement = App.KmlCreateElement(Xml, "Placemark")
                 waypointsNode.AppendChild(waypointNode)
@@ -231,13 +231,13 @@ Friend Class KmlDocument
                 ' its direction is flagged as present. The DirectCast expects that extension type.
                 If Not IsNothing(wpt.extensions) AndAlso
                     Not IsNothing(wpt.extensions.wptoptions) AndAlso
-                    DirectCast(wpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).pdirectionSpecified Then
+                    wpt.extensions.wptoptions.pdirectionSpecified Then
                     If descriptionText <> "" Then
                         descriptionText &= "<br/>"
                     End If
                     ' "0.#" keeps at most one decimal: 45.67 prints as 45.7.
                     descriptionText &= My.Resources.Messages.KmlShootingDirection & ": " &
-                        DirectCast(wpt.extensions.wptoptions, Cartography.XsdGpxOkmap.wptoptionsType).direction.ToString("0.#", App.gAppUSCultureInfo) & "°"
+                        wpt.extensions.wptoptions.direction.ToString("0.#", App.gAppUSCultureInfo) & "°"
                 End If
 
                 ' No description element is written when every part is empty.
@@ -369,9 +369,9 @@ Friend Class KmlDocument
 
         For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
-            For j = 0 To DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).trkCollection.Count - 1
+            For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Count - 1
 
-                Dim trk As Cartography.XsdGpx.trkType = DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).trkCollection.Item(j)
+                Dim trk As Cartography.XsdGpx.trkType = App.gGpxs.gpxFileCollection(i).gpxs.trkCollection.Item(j)
 
                 Dim trkNameText As String
                 If Not IsNothing(trk.name) AndAlso trk.name <> "" Then
@@ -624,9 +624,9 @@ Friend Class KmlDocument
 
         For i = 0 To App.gGpxs.gpxFileCollection.Count - 1
 
-            For j = 0 To DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Count - 1
+            For j = 0 To App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Count - 1
 
-                Dim rte As Cartography.XsdGpx.rteType = DirectCast(App.gGpxs.gpxFileCollection(i).gpxs, Cartography.XsdGpx.gpxType).rteCollection.Item(j)
+                Dim rte As Cartography.XsdGpx.rteType = App.gGpxs.gpxFileCollection(i).gpxs.rteCollection.Item(j)
 
                 Dim rteNameText As String
                 If Not IsNothing(rte.name) AndAlso rte.name <> "" Then
@@ -874,9 +874,9 @@ Friend Class KmlDocument
 
         For i = 0 To App.gPhotos.photoFileCollection.Count - 1
 
-            For j = 0 To DirectCast(App.gPhotos.photoFileCollection(i).photos, Cartography.XsdPhotos.photosType).photoCollection.Count - 1
+            For j = 0 To App.gPhotos.photoFileCollection(i).photos.photoCollection.Count - 1
 
-                Dim photo As Cartography.XsdPhotos.photoType = DirectCast(App.gPhotos.photoFileCollection(i).photos, Cartography.XsdPhotos.photosType).photoCollection.Item(j)
+                Dim photo As Cartography.XsdPhotos.photoType = App.gPhotos.photoFileCollection(i).photos.photoCollection.Item(j)
 
                 Dim photoNode As System.Xml.XmlElement = App.KmlCreateElement(Xml, "Placemark")
 
