@@ -59,7 +59,6 @@ Partial Friend Class frmListRoutes
             'Load routes
             If mChoose Then
                 For iFil = 0 To mGpxs.gpxFileCollection.Count - 1
-                    ' The cast throws if gpxs is not a gpxType, and that ends in App.FatalError.
                     For iRte = 0 To mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Count - 1
                         Dim Rte As Cartography.XsdGpx.rteType = mGpxs.gpxFileCollection.Item(iFil).gpxs.rteCollection.Item(iRte)
                         'Add rte to routes Data table

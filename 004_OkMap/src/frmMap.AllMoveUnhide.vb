@@ -103,8 +103,7 @@ Partial Public Class frmMap
         Try
             Cursor = Cursors.WaitCursor
             For i = 0 To gGpxs.gpxFileCollection.Count - 1
-                ' gpxs is cast to XsdGpx.gpxType, so each loaded file must hold that type. Each
-                ' waypoint must have extensions.wptoptions, or the cast or access fails and ends
+                ' Each waypoint must have extensions.wptoptions, or the access fails and ends
                 ' the program.
                 For j = 0 To gGpxs.gpxFileCollection(i).gpxs.wptCollection.Count - 1
                     ' An item counts as hidden only when pshapevisSpecified is True and shapevis

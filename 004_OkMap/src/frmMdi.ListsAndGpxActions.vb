@@ -242,8 +242,6 @@ Partial Friend Class frmMdi
             Dim count As Integer = 0
             For iFilGpx As Integer = 0 To App.gGpxs.gpxFileCollection.Count - 1
                 With App.gGpxs.gpxFileCollection(iFilGpx)
-                    ' Every file's gpxs is cast to gpxType. A different type would end in the
-                    ' fatal error handler.
                     For iTrk As Integer = 0 To .gpxs.trkCollection.Count - 1
                         count += 1
                     Next

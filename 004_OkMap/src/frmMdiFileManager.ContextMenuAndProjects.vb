@@ -275,8 +275,7 @@ Partial Public Class frmMdiFileManager
                     mnuMergePhotos.Enabled = True
                     ' The node Index is used as the position in photoFileCollection, so the photo
                     ' child nodes must stay in the same order as the collection. Listing is
-                    ' enabled only when that file holds at least one photo. Both casts throw if
-                    ' the objects are not photosType and ArrayList.
+                    ' enabled only when that file holds at least one photo.
                     mnuListPhotos.Enabled = CType(gPhotos.photoFileCollection(mSelectedNode.Index).photos.photoCollection, ArrayList).Count > 0
                     mnuSelectPhotos.Enabled = True
                     mnuSavePhotos.Enabled = True
