@@ -91,7 +91,9 @@ Partial Friend Class frmListWaypoints
                                         ' The bytes are the Base64-decoded JPEG preview written
                                         ' when the link cell is edited.
                                         Using ms As New MemoryStream(bytes)
-                                            e.Value = New Bitmap(ms)
+                                            Using bmpSrc As New Bitmap(ms)
+                                                e.Value = New Bitmap(bmpSrc)
+                                            End Using
                                         End Using
                                     Else
                                         e.Value = Nothing
