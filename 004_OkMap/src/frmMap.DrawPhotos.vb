@@ -86,7 +86,9 @@ Partial Public Class frmMap
                         If (gPreferences.photo.showPreview) AndAlso .image IsNot Nothing AndAlso .image <> "" Then
                             'qualità decente
                             Using ms As New IO.MemoryStream(System.Convert.FromBase64String(.image))
-                                currBmpPho = New Bitmap(ms)
+                                Using bmpSrc As New Bitmap(ms)
+                                    currBmpPho = New Bitmap(bmpSrc)
+                                End Using
                             End Using
                             Dim preview As Size = currBmpPho.Size
                             ' Sizes scale by objScalePercent. For example, 64 px at 75% gives 48
