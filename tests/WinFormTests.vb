@@ -119,6 +119,17 @@ Public Class WinFormTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ScalingAFormScalesAContextMenuSharedByTwoControlsOnce()
+        Using lForm As New Form, lMenu As New ContextMenuStrip With {.Font = New Font("DejaVu Sans", 8), .ImageScalingSize = New Size(16, 16)}
+            lForm.Controls.Add(New Label With {.ContextMenuStrip = lMenu})
+            lForm.Controls.Add(New TextBox With {.ContextMenuStrip = lMenu})
+            FunctionsResolution.ResizeFormResolution(lForm, 150)
+            Assert.Equal(12.0F, lMenu.Font.Size)
+            Assert.Equal(New Size(24, 24), lMenu.ImageScalingSize)
+        End Using
+    End Sub
+
     ' A form holding a grid with three columns and three rows, the second one selected.
     Private Shared Function GridForm(ByRef grid As DataGridViewPlus) As Form
         Dim lForm As New Form With {.Name = "frmWinFormTests", .Text = "Waypoints"}

@@ -4,6 +4,9 @@ Imports System.Windows.Forms
 
 Public Module FunctionsResolution
 
+    ' Context menus already scaled in this form's pass: one menu may serve several controls.
+    Private mScaledContextMenuStrips As New HashSet(Of ContextMenuStrip)
+
     ''' <summary>
     ''' Scales by the same percentage in both directions: 125 gives ratios of 1.25, so a 400x300
     ''' form becomes 500x375. Nothing happens when objFrm is Nothing.
@@ -30,6 +33,7 @@ Public Module FunctionsResolution
         ' below. Scale resizes and moves the form and its nested controls but does not change
         ' fonts.
         objFrm.Scale(New SizeF(widthRatio, heightRatio))
+        mScaledContextMenuStrips.Clear()
 
         ' Handle any controls on the form itself.
         Dim objCtl As Control
@@ -63,7 +67,7 @@ Public Module FunctionsResolution
 
         End Try
         Dim objContextMenuStrip As ContextMenuStrip
-        If Not IsNothing(objCtl.ContextMenuStrip) Then
+        If Not IsNothing(objCtl.ContextMenuStrip) AndAlso mScaledContextMenuStrips.Add(objCtl.ContextMenuStrip) Then
             objContextMenuStrip = objCtl.ContextMenuStrip
             ' Products with a Single are rounded to whole pixels, so a 16x16 image size at 1.25
             ' becomes 20x20.
