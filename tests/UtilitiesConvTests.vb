@@ -71,6 +71,24 @@ Public Class UtilitiesConvTests
     End Sub
 
     <Fact>
+    Public Sub CoordinateBoxWithoutAReferenceDatumOpensItsMenu()
+        ' a typed point and a position in the history, no reference datum: the menu opens without the history list
+        Using lBox As New Cartography.Coordinate With {.DatumStd = App.gStdDatum}
+            Cartography.CoordinateClipboard.SetHistoryCoordinates(New Cartography.FunctionsCoord.GeoCoordRad(0.1, 0.8, 0), 6)
+            Try
+                Field(lBox, "DegtxtLongitudeDeg").Text = "9"
+                Field(lBox, "DegtxtLatitudeDeg").Text = "45"
+                Dim lOpened As Boolean = False
+                AddHandler lBox.ContextMenuStripOpening, Sub(s, e, c) lOpened = True
+                lBox.GetType().GetMethod("ContextMenuStrip1_Opening", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(lBox, {lBox, New System.ComponentModel.CancelEventArgs})
+                Assert.True(lOpened)
+            Finally
+                Cartography.CoordinateClipboard.ClearHistoryCoordinates()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BngAndIgTabsShowTheGridReference()
         ' London 0.1246 W 51.5007 N: TQ 30268 79646 (cs2cs, OSGB 1936 shift 375,-111,431)
         Using lFrm As New frmMdiUtCoordConv

@@ -374,7 +374,7 @@ Partial Public Class Coordinate
             Dim vCount As Integer = vHistoryCoordinates.Count
             ' Pasting from history and clearing it are offered only when at least one position is
             ' stored.
-            Me.PasteChronoToolStripMenuItem.Enabled = vCount > 0
+            Me.PasteChronoToolStripMenuItem.Enabled = vCount > 0 AndAlso Not IsNothing(mDatumRif)
             Me.ClearChronoToolStripMenuItem.Enabled = vCount > 0
 
             ' The dropdown is rebuilt on every opening. Handlers added during earlier openings are
@@ -384,31 +384,35 @@ Partial Public Class Coordinate
             Next
             Me.PasteChronoToolStripMenuItem.DropDownItems.Clear()
 
-            ' The first entry is a disabled header that names the datum the listed positions have
-            ' been converted into. It has no Tag and cannot be clicked.
-            Dim vNewItemMenu As ToolStripItem = Me.PasteChronoToolStripMenuItem.DropDownItems.Add(mDatumRif.name)
-            vNewItemMenu.Enabled = False
-            vNewItemMenu.BackColor = Me.PasteChronoToolStripMenuItem.BackColor
-            vNewItemMenu.ForeColor = Me.PasteChronoToolStripMenuItem.ForeColor
-
-            ' The loop runs over the count of the string list but indexes the coordinate list.
-            ' Both lists must have the same length and order, or Item(i) throws. Walking backwards
-            ' puts the most recent entry at the top of the dropdown.
-            For i As Integer = vHistoryCoordinatesString.Count - 1 To 0 Step -1
-
-                ' History is stored in mDatumStd. Each entry is converted to mDatumRif here, and
-                ' the converted value goes into the Tag, so pasting needs no further datum
-                ' conversion.
-                Dim vGeoCoordRad As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(vHistoryCoordinates.Item(i), mDatumStd, mDatumRif)
-                Dim vCoordsToString As String = CoordinateClipboard.GetClipboardCoordinatesString(vGeoCoordRad, mDecimalDeg)
-
-                vNewItemMenu = Me.PasteChronoToolStripMenuItem.DropDownItems.Add(vCoordsToString)
-                vNewItemMenu.Tag = vGeoCoordRad
+            ' Without a reference datum the history cannot be converted into it, so the list is
+            ' left empty and pasting from it is not offered.
+            If Not IsNothing(mDatumRif) Then
+                ' The first entry is a disabled header that names the datum the listed positions have
+                ' been converted into. It has no Tag and cannot be clicked.
+                Dim vNewItemMenu As ToolStripItem = Me.PasteChronoToolStripMenuItem.DropDownItems.Add(mDatumRif.name)
+                vNewItemMenu.Enabled = False
                 vNewItemMenu.BackColor = Me.PasteChronoToolStripMenuItem.BackColor
                 vNewItemMenu.ForeColor = Me.PasteChronoToolStripMenuItem.ForeColor
-                AddHandler vNewItemMenu.Click, AddressOf PasteChronoToolStripMenuItem_Click
 
-            Next
+                ' The loop runs over the count of the string list but indexes the coordinate list.
+                ' Both lists must have the same length and order, or Item(i) throws. Walking backwards
+                ' puts the most recent entry at the top of the dropdown.
+                For i As Integer = vHistoryCoordinatesString.Count - 1 To 0 Step -1
+
+                    ' History is stored in mDatumStd. Each entry is converted to mDatumRif here, and
+                    ' the converted value goes into the Tag, so pasting needs no further datum
+                    ' conversion.
+                    Dim vGeoCoordRad As FunctionsCoord.GeoCoordRad = Functions.ConvDatum(vHistoryCoordinates.Item(i), mDatumStd, mDatumRif)
+                    Dim vCoordsToString As String = CoordinateClipboard.GetClipboardCoordinatesString(vGeoCoordRad, mDecimalDeg)
+
+                    vNewItemMenu = Me.PasteChronoToolStripMenuItem.DropDownItems.Add(vCoordsToString)
+                    vNewItemMenu.Tag = vGeoCoordRad
+                    vNewItemMenu.BackColor = Me.PasteChronoToolStripMenuItem.BackColor
+                    vNewItemMenu.ForeColor = Me.PasteChronoToolStripMenuItem.ForeColor
+                    AddHandler vNewItemMenu.Click, AddressOf PasteChronoToolStripMenuItem_Click
+
+                Next
+            End If
 
             ' Read-only mode takes back the items that would change the fields, even after they
             ' were enabled above. Copying to history and external services stay available because
