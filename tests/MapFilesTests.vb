@@ -152,6 +152,27 @@ Public Class MapFilesTests
     End Sub
 
     <Fact>
+    Public Sub CompeGpsTwoNav_PaletteMapWrittenAndReadBack()
+        ' a palette map of two tiles side by side: each tile read back from the offset written for it
+        Dim lFile As String = Path.Combine(NewDir(), "palette.rmap")
+        Dim lOut As New FunctionsCompeGpsTwoNav With {.TwoNavImg = FunctionsCompeGpsTwoNav.cTwoNavImgPalette, .TwoNavWidth = 456, .TwoNavHeight = 256, .TwoNavBpp = 8,
+            .TwoNavTileWidth = 256, .TwoNavTileHeight = 256, .TwoNavPaletteNum = 2, .TwoNavPalette = {Color.Black, Color.White}}
+        lOut.TwoNavInfo = New Cartography.FunctionsMap.CompeGpsInfoType With {.CompeGpsProjection = "2,UTM", .CompeGpsDatum = "WGS 84", .CompeGpsBitmap = "palette.png", .CompeGpsBitmapWidth = 456, .CompeGpsBitmapHeight = 256}
+        Dim lLevel As New FunctionsCompeGpsTwoNav.TwoNavZoomLevelType With {.TileWidth = 256, .TileHeight = 256, .NumTilesWidth = 2, .NumTilesHeight = 1}
+        lLevel.Tiles.Add(New FunctionsCompeGpsTwoNav.TwoNavTileType With {.MapType = 1, .TileWidth = 256, .TileHeight = 256, .Buffer = {1, 2, 3}})
+        lLevel.Tiles.Add(New FunctionsCompeGpsTwoNav.TwoNavTileType With {.MapType = 1, .TileWidth = 200, .TileHeight = 256, .Buffer = {4, 5, 6, 7}})
+        lOut.TwoNavZoomLevels.Add(lLevel)
+        lOut.WriteFile(lFile)
+        Dim lIn As New FunctionsCompeGpsTwoNav(lFile)
+        Assert.Equal(Color.White.ToArgb, lIn.TwoNavPalette(1).ToArgb)
+        Dim lTiles As List(Of FunctionsCompeGpsTwoNav.TwoNavTileType) = lIn.TwoNavZoomLevels(0).Tiles
+        Assert.Equal(New Byte() {1, 2, 3}, lTiles(0).Buffer)
+        Assert.Equal(New Byte() {4, 5, 6, 7}, lTiles(1).Buffer)
+        Assert.Equal(200, lTiles(1).TileWidth)
+        Assert.Equal("WGS 84", lIn.TwoNavInfo.CompeGpsDatum)
+    End Sub
+
+    <Fact>
     Public Sub OziMap_LatitudeLongitudePoints()
         LoadDefs()
         Dim lDir As String = NewDir()

@@ -266,7 +266,7 @@ Public Class FunctionsCompeGpsTwoNav
       Dim zoomOffset As New ZoomOffsetType
       zoomOffset.ZoomOffset = lOffset
       ' 16 bytes are the four Int32 fields of the level header.
-      lOffset = lOffset + 16 + Me.TwoNavZoomLevels(lZoomIndex).Tiles.Count * 8 * (If(Me.TwoNavImg = 2, 2, 1))
+      lOffset = lOffset + 16 + Me.TwoNavZoomLevels(lZoomIndex).Tiles.Count * 8
 
       For lTileIndex = 0 To Me.TwoNavZoomLevels(lZoomIndex).Tiles.Count - 1
         Dim tileOffset As New TileOffsetType
