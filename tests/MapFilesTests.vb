@@ -169,6 +169,7 @@ Public Class MapFilesTests
         Assert.Equal(New Byte() {1, 2, 3}, lTiles(0).Buffer)
         Assert.Equal(New Byte() {4, 5, 6, 7}, lTiles(1).Buffer)
         Assert.Equal(200, lTiles(1).TileWidth)
+        Assert.Equal(256, lTiles(1).TileHeight)
         Assert.Equal("WGS 84", lIn.TwoNavInfo.CompeGpsDatum)
     End Sub
 

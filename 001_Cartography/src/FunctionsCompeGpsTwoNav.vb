@@ -370,7 +370,7 @@ Public Class FunctionsCompeGpsTwoNav
             If TwoNavImg = 2 Then
               iBinaryWriter.Write(Me.TwoNavZoomLevels(lZoomIndex).Tiles(lTileIndex).TileWidth)
               lOffset = lOffset + 4
-              iBinaryWriter.Write(Me.TwoNavZoomLevels(lZoomIndex).Tiles(lTileIndex).TileHeight)
+              iBinaryWriter.Write(-Me.TwoNavZoomLevels(lZoomIndex).Tiles(lTileIndex).TileHeight)
               lOffset = lOffset + 4
             End If
             iBinaryWriter.Write(Me.TwoNavZoomLevels(lZoomIndex).Tiles(lTileIndex).Buffer.Length)
