@@ -275,6 +275,28 @@ Public Class GpsDataTests
         Directory.Delete(lDem, True)
     End Sub
 
+    ''' <summary>An SRTM tile of 1201 x 1201 samples, each the value of its row (0 on the north edge) and column (0 on the west edge), in a new folder.</summary>
+    Private Shared Function DemTile(name As String, value As Func(Of Integer, Integer, Integer)) As String
+        Dim lDem As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid.ToString("N")) & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(lDem)
+        Using lOut As New BinaryWriter(File.Create(lDem & name))
+            For r As Integer = 0 To 1200
+                For c As Integer = 0 To 1200
+                    lOut.Write({CByte(value(r, c) \ 256), CByte(value(r, c) Mod 256)})
+                Next
+            Next
+        End Using
+        Return lDem
+    End Function
+
+    <Fact>
+    Public Sub DemElevationOnTheEastEdgeOfAWesternTile()
+        ' 45 N 9 W is the south-east corner sample of N45W010, on its last row and column
+        Dim lDem As String = DemTile("N45W010.hgt", Function(r, c) 2000 + c - r)
+        Assert.Equal(2000S, FunctionsEle.GetElevation(New FunctionsCoord.GeoCoordRad(Functions.DegToRad(-9), Functions.DegToRad(45), 0), lDem, New GdalDemManager, "SRTM", "bilinear"))
+        Directory.Delete(lDem, True)
+    End Sub
+
     <Fact>
     Public Sub TimesFromStartToEndOverATrackThatDoesNotMove()
         Dim lTrk As New XsdGpx.trkType With {.name = "Still"}

@@ -202,7 +202,7 @@ Public Class FunctionsEle
         'Near point in longitude
         lonNear = lonMinuteSec + 1
         latNear = latMinuteSec
-        If lonNear <= fileDem.DemSecWidth Then
+        If lonNear < fileDem.DemSecWidth Then
             offset = latNear * fileDem.DemSecWidth + lonNear
             eleLon = Functions.GetShort(fileDem.DataDem, offset * 2, True)
 
@@ -228,7 +228,7 @@ Public Class FunctionsEle
         'Near point in latitude and longitude
         lonNear = lonMinuteSec + 1
         latNear = latMinuteSec - 1
-        If (lonNear <= fileDem.DemSecWidth) And (latNear >= 0) Then
+        If (lonNear < fileDem.DemSecWidth) And (latNear >= 0) Then
             offset = latNear * fileDem.DemSecWidth + lonNear
             eleLatLon = Functions.GetShort(fileDem.DataDem, offset * 2, True)
 
