@@ -298,6 +298,14 @@ Public Class GpsDataTests
     End Sub
 
     <Fact>
+    Public Sub DemElevationInterpolatedBetweenTheSamplesAroundASouthWesternPoint()
+        ' 12.5005 S 9.5005 W lies 600.6 rows below the north edge and 599.4 columns east of the west edge of S13W010
+        Dim lDem As String = DemTile("S13W010.hgt", Function(r, c) 5 * c + 10 * r)
+        Assert.Equal(9003S, FunctionsEle.GetElevation(New FunctionsCoord.GeoCoordRad(Functions.DegToRad(-9.5005), Functions.DegToRad(-12.5005), 0), lDem, New GdalDemManager, "SRTM", "bilinear"))
+        Directory.Delete(lDem, True)
+    End Sub
+
+    <Fact>
     Public Sub TimesFromStartToEndOverATrackThatDoesNotMove()
         Dim lTrk As New XsdGpx.trkType With {.name = "Still"}
         lTrk.trksegCollection.Add(New XsdGpx.trksegType)

@@ -136,10 +136,11 @@ Public Class FunctionsEle
         Dim lonMinuteSec As Integer = CInt(Functions.Truncate((lonDms.Minutes * 60 + lonDms.Seconds) / fileDem.DemDeltaSec))
         Dim latMinuteSec As Integer = CInt(Functions.Truncate((latDms.Minutes * 60 + latDms.Seconds) / fileDem.DemDeltaSec))
 
-        ' Western columns are flipped so that columns grow eastward across the tile.
+        ' Western columns are flipped so that columns grow eastward across the tile. West of zero
+        ' the steps from the eastern edge are rounded up, so the column is again at or west of the point.
         If lonDms.Sign <= 0 Then
             'Inverse values because lon must be from -180 degree to 0
-            lonMinuteSec = fileDem.DemSecWidth - 1 - lonMinuteSec
+            lonMinuteSec = fileDem.DemSecWidth - 1 - CInt(Ceiling((lonDms.Minutes * 60 + lonDms.Seconds) / fileDem.DemDeltaSec))
         End If
 
         ' Rows count from the northern edge, so northern latitudes are flipped, e.g. 20
@@ -147,6 +148,10 @@ Public Class FunctionsEle
         If latDms.Sign >= 0 Then
             'Inverse values because lat must be from +90 degree to 0
             latMinuteSec = fileDem.DemSecWidth - 1 - latMinuteSec
+        Else
+            ' South of zero the steps from the northern edge are rounded up, so the row is at or
+            ' south of the point.
+            latMinuteSec = CInt(Ceiling((latDms.Minutes * 60 + latDms.Seconds) / fileDem.DemDeltaSec))
         End If
 
         ' Samples are row-major, two bytes each, with row 0 on the tile's northern edge.
@@ -246,6 +251,9 @@ Public Class FunctionsEle
         ' gives (7.5 - 6) / 3 = 0.5.
         Dim dSecLon As Double = (lonDms.Seconds - Functions.Truncate(lonDms.Seconds / fileDem.DemDeltaSec) * fileDem.DemDeltaSec) / fileDem.DemDeltaSec
         Dim dSecLat As Double = (latDms.Seconds - Functions.Truncate(latDms.Seconds / fileDem.DemDeltaSec) * fileDem.DemDeltaSec) / fileDem.DemDeltaSec
+        ' West and south of zero the sample lies beyond the point, so the fraction counts back from it.
+        If lonDms.Sign < 0 And dSecLon > 0 Then dSecLon = 1 - dSecLon
+        If latDms.Sign < 0 And dSecLat > 0 Then dSecLat = 1 - dSecLat
 
         Dim diffLon As Integer = eleLon - ele
         Dim diffLat As Integer = eleLat - ele
