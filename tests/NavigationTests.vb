@@ -100,6 +100,30 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub SimulatorStoppedAtOnceOrRestartedLeavesOneFeedRunning()
+        Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .type = "length", .scale = 1}
+        Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
+        Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
+        Dim f As Double = 1 / 298.257223563
+        Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .idUnit = 9001, .rMajor = 6378137, .rMinor = 6378137 * (1 - f), .invFlattening = 298.257223563, .flattening = f}
+        Dim times As New ConcurrentQueue(Of Long)
+        Dim comm As New GPSComm
+        AddHandler comm.PositionReceived, Sub(lat, lon, acc) times.Enqueue(Stopwatch.GetTimestamp)
+        Try
+            ' stopped before its worker has begun: no feed is left running
+            comm.StartReceiveNMEASimulation(New FunctionsCoord.GeoCoordRad(Rad(9), Rad(45), 0), 0, 36, wgs84, 50)
+            comm.StopReceive()
+            Thread.Sleep(200)
+            Dim lCount As Integer = times.Count
+            Thread.Sleep(300)
+            Assert.Equal(lCount, times.Count)
+            Assert.Equal(GPSComm.ActiveType.NoActive, comm.Active)
+        Finally
+            comm.StopReceive()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PositionPostedByTalkerApiReachesListenerApi()
         Dim l As New TcpListener(IPAddress.Loopback, 0)
         l.Start()

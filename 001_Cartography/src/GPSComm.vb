@@ -167,6 +167,7 @@ Public Class GPSComm
                 mFileDebug = FileDebug
                 mBackgroundWorker1 = New BackgroundWorker
                 mBackgroundWorker1.WorkerSupportsCancellation = True
+                mActive = ActiveType.ActiveRS232
                 'Start NMEA communications in other thread
                 mBackgroundWorker1.RunWorkerAsync(ActiveType.ActiveRS232)
             Case ActiveType.ActiveGPS
@@ -195,6 +196,7 @@ Public Class GPSComm
                 mFileDebug = FileDebug
                 mBackgroundWorker1 = New BackgroundWorker
                 mBackgroundWorker1.WorkerSupportsCancellation = True
+                mActive = ActiveType.ActiveSim
                 'Start NMEA communications in other thread
                 mBackgroundWorker1.RunWorkerAsync(ActiveType.ActiveSim)
             Case ActiveType.ActiveGPS
@@ -221,6 +223,7 @@ Public Class GPSComm
                 mFileDebug = FileDebug
                 mBackgroundWorker1 = New BackgroundWorker
                 mBackgroundWorker1.WorkerSupportsCancellation = True
+                mActive = ActiveType.ActiveSimFile
                 'Start NMEA communications in other thread
                 mBackgroundWorker1.RunWorkerAsync(ActiveType.ActiveSimFile)
             Case ActiveType.ActiveGPS
@@ -325,9 +328,6 @@ Public Class GPSComm
     Private Sub mBackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles mBackgroundWorker1.DoWork
         Threading.Thread.CurrentThread.CurrentUICulture = mCurrentCulture
         Dim FirstSimulatorTime As Boolean = True
-        ' The start methods leave mActive unchanged, and it takes the source kind from this
-        ' argument.
-        mActive = CType(e.Argument, ActiveType)
         While Not mBackgroundWorker1.CancellationPending
             Select Case mActive
                 Case ActiveType.ActiveRS232
