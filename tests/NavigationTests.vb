@@ -118,6 +118,19 @@ Public Class NavigationTests
             Thread.Sleep(300)
             Assert.Equal(lCount, times.Count)
             Assert.Equal(GPSComm.ActiveType.NoActive, comm.Active)
+            ' stopped and started again within one interval: the first feed ends, so sentences keep the interval
+            comm.StartReceiveNMEASimulation(New FunctionsCoord.GeoCoordRad(Rad(9), Rad(45), 0), 0, 36, wgs84, 200)
+            Assert.True(WaitFor(Function() times.Count > lCount, 5000), "no simulated position")
+            comm.StopReceive()
+            comm.StartReceiveNMEASimulation(New FunctionsCoord.GeoCoordRad(Rad(9), Rad(45), 0), 0, 36, wgs84, 200)
+            Thread.Sleep(400)
+            times = New ConcurrentQueue(Of Long)
+            Thread.Sleep(1200)
+            Dim got As Long() = times.ToArray
+            Assert.True(got.Length >= 3, "no simulated position")
+            For i As Integer = 1 To got.Length - 1
+                Assert.True((got(i) - got(i - 1)) * 1000 / Stopwatch.Frequency >= 150, "two feeds run")
+            Next
         Finally
             comm.StopReceive()
         End Try

@@ -328,7 +328,7 @@ Public Class GPSComm
     Private Sub mBackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles mBackgroundWorker1.DoWork
         Threading.Thread.CurrentThread.CurrentUICulture = mCurrentCulture
         Dim FirstSimulatorTime As Boolean = True
-        While Not mBackgroundWorker1.CancellationPending
+        While Not CType(sender, BackgroundWorker).CancellationPending
             Select Case mActive
                 Case ActiveType.ActiveRS232
                     Try
