@@ -92,6 +92,39 @@ Public Class GpsFilesTests
     End Sub
 
     <Fact>
+    Public Sub CyclingRoutingTrackIsTimedAtTheFlatBikeSpeed()
+        ' Home > Routing > Calculate > Bicycle in track mode, against the routing stand-in on this
+        ' machine: with no elevation data the leg is flat, so it takes its length at 15 km/h.
+        App.gGpxs = New AppPub.gpxFiles
+        App.gSpeedScale = 1000
+        App.gPreferences.statistic.flatBikeSpeed = 15
+        App.gPreferences.routing.routingApikey = "key"
+        App.gPreferences.routing.mode = XsdPreferences.routingModeType.Track
+        Dim lMdi As frmMdi = Global.My.MyProject.Forms.frmMdi
+        lMdi.mCooRouting = New List(Of FunctionsCoord.GeoCoordRad) From {New FunctionsCoord.GeoCoordRad(Functions.DegToRad(9.19), Functions.DegToRad(45.46), 0), New FunctionsCoord.GeoCoordRad(Functions.DegToRad(9.2), Functions.DegToRad(45.47), 0)}
+        Dim lServer As New RoutingServer
+        lServer.Start(8766)
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                    For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                        If f.GetType.Name.Contains("MessageBox") Then f.Close() : Exit For
+                                    Next
+                                End Sub
+        lTimer.Start()
+        Try
+            lMdi.mnuRouting_Click(lMdi.mnuRoutingCyclingRegular, EventArgs.Empty)
+        Finally
+            lTimer.Stop()
+            lServer.Stop()
+            lMdi.mCooRouting = Nothing
+        End Try
+        Dim lPts As XsdGpx.wptType() = App.gGpxs.gpxFileCollection(0).gpxs.trkCollection(0).trksegCollection(0).trkptCollection.Cast(Of XsdGpx.wptType).ToArray
+        Dim lMetres As Double = Functions.OrthodromicDistance(New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(lPts(0).lon)), Functions.DegToRad(CDbl(lPts(0).lat)), 0),
+                                                              New FunctionsCoord.GeoCoordRad(Functions.DegToRad(CDbl(lPts(1).lon)), Functions.DegToRad(CDbl(lPts(1).lat)), 0), App.gGpxDatum)
+        Assert.Equal(lMetres / (15 / 3.6), (lPts(1).time - lPts(0).time).TotalSeconds, 0)
+    End Sub
+
+    <Fact>
     Public Sub ToponymFileSavedLoadedAndMerged()
         Dim lTop1 As New XsdToponyms.toponyms, lTop2 As New XsdToponyms.toponyms
         lTop1.toponymCollection.Add(New XsdToponyms.toponymType With {.name = "Alpha", .lat = 45.02D, .lon = 9.01D})

@@ -206,7 +206,7 @@ Partial Friend Class frmMdi
                                 ' before the slope adjustment.
                                 speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Trekking, Convert.ToDouble(App.gPreferences.statistic.flatWalkSpeed) * App.gSpeedScale / 3600.0, slope)
                             Case "bike"
-                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.flatWalkSpeed) * App.gSpeedScale / 3600.0, slope)
+                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.flatBikeSpeed) * App.gSpeedScale / 3600.0, slope)
                             Case "car"
                                 speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.averageCarSpeed) * App.gSpeedScale / 3600.0, slope)
                         End Select
