@@ -208,7 +208,7 @@ Partial Friend Class frmMdi
                             Case "bike"
                                 speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.flatBikeSpeed) * App.gSpeedScale / 3600.0, slope)
                             Case "car"
-                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Bike, Convert.ToDouble(App.gPreferences.statistic.averageCarSpeed) * App.gSpeedScale / 3600.0, slope)
+                                speed = FunctionsStats.ToblerSpeed(FunctionsStats.Activity.Car, Convert.ToDouble(App.gPreferences.statistic.averageCarSpeed) * App.gSpeedScale / 3600.0, slope)
                         End Select
                         Dim time As TimeSpan
                         ' A zero or negative speed gives the point the same time as the previous
