@@ -240,9 +240,8 @@ Friend Class frmMdiUtGeocoding
             cntCoordinate.PerformConversions(cntCoordinate.TabSelected)
 
             Dim objSelCoord As New frmSelectCoord
-            ' The reference datum passed here is gGpxDatum, not the control's DatumRif. The
-            ' coordinates passed alongside are not converted to it first.
-            objSelCoord.mDatumRif = gGpxDatum
+            ' The coordinates passed are in the control's DatumRif, so the dialog works in it too.
+            objSelCoord.mDatumRif = cntCoordinate.DatumRif
             objSelCoord.mDatumMet = mDatumAlt
             objSelCoord.mProjectionMet = mProjectionAlt
             objSelCoord.mLongitudeRad = cntCoordinate.LongitudeRad
@@ -254,10 +253,10 @@ Friend Class frmMdiUtGeocoding
             ' uses And rather than AndAlso.
             If Not (objSelCoord.mLongitudeRad = Double.MinValue) And Not (objSelCoord.mLatitudeRad = Double.MinValue) Then
                 Dim c1 As New GeoCoordRad(objSelCoord.mLongitudeRad, objSelCoord.mLatitudeRad, 0)
-                ' The dialog works in gGpxDatum. The chosen point is converted back into the
-                ' control's reference datum before it is stored. Height is set to 0 because only
+                ' The dialog works in objSelCoord.mDatumRif. The chosen point is converted back into
+                ' the control's reference datum before it is stored. Height is set to 0 because only
                 ' the horizontal position is used.
-                Dim c2 As GeoCoordRad = Cartography.Functions.ConvDatum(c1, gGpxDatum, cntCoordinate.DatumRif)
+                Dim c2 As GeoCoordRad = Cartography.Functions.ConvDatum(c1, objSelCoord.mDatumRif, cntCoordinate.DatumRif)
 
                 'set new coordinate
                 cntCoordinate.LongitudeRad = c2.Longitude
