@@ -5,8 +5,14 @@ Friend Class frmSelectExportKmlKmz
     Inherits WeifenLuo.WinFormsUI.Docking.DockContent
 
     ''' <summary>
-    ''' Each type checkbox is checked and enabled from the same flag, so an unavailable type stays
-    ''' off and cannot be selected.
+    ''' Which types were available when the step first loaded; AcceptData writes the user's choice
+    ''' over the same flags, so a type unticked on a later visit stays available.
+    ''' </summary>
+    Private mAvailable() As Boolean
+
+    ''' <summary>
+    ''' Each type checkbox is checked from the current flag and enabled from the flag it had when
+    ''' the step first loaded, so an unavailable type stays off and cannot be selected.
     ''' </summary>
     Private Sub frmGpxSave_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
@@ -16,14 +22,16 @@ Friend Class frmSelectExportKmlKmz
             cmdCancel.Visible = gTmpCancel
             cmdEnd.Visible = gTmpEnd
 
+            If IsNothing(mAvailable) Then mAvailable = {gTmpExportGpx.wpt, gTmpExportGpx.rte, gTmpExportGpx.trk}
+
             chkWaypoints.Checked = gTmpExportGpx.wpt
-            chkWaypoints.Enabled = gTmpExportGpx.wpt
+            chkWaypoints.Enabled = mAvailable(0)
 
             chkRoutes.Checked = gTmpExportGpx.rte
-            chkRoutes.Enabled = gTmpExportGpx.rte
+            chkRoutes.Enabled = mAvailable(1)
 
             chkTracks.Checked = gTmpExportGpx.trk
-            chkTracks.Enabled = gTmpExportGpx.trk
+            chkTracks.Enabled = mAvailable(2)
 
             chkKmlExt22.Checked = gTmpExportKmlExt22
             ' A value above the designer Maximum of 255 or below Minimum throws
