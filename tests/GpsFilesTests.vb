@@ -27,9 +27,9 @@ Public Class GpsFilesTests
     End Sub
 
     ''' <summary>
-    ''' Runs a handler of a window while a timer answers the message box it ends with.
+    ''' Runs a handler of a window (raised by the window itself, or by sender) while a timer answers the message box it ends with.
     ''' </summary>
-    Private Shared Sub RaiseAnswering(ByVal frm As Object, ByVal handler As String)
+    Private Shared Sub RaiseAnswering(ByVal frm As Object, ByVal handler As String, Optional ByVal sender As Object = Nothing)
         Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler lTimer.Tick, Sub()
                                                             For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
@@ -38,7 +38,7 @@ Public Class GpsFilesTests
                                                         End Sub
         lTimer.Start()
         Try
-            frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm, EventArgs.Empty})
+            frm.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {If(sender, frm), EventArgs.Empty})
         Finally
             lTimer.Stop()
         End Try
@@ -104,17 +104,9 @@ Public Class GpsFilesTests
         lMdi.mCooRouting = New List(Of FunctionsCoord.GeoCoordRad) From {New FunctionsCoord.GeoCoordRad(Functions.DegToRad(9.19), Functions.DegToRad(45.46), 0), New FunctionsCoord.GeoCoordRad(Functions.DegToRad(9.2), Functions.DegToRad(45.47), 0)}
         Dim lServer As New RoutingServer
         lServer.Start(8766)
-        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler lTimer.Tick, Sub()
-                                    For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
-                                        If f.GetType.Name.Contains("MessageBox") Then f.Close() : Exit For
-                                    Next
-                                End Sub
-        lTimer.Start()
         Try
-            lMdi.mnuRouting_Click(lMdi.mnuRoutingCyclingRegular, EventArgs.Empty)
+            RaiseAnswering(lMdi, "mnuRouting_Click", lMdi.mnuRoutingCyclingRegular)
         Finally
-            lTimer.Stop()
             lServer.Stop()
             lMdi.mCooRouting = Nothing
         End Try

@@ -71,13 +71,18 @@ Public Class NavigationTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub SimulatorMovesAlongItsCourseUntilStopped()
+    ''' <summary>WGS 84 in metres, with the metre as the only conversion unit the simulator looks up.</summary>
+    Private Shared Function Wgs84InMetres() As XsdDatums.datumType
         Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .type = "length", .scale = 1}
         Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
         Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
         Dim f As Double = 1 / 298.257223563
-        Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .idUnit = 9001, .rMajor = 6378137, .rMinor = 6378137 * (1 - f), .invFlattening = 298.257223563, .flattening = f}
+        Return New XsdDatums.datumType With {.idDatum = 6326, .idUnit = 9001, .rMajor = 6378137, .rMinor = 6378137 * (1 - f), .invFlattening = 298.257223563, .flattening = f}
+    End Function
+
+    <Fact>
+    Public Sub SimulatorMovesAlongItsCourseUntilStopped()
+        Dim wgs84 As XsdDatums.datumType = Wgs84InMetres()
         Dim positions As New ConcurrentQueue(Of Double())
         Dim comm As New GPSComm
         AddHandler comm.PositionReceived, Sub(lat, lon, acc) positions.Enqueue({lat, lon})
@@ -101,11 +106,7 @@ Public Class NavigationTests
 
     <Fact>
     Public Sub SimulatorStoppedAtOnceOrRestartedLeavesOneFeedRunning()
-        Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .type = "length", .scale = 1}
-        Cartography.App.gConversionUnits = New XsdConversionUnits.conversionUnits
-        Cartography.App.gConversionUnits.conversionUnitCollection.Add(metre)
-        Dim f As Double = 1 / 298.257223563
-        Dim wgs84 As New XsdDatums.datumType With {.idDatum = 6326, .idUnit = 9001, .rMajor = 6378137, .rMinor = 6378137 * (1 - f), .invFlattening = 298.257223563, .flattening = f}
+        Dim wgs84 As XsdDatums.datumType = Wgs84InMetres()
         Dim times As New ConcurrentQueue(Of Long)
         Dim comm As New GPSComm
         AddHandler comm.PositionReceived, Sub(lat, lon, acc) times.Enqueue(Stopwatch.GetTimestamp)
