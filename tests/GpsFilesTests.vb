@@ -95,6 +95,7 @@ Public Class GpsFilesTests
     Public Sub CyclingRoutingTrackIsTimedAtTheFlatBikeSpeed()
         ' Home > Routing > Calculate > Bicycle in track mode, against the routing stand-in on this
         ' machine: with no elevation data the leg is flat, so it takes its length at 15 km/h.
+        FunctionsEle.ForceReadFile()
         App.gGpxs = New AppPub.gpxFiles
         App.gSpeedScale = 1000
         App.gPreferences.statistic.flatBikeSpeed = 15
