@@ -71,6 +71,27 @@ Public Class NavigationTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub NmeaFileReplayReadsFractionsOfSecondsAsDecimals()
+        Dim file As String = Path.GetTempFileName()
+        IO.File.WriteAllLines(file, {
+            "$GPRMC,123519.50,A,4807.0500,N,01131.0200,E,022.4,084.4,230324,003.1,W,A",
+            "$GPGGA,123520.1234,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,"})
+        Dim times As New ConcurrentQueue(Of Date)
+        Dim stopped As New ManualResetEventSlim(False)
+        Dim comm As New GPSComm
+        AddHandler comm.DateTimeChanged, Sub(t) times.Enqueue(t)
+        AddHandler comm.NmeaCommSimFileStopped, Sub() stopped.Set()
+        Try
+            comm.StartReceiveNMEASimulationFile(file, Nothing, 10)
+            Assert.True(stopped.Wait(5000), "the replay did not end")
+            Assert.Equal({New Date(2024, 3, 23, 12, 35, 19, 500), New Date(2024, 3, 23, 12, 35, 20, 123)}, times.ToArray)
+        Finally
+            comm.StopReceive()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
     ''' <summary>WGS 84 in metres, with the metre as the only conversion unit the simulator looks up.</summary>
     Private Shared Function Wgs84InMetres() As XsdDatums.datumType
         Dim metre As New XsdConversionUnits.conversionUnitType With {.idUnit = 9001, .type = "length", .scale = 1}

@@ -545,7 +545,7 @@ Public Class GPSComm
             Minutes = CInt(words(1).Substring(2, 2))
             Seconds = CInt(words(1).Substring(4, 2))
             If words(1).Length > 7 Then
-                Milliseconds = CInt(words(1).Substring(7))
+                Milliseconds = CInt(words(1).Substring(7).PadRight(3, "0"c).Substring(0, 3))
             End If
             ' Without a date field, today's UTC date of this computer is used.
             ActualDateTime = DateAndTime.Now.ToUniversalTime()
@@ -655,7 +655,7 @@ Public Class GPSComm
             Minutes = CInt(words(1).Substring(2, 2))
             Seconds = CInt(words(1).Substring(4, 2))
             If words(1).Length > 7 Then
-                Milliseconds = CInt(words(1).Substring(7))
+                Milliseconds = CInt(words(1).Substring(7).PadRight(3, "0"c).Substring(0, 3))
             End If
             Dim ActualDateTime As Date
             Dim CurrentDateTime As Date
@@ -719,7 +719,7 @@ Public Class GPSComm
             Minutes = CInt(words(5).Substring(2, 2))
             Seconds = CInt(words(5).Substring(4, 2))
             If words(5).Length > 7 Then
-                Milliseconds = CInt(words(5).Substring(7))
+                Milliseconds = CInt(words(5).Substring(7).PadRight(3, "0"c).Substring(0, 3))
             End If
             Dim ActualDateTime As Date
             Dim CurrentDateTime As Date
@@ -971,7 +971,7 @@ Public Class GPSComm
             Minutes = CInt(words(1).Substring(2, 2))
             Seconds = CInt(words(1).Substring(4, 2))
             If words(1).Length > 7 Then
-                Milliseconds = CInt(words(1).Substring(7))
+                Milliseconds = CInt(words(1).Substring(7).PadRight(3, "0"c).Substring(0, 3))
             End If
             Dim ActualDateTime As Date
             Dim CurrentDateTime As Date
