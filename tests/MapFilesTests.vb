@@ -152,6 +152,48 @@ Public Class MapFilesTests
     End Sub
 
     <Fact>
+    Public Sub MBTiles_StopWhileJoiningReleasesTheImage()
+        LoadDefs()
+        Dim lFile As String = Path.Combine(NewDir(), "corners.mbtiles")
+        Dim lPng As Byte()
+        Using lBmp As New Bitmap(256, 256), lMs As New MemoryStream
+            lBmp.Save(lMs, ImageFormat.Png)
+            lPng = lMs.ToArray
+        End Using
+        Using lConn As New SQLiteConnection("Data Source=" & lFile)
+            lConn.Open()
+            Using lCmd As SQLiteCommand = lConn.CreateCommand
+                ' zoom 4, the two corner tiles: a 4096 x 4096 image to join
+                lCmd.CommandText = "CREATE TABLE metadata (name text, value text); INSERT INTO metadata VALUES ('format', 'png');" &
+                                   "CREATE TABLE tiles (zoom_level integer, tile_column integer, tile_row integer, tile_data blob);" &
+                                   "INSERT INTO tiles VALUES (4, 0, 0, @data); INSERT INTO tiles VALUES (4, 15, 15, @data)"
+                lCmd.Parameters.AddWithValue("@data", lPng)
+                lCmd.ExecuteNonQuery()
+            End Using
+        End Using
+        ' the user stops the load at the first tile, five times
+        Dim lStop As FunctionsMapLoad.ProgressChangedEventHandler = Sub(p, m) FunctionsMapLoad.mStop = True
+        AddHandler FunctionsMapLoad.ProgressChanged, lStop
+        Dim lMemory As Func(Of Long) = Function()
+                                           GC.Collect() : GC.WaitForPendingFinalizers()
+                                           Return Process.GetCurrentProcess().WorkingSet64
+                                       End Function
+        Dim lBefore As Long
+        Try
+            Assert.Null(FunctionsMapLoad.LoadMapTiledFromRMapMBTiles(lFile, True, True).lMap)
+            lBefore = lMemory()
+            For i As Integer = 1 To 5
+                Assert.Null(FunctionsMapLoad.LoadMapTiledFromRMapMBTiles(lFile, True, True).lMap)
+            Next
+        Finally
+            RemoveHandler FunctionsMapLoad.ProgressChanged, lStop
+        End Try
+        ' each image is 64 MB
+        Dim lGrowth As Long = lMemory() - lBefore
+        Assert.True(lGrowth < 64 * 1024 * 1024, "grew by " & lGrowth & " bytes")
+    End Sub
+
+    <Fact>
     Public Sub CompeGpsTwoNav_PaletteMapWrittenAndReadBack()
         ' a palette map of two tiles side by side: each tile read back from the offset written for it
         Dim lFile As String = Path.Combine(NewDir(), "palette.rmap")

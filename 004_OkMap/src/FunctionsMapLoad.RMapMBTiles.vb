@@ -218,6 +218,7 @@ Partial Module FunctionsMapLoad
                         Catch ex As Exception
 
                         End Try
+                        lFreeImage.Dispose()
                         Cursor.Current = Cursors.Default
                         Exit Function
                     End If
@@ -253,6 +254,7 @@ Partial Module FunctionsMapLoad
                 Catch errCls As Exception
                     ' nop
                 End Try
+                lFreeImage.Dispose()
                 Cursor.Current = Cursors.Default
                 Throw New System.Exception(My.Resources.Messages.ErrDBSqliteTable + " - " + ex.Message)
             End Try
