@@ -97,6 +97,50 @@ Public Class MapFilesTests
     End Sub
 
     <Fact>
+    Public Sub ImageAndWorldFile_RotatedInFeet()
+        LoadDefs()
+        Dim lDir As String = NewDir()
+        MakeImage(Path.Combine(lDir, "ft.png"), 100, 50, ImageFormat.Png)
+        ' a transverse Mercator in feet: 2 ft a pixel, rotation 1 ft a pixel, pixel (0, 0) at E 500000 ft N 16400000 ft
+        File.WriteAllLines(Path.Combine(lDir, "ft.pgw"), {"2", "1", "1", "-2", "500000", "16400000"})
+        Dim lFt As Cartography.XsdProjectionPresets.projectionPresetType = Functions.ObjectCopy(Cartography.FunctionsXml.GetProjectionPresetByIdProjectionPreset(Cartography.App.gProjectionPresets, 32632))
+        lFt.name = "WGS 84 / UTM zone 32N (ft)" : lFt.projection.idUnit = 9002
+        Cartography.App.gProjectionPresets.projectionPresetCollection.Add(lFt)
+        ' The wizard: projected system, then the preset in feet.
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                    For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                        If TypeOf f Is frmSelectCoordSystem Then CType(f, frmSelectCoordSystem).optProjected.Checked = True : CType(f, frmSelectCoordSystem).cmdNext.PerformClick() : Exit For
+                                        If TypeOf f Is frmSelectProjectionPreset Then CType(f, frmSelectProjectionPreset).cboProjectionPreset.Text = lFt.name : CType(f, frmSelectProjectionPreset).cmdEnd.PerformClick() : Exit For
+                                    Next
+                                End Sub
+        lTimer.Start()
+        Dim lLoaded As MapAndImage
+        Try
+            lLoaded = FunctionsMapLoad.LoadMapFromWorldFile(Path.Combine(lDir, "ft.pgw"))
+        Finally
+            lTimer.Stop()
+            Cartography.App.gProjectionPresets.projectionPresetCollection.Remove(lFt)
+        End Try
+        ' the corner (100, 50): E 500000 + 200 + 50 ft, N 16400000 - 100 + 100 ft, in the projection's feet
+        Dim lPnt As XsdMap.grefpntType = lLoaded.lMap.gref.grefpntCollection(1)
+        Dim lGeo As GeoCoordRad = New CartMeters(500250, 16400000).ProjectionInverse(App.gStdDatum, lLoaded.lMap.projectionPreset.projection)
+        Assert.Equal(Functions.RadToDeg(lGeo.Longitude), CDbl(lPnt.lon), 7)
+        Assert.Equal(Functions.RadToDeg(lGeo.Latitude), CDbl(lPnt.lat), 7)
+        ' saved again as world file: the same terms, in feet
+        Dim lOut As String = Path.Combine(NewDir(), "again.pgw")
+        Using lPic As New WinForm.PictureBoxPlus
+            lPic.LoadImage(lLoaded.lMapImage)
+            Assert.True(FunctionsMapSave.SaveMapToWorldFile(lLoaded.lMap, lPic, "", lOut, True))
+        End Using
+        Dim lAgain As New FunctionsWorldFile(lOut)
+        Dim lTerms() As Double = {lAgain.PixelSizeX, lAgain.RotationY, lAgain.RotationX, lAgain.PixelSizeY, lAgain.CoordinateX, lAgain.CoordinateY}
+        For i As Integer = 0 To 5
+            Assert.Equal({2, 1, 1, -2, 500000, 16400000}(i), lTerms(i), 3)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub KmlGroundOverlay_ImageWrittenBesideAndCalibrated()
         LoadDefs()
         Dim lDir As String = NewDir()

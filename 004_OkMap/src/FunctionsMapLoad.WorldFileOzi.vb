@@ -97,7 +97,7 @@ Partial Module FunctionsMapLoad
         Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
         ' The conversion unit is looked up only for projected systems (the unit of the chosen
-        ' projection), and only the metric branches below use it.
+        ' projection). The world file's terms are in that unit, as the inverse projection takes them.
         If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             lConversionUnit = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, App.gTmpProjectionPreset.projection.idUnit, "length")
         End If
@@ -138,11 +138,10 @@ Partial Module FunctionsMapLoad
         Dim lpix_ymp1 As Integer = 0
         If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
             ' Standard world-file affine mapping: X = x*PixelSizeX + y*RotationX + CoordinateX, Y
-            ' = y*PixelSizeY + x*RotationY + CoordinateY. In metric mode, pixel size and origin
-            ' are multiplied by the unit scale before the inverse projection turns the point into
-            ' latitude and longitude.
-            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
-                                                     lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
+            ' = y*PixelSizeY + x*RotationY + CoordinateY. In metric mode the inverse projection
+            ' turns the point, in the projection's unit, into latitude and longitude.
+            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX, _
+                                                     lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY)
             lPix1 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix1 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
@@ -164,8 +163,8 @@ Partial Module FunctionsMapLoad
         lpix_Xmp1 = lSize.Width
         lpix_ymp1 = lSize.Height
         If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
-            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
-                                                     lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
+            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX, _
+                                                     lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY)
             lPix2 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix2 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
@@ -189,8 +188,8 @@ Partial Module FunctionsMapLoad
         lpix_Xmp1 = lSize.Width * 3 / 4
         lpix_ymp1 = lSize.Height / 4
         If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
-            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
-                                                     lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
+            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX, _
+                                                     lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY)
             lPix3 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix3 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _
@@ -210,8 +209,8 @@ Partial Module FunctionsMapLoad
         lpix_Xmp1 = lSize.Width / 4
         lpix_ymp1 = lSize.Height * 3 / 4
         If App.gTmpCoordSystem = FunctionsWkt.CoordSystemType.Projected Then
-            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX * lConversionUnit.scale + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX * lConversionUnit.scale, _
-                                                     lpix_ymp1 * lWorldFile.PixelSizeY * lConversionUnit.scale + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY * lConversionUnit.scale)
+            Dim lCM As New FunctionsCoord.CartMeters(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX, _
+                                                     lpix_ymp1 * lWorldFile.PixelSizeY + lpix_Xmp1 * lWorldFile.RotationY + lWorldFile.CoordinateY)
             lPix4 = lCM.ProjectionInverse(App.gTmpDatum, App.gTmpProjectionPreset.projection)
         Else
             lPix4 = New FunctionsCoord.GeoCoordRad(DegToRad(lpix_Xmp1 * lWorldFile.PixelSizeX + lpix_ymp1 * lWorldFile.RotationX + lWorldFile.CoordinateX), _

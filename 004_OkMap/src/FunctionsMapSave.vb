@@ -275,9 +275,9 @@ Friend Module FunctionsMapSave
             Dim lUnit As XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, lMap.projectionPreset.projection.idUnit, "length")
             Dim lScale As Double = If(IsNothing(lUnit), 1, lUnit.scale)
             Dim p0 As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(0, 0), lMap), px As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(1, 0), lMap), py As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(0, 1), lMap)
-            lWorld.CoordinateX = p0.X / lScale : lWorld.CoordinateY = p0.Y / lScale
-            lWorld.PixelSizeX = (px.X - p0.X) / lScale : lWorld.RotationY = px.Y - p0.Y
-            lWorld.RotationX = py.X - p0.X : lWorld.PixelSizeY = (py.Y - p0.Y) / lScale
+            lWorld.CoordinateX = p0.X : lWorld.CoordinateY = p0.Y
+            lWorld.PixelSizeX = px.X - p0.X : lWorld.RotationY = px.Y - p0.Y
+            lWorld.RotationX = py.X - p0.X : lWorld.PixelSizeY = py.Y - p0.Y
         End If
         lWorld.WriteFile(lFileName)
         Return True
