@@ -535,4 +535,30 @@ Public Class GpsFilesTests
         Assert.Equal("user.gpx", App.gGpxs.gpxFileCollection(0).fileNameGpx)
     End Sub
 
+    <Fact>
+    Public Sub PerformanceAscentAxisHoldsTheBars()
+        ' short distances in feet, rates in metres an hour
+        Dim lScale As Double = App.gShortDistanceScale
+        App.gShortDistanceScale = 0.3048
+        Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler lTimer.Tick, Sub()
+                                    For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
+                                        If f.GetType.Name.Contains("MessageBox") Then f.Close() : Exit For
+                                    Next
+                                End Sub
+        lTimer.Start()
+        Try
+            Using lFrm As New frmAttribTracksPerformance With {.mGpxs = OneFile(New XsdGpx.gpx)}
+                lFrm.Show()
+                lFrm.cboYAxes.SelectedItem = Global.My.Resources.Messages.TrkGraAscent
+                ' the demo track's ascent in feet, as its bar shows it
+                Dim lAscent As Double = FunctionsGpx.TrkComputeData(lFrm.mGpxs.gpxFileCollection(0).gpxs.trkCollection(0), False, False).lAltTotUphill / 0.3048
+                Assert.InRange(lFrm.graGraph.YScaleMax, lAscent, lAscent * 2)
+            End Using
+        Finally
+            lTimer.Stop()
+            App.gShortDistanceScale = lScale
+        End Try
+    End Sub
+
 End Class

@@ -371,8 +371,8 @@ Public Class frmAttribTracksPerformance
             lDisTotal = lDisTotal / App.gDistanceScale
             lTimTotal = lTimTotal / 60
             lSpeAverage = lSpeAverage / App.gSpeedScale
-            lAltTotUphill = lAltTotUphill / App.gRateScale
-            lAltTotDownhill = lAltTotDownhill / App.gRateScale
+            lAltTotUphill = lAltTotUphill / App.gShortDistanceScale
+            lAltTotDownhill = lAltTotDownhill / App.gShortDistanceScale
             lEstKcal = lEstKcal / 1
             lEstWeiLostKg = lEstWeiLostKg / App.gWeightScale
 
