@@ -538,8 +538,8 @@ Public Class GpsFilesTests
     <Fact>
     Public Sub PerformanceAscentAxisHoldsTheBars()
         ' short distances in feet, rates in metres an hour
-        Dim lScale As Double = App.gShortDistanceScale
-        App.gShortDistanceScale = 0.3048
+        Dim lScale As Double = App.gShortDistanceScale, lNick As String = App.gShortDistanceNick
+        App.gShortDistanceScale = 0.3048 : App.gShortDistanceNick = "ft"
         Dim lTimer As New Windows.Forms.Timer With {.Interval = 200}
         AddHandler lTimer.Tick, Sub()
                                     For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms
@@ -554,10 +554,11 @@ Public Class GpsFilesTests
                 ' the demo track's ascent in feet, as its bar shows it
                 Dim lAscent As Double = FunctionsGpx.TrkComputeData(lFrm.mGpxs.gpxFileCollection(0).gpxs.trkCollection(0), False, False).lAltTotUphill / 0.3048
                 Assert.InRange(lFrm.graGraph.YScaleMax, lAscent, lAscent * 2)
+                Assert.EndsWith("y => ft)", lFrm.graGraph.Title)
             End Using
         Finally
             lTimer.Stop()
-            App.gShortDistanceScale = lScale
+            App.gShortDistanceScale = lScale : App.gShortDistanceNick = lNick
         End Try
     End Sub
 
