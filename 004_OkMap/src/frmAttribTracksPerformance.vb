@@ -371,8 +371,8 @@ Public Class frmAttribTracksPerformance
             lDisTotal = lDisTotal / App.gDistanceScale
             lTimTotal = lTimTotal / 60
             lSpeAverage = lSpeAverage / App.gSpeedScale
-            lAltTotUphill = lAltTotUphill / App.gRateScale
-            lAltTotDownhill = lAltTotDownhill / App.gRateScale
+            lAltTotUphill = lAltTotUphill / App.gShortDistanceScale
+            lAltTotDownhill = lAltTotDownhill / App.gShortDistanceScale
             lEstKcal = lEstKcal / 1
             lEstWeiLostKg = lEstWeiLostKg / App.gWeightScale
 
@@ -459,8 +459,8 @@ Public Class frmAttribTracksPerformance
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraDistance Then graGraph.Title += "y => " & App.gDistanceNick & ")"
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraTime Then graGraph.Title += "y => " & My.Resources.Messages.UMTime & ")"
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraSpeed Then graGraph.Title += "y => " & App.gSpeedNick & ")"
-            If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraAscent Then graGraph.Title += "y => " & App.gElevationNick & ")"
-            If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraDescent Then graGraph.Title += "y => " & App.gElevationNick & ")"
+            If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraAscent Then graGraph.Title += "y => " & App.gShortDistanceNick & ")"
+            If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraDescent Then graGraph.Title += "y => " & App.gShortDistanceNick & ")"
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraEstEffortAve Then graGraph.Title += "y => 0-1)"
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraEstKcal Then graGraph.Title += "y => kcal)"
             If cboYAxes.SelectedItem.ToString = My.Resources.Messages.TrkGraEstWeiLostKg Then graGraph.Title += "y => " & App.gWeightNick & ")"
