@@ -174,6 +174,36 @@ Public Class MapFilesTests
     End Sub
 
     <Fact>
+    Public Sub CompeGpsTwoNav_AbsentTileLeftBlank()
+        ' two tiles side by side, the second absent (its offset 0): the map loads with the first tile in place
+        LoadDefs()
+        Dim lDir As String = NewDir(), lFile As String = Path.Combine(lDir, "gap.rmap")
+        MakeImage(Path.Combine(lDir, "tile.png"), 16, 16, ImageFormat.Png)
+        Dim lOut As New FunctionsCompeGpsTwoNav With {.TwoNavImg = FunctionsCompeGpsTwoNav.cTwoNavImgNormal, .TwoNavWidth = 32, .TwoNavHeight = 16, .TwoNavBpp = 24, .TwoNavTileWidth = 16, .TwoNavTileHeight = 16}
+        lOut.TwoNavInfo = New Cartography.FunctionsMap.CompeGpsInfoType With {.CompeGpsProjection = "1,Map", .CompeGpsDatum = "WGS 84", .CompeGpsCoordinates = Cartography.FunctionsMap.CompeGpsCoordinatesType.LatLon, .CompeGpsBitmap = "gap.png", .CompeGpsBitmapWidth = 32, .CompeGpsBitmapHeight = 16}
+        For Each p As Integer() In {New Integer() {0, 0, 9, 46}, New Integer() {32, 0, 11, 46}, New Integer() {32, 16, 11, 45}}
+            lOut.TwoNavInfo.CompeGpsCalibration.Add(New Cartography.FunctionsMap.CompeGpsCalibrationType With {.x = p(0), .y = p(1), .zone = "", .coordX = p(2), .coordY = p(3)})
+        Next
+        Dim lLevel As New FunctionsCompeGpsTwoNav.TwoNavZoomLevelType With {.TileWidth = 16, .TileHeight = 16, .NumTilesWidth = 2, .NumTilesHeight = 1}
+        For i As Integer = 0 To 1
+            lLevel.Tiles.Add(New FunctionsCompeGpsTwoNav.TwoNavTileType With {.Buffer = File.ReadAllBytes(Path.Combine(lDir, "tile.png"))})
+        Next
+        lOut.TwoNavZoomLevels.Add(lLevel)
+        lOut.WriteFile(lFile)
+        ' the second tile's offset: 71-byte header, one level offset, 16-byte level header, first tile's offset
+        Using fs As FileStream = File.OpenWrite(lFile)
+            fs.Position = 71 + 8 + 16 + 8
+            fs.Write(New Byte(7) {}, 0, 8)
+        End Using
+        Dim lLoaded As MapAndImage = FunctionsMapLoad.LoadMapTiledFromCompeGPSTwoNav(lFile, True, True)
+        AssertBounds(lLoaded.lMap, 9, 45, 11, 46, 6)
+        Using lBmp As New Bitmap(Path.Combine(lDir, "gap.png"))
+            Assert.Equal(Color.SteelBlue.ToArgb, lBmp.GetPixel(8, 8).ToArgb)
+            Assert.NotEqual(Color.SteelBlue.ToArgb, lBmp.GetPixel(24, 8).ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OziMap_LatitudeLongitudePoints()
         LoadDefs()
         Dim lDir As String = NewDir()

@@ -197,6 +197,12 @@ Public Class FunctionsCompeGpsTwoNav
 
           For lTileIndex = 0 To lZoomOffsets(lZoomIndex).TileOffsets.Count - 1
             Dim tile As New TwoNavTileType
+            ' An absent tile (offset 0) is kept with no buffer, so the tiles after it keep their
+            ' places in the grid.
+            If lZoomOffsets(lZoomIndex).TileOffsets(lTileIndex).TileOffset = 0 Then
+              Me.TwoNavZoomLevels(lZoomIndex).Tiles.Add(tile)
+              Continue For
+            End If
             '  PosBuffer As Integer : Position in the buffer of this tile
             iBinReader.BaseStream.Seek(lZoomOffsets(lZoomIndex).TileOffsets(lTileIndex).TileOffset, SeekOrigin.Begin)
             '  MapType As Integer : png,jpg,gif,bmp etc.... as an enum.

@@ -246,6 +246,8 @@ Partial Module FunctionsMapLoad
                     Cursor.Current = Cursors.Default
                     Return Nothing
                 End If
+                ' An absent tile has no buffer and leaves its place blank.
+                If IsNothing(lLevel.Tiles(lIdx).Buffer) Then Continue For
                 Using lBmp As New Bitmap(New MemoryStream(lLevel.Tiles(lIdx).Buffer))
                     lImg.SetBitmap(lBmp, New Rectangle(0, 0, lBmp.Width, lBmp.Height), New Point((lIdx Mod lLevel.NumTilesWidth) * lTwoNav.TwoNavTileWidth, (lIdx \ lLevel.NumTilesWidth) * lTwoNav.TwoNavTileHeight), 256)
                 End Using
