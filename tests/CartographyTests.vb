@@ -123,6 +123,22 @@ Public Class CartographyTests
     End Sub
 
     <Fact>
+    Public Sub OziMagneticVariation_WrittenAndReadOnCommaCulture()
+        ' 2° 30.5' E written and read back where the decimal separator is a comma
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".map")
+        Dim lCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Dim ozi As New FunctionsOzi With {.OziMagneticVariation = 2.5D + 0.5D / 60D, .OziGrefPntCollection = {}}
+            ozi.WriteFile(file)
+            Assert.Equal(2.508333, CDbl(New FunctionsOzi(file).OziMagneticVariation), 6)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lCulture
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpenLocationCode_PublishedExample()
         ' Open Location Code specification: 47.365590, 8.524997 is 8FVC9G8F+6X
         Dim geo As New GeoCoordRad(Functions.DegToRad(8.524997), Functions.DegToRad(47.36559), 0)

@@ -92,7 +92,7 @@ Public Class FunctionsOzi
                                 ' Empty degree or minute fields leave OziMagneticVariation
                                 ' unchanged, which is zero on a new instance.
                                 If rowWords(1).Trim <> "" And rowWords(2).Trim <> "" Then
-                                    cdmm = New FunctionsCoord.CoordDMM(sign, CInt(rowWords(1).Trim), CInt(rowWords(2).Trim))
+                                    cdmm = New FunctionsCoord.CoordDMM(sign, CInt(rowWords(1).Trim), Double.Parse(rowWords(2).Trim, gAppUSCultureInfo))
                                     Me.OziMagneticVariation = DmmToDeg(cdmm)
                                 End If
                             End If
@@ -230,7 +230,7 @@ Public Class FunctionsOzi
                     swFile.WriteLine("Magnetic Variation,,,E")
                 Else
                     Dim co As FunctionsCoord.CoordDMM = DegToDmm(Me.OziMagneticVariation, 15)
-                    swFile.WriteLine("Magnetic Variation," & co.Degree.ToString & "," & co.Minutes.ToString & "," & If(co.Sign < 0, "W", "E"))
+                    swFile.WriteLine("Magnetic Variation," & co.Degree.ToString & "," & co.Minutes.ToString(usNumberFormat) & "," & If(co.Sign < 0, "W", "E"))
                 End If
                 swFile.WriteLine("Map Projection," & Me.OziProjectionName & ",PolyCal,No,AutoCalOnly,No,BSBUseWPX,No")
                 ' OziGrefPntCollection must be set before calling this, because Length is read
