@@ -117,6 +117,9 @@ Public Class CartographyTests
             Assert.Equal(9.25D, ozi.OziNWLon)
             Assert.Equal(45.333333D, ozi.OziSELat)
             Assert.Equal(1000, ozi.OziSizeWidth)
+            ' read again into the same instance: the same three points, none kept from the first read
+            ozi.ReadFile(file)
+            Assert.Equal(3, ozi.OziGrefPntCollection.Length)
         Finally
             IO.File.Delete(file)
         End Try

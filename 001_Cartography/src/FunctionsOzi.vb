@@ -57,6 +57,8 @@ Public Class FunctionsOzi
     End Sub
 
     Public Sub ReadFile(ByVal Filename As String)
+        ' Points of an earlier read are dropped, so the collection holds this file's points only.
+        Me.OziGrefPntCollection = Nothing
         'Read all rows.
         Using fsSource As New IO.FileStream(Filename, IO.FileMode.Open, IO.FileAccess.Read)
             ' Text is decoded with the system default code page. WriteFile encodes the same way,
