@@ -142,6 +142,14 @@ Public Class CartographyTests
     End Sub
 
     <Fact>
+    Public Sub InDeg_WrappingRange()
+        ' 350..10 holds 359.5; 170..-170 on the [-180, 180) scale holds -175
+        Assert.True(Functions.InDeg(359.5, 350, 10))
+        Assert.True(Functions.InDeg(-175, 170, -170))
+        Assert.False(Functions.InDeg(180, 350, 10))
+    End Sub
+
+    <Fact>
     Public Sub OpenLocationCode_PublishedExample()
         ' Open Location Code specification: 47.365590, 8.524997 is 8FVC9G8F+6X
         Dim geo As New GeoCoordRad(Functions.DegToRad(8.524997), Functions.DegToRad(47.36559), 0)

@@ -267,10 +267,10 @@ Determinant_Exit:
             Return Degrees >= MinDeg And
                    Degrees <= MaxDeg
         End If
-        ' MinDeg > MaxDeg means the range wraps through 0. For example, with 350 and 10, 355 and 5
-        ' are inside and 180 is not.
-        Return (Degrees >= MinDeg And Degrees <= 359) Or
-               (Degrees >= 0 And Degrees <= MaxDeg)
+        ' MinDeg > MaxDeg means the range wraps past the end of the scale. For example, with 350 and
+        ' 10, 355, 359.5 and 5 are inside and 180 is not; with 170 and -170, -175 is inside.
+        Return Degrees >= MinDeg Or
+               Degrees <= MaxDeg
     End Function
 
     ''' <summary>
