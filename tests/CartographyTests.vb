@@ -117,9 +117,36 @@ Public Class CartographyTests
             Assert.Equal(9.25D, ozi.OziNWLon)
             Assert.Equal(45.333333D, ozi.OziSELat)
             Assert.Equal(1000, ozi.OziSizeWidth)
+            ' read again into the same instance: the same three points, none kept from the first read
+            ozi.ReadFile(file)
+            Assert.Equal(3, ozi.OziGrefPntCollection.Length)
         Finally
             IO.File.Delete(file)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub OziMagneticVariation_WrittenAndReadOnCommaCulture()
+        ' 2° 30.5' E written and read back where the decimal separator is a comma
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".map")
+        Dim lCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        Try
+            Dim ozi As New FunctionsOzi With {.OziMagneticVariation = 2.5D + 0.5D / 60D, .OziGrefPntCollection = {}}
+            ozi.WriteFile(file)
+            Assert.Equal(2.508333, CDbl(New FunctionsOzi(file).OziMagneticVariation), 6)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = lCulture
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InDeg_WrappingRange()
+        ' 350..10 holds 359.5; 170..-170 on the [-180, 180) scale holds -175
+        Assert.True(Functions.InDeg(359.5, 350, 10))
+        Assert.True(Functions.InDeg(-175, 170, -170))
+        Assert.False(Functions.InDeg(180, 350, 10))
     End Sub
 
     <Fact>
