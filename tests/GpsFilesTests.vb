@@ -165,6 +165,25 @@ Public Class GpsFilesTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub WaypointListShowsAndSavesAFontFamilyTypedWithoutASize()
+        ' the Font column's preview converted the empty size and ended the program
+        Dim lGpx As New XsdGpx.gpx
+        lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45, .lon = 9})
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            lGrd.CurrentCell = lGrd.Rows(0).Cells(lFrm.wptFontFamilyDataGridViewTextBoxColumn.Index)
+            lGrd.BeginEdit(True)
+            lGrd.EditingControl.Text = "Arial"
+            lGrd.EndEdit()
+            Assert.Equal("", lGrd.Rows(0).Cells(lFrm.wptFontDataGridViewTextBoxColumn.Index).FormattedValue)
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Assert.Equal({"Hut 0"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name & " " & w.extensions.text.font.size).ToArray)
+    End Sub
+
     ''' <summary>A GPX file of routes (or of tracks, one segment each) with n points named after them.</summary>
     Private Shared Function Routes(ByVal tracks As Boolean, ParamArray counts() As Integer) As XsdGpx.gpx
         Dim lGpx As New XsdGpx.gpx

@@ -138,7 +138,7 @@ Partial Friend Class frmListWaypoints
                     Case Me.wptFontDataGridViewTextBoxColumn.Name
 
                         '--- test if data available
-                        If Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value) AndAlso CDec(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value) > 0 Then
+                        If Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value) AndAlso Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value) AndAlso CDec(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value) > 0 Then
                             ' Fixed sample text, shown in the row's own font, size, style and
                             ' colour.
                             e.Value = "Abc123"

@@ -270,10 +270,10 @@ Partial Friend Class frmListWaypoints
             If Not IsDBNull(dRowWpt.Item("Selected")) Then
                 lWpt.extensions.wptoptions.selected = dRowWpt.Item("Selected")
             End If
-            If Not IsDBNull(dRowWpt.Item("FontFamily")) Then
-                ' FontFamily being set is taken to mean FontSize, FontBold and FontItalic are set
-                ' too, because CaricaWpt fills all four together. Bold and Italic are combined
-                ' with Or.
+            If Not IsDBNull(dRowWpt.Item("FontFamily")) AndAlso Not IsDBNull(dRowWpt.Item("FontSize")) Then
+                ' FontFamily and FontSize being set is taken to mean FontBold and FontItalic are
+                ' set too, because CaricaWpt fills all four together. A family typed without a
+                ' size writes no font. Bold and Italic are combined with Or.
                 Dim Font As New Font(CType(dRowWpt.Item("FontFamily"), String), CType(dRowWpt.Item("FontSize"), Single), CType(IIf(CType(dRowWpt.Item("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CType(dRowWpt.Item("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular), FontStyle))
                 lWpt.extensions.text.font = Functions.FontToGpxStyle(Font)
             End If
