@@ -184,6 +184,28 @@ Public Class GpsFilesTests
         Assert.Equal({"Hut 0"}, lGpx.wptCollection.Cast(Of XsdGpx.wptType).Select(Function(w) w.name & " " & w.extensions.text.font.size).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub WaypointListShowsAndSavesAFontFamilyAndSizeTypedWithNoStyleOrColour()
+        ' the preview and Ok converted the empty bold, italic and colour cells and ended the program
+        Dim lGpx As New XsdGpx.gpx
+        lGpx.wptCollection.Add(New XsdGpx.wptType With {.name = "Hut", .lat = 45, .lon = 9})
+        Using lFrm As New frmListWaypoints With {.mGpxs = OneFile(lGpx), .mChoose = False}
+            lFrm.Show()
+            Dim lGrd As WinForm.DataGridViewPlus = lFrm.grdWaypoints
+            For Each lCell In {lFrm.wptFontFamilyDataGridViewTextBoxColumn, lFrm.wptFontSizeDataGridViewTextBoxColumn}
+                lGrd.CurrentCell = lGrd.Rows(0).Cells(lCell.Index)
+                lGrd.BeginEdit(True)
+                lGrd.EditingControl.Text = If(lCell Is lFrm.wptFontSizeDataGridViewTextBoxColumn, "10", "Arial")
+                lGrd.EndEdit()
+            Next
+            Assert.Equal("Abc123", lGrd.Rows(0).Cells(lFrm.wptFontDataGridViewTextBoxColumn.Index).FormattedValue)
+            lFrm.ActiveControl = lFrm.cmdOk
+            lFrm.cmdOk.PerformClick()
+        End Using
+        Dim lFont As Font = Cartography.Functions.GpxStyleToFont(lGpx.wptCollection(0).extensions.text.font)
+        Assert.Equal("10 False False", lFont.Size & " " & lFont.Bold & " " & lFont.Italic)
+    End Sub
+
     ''' <summary>A GPX file of routes (or of tracks, one segment each) with n points named after them.</summary>
     Private Shared Function Routes(ByVal tracks As Boolean, ParamArray counts() As Integer) As XsdGpx.gpx
         Dim lGpx As New XsdGpx.gpx

@@ -143,9 +143,9 @@ Partial Friend Class frmListWaypoints
                             ' colour.
                             e.Value = "Abc123"
                             ' Bold and italic are combined with Or, so a row can show both styles
-                            ' at once.
-                            e.CellStyle.Font = New Font(CStr(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value), CSng(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value), CType(CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)), FontStyle))
-                            e.CellStyle.ForeColor = Color.FromArgb(CInt(dgv.Rows(e.RowIndex).Cells(Me.wptFontColorDataGridViewTextBoxColumn.Name).Value))
+                            ' at once. An empty bold or italic box counts as not ticked.
+                            e.CellStyle.Font = New Font(CStr(dgv.Rows(e.RowIndex).Cells(Me.wptFontFamilyDataGridViewTextBoxColumn.Name).Value), CSng(dgv.Rows(e.RowIndex).Cells(Me.wptFontSizeDataGridViewTextBoxColumn.Name).Value), CType(CInt(IIf(Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontBoldDataGridViewCheckBoxColumn.Name).Value) AndAlso CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontBoldDataGridViewCheckBoxColumn.Name).Value), FontStyle.Bold, FontStyle.Regular)) Or CInt(IIf(Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontItalicDataGridViewCheckBoxColumn.Name).Value) AndAlso CBool(dgv.Rows(e.RowIndex).Cells(Me.wptFontItalicDataGridViewCheckBoxColumn.Name).Value), FontStyle.Italic, FontStyle.Regular)), FontStyle))
+                            If Not IsDBNull(dgv.Rows(e.RowIndex).Cells(Me.wptFontColorDataGridViewTextBoxColumn.Name).Value) Then e.CellStyle.ForeColor = Color.FromArgb(CInt(dgv.Rows(e.RowIndex).Cells(Me.wptFontColorDataGridViewTextBoxColumn.Name).Value))
                         Else
                             ' Without a family or a positive size, the cell shows nothing instead
                             ' of a preview.

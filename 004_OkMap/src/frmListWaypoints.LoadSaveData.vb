@@ -271,10 +271,10 @@ Partial Friend Class frmListWaypoints
                 lWpt.extensions.wptoptions.selected = dRowWpt.Item("Selected")
             End If
             If Not IsDBNull(dRowWpt.Item("FontFamily")) AndAlso Not IsDBNull(dRowWpt.Item("FontSize")) Then
-                ' FontFamily and FontSize being set is taken to mean FontBold and FontItalic are
-                ' set too, because CaricaWpt fills all four together. A family typed without a
-                ' size writes no font. Bold and Italic are combined with Or.
-                Dim Font As New Font(CType(dRowWpt.Item("FontFamily"), String), CType(dRowWpt.Item("FontSize"), Single), CType(IIf(CType(dRowWpt.Item("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(CType(dRowWpt.Item("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular), FontStyle))
+                ' CaricaWpt fills all four font columns together, but a family and size typed in
+                ' the grid leave FontBold and FontItalic empty, which count as not set. A family
+                ' typed without a size writes no font. Bold and Italic are combined with Or.
+                Dim Font As New Font(CType(dRowWpt.Item("FontFamily"), String), CType(dRowWpt.Item("FontSize"), Single), CType(IIf(Not IsDBNull(dRowWpt.Item("FontBold")) AndAlso CType(dRowWpt.Item("FontBold"), Boolean), FontStyle.Bold, FontStyle.Regular), FontStyle) Or CType(IIf(Not IsDBNull(dRowWpt.Item("FontItalic")) AndAlso CType(dRowWpt.Item("FontItalic"), Boolean), FontStyle.Italic, FontStyle.Regular), FontStyle))
                 lWpt.extensions.text.font = Functions.FontToGpxStyle(Font)
             End If
             ' AndAlso tests DBNull first, so the string conversion runs only on a real value.
