@@ -312,6 +312,19 @@ Public Class NavigationTests
     End Sub
 
     <Fact>
+    Public Sub RemoteDevicesListIgnoresADoubleClickOnAHeaderWhileEmpty()
+        ' the handler read the current row before its checks: with no device the program ended
+        TestData.LoadDefs()
+        FunctionsServer.gRemoteData = Nothing
+        Using lFrm As New frmNavRemoteDevices
+            lFrm.Show()
+            ' the grid's CellDoubleClick for a column header (Mono's grid raises it for cells only)
+            GetType(frmNavRemoteDevices).GetMethod("DataGridViewCellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(lFrm, {lFrm.grdNavRemoteDevices, New DataGridViewCellEventArgs(0, -1)})
+            Assert.Equal(0, lFrm.grdNavRemoteDevices.RowCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WaypointListSendsTheRowsWaypointToTheTalkerHost()
         TestData.LoadDefs()
         App.gGpxDatum = App.gStdDatum

@@ -549,14 +549,15 @@ Friend Class frmNavRemoteDevices
 
             ' Dichiarazioni
             Dim grd As DataGridViewPlus = sender
-            ' Current from the currency manager is the row the double-click has already made
-            ' current.
-            Dim row As DataRow = CType(CType(Me.BindingContext.Item(Me.grdNavRemoteDevices.DataSource, ""), CurrencyManager).Current, DataRowView).Row
 
             ' Verifiche per sicurezza
             If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
             If e.RowIndex > grd.Rows.Count - 1 Then Exit Sub
             If e.ColumnIndex > grd.Columns.Count - 1 Then Exit Sub
+
+            ' Current from the currency manager is the row the double-click has already made
+            ' current. It is read only after the checks, as a header has no row.
+            Dim row As DataRow = CType(CType(Me.BindingContext.Item(Me.grdNavRemoteDevices.DataSource, ""), CurrencyManager).Current, DataRowView).Row
 
             ' Riferimento grid
             If grd.Name = grdNavRemoteDevices.Name Then
