@@ -272,8 +272,6 @@ Friend Module FunctionsMapSave
             lWorld.PixelSizeX = Functions.RadToDeg(px.Longitude - p0.Longitude) / lMap.size.width : lWorld.RotationY = Functions.RadToDeg(px.Latitude - p0.Latitude) / lMap.size.width
             lWorld.RotationX = Functions.RadToDeg(py.Longitude - p0.Longitude) / lMap.size.height : lWorld.PixelSizeY = Functions.RadToDeg(py.Latitude - p0.Latitude) / lMap.size.height
         Else
-            Dim lUnit As XsdConversionUnits.conversionUnitType = Cartography.FunctionsXml.GetConversionUnitById(Cartography.App.gConversionUnits, lMap.projectionPreset.projection.idUnit, "length")
-            Dim lScale As Double = If(IsNothing(lUnit), 1, lUnit.scale)
             Dim p0 As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(0, 0), lMap), px As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(1, 0), lMap), py As FunctionsCoord.CartMeters = Functions.PixToDist(New Point(0, 1), lMap)
             lWorld.CoordinateX = p0.X : lWorld.CoordinateY = p0.Y
             lWorld.PixelSizeX = px.X - p0.X : lWorld.RotationY = px.Y - p0.Y
