@@ -32,12 +32,14 @@ Public Class NavigationTests
         IO.File.WriteAllLines(file, {
             "$GPGGA,123519.00,4807.0380,N,01131.0000,E,1,08,0.9,545.4,M,46.9,M,,*69",
             "$GPRMC,123520.00,A,4807.0500,N,01131.0200,E,022.4,084.4,230394,003.1,W,A*2F",
+            "$HCHDG,329.9,0.0,E,8.8,W*51",
             "$GPGSV,2,1,05,01,40,083,46,02,17,308,41,12,07,344,39,14,22,228,45*78",
             "$GPGSV,2,2,05,20,55,120,38*46",
             "$GPRMC,123521.00,A,4500.2000,S,00900.0000,W,000.0,000.0,230394,,,A*52"})
         Dim positions As New ConcurrentQueue(Of Double())
         Dim speeds As New ConcurrentQueue(Of Double), courses As New ConcurrentQueue(Of Double)
         Dim altSea As Double = Double.NaN
+        Dim variations As New ConcurrentQueue(Of Double)
         Dim sats As Integer() = Nothing, elev As Integer() = Nothing, azim As Integer() = Nothing, snr As Integer() = Nothing
         Dim stopped As New ManualResetEventSlim(False)
         Dim comm As New GPSComm
@@ -45,6 +47,7 @@ Public Class NavigationTests
         AddHandler comm.SpeedReceived, Sub(v) speeds.Enqueue(v)
         AddHandler comm.CourseReceived, Sub(c) courses.Enqueue(c)
         AddHandler comm.AltitudeReceived, Sub(a, e, acc) altSea = a
+        AddHandler comm.MagneticVariationReceived, Sub(v) variations.Enqueue(v)
         AddHandler comm.SatelliteReceived, Sub(n, prn, az, el, sn)
                                                                                   sats = prn.Take(n).ToArray : azim = az.Take(n).ToArray : elev = el.Take(n).ToArray : snr = sn.Take(n).ToArray
                                                                               End Sub
@@ -60,6 +63,8 @@ Public Class NavigationTests
             Assert.Equal(22.4 * 1.852, speeds.First, 6)
             Assert.Equal(84.4, courses.First, 6)
             Assert.Equal(545.4, altSea, 6)
+            ' RMC and HDG both give the variation in degrees, west negative
+            Assert.Equal({-3.1, -8.8}, variations.ToArray)
             Assert.Equal({1, 2, 12, 14, 20}, sats)
             Assert.Equal({40, 17, 7, 22, 55}, elev)
             Assert.Equal({83, 308, 344, 228, 120}, azim)

@@ -604,8 +604,6 @@ Public Class GPSComm
                 If words(11).ToUpper = "W" Then
                     MagneticVariation = -MagneticVariation
                 End If
-                ' This event carries radians here, while ParseHDG raises it in degrees.
-                MagneticVariation = MagneticVariation * Math.PI / 180
                 RaiseEvent MagneticVariationReceived(MagneticVariation)
             End If
             If words(12) <> "" Then

@@ -165,7 +165,7 @@ Friend Class frmNavNavigationData
             End If
 
             If App.gNavigation.magneticVariation <> Double.MinValue Then
-                MyNavMagneticVariation = Functions.RadToDeg(App.gNavigation.magneticVariation).ToString
+                MyNavMagneticVariation = App.gNavigation.magneticVariation.ToString
             End If
 
             If App.gNavigation.speed <> Double.MinValue Then
