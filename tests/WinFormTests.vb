@@ -57,21 +57,24 @@ Public Class WinFormTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub BarGraphScalesEachValueBetweenZeroAndYScaleMax()
+    <Theory>
+    <InlineData(2)>
+    <InlineData(4)>
+    Public Sub BarGraphScalesEachValueBetweenZeroAndYScaleMax(lUnits As Integer)
         Using lGraph As New BarGraph With {.Size = New Size(200, 130), .Title = "", .ShowGridLines = False,
                                                                               .XDisplayUnits = False, .YDisplayUnits = False,
                                                                               .GradientTopColor = Color.White, .GradientBottomColor = Color.White,
                                                                               .MarginTitle = 10, .MarginComments = 0, .MarginTop = 10, .MarginBottom = 10,
                                                                               .MarginLeft = 10, .MarginLeftUnits = 10, .MarginBottomUnits = 10,
-                                                                              .XScaleMax = 3, .YScaleMax = 10, .YScaleUnits = 2, .BarWidthInPixel = 20}
+                                                                              .XScaleMax = 3, .YScaleMax = 10, .YScaleUnits = lUnits, .BarWidthInPixel = 20}
             Assert.True(lGraph.InitializeGraphSheet())
-            ' The plot area is 100 pixels high for 5 steps of 2, so 20 pixels per step; value 6 is 2 steps
-            ' below the top at y = 20, so the bar starts at y = 60 and runs down to the baseline at 110.
+            ' The plot area is 90 pixels high for 5 steps of 2 (or 2.5 of 4), so 18 (36) pixels per step;
+            ' value 6 is 2 steps (1) below the top at y = 20, so the bar starts at y = 56 and runs down
+            ' to the baseline at 110.
             Dim lValues() As BarGraph.ValueType = {New BarGraph.ValueType With {.value = 6, .tip = "", .comment = ""}}
             Assert.True(lGraph.DrawGraph(lValues, Color.Red, 1, Color.Red))
             Using lView As Bitmap = lGraph.GetImage()
-                Assert.Equal(Color.Red.ToArgb(), Rgb(lView, 30, 65))
+                Assert.Equal(Color.Red.ToArgb(), Rgb(lView, 30, 60))
                 Assert.Equal(Color.Red.ToArgb(), Rgb(lView, 30, 105))
                 Assert.Equal(Color.White.ToArgb(), Rgb(lView, 30, 55))
                 Assert.Equal(Color.White.ToArgb(), Rgb(lView, 30, 115))

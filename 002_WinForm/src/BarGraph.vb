@@ -614,16 +614,17 @@ Public Class BarGraph
 
             'Calcolo il numero di punti del grafico
             mXPoints = mXScaleMax
-            ' This is a floating division stored in a Short, so it is rounded: YScaleMax 10 with
-            ' YScaleUnits 3 gives 3 steps, and 10 with 4 gives 2 (2.5 rounds to even). A
-            ' YScaleUnits of 0 makes the conversion fail and the function return False.
-            mYPoints = mYScaleMax / mYScaleUnits
+            ' Whole steps only, cut down: YScaleMax 10 with YScaleUnits 3 gives 3 steps, and 10
+            ' with 4 gives 2. A YScaleUnits of 0 makes the conversion fail and the function
+            ' return False.
+            mYPoints = Fix(mYScaleMax / mYScaleUnits)
 
             'Scala di pixel tra un punto e l'altro
             mXAxisScale = Math.Max(1, (Me.Width - mMarginLeft - mMarginLeftUnits - mMarginRight) / mXPoints)
-            ' Pixels per Y step, never below 1. Example: Height 300, title 16, comments 60,
-            ' margins 10 + 10 and units 13 leave 191 px, so 5 steps give 38.2 px each.
-            mYAxisScale = Math.Max(1, (Me.Height - mMarginTitle - mMarginComments - mMarginTop - mMarginBottom - mMarginBottomUnits) / mYPoints)
+            ' Pixels per Y step, never below 1, with the steps counted up to YScaleMax. Example:
+            ' Height 300, title 16, comments 60, margins 10 + 10 and units 13 leave 191 px, so 5
+            ' steps give 38.2 px each.
+            mYAxisScale = Math.Max(1, (Me.Height - mMarginTitle - mMarginComments - mMarginTop - mMarginBottom - mMarginBottomUnits) / (mYScaleMax / mYScaleUnits))
 
             'Disegno il titolo
             If mTitle <> "" Then
